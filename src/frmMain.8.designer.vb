@@ -1,0 +1,64 @@
+Partial Friend Class frmMain
+	Inherits System.Windows.Forms.Form
+#Region "Windows Form Designer generated code "
+	Public WithEvents txtArchiveFN As System.Windows.Forms.TextBox
+	Public WithEvents chkIniInUserAppData As System.Windows.Forms.CheckBox
+	Public WithEvents chkSystemService As System.Windows.Forms.CheckBox
+	Public WithEvents chkLogInInputFolder As System.Windows.Forms.CheckBox
+	Public WithEvents chkLogTransactions As System.Windows.Forms.CheckBox
+	Public WithEvents chkLogChanges As System.Windows.Forms.CheckBox
+	Public WithEvents _fraBase_11 As System.Windows.Forms.GroupBox
+	Public WithEvents TabControl As System.Windows.Forms.TabPage
+	Public WithEvents optTempEstimate As System.Windows.Forms.RadioButton
+	Public WithEvents optTempSalesOrder As System.Windows.Forms.RadioButton
+	Public WithEvents optTempSalesReceipt As System.Windows.Forms.RadioButton
+	Public WithEvents optTempSalesReceiptIfPaid As System.Windows.Forms.RadioButton
+	Public WithEvents optTempDynamic As System.Windows.Forms.RadioButton
+	Public WithEvents Frame11 As System.Windows.Forms.GroupBox
+	Public WithEvents chkShowDemoWelcome As System.Windows.Forms.CheckBox
+	Public WithEvents _fraBase_12 As System.Windows.Forms.GroupBox
+	Public WithEvents TabInternal As System.Windows.Forms.TabPage
+	Public WithEvents SSTab1 As System.Windows.Forms.TabControl
+	Public WithEvents cmdSaveSettings As System.Windows.Forms.Button
+	Public WithEvents cmdClose As System.Windows.Forms.Button
+	Public WithEvents cmdQuit As System.Windows.Forms.Button
+	Public WithEvents cmdGo As System.Windows.Forms.Button
+	Public WithEvents lblMsg As System.Windows.Forms.Label
+	Public WithEvents lblCopyRight As System.Windows.Forms.Label
+	Public WithEvents mnuViews As Microsoft.VisualBasic.Compatibility.VB6.ToolStripMenuItemArray
+	Public WithEvents mnuClose As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents mnuCloseQB As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents mnuDownload As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents mnuOpenQB As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents mnuQuit As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents mnuSaveSettings As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents mnuPollingStart As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents mnuPollingStop As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents mnuPickTicketsWrite As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents mnuFile As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents _mnuViews_0 As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents _mnuViews_1 As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents _mnuViews_2 As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents _mnuViews_3 As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents _mnuViews_4 As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents _mnuViews_5 As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents _mnuViews_6 As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents _mnuViews_7 As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents _mnuViews_8 As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents _mnuViews_9 As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents _mnuViews_10 As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents _mnuViews_11 As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents _mnuViews_12 As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents mnuView As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents mnuAssignWebStore As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents mnuBarCoding As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents mnuCustomFields As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents mnuQBFileSettings As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents mnuPollingControls As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents mnuEditStores As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents mnuStoreSettingsAddtl As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents mnuSpecialInternal As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents mnuSettingsBasic As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents mnuXtraSettings As System.Windows.Forms.ToolStripMenuItem
+#End Region
+End Class

@@ -1,0 +1,61 @@
+Partial Class frmStoresAdvanced
+	Inherits System.Windows.Forms.Form
+#Region "Windows Form Designer generated code "
+	Public WithEvents _SSTab1_TabPage10 As System.Windows.Forms.TabPage
+	Public WithEvents _optDiscArePCLetQBCalcSubtotal_11 As System.Windows.Forms.RadioButton
+	Public WithEvents _optDiscArePCButCalcAmt_11 As System.Windows.Forms.RadioButton
+	Public WithEvents _optDiscArePCLetQBCalc_11 As System.Windows.Forms.RadioButton
+	Public WithEvents _optDiscAreAmts_11 As System.Windows.Forms.RadioButton
+	Public WithEvents _Frame2_11 As System.Windows.Forms.GroupBox
+	Public WithEvents _txtCartTaxItem_11 As System.Windows.Forms.TextBox
+	Public WithEvents _txtCartShippingItem_11 As System.Windows.Forms.TextBox
+	Public WithEvents _lbl_47 As System.Windows.Forms.Label
+	Public WithEvents _lbl_46 As System.Windows.Forms.Label
+	Public WithEvents _Frame1_11 As System.Windows.Forms.GroupBox
+	Public WithEvents _txtS_11 As System.Windows.Forms.TextBox
+	Public WithEvents _fraBase_11 As System.Windows.Forms.GroupBox
+	Public WithEvents _SSTab1_TabPage11 As System.Windows.Forms.TabPage
+	Public WithEvents _txtS_12 As System.Windows.Forms.TextBox
+	Public WithEvents _txtCartShippingItem_12 As System.Windows.Forms.TextBox
+	Public WithEvents _txtCartTaxItem_12 As System.Windows.Forms.TextBox
+	Public WithEvents _lbl_51 As System.Windows.Forms.Label
+	Public WithEvents _lbl_50 As System.Windows.Forms.Label
+	Public WithEvents _Frame1_12 As System.Windows.Forms.GroupBox
+	Public WithEvents _optDiscAreAmts_12 As System.Windows.Forms.RadioButton
+	Public WithEvents _optDiscArePCLetQBCalc_12 As System.Windows.Forms.RadioButton
+	Public WithEvents _optDiscArePCButCalcAmt_12 As System.Windows.Forms.RadioButton
+	Public WithEvents _optDiscArePCLetQBCalcSubtotal_12 As System.Windows.Forms.RadioButton
+	Public WithEvents _Frame2_12 As System.Windows.Forms.GroupBox
+	Public WithEvents _fraBase_12 As System.Windows.Forms.GroupBox
+	Public WithEvents _SSTab1_TabPage12 As System.Windows.Forms.TabPage
+	Public WithEvents _txtS_13 As System.Windows.Forms.TextBox
+	Public WithEvents _txtCartShippingItem_13 As System.Windows.Forms.TextBox
+	Public WithEvents _txtCartTaxItem_13 As System.Windows.Forms.TextBox
+	Public WithEvents _lbl_55 As System.Windows.Forms.Label
+	Public WithEvents _lbl_54 As System.Windows.Forms.Label
+	Public WithEvents _Frame1_13 As System.Windows.Forms.GroupBox
+	Public WithEvents _optDiscAreAmts_13 As System.Windows.Forms.RadioButton
+	Public WithEvents _optDiscArePCLetQBCalc_13 As System.Windows.Forms.RadioButton
+	Public WithEvents _optDiscArePCButCalcAmt_13 As System.Windows.Forms.RadioButton
+	Public WithEvents _optDiscArePCLetQBCalcSubtotal_13 As System.Windows.Forms.RadioButton
+	Public WithEvents _Frame2_13 As System.Windows.Forms.GroupBox
+	Public WithEvents _fraBase_13 As System.Windows.Forms.GroupBox
+	Public WithEvents _SSTab1_TabPage13 As System.Windows.Forms.TabPage
+	Public WithEvents _txtS_14 As System.Windows.Forms.TextBox
+	Public WithEvents _txtCartShippingItem_14 As System.Windows.Forms.TextBox
+	Public WithEvents _txtCartTaxItem_14 As System.Windows.Forms.TextBox
+	Public WithEvents _lbl_59 As System.Windows.Forms.Label
+	Public WithEvents _lbl_58 As System.Windows.Forms.Label
+	Public WithEvents _Frame1_14 As System.Windows.Forms.GroupBox
+	Public WithEvents _optDiscAreAmts_14 As System.Windows.Forms.RadioButton
+	Public WithEvents _optDiscArePCLetQBCalc_14 As System.Windows.Forms.RadioButton
+	Public WithEvents _optDiscArePCButCalcAmt_14 As System.Windows.Forms.RadioButton
+	Public WithEvents _optDiscArePCLetQBCalcSubtotal_14 As System.Windows.Forms.RadioButton
+	Public WithEvents _Frame2_14 As System.Windows.Forms.GroupBox
+	Public WithEvents _fraBase_14 As System.Windows.Forms.GroupBox
+	Public WithEvents _SSTab1_TabPage14 As System.Windows.Forms.TabPage
+	Public WithEvents SSTab1 As System.Windows.Forms.TabControl
+	Public WithEvents lblMsg As System.Windows.Forms.Label
+	Public WithEvents lblCopyRight As System.Windows.Forms.Label
+#End Region 
+End Class
