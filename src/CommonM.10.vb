@@ -22,8 +22,6 @@ Partial Module CommonM
     Public Const DateFormatVar As String = "VAR"
     Public Const DateFormatYYYYmmDDTime As String = "YYYYmmDDTime"
     Public Const DateFormatYYYYmmDDTimeT As String = "YYYYmmDDTimeT"
-    Public Const NL As String = vbNewLine
-    Public Const t As String = vbTab
 
     ' Message Boxes
 

@@ -7,13 +7,10 @@ Partial Module CommonM
     ''' <summary>
     ''' Literal form of the "&amp;copy;" entry in SpecCharRepAR; it includes a trailing space.
     ''' </summary>
-    Public Const CR = "© "
     ''' <summary>
     ''' Literal form of the "&amp;reg;" entry in SpecCharRepAR; ReplaceSpecChars also rewrites it to
     ''' "TM ".
     ''' </summary>
-    Public Const TM = "®"
-    Public Const t As String = vbTab
 
     ''' <summary>
     ''' Cleans product text in four steps, in order: fixed single-character mappings, an optional

@@ -1,6 +1,5 @@
 Partial Module CommonM
 
-    Public Const t = vbTab
 
     ''' <summary>
     ''' Parses a serialized PHP array into a 2-D table and a flat list that holds every scalar in

@@ -5,8 +5,6 @@ Partial Module CommonM
     ''' NL is a carriage-return/line-feed pair, so removing it before vbCr and vbLf treats a Windows
     ''' line end as one break.
     ''' </summary>
-    Public Const NL = vbNewLine 'vbcrlf
-    Public Const t = vbTab
 
     ''' <summary>
     ''' Once set, a missing auth file stops in the debugger only the first time during testing.

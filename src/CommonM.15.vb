@@ -1,7 +1,5 @@
 Partial Module CommonM
 
-    Public Const NL2 As String = vbCrLf & vbCrLf
-    Public Const t As String = vbTab
 
     Public Function CheckXMLTemplate(pTemplateName As String, pTemplateMinDateStr As String, pTemplateMinVer As String, pDateTag As String, Optional pExternalInfoTag As String = "") As Boolean
         ' While SelXML is True, the function logs the call and returns True at once, so the

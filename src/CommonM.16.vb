@@ -1,9 +1,7 @@
 Imports Microsoft.VisualBasic.Compatibility
 
 Partial Module CommonM
-    Public Const FormatDateTimeyyyy As String = "yyyy-MM-dd HH:mm:ss"
 
-    Public Const t As String = vbTab
 
     ''' <summary>
     ''' Returns the input unchanged when the store's time-difference box is blank. If pIsGMT is set,

@@ -7,7 +7,6 @@ Imports System.Threading.Timer
 Imports System.Net
 
 Partial Module CommonM
-    Public Const t As String = vbTab
     ' ReSharper disable once InconsistentNaming
     ' ReSharper disable once InconsistentNaming
  

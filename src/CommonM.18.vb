@@ -5,8 +5,6 @@ Partial Module CommonM
     ''' Win32 Sleep blocks the calling thread for the given milliseconds; the writer uses it before
     ''' retrying a locked file.
     ''' </summary>
-    Public Declare Sub Sleep Lib "Kernel32" (ByVal dwMilliseconds As Integer)
-    Public Const t = vbTab, MsgYesNoCancelStop = "Click YES to continue, NO to terminate, Cancel to STOP "
     Private CtlCount As Integer
     ''' <summary>
     ''' After Cancel is chosen at a repeated locked-file prompt, this is True and

@@ -20,7 +20,6 @@ Partial Module CommonM
     ''' NL is the two-character CR+LF pair, which XMLGetObjText relies on when it drops exactly two
     ''' characters with Mid(s, 3); t is a tab and is shadowed by a local t inside IsEmailValid.
     ''' </summary>
-    Public Const NL = vbNewLine, t = vbTab
     '----------------------------------------------------------------------------------------------------------------
     Public Function ParmsARToURL(ByRef pKWAR() As String, ByRef pValAR() As String) As String
     ' Given to string arrays, one with the keywords and one with the values, build a url
@@ -122,45 +121,8 @@ L6:  ' // E R R O R    H A N D L I N G
         Dim DaylightBias As Integer
     End Structure
     ' --------------------------
-    Public Structure SYSTEMTIME
-        ''' <summary>
-        ''' Each field is a 16-bit Short, so the layout matches the Win32 SYSTEMTIME structure of
-        ''' eight WORD fields.
-        ''' </summary>
-        Dim wYear As Short
-        Dim wMonth As Short
-        Dim wDayOfWeek As Short
-        Dim wDay As Short
-        Dim wHour As Short
-        Dim wMinute As Short
-        Dim wSecond As Short
-        Dim wMilliseconds As Short
-    End Structure
     ' --------------------------
-    Public Structure FILETIME
-        ''' <summary>
-        ''' Holds the low and high 32-bit halves of one 64-bit Win32 FILETIME value.
-        ''' </summary>
-        Dim dwLowDateTime As Integer
-        Dim dwHighDateTime As Integer
-    End Structure
     ' --------------------------
-    Public Structure WIN32_FIND_DATA
-        Dim dwFileAttributes As Integer
-        Dim ftCreationTime As FILETIME
-        Dim ftLastAccessTime As FILETIME
-        Dim ftLastWriteTime As FILETIME
-        Dim nFileSizeHigh As Integer
-        Dim nFileSizeLow As Integer
-        Dim dwReserved0 As Integer
-        Dim dwReserved1 As Integer
-        ''' <summary>
-        ''' These arrays are marshaled inline as fixed blocks of 260 and 14 chars, so the structure
-        ''' keeps the fixed size that native code expects.
-        ''' </summary>
-        <VBFixedString(260), System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.ByValArray, SizeConst:=260)> Public cFileName() As Char
-        <VBFixedString(14), System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.ByValArray, SizeConst:=14)> Public cAlternate() As Char
-    End Structure
 #End Region
     ''' <summary>
     ''' Sends the text to the web-upload form's lblMsg through LabelUpdate, so the main form's label

@@ -3,7 +3,6 @@ Imports VB6 = Microsoft.VisualBasic.Compatibility.VB6
 
 Partial Module CommonM
 
-    Public Const t As String = vbTab
 
     ''' <summary>
     ''' Runs the start-up set-up. It resolves the OSCommon folders, creates each missing working

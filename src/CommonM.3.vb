@@ -9,26 +9,18 @@ Imports System.Web.UI
 Imports Microsoft.VisualBasic.ApplicationServices
 
 Partial Module CommonM
-    Public Const FormatDateTimeyyyy$ = "yyyy-MM-dd HH:mm:ss"
-    Public Const FormatDateTimeyyyyForFFN$ = "yyyyMMdd_HHmmss"
     ' not allowed ":" etc  windows files cant contain "/ \ ? % * : | "" < >"
 
 
-    Public Const NL$ = vbNewLine
-    Public Const NL2$ = vbNewLine & vbNewLine
 
-    Public Const t$ = vbTab
 
-    Public Const MsgYesNoCancelStop$ = "Click YES to continue, NO to terminate, Cancel to STOP "
 
-    Public Msg$, ModName$
+    Public Msg$
 
     Public INIFFn$
     Public WhereAT$
-    Public InCnt As Integer, Ern As Integer, Erd$
+    Public InCnt As Integer
 
-    Private TheDebugFN$, FnDeBugsDT$
-    Public Const Info$ = "INFO"
     ''' <summary>
     ''' Returns False when pLevel exceeds DebugLevel or ProdPath does not exist, and True after a
     ''' write or while logging is suspended. Channel 111 is opened and closed again within every

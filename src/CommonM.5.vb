@@ -7,8 +7,6 @@ Imports System.Security.Cryptography.X509Certificates
 Imports System.Net.Security
 
 Partial Module CommonM
-    Public Const NL = vbNewLine
-    Public Const t = vbTab & ""
 
 #Enable Warning BC42105 ' Function doesn't return a value on all code paths
 #Region "Fix"

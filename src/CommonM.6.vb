@@ -5,7 +5,6 @@ Imports VB6 = Microsoft.VisualBasic.Compatibility.VB6
 
 Partial Module CommonM
 
-    Public Const t As String = vbTab
 
     Public Function ParseIt(ByRef pS As String, ByRef pFlds() As String, ByRef pDLM As String _
         , Optional ByRef pOkToRedim As Boolean = True, Optional ByRef pRedimInit As Short = 30, Optional ByRef pTrim As Boolean = True _

@@ -5,7 +5,6 @@ Imports Microsoft.VisualBasic.Compatibility
 
 Partial Module CommonM
 
-    Public Const t As String = vbTab
 
     ''' <summary>
     ''' pS is returned unchanged unless a server name is found. GetServerFromStr overwrites the

@@ -4,7 +4,6 @@ Imports Interop.qbposfc4
 
 Partial Module QBPOSCommon
 
-    Public Vendor$ 'this is the one we are working on
 
     ''' <summary>
     ''' Appends a purchase order add request and fills its header fields, returning the request

@@ -2,9 +2,6 @@ Imports Microsoft.VisualBasic.Compatibility
 
 Partial Module aaaBase
 
-  Public DBNameQBImportedFlag As String
-  Public DBNameOrderID As String
-  Public DBTabNameOrders As String
 
   Public Function WebSQLExec(ByRef pURLSQL, ByRef pOutAffectedRows, ByRef pOutRegPage, ByRef pOutHtmlPage) As Boolean
     Dim t As String

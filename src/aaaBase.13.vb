@@ -7,14 +7,12 @@ Partial Module aaaBase
     ''' <summary>
     ''' Evaluates to "Kyozou{File}" and is compared with CartProfile, not with the combo text.
     ''' </summary>
-    Public Const KyozouFile As String = "Kyozou" & FileInd
 
     '=====================================================================
     '   Standard Fields and Tables
     '---------------------------------------------------------------------
 
     ' ================================================== make current SqlString from SQL or WebSQL
-    Public SQLString As String
     ''' <summary>
     ''' Returns False for editions with thisPV below 7, when no store is selected, for Email carts,
     ''' on a failed connection or ODBC run, on a stop request, or after any runtime error. An error

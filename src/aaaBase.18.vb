@@ -16,9 +16,7 @@ Partial Module aaaBase
     ''' An action setting that begins with this prefix is treated like a blank one by
     ''' ItemComponentSetPrice.
     ''' </summary>
-    Public Const IndUseCon As String = "--"
     Private p As Boolean
-    Public FormatPrice As String
 
 #Disable Warning BC42105 ' Function doesn't return a value on all code paths
 #Disable Warning BC42105 ' Function doesn't return a value on all code paths

@@ -7,12 +7,10 @@ Partial Module aaaBase
     ''' TransactionMgr is matched against the store's cart combo to choose fixed-position expiry
     ''' parsing.
     ''' </summary>
-    Public Const IndUseCon As String = "--", TransactionMgr As String = "Transaction Manager"
     ''' <summary>
     ''' Set at the end of MakeCustNm from the final first and last names, after any shipping
     ''' fallback.
     ''' </summary>
-    Public useCustLastNm As String
 
     ''' <summary>
     ''' Returns the card expiry as month plus two-digit year (MMYY) and fills pToMo and pToYYYYY by

@@ -3,7 +3,6 @@ Partial Module aaaBase
     ''' Replaces the literal token %dbprefix% in the file-error script. No other substitution is
     ''' applied to that script.
     ''' </summary>
-    Public DBNamePrefix As String
     ''' <summary>
     ''' Copies one POS item into the slot ItemXndx of the parallel ItemX arrays and then moves
     ''' ItemXndx on by one. It returns True when the slot is written, or when the item query option

@@ -4,7 +4,6 @@ Partial Module awsChannelAdvisorsStuff
     ''' <summary>
     ''' CRLF separator used to split the whole exported file into lines.
     ''' </summary>
-    Private Const x As String = vbCrLf
 
     Public Function GetCAInventoryData(ByRef pFFN As String, Optional ByRef pOutReason As String = "") As Boolean
         Dim SKUsAlreadyReadInThisFile As Short

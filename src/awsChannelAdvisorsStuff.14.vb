@@ -9,7 +9,6 @@ Partial Module awsChannelAdvisorsStuff
     ''' column, growing both module arrays together when needed. Status labels on both forms are
     ''' updated, failures are logged or prompted, and the user can cancel through bStop.
     ''' </summary>
-    Private Const x As String = vbNewLine
     Private Const CAInventoryServiceCon As String = "InventoryService.asmx"
 
     Private Function GetCAInventoryListAndParseIntoProductDataArray(pXMLNotUsed As String, ByRef SKUsInThisFileAR() As String, ByRef SKUInThisFileNdx As Integer, ByRef Doc_Renamed As MSXML2.DOMDocument40, ByRef DocMain As MSXML2.DOMDocument40, ByRef DocMain2 As MSXML2.DOMDocument40, ByRef DocMain3 As MSXML2.DOMDocument40, ByRef DocMain4 As MSXML2.DOMDocument40, ByRef XMLNodeMain As MSXML2.IXMLDOMNode, ByRef XMLNode2 As MSXML2.IXMLDOMNode, ByRef XMLNode5 As MSXML2.IXMLDOMNode, ByRef MyXMLRequest As String, ByRef ExtraOne As Integer, ByRef LimitPtr As Integer, ByRef iSKUs As Integer, ByRef NoMore As Boolean, Optional ByRef poutreason As String = "") As Integer

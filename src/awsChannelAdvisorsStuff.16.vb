@@ -10,7 +10,6 @@ Imports AaaTeXAmazonSupportClass
 Partial Module awsChannelAdvisorsStuff
 
     ' CAxxx are part of the ChannelAdvisors Web Services - migrated from AmazonTF
-    Const x = vbNewLine
 
     ''' <summary>
     ''' Sends the codes in batches of pLimit and marks each code the service reports as not existing

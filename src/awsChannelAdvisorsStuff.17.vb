@@ -2,7 +2,6 @@ Partial Module awsChannelAdvisorsStuff
    ''' <summary>
    ''' XMLSoapHouseKeeper copies this key into CAMyAccnt.
    ''' </summary>
-   Public Const CAKeyPOS As String = "YOUR_CHANNELADVISOR_KEY"
 
    ''' <summary>
    ''' Closes the GetOrderList element that SoapChannelAdvisorGetOrderList1 leaves open. It is
@@ -14,41 +13,17 @@ Partial Module awsChannelAdvisorsStuff
    ''' %DevlKeyKW%, %DevlPwdKW% and %AccntIdKW% with CAKey, CApswd and CAAccnt. The Body and
    ''' GetOrderList elements stay open and are closed at the end of the build.
    ''' </summary>
-   Public Const SoapChannelAdvisorGetOrderList1 As String = "<soapenv:Envelope" & vbCrLf &
-                                                   "xmlns:soapenv = ""http://schemas.xmlsoap.org/soap/envelope/""" & vbCrLf &
-                                                   "xmlns:web = ""http://api.channeladvisor.com/webservices/""" & vbCrLf &
-                                                   "xmlns:ord=""http://api.channeladvisor.com/datacontracts/orders"">" & vbCrLf &
-                                                   "<soapenv:Header> " & vbCrLf &
-                                                   "<web:APICredentials> " & vbCrLf &
-                                                   "<web:DeveloperKey>%DevlKeyKW%</web:DeveloperKey> " & vbCrLf &
-                                                   "<web:Password>%DevlPwdKW%</web:Password> " &
-                                                   vbCrLf &
-                                                   "</web:APICredentials> " & vbCrLf &
-                                                   "</soapenv:Header>" & vbCrLf &
-                                                   "<soapenv:Body>" & vbCrLf &
-                                                   "<web:GetOrderList>" & vbCrLf &
-                                                   "<web:accountID>%AccntIdKW%</web:accountID>" & vbCrLf
    ''' <summary>
    ''' Always the first element inside orderCriteria; %detailLevel% is replaced with CADetailLevel
    ''' exactly as it stands.
    ''' </summary>
-   Public Const SoapGetOrderDetailLevel As String = "<ord:DetailLevel>%detailLevel%</ord:DetailLevel>" & vbCrLf
    ''' <summary>
    ''' Creation-time window, used only when order IDs are not requested. Its markers are filled from
    ''' XMLSoapTagsValsAR slots 11 and 12.
    ''' </summary>
-   Public Const SoapGetOrderDateFilters As String = "<ord:OrderCreationFilterBeginTimeGMT>%createDateTimeBegin%" &
-                                                    "</ord:OrderCreationFilterBeginTimeGMT>" &
-                                                    vbCrLf &
-                                                    "<ord:OrderCreationFilterEndTimeGMT>%createDateTimeEnd%" &
-                                                    "</ord:OrderCreationFilterEndTimeGMT>" & vbCrLf
    ''' <summary>
    ''' Status-update window, filled from elements 0 and 1 of the caller's pStatusUpdateDatesAR.
    ''' </summary>
-   Public Const SoapGetStatusUpdateFilters As String =
-      "<ord:StatusUpdateFilterBeginTimeGMT>%statusUpdateTimeBegin%</ord:StatusUpdateFilterBeginTimeGMT>" &
-      vbCrLf &
-      "<ord:StatusUpdateFilterEndTimeGMT>%statusUpdateTimeEnd%</ord:StatusUpdateFilterEndTimeGMT>" & vbCrLf
 
    ''' <summary>
    ''' Each order number becomes "&lt;ord:int&gt;n&lt;/ord:int&gt;" on its own line.
@@ -58,24 +33,14 @@ Partial Module awsChannelAdvisorsStuff
    ''' The "%%" marker is replaced with the joined int elements, and the closing OrderIDList tag is
    ''' appended separately.
    ''' </summary>
-   Public Const SoapGetOrderListOrders As String = "<ord:OrderIDList>" & vbCrLf &
-                                                   "%%"
    ''' <summary>
    ''' Page number and page size arrive as strings and are substituted without conversion.
    ''' </summary>
-   Public Const SoapGetOrderPages As String = "<ord:PageNumberFilter>" & "%pageNo%" & "</ord:PageNumberFilter>" &
-                                              vbCrLf &
-                                              "<ord:PageSize>" & "%pageSize%" & "</ord:PageSize>" & vbCrLf
 
    ''' <summary>
    ''' The order state is fixed at Active. The three status markers are the CA...StatusKW constants
    ''' below, which XMLSoapBuildRequest replaces with the chosen statuses.
    ''' </summary>
-   Public Const SoapGetOrderStatusFilters As String =
-      "<ord:OrderStateFilter>Active</ord:OrderStateFilter>" & vbCrLf &
-      "<ord:PaymentStatusFilter>" & CAPaymentStatusKW & "</ord:PaymentStatusFilter>" & vbCrLf &
-      "<ord:CheckoutStatusFilter>" & CACheckoutStatusKW & "</ord:CheckoutStatusFilter>" & vbCrLf &
-      "<ord:ShippingStatusFilter>" & CAShippingStatusKW & "</ord:ShippingStatusFilter>" & vbCrLf
    ''' <summary>
    ''' Every filter element sits between this start tag and its matching end tag.
    ''' </summary>

@@ -16,26 +16,6 @@ Partial Module awsChannelAdvisorsStuff
     ''' has no XML declaration, so one is prepended before it goes out, and the trailing %% sits
     ''' where a list of order IDs goes when only selected orders are requested.
     ''' </summary>
-    Public Const SoapGetOrderList As String = "<soapenv:Envelope
-xmlns:soapenv = ""http://schemas.xmlsoap.org/soap/envelope/""
-xmlns:web = ""http://api.channeladvisor.com/webservices/""
-xmlns:ord=""http://api.channeladvisor.com/datacontracts/orders"">
-<soapenv:Header> 
-<web:APICredentials> 
-<web:DeveloperKey>%DevlKeyKW%</web:DeveloperKey> 
-<web:Password>%DevlPwdKW%</web:Password> 
-</web:APICredentials> 
-</soapenv:Header>
-<soapenv:Body>
-<web:GetOrderList>
-<web:accountID>%AccntIdKW%</web:accountID>
-
-<ord:DetailLevel>%detailLevel%</ord:DetailLevel>
-
-<ord:OrderIDList>
-%%</ord:OrderIDList>
-</soapenv:Body>
-</soapenv:Envelope>"  ' %%</ord:OrderIDList> used when only selected orders
 
     ''' <summary>
     ''' Base prefix put in front of a SOAPAction that does not already start with "http".

@@ -13,49 +13,15 @@ Partial Module awsChannelAdvisorsStuff
     ''' be followed by CAGetAuthList, which closes the envelope. The credential placeholders are
     ''' filled later by CAReplaceKWs.
     ''' </summary>
-    Public Const CAHeaderCon As String = _
-    "<soapenv:Envelope xmlns:soapenv = ""http://schemas.xmlsoap.org/soap/envelope/"" xmlns:web = ""http://api.channeladvisor.com/webservices/"">" _
-     & " <soapenv:Header> " _
-     & " " & vbCrLf _
-     & "<web:APICredentials> " _
-     & " " & vbCrLf _
-     & "<web:DeveloperKey>%DevlKeyKW%</web:DeveloperKey> " _
-     & " <web:Password>%DevlPwdKW%</web:Password> " _
-     & " </web:APICredentials> " _
-     & " " & vbCrLf _
-     & "</soapenv:Header>" _
-     & vbCrLf
 
     ''' <summary>
     ''' Complete single-string request used by ChannelAdvisorGetAuthListByProfileID; its %profileid%
     ''' keyword is not replaced locally but left for CAReplaceKWs.
     ''' </summary>
-    Const CAGetAuthListCon As String =
-    "<?xml version=""1.0"" encoding=""utf-8""?>" &
-    "<soapenv:Envelope xmlns:soapenv=""http://schemas.xmlsoap.org/soap/envelope/"" xmlns:web=""http://api.channeladvisor.com/webservices/"">" &
-    "<soapenv:Header>" &
-    "<web:APICredentials>" &
-    "<web:DeveloperKey>%DevlKeyKW%</web:DeveloperKey>" &
-    "<web:Password>%DevlPwdKW%</web:Password>" &
-    "</web:APICredentials>" &
-    "</soapenv:Header>" &
-    "<soapenv:Body>" &
-    "<web:GetAuthorizationList>" &
-    "<web:localID>%profileid%</web:localID>" &
-    "</web:GetAuthorizationList>" &
-    "</soapenv:Body>" &
-    "</soapenv:Envelope>"
 
     ''' <summary>
     ''' Body half of the request, appended to CAHeaderCon after %localid% is replaced.
     ''' </summary>
-    Const CAGetAuthList As String =
-    "<soapenv:Body>" &
-    "<web:GetAuthorizationList>" &
-    "<web:localID>%localid%</web:localID>" &
-    "</web:GetAuthorizationList>" &
-    "</soapenv:Body>" &
-    "</soapenv:Envelope>"
 
     ''' <summary>
     ''' Requests the authorisation list for a local ID and succeeds only when the returned

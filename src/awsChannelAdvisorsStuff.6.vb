@@ -26,7 +26,6 @@ Partial Module awsChannelAdvisorsStuff
     ''' CAReplaceKWs consults a store's order-flag-ignore checkbox only when ThisStoreNdx is below
     ''' this index.
     ''' </summary>
-    Public Const QBIndStoreNdx As Int32 = 20
     ''' <summary>
     ''' Replaced in CAReplaceKWs by the text chosen in cboCAQtyUpdateType.
     ''' </summary>
@@ -41,23 +40,17 @@ Partial Module awsChannelAdvisorsStuff
     ''' type and QtyStr. Before sending, the raw template is also deleted from the request, so only
     ''' filled entries reach the service.
     ''' </summary>
-    Const CAItemAndPriceCon As String = "<web:InventoryItemQuantityAndPrice>" & vbCrLf & "<web:Sku>%item%</web:Sku>" & vbCrLf & "<web:DistributionCenterCode>%distcenter%</web:DistributionCenterCode>" & vbCrLf _
- & "<web:QuantityInfo>" & vbCrLf & "<web:UpdateType>%QtyUpdateType%</web:UpdateType>" & vbCrLf & "<web:Total>%qtyoh%</web:Total>" & vbCrLf _
- & "</web:QuantityInfo>" & vbCrLf _
- & "</web:InventoryItemQuantityAndPrice>" & vbCrLf
 
     ''' <summary>
     ''' CAReplaceKWs removes this whole element for stores whose order-flag-ignore box is checked;
     ''' otherwise its keyword takes CAExportState.
     ''' </summary>
-    Public Const SoapCAExportState As String = "<ord:ExportState>%exportstate%</ord:ExportState> " & vbCrLf
 
     'transient below
     ''' <summary>
     ''' Filled item entries collected for the current block until MyDoSendXML asks for it to be
     ''' spliced into the request.
     ''' </summary>
-    Dim XMLItemsForItemQtyUpdate As String
 
     ''' <summary>
     ''' Handles one SKU in one of three modes. In single mode every request is awaited and checked.

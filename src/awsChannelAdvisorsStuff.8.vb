@@ -22,72 +22,24 @@ Partial Module awsChannelAdvisorsStuff
     ''' Taken out of a built request by an exact text match. If any character differs from the same
     ''' part of CAV7TOKCon, placeholders included, the removal silently changes nothing.
     ''' </summary>
-    Private Const CAV7TOKClientIdentiferXMLCon As String = "<web:clientOrderIdentifierList><web.string>%ClientMarketPlaceOrderId%</web.string>" & CRLF & "</web:clientOrderIdentifierList>" & CRLF
     ''' <summary>
     ''' Covers both the order-ID list and the client identifier list. It is removed before
     ''' CAV7TOKClientIdentiferXMLCon, so when both lists are still intact they go out as one block.
     ''' </summary>
-    Private Const CAV7TOKOrderListXMLCon As String = "<web:orderIDList><web:int>%OrderID%</web:int>" & CRLF _
-                                                    & "</web:orderIDList>" & CRLF _
-                                                    & "<web:clientOrderIdentifierList><web.string>%ClientMarketPlaceOrderId%</web.string>" & CRLF _
-                                                    & "</web:clientOrderIdentifierList>" & CRLF
     ''' <summary>
     ''' Envelope used when the version number is 7 or more. Its single %OrderID% slot sits in a
     ''' web:int element, and the ID loop fills it with the first non-empty order ID.
     ''' </summary>
-    Public Const CAV7TOKCon As String = "<soapenv:Envelope xmlns:soapenv = ""http://schemas.xmlsoap.org/soap/envelope/"" xmlns:web = ""http://api.channeladvisor.com/webservices/""> <soapenv:Header>" & CRLF _
-                                        & "<web:APICredentials>  " & CRLF _
-                                        & "<web:DeveloperKey>%DevlKeyKW%</web:DeveloperKey><web:Password>%DevlPwdKW%</web:Password></web:APICredentials>" & CRLF _
-                                        & "</soapenv:Header>" & CRLF _
-                                        & "<soapenv:Body>" & CRLF _
-                                        & "<web:SetOrdersExportStatus>" & CRLF _
-                                        & "<web:accountID>%AccntIdKW%</web:accountID>  " & CRLF _
-                                        & "<web:orderIDList><web:int>%OrderID%</web:int>" & CRLF _
-                                        & "</web:orderIDList>" & CRLF _
-                                        & "<web:clientOrderIdentifierList><web.string>%ClientMarketPlaceOrderId%</web.string>" & CRLF _
-                                        & "</web:clientOrderIdentifierList>" & CRLF & CRLF _
-                                        & "<web:markAsExported>true</web:markAsExported>" & CRLF _
-                                        & "</web:SetOrdersExportStatus>" & CRLF _
-                                        & "</soapenv:Body>" & CRLF & "</soapenv:Envelope>"
     ''' <summary>
     ''' Envelope used for versions below 7. Before each fill, the ID loop doubles its web:string
     ''' slot. For "A" and "B" the list becomes A,%OrderID%, then A,B,%OrderID%, and the spare slot
     ''' left at the end is stripped after the loop.
     ''' </summary>
-    Public Const CATOKCon As String = "<soapenv:Envelope xmlns:soapenv = ""http://schemas.xmlsoap.org/soap/envelope/"" xmlns:web = ""http://api.channeladvisor.com/webservices/""> <soapenv:Header>" & CRLF _
-                                        & "<web:APICredentials>  " & CRLF _
-                                        & "<web:DeveloperKey>%DevlKeyKW%</web:DeveloperKey><web:Password>%DevlPwdKW%</web:Password></web:APICredentials>" & CRLF _
-                                        & "</soapenv:Header>" & CRLF _
-                                        & "<soapenv:Body>" & CRLF _
-                                        & "<web:SetOrdersExportStatus>" & CRLF _
-                                        & "<web:accountID>%AccntIdKW%</web:accountID>  " & CRLF _
-                                        & "<web:clientOrderIdentifiers><web:string>%OrderID%</web:string>" & CRLF _
-                                        & "</web:clientOrderIdentifiers>" & CRLF _
-                                        & "<web:markAsExported>true</web:markAsExported>" & CRLF _
-                                        & "</web:SetOrdersExportStatus>" & CRLF _
-                                        & "</soapenv:Body>" & CRLF _
-                                        & "</soapenv:Envelope>"
 
     ''' <summary>
     ''' Access request envelope. Its body carries only a localID slot and no account ID.
     ''' </summary>
-    Private Const CARequestAccessCon As String = "<?xml version=""1.0"" encoding=""utf-8""?>" _
-  & "<soapenv:Envelope " & "xmlns:soapenv=""http://schemas.xmlsoap.org/soap/envelope/"" " _
-  & "xmlns:web=""http://api.channeladvisor.com/webservices/"">" _
-  & "<soapenv:Header>" _
-  & "<web:APICredentials>" _
-  & "<web:DeveloperKey>%DevlKeyKW%</web:DeveloperKey>" _
-  & "<web:Password>%DevlPwdKW%</web:Password>" _
-  & "</web:APICredentials>" _
-  & "</soapenv:Header>" _
-  & "<soapenv:Body>" _
-  & "<web:RequestAccess>" _
-  & "<web:localID>%profileid%</web:localID>" _
-  & "</web:RequestAccess>" _
-  & "</soapenv:Body>" _
-  & "</soapenv:Envelope>"
 
-    Private XMLSyncUpdate As String
 
     ''' <summary>
     ''' Builds a SetOrdersExportStatus envelope for the tab-separated IDs in OrderIDStr. It then

@@ -3,9 +3,6 @@ Partial Module awsFreshBooksStuff
     ''' Replacing %transtype% gives, for example, method "payment.get" and a payment_id element;
     ''' %OrderID% stays in the template here.
     ''' </summary>
-    Const FBTransGetXML As String = "<request method=""%transtype%.get"">" & vbNewLine &
-"<%transtype%_id>%OrderID%</%transtype%_id>" & vbNewLine &
-"</request> "
 #Disable Warning BC42105 ' Function 'FBXMLProcessing' doesn't return a value on all code paths. Are you missing a 'Return' statement?
     ''' <summary>
     ''' Returns SetupOK after downloading payments and invoices, merging them and writing the .tdt

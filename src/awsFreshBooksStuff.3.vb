@@ -7,7 +7,6 @@ Partial Module awsFreshBooksStuff
     ''' Used as the number of leading characters checked when skipping rows whose first ten columns
     ''' are empty.
     ''' </summary>
-    Private Const XMLGenTagDetailLevEn As Integer = 10
     Private Const XMLGenTagShippingStatusFilterEn As Integer = 23
 
     Private Const FBTransTypeKW As String = "%transtype%"
@@ -17,9 +16,6 @@ Partial Module awsFreshBooksStuff
     ''' &lt;estimate_id&gt;%OrderID%&lt;/estimate_id&gt;; the %OrderID% placeholder is left in
     ''' place.
     ''' </summary>
-    Private Const FBTransGetXML As String = "<request method=""%transtype%.get"">" & vbCrLf &
-                                        "<%transtype%_id>%OrderID%</%transtype%_id>" & vbCrLf &
-                                        "</request> "
 
     ''' <summary>
     ''' Returns True only when the fetch succeeded and rows were processed; any runtime error jumps

@@ -13,14 +13,6 @@ Partial Module awsFreshBooksStuff
     ''' Template for the list call; replacing %transtype% with pType gives a method of
     ''' "invoice.list" or "estimate.list".
     ''' </summary>
-    Private Const FBTransListXML As String = "<request method=""%transtype%.list"">" & vbCrLf &
-                    "<client_id>%custid%</client_id>" & vbCrLf &
-        "<recurring_id>%recurringid%</recurring_id><status>%trnstatus%</status>" & vbCrLf &
-        "<date_from>%createDateTimeBegin%</date_from>" & vbCrLf &
-        "<date_to>%createDateTimeEnd%</date_to>" & vbCrLf &
-        "<page>%pageNo%</page>" & vbCrLf &
-        "<per_page>%pageSize%</per_page>" & vbCrLf &
-                    "</request>"
 
     ''' <summary>
     ''' Returns True only after the list request succeeds, the response parses into detail rows and

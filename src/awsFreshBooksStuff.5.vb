@@ -7,21 +7,11 @@ Partial Module awsFreshBooksStuff
     ''' characters differ from it; the comparison is case-sensitive in DoXMLRequestAndParseList and
     ''' case-insensitive in XMLBuildListRequest.
     ''' </summary>
-    Private Const XMLGenStart As String = "<?xml version=" & Chr(34) & "1.0" & Chr(34) & " encoding=" & Chr(34) & "utf-8" & Chr(34) & "?>"
     ''' <summary>
     ''' List-request template: FBTransTypeKW is swapped for the record type (pType "invoice" gives
     ''' method="invoice.list"), %pageNo% is filled once per page in the send loop, and the other
     ''' %...% keywords are left for FBGenReplaceXMLKWs.
     ''' </summary>
-    Private Const FBTransListXML As String = "<request method=" & Chr(34) & FBTransTypeKW & ".list" & Chr(34) & ">" & vbCrLf &
-                                       "<client_id>%custid%</client_id>" & vbCrLf &
-                                       "<recurring_id>%recurringid%</recurring_id>" &
-                                       "<status>%trnstatus%</status>" & vbCrLf &
-                                       "<date_from>%createDateTimeBegin%</date_from>" & vbCrLf &
-                                       "<date_to>%createDateTimeEnd%</date_to>" & vbCrLf &
-                                       "<page>%pageNo%</page>" & vbCrLf &
-                                       "<per_page>%pageSize%</per_page>" & vbCrLf &
-                                       "</request>"
 
     ''' <summary>
     ''' Sends the request once per result page, joins the pages' records into PageAllXMLStr, and

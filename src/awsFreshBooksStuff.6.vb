@@ -17,16 +17,13 @@ Partial Module awsFreshBooksStuff
     ''' <summary>
     ''' Also sets the starting PayIDsAR size: ReDim to 10 - 1 gives slots 0 to 9.
     ''' </summary>
-    Private Const XMLGenTagCreateDateStartEn As Int32 = 11        'Must match listbox
     ''' <summary>
     ''' Number of extra slots added each time PayIDsAR fills up.
     ''' </summary>
-    Private Const XMLGenTagOrderStatusFilterEn As Int32 = 20
 
     ''' <summary>
     ''' XML declaration that a request is compared against by prefix before keywords are replaced.
     ''' </summary>
-    Private Const XMLGenStart As String = "<?xml version=""1.0"" encoding=""utf-8""?>"
 
     Private Const FBPayment As String = "payment"
 

@@ -2,13 +2,11 @@ Partial Module awsFreshBooksStuff
 
 
 #Region "FB GetTagDetData sub routine will gather line Item data"
-    Private Const XMLGenTagCreateDateStartEn As Integer = 11
     ''' <summary>
     ''' This constant and the next are used only as lengths of space runs between "&gt;" and "&lt;"
     ''' that GetTagDetDataDetail removes.
     ''' </summary>
     Private Const XMLGenTagOrderIdEn As Integer = 15
-    Private Const XMLGenTagOrderStatusFilterEn As Integer = 20
     ''' <summary>
     ''' Breaks every &lt;pTranTag&gt; block into rows of pDetTagDataAR, with one column per full tag
     ''' path in pDetTagHdrAR. Each block starts on a new row, and GetTagDetDataDetail may add more

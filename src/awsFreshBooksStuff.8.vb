@@ -3,14 +3,11 @@ Partial Module awsFreshBooksStuff
     ''' <summary>
     ''' Fallback page size, used when the first ';' field of the store's limit box reads as zero.
     ''' </summary>
-    Const XMLGenTagOrderStatusFilterEn As Integer = 20
 
     ''' <summary>
     ''' Built-in client request. It is used only when no CustomerAdd XML file is found on disk.
     ''' Every %name% keyword must be replaced before sending.
     ''' </summary>
-    Const FBClientCon As String = "<?xml version=""1.0"" encoding=""utf-8""?><request method=""client.%clientfunction%""><client><first_name>%fname%</first_name><last_name>%lname%</last_name><organization>%company%</organization><email>%email%</email><username>%user%</username><password>%pswd%</password><work_phone>%phone%</work_phone><home_phone>%phone2%</home_phone><mobile>%phonem%</mobile><fax>%fax%</fax><notes>%custnotes%</notes><p_street1>%saddr2%</p_street1><p_street2>%baddr3%</p_street2><p_city>%bcity%</p_city><p_state>%bstate%</p_state><p_country>%bcountry%</p_country><p_code>%bzip%</p_code><s_street1>%saddr2%</s_street1><s_street2>%saddr3%</s_street2><s_city>%scity%</s_city><s_state>%sstate%</s_state><s_country>%scountry%</s_country><s_code>%szip%</s_code></client></request>"
-    Const FBItemCon As String = "<?xml version=""1.0"" encoding=""utf-8""?><request method=""item.%itemfunction%""><item><name>%itemname%</name><description>%desc%</description><unit_cost>%price%</unit_cost><quantity>%qty%</quantity><inventory>%iteminventory%</inventory></item></request>"
 
     ''' <summary>
     ''' Fills the shared keywords in a request template. pDoScan controls the scan that deletes

@@ -7,15 +7,12 @@ Partial Module awsFreshBooksStuff
     ''' Built-in invoice or estimate request. %translines% marks where the per-line XML goes, and
     ''' one copy of the line template is inserted there for each transaction line.
     ''' </summary>
-    Private Const FBTransCreateCon = "<request method=""%trnstype%.%transfunction%""><%trnstype%><client_id>%clientid%</client_id><number>%refno%</number><status>%trnstatus%</status><date>%trnDate%</date><po_number>%po%</po_number><discount>%discpc%</discount><notes>%trnsnotes%</notes><terms>%terms%</terms><first_name>%fname%</first_name><last_name>%lname%</last_name><organization>%company%</organization><p_street1>%baddr1%</p_street1><p_street2>%baddr2%</p_street2><p_city>%bcity%</p_city><p_state>%bstate%</p_state><p_country>%bcountry%</p_country><p_code>%bzip%</p_code><lines>%translines%</lines></%trnstype%></request>"
     ''' <summary>
     ''' One transaction line, inserted at %translines% once per stored line record.
     ''' </summary>
-    Private Const FBTransLineCreateCon = "<line><name>%itemname%</name><description>%desc%</description><unit_cost>%price%</unit_cost><quantity>%qty%</quantity><tax1_name>%tax1code%</tax1_name><tax2_name>%tax2code%</tax2_name><tax1_percent>%tax1pc</tax1_percent><tax2_percent>%tax2pc%</tax2_percent></line>"
     ''' <summary>
     ''' Built-in payment request, used when the type code starts with "R". It has no lines section.
     ''' </summary>
-    Private Const FBPaymentCreateCon = "<?xml version=""1.0"" encoding=""utf-8""?><request method=""payment.%transfunction%""><payment><client_id>%clientid%</client_id><invoice_id>%payingrefno%</invoice_id><date>%trnDate%</date><amount>%amt%</amount><type>%paymethod%</type><notes>%trnsnotes%</notes></payment></request>"
 
     ''' <summary>
     ''' Builds one create request, picking the template by the first letter of pRetTransType. A

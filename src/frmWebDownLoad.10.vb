@@ -6,9 +6,6 @@ Partial Friend Class frmWebDownLoad
     Inherits System.Windows.Forms.Form
 
 #Region "Member Variables and Structures"
-	Private sFromID As String
-    Private bLoggedIn As Boolean
-    Private iMoreCnt As Short ' number of pages
 #End Region
 
 #Region "Windows Form Designer generated code "

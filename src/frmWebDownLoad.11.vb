@@ -15,23 +15,14 @@ Partial Friend Class frmWebDownLoad
     ''' persisting them. Closing by the user hides the form instead of disposing it, so its control
     ''' values survive to the next load.
     ''' </summary>
-    Private iniRead As Boolean
     ''' <summary>
     ''' Set to True while Logical_Form_Load fills the controls and cleared only at the end of its
     ''' normal path.
     ''' </summary>
-    Private WDIgnoreEvents As Boolean
     ''' <summary>
     ''' Captured the first time the caption is built, so repeated loads replace the " from ..."
     ''' suffix instead of stacking it.
     ''' </summary>
-    Private WebDownloadCaptionOrig As String
-    Public ToolTip1 As System.Windows.Forms.ToolTip
-    Public txtTrnsNoPrefix As List(Of System.Windows.Forms.TextBox)
-    Public optNotSet As List(Of System.Windows.Forms.RadioButton)
-    Public lblLastOrder As List(Of System.Windows.Forms.Label)
-    Public chkStoreLoginActive As List(Of System.Windows.Forms.CheckBox)
-    Public chkValidateOrderNoRange As List(Of System.Windows.Forms.CheckBox)
 
     ''' <summary>
     ''' Answering No (7) keeps the form open; any other answer closes through CloseEnd without

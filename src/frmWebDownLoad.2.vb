@@ -17,65 +17,10 @@ Partial Friend Class frmWebDownLoad
     ''' wire. If it runs twice, each event reaches its handler twice, because AddHandler does not
     ''' check for an existing subscription.
     ''' </summary>
-    Public WithEvents Label43 As Label
-    Public WithEvents GroupBox23 As GroupBox
-    Public WithEvents _txtLimitRecords_8 As TextBox
-    Public WithEvents GroupBox24 As GroupBox
-    Public WithEvents _chkStoreInActive_9 As CheckBox
-    Public WithEvents GroupBox26 As GroupBox
-    Public WithEvents _txtResetSQLFile_9 As TextBox
-    Public WithEvents GroupBox27 As GroupBox
-    Public WithEvents _txtFileERRSQLStringFFN_9 As TextBox
-    Public WithEvents _chkSQLFileErr_9 As CheckBox
-    Public WithEvents _chkSQLFileOK_9 As CheckBox
-    Public WithEvents _txtFileOKSQLStringFFN_9 As TextBox
-    Public WithEvents Label46 As Label
-    Public WithEvents Label47 As Label
-    Public WithEvents GroupBox28 As GroupBox
-    Public WithEvents _txtTrnsErrQLStringFFN_9 As TextBox
-    Public WithEvents _chkSQLTransErr_9 As CheckBox
-    Public WithEvents _chkSQLTransOK_9 As CheckBox
-    Public WithEvents _txtTrnsOKSQLStringFFN_9 As TextBox
-    Public WithEvents Label48 As Label
-    Public WithEvents Label49 As Label
-    Public WithEvents GroupBox29 As GroupBox
-    Public WithEvents _txtTrnsNoPrefix_9 As TextBox
-    Public WithEvents Label50 As Label
-    Public WithEvents Label51 As Label
-    Public WithEvents _lblLastOrder_9 As Label
-    Public WithEvents GroupBox30 As GroupBox
     ''' <summary>
     ''' These pickers are Friend rather than Public like the other controls, so code outside this
     ''' assembly cannot reach them.
     ''' </summary>
-    Friend WithEvents _dtpFromLastTime_9 As DateTimePicker
-    Friend WithEvents DateTimePicker14 As DateTimePicker
-    Friend WithEvents _dtpTo_9 As DateTimePicker
-    Friend WithEvents _dtpFrom_9 As DateTimePicker
-    Public WithEvents _chkOrderFlagIgnore_9 As CheckBox
-    Public WithEvents _chkLastDateIsGMT_9 As CheckBox
-    Public WithEvents _optNotSet_9 As RadioButton
-    Public WithEvents _txtToOrderID_9 As TextBox
-    Public WithEvents _txtFromOrderID_9 As TextBox
-    Public WithEvents _optIDRange_9 As RadioButton
-    Public WithEvents _txtLastOrderID_9 As TextBox
-    Public WithEvents _optLastID_9 As RadioButton
-    Public WithEvents _optLastOrderDate_9 As RadioButton
-    Public WithEvents _optNoParms_9 As RadioButton
-    Public WithEvents _txtFromOrder_9 As TextBox
-    Public WithEvents _txtToOrder_9 As TextBox
-    Public WithEvents _txtLastOrder_9 As TextBox
-    Public WithEvents _optDateRange_9 As RadioButton
-    Public WithEvents _optOrderRange_9 As RadioButton
-    Public WithEvents _optLastOrder_9 As RadioButton
-    Public WithEvents _chkValidateOrderNoRange_9 As CheckBox
-    Public WithEvents _optDownloadItemsOnly_9 As RadioButton
-    Public WithEvents Label53 As Label
-    Public WithEvents Label54 As Label
-    Public WithEvents Label55 As Label
-    Public WithEvents Label56 As Label
-    Public WithEvents GroupBox31 As GroupBox
-    Public WithEvents _txtLimitRecords_9 As TextBox
 
     ''' <summary>
     ''' Handlers are attached at runtime instead of through Handles clauses because the targets are

@@ -3,32 +3,17 @@ Imports VB6 = Microsoft.VisualBasic.Compatibility.VB6
 Partial Friend Class frmWebDownLoad
     Inherits System.Windows.Forms.Form
 
-    Public dtpFrom As List(Of DateTimePicker)
-    Public dtpTo As List(Of DateTimePicker)
-
-    Public dtpFromLast As List(Of DateTimePicker)
-    Public dtpFromLastTime As List(Of DateTimePicker)
 
 
-    Public txtToOrderID As List(Of TextBox)
-    Public txtToOrder As List(Of TextBox)
 
 
-    Public txtLastOrder As List(Of TextBox)
-    Public txtFromOrder As List(Of TextBox)
-    Public txtFromOrderID As List(Of TextBox)
 
-    Public optOrderRange As List(Of RadioButton)
 
-    Public optNoParms As List(Of RadioButton)
 
-    Public optLastOrderDate As List(Of RadioButton)
 
-    Public optLastOrder As List(Of RadioButton)
 
-    Public optIDRange As List(Of RadioButton)
 
-    Public optDateRange As List(Of RadioButton)
+
 
     Private Sub cmdDataBaseReset_Click(eventSender As System.Object, eventArgs As System.EventArgs) Handles cmdDataBaseReset.Click
 

@@ -9,8 +9,6 @@ Imports System.Data.SqlClient
 Partial Friend Class frmWebDownLoad
 	Inherits System.Windows.Forms.Form
 
-    Public txtLastOrderID As List(Of TextBox)
-    Public optLastID As List(Of System.Windows.Forms.RadioButton)
 
     ''' <summary>
     ''' Appends a filter for the current store to pTheSQL and leaves pSep as " AND " once a

@@ -12,12 +12,10 @@ Partial Friend Class frmWebDownLoad
     ''' focus, using the two per-store tab counts. Both report errors through the shared dialogs,
     ''' using the Ern, Erd and Msg globals.
     ''' </summary>
-    Public txtStoreLoginTabsUser2Pwd As List(Of TextBox)
     ''' <summary>
     ''' Tabs to the user field; the User2Pwd list counts tabs to the password field from the same
     ''' starting point.
     ''' </summary>
-    Public txtStoreLoginTabs As List(Of TextBox)
 
     Private Function DoWebLogin() As Boolean
         DoWebLogin = False

@@ -15,10 +15,7 @@ Partial Public Class frmWebUpload
     ''' criteria lists are read only at index 0, the single vendor criterion row used by
     ''' IsItemFlaggedForWebUpdateByItem.
     ''' </summary>
-    Public chkAddAutoActiveItems, chkUpdateAutoActiveItems As List(Of CheckBox),
-        txtInventoryCriteriaVal As List(Of TextBox),
-        cboInventoryCriteriaFld As List(Of ComboBox),
-        cboInventoryCriteriaOp As List(Of ComboBox)
+    Public chkAddAutoActiveItems As List(Of CheckBox)
 
     ''' <summary>
     ''' Queries point-of-sale items and sorts them by description. Each eligible item with no stored
