@@ -417,7 +417,7 @@ Err_:
         res = Format$(UTCHr, "00") & ":" & Format$(lMinutes2, "00")
         Return res
     End Function
-    Public Sub MakeLstOptsSameAs0(plstOptsName As Compatibility.VB6.CheckedListBoxArray, Optional ByRef pOutReason As String = "")
+    Public Sub MakeLstOptsSameAs0(plstOptsName As List(Of CheckedListBox), Optional ByRef pOutReason As String = "")
         Dim i As Integer = 0
         Dim j As Integer = 0
         Dim lCtl As Integer = 0
