@@ -1,9 +1,31 @@
 #!/usr/bin/env bash
 # Builds the program, its stand-ins and the tests, then runs the tests under Mono (xunit console runner).
+# The ODBC carts are tried against MariaDB on 127.0.0.1: unless one already answers on the port
+# (VELMELOR_DB_PORT, default 43306), a server of this run's own is started in a temporary folder and
+# stopped at the end. The tests find it through VELMELOR_ODBC, an ODBC connection string.
 set -euo pipefail
 cd "$(dirname "$0")/.."
 dotnet build tests/VelmeLor.Tests.vbproj -v q -nologo
 runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe"
 export MONO_IOMAP=all
+
+port="${VELMELOR_DB_PORT:-43306}"
+ping_db() { mariadb-admin --no-defaults --protocol=tcp -h127.0.0.1 -P"$port" -uroot ping >/dev/null 2>&1; }
+if ! ping_db; then
+  mariadbd="$(command -v mariadbd || echo /usr/sbin/mariadbd)"
+  [ -x "$mariadbd" ] || { echo "MariaDB is missing: install mariadb-server, unixodbc and odbc-mariadb (.ci/run does)" >&2; exit 1; }
+  dbdir="$(mktemp -d "${TMPDIR:-/tmp}/velmelor-db.XXXXXX")"
+  mariadb-install-db --no-defaults --datadir="$dbdir/data" --user="$(id -un)" \
+    --auth-root-authentication-method=normal --skip-test-db >"$dbdir/install.log" 2>&1
+  "$mariadbd" --no-defaults --datadir="$dbdir/data" --socket="$dbdir/sock" --pid-file="$dbdir/pid" \
+    --port="$port" --bind-address=127.0.0.1 --user="$(id -un)" --log-error="$dbdir/error.log" >"$dbdir/out.log" 2>&1 &
+  dbpid=$!
+  trap 'kill "$dbpid" 2>/dev/null; wait "$dbpid" 2>/dev/null; rm -rf "$dbdir"' EXIT
+  for _ in $(seq 60); do ping_db && break; sleep 0.5; done
+  ping_db || { cat "$dbdir/error.log" >&2; exit 1; }
+fi
+mariadb --no-defaults --protocol=tcp -h127.0.0.1 -P"$port" -uroot -e "CREATE DATABASE IF NOT EXISTS velmelor"
+export VELMELOR_ODBC="Driver={MariaDB Unicode};Server=127.0.0.1;Port=$port;Database=velmelor;Uid=root;Pwd=;"
+
 if [ -z "${DISPLAY:-}" ]; then run=(xvfb-run -a); else run=(); fi
 "${run[@]}" mono "$runner" tests/bin/Debug/net48/VelmeLor.Tests.dll -noshadow "$@"
