@@ -162,12 +162,12 @@ Partial Module aaaBase
         iniDefaultNamesAR(i) = "*cboInventoryCriteriaFld*" : iniDefaultFormAR(i) = "frmWebUpload" : iniDefaultValAR(i) = "" : i += 1
         iniDefaultNamesAR(i) = "*txtInventoryCriteriaVal*" : iniDefaultFormAR(i) = "frmWebUpload" : iniDefaultValAR(i) = "" : i += 1
 
-        'frmChannelAdvsiorLinker
-        iniDefaultNamesAR(i) = "*cbo*" : iniDefaultFormAR(i) = "frmChannelAdvsiorLinker" : iniDefaultValAR(i) = "" : i += 1
-        iniDefaultNamesAR(i) = "*txt*" : iniDefaultFormAR(i) = "frmChannelAdvsiorLinker" : iniDefaultValAR(i) = "" : i += 1
-        iniDefaultNamesAR(i) = "*chkAddAutoActiveItems*" : iniDefaultFormAR(i) = "frmChannelAdvsiorLinker" : iniDefaultValAR(i) = "True" : i += 1
-        iniDefaultNamesAR(i) = "*chkTargetActive*" : iniDefaultFormAR(i) = "frmChannelAdvsiorLinker" : iniDefaultValAR(i) = "True" : i += 1
-        iniDefaultNamesAR(i) = "*chkUpdateItemTypes*" : iniDefaultFormAR(i) = "frmChannelAdvsiorLinker" : iniDefaultValAR(i) = "False" : i += 1
+        'frmChannelAdvisorLinker
+        iniDefaultNamesAR(i) = "*cbo*" : iniDefaultFormAR(i) = "frmChannelAdvisorLinker" : iniDefaultValAR(i) = "" : i += 1
+        iniDefaultNamesAR(i) = "*txt*" : iniDefaultFormAR(i) = "frmChannelAdvisorLinker" : iniDefaultValAR(i) = "" : i += 1
+        iniDefaultNamesAR(i) = "*chkAddAutoActiveItems*" : iniDefaultFormAR(i) = "frmChannelAdvisorLinker" : iniDefaultValAR(i) = "True" : i += 1
+        iniDefaultNamesAR(i) = "*chkTargetActive*" : iniDefaultFormAR(i) = "frmChannelAdvisorLinker" : iniDefaultValAR(i) = "True" : i += 1
+        iniDefaultNamesAR(i) = "*chkUpdateItemTypes*" : iniDefaultFormAR(i) = "frmChannelAdvisorLinker" : iniDefaultValAR(i) = "False" : i += 1
 
         'frmWebDownLoad
         iniDefaultNamesAR(i) = "*txtTrnsOKSQLStringFFN*" : iniDefaultFormAR(i) = "frmWebDownLoad" : iniDefaultValAR(i) = "" : i += 1

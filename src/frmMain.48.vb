@@ -247,9 +247,10 @@ cmdDownloadExit:
     End Sub
     ''' <summary>
     ''' Downloads only the item list for the selected channel. It sets bDownloadItemsOnly and an
-    ''' items map name for DoDownload to see, and resets both once DoDownload returns.
+    ''' items map name for DoDownload to see, and resets both once DoDownload returns. The Channel
+    ''' Advisor linker also runs it for each interface it links.
     ''' </summary>
-    Private Sub cmdDownloadItems_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdDownloadItems.Click
+    Public Sub cmdDownloadItems_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdDownloadItems.Click
         Dim i As Integer
         Dim StoreEmail As String = ""
         Dim lstItem, TheStoreNdx, TheNdx, TheInterfaceNdx As Integer

@@ -79,6 +79,9 @@ NextCustomersCbo:
         On Error GoTo errorhandler
 
         fnDebug("Do Download Items ", 5, False, True, True, False, False, 100000, 10000000)
+        ' While the Channel Advisor linker runs an interface, its item records go to Channel Advisor
+        ' instead of QBPOS.
+        If ThisChannelOtherNdx >= 0 Then Return frmChannelAdvisorLinker.CALinkerLoadItem()
 
         DepartmentName = ""
         DepartmentCode = ""
