@@ -370,7 +370,7 @@ Partial Class frmMain
         Me._Frame2_1.Controls.Add(Me._optCust1Name_0)
         Me._Frame2_1.Controls.Add(Me._optCustNamePhone_0)
         Me._Frame2_1.Controls.Add(Me._optCustNameOnly_0)
-        Me._Frame2_1.Controls.Add(Me._optCustFLName_8)
+        Me._Frame2_1.Controls.Add(Me._optNameEmail_0)
         Me._Frame2_1.Controls.Add(Me._optCustFLNamePhone_0)
         Me._Frame2_1.Controls.Add(Me._optCustLFName_0)
         Me._Frame2_1.Controls.Add(Me._optCustFLName_0)
@@ -554,21 +554,21 @@ Partial Class frmMain
         Me.ToolTip1.SetToolTip(Me._optCustNameOnly_0, "As from the stores name field")
         Me._optCustNameOnly_0.UseVisualStyleBackColor = False
         '
-        '_optCustFLName_8
+        '_optNameEmail_0
         '
-        Me._optCustFLName_8.AutoSize = True
-        Me._optCustFLName_8.BackColor = System.Drawing.SystemColors.Control
-        Me._optCustFLName_8.Cursor = System.Windows.Forms.Cursors.Default
-        Me._optCustFLName_8.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me._optCustFLName_8.ForeColor = System.Drawing.SystemColors.ControlText
-        Me._optCustFLName_8.Location = New System.Drawing.Point(259, 103)
-        Me._optCustFLName_8.Name = "_optCustFLName_8"
-        Me._optCustFLName_8.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me._optCustFLName_8.Size = New System.Drawing.Size(93, 18)
-        Me._optCustFLName_8.TabIndex = 41
-        Me._optCustFLName_8.Tag = "optNameEmail"
-        Me._optCustFLName_8.Text = "Email Address"
-        Me._optCustFLName_8.UseVisualStyleBackColor = False
+        Me._optNameEmail_0.AutoSize = True
+        Me._optNameEmail_0.BackColor = System.Drawing.SystemColors.Control
+        Me._optNameEmail_0.Cursor = System.Windows.Forms.Cursors.Default
+        Me._optNameEmail_0.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me._optNameEmail_0.ForeColor = System.Drawing.SystemColors.ControlText
+        Me._optNameEmail_0.Location = New System.Drawing.Point(259, 103)
+        Me._optNameEmail_0.Name = "_optNameEmail_0"
+        Me._optNameEmail_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._optNameEmail_0.Size = New System.Drawing.Size(93, 18)
+        Me._optNameEmail_0.TabIndex = 41
+        Me._optNameEmail_0.Tag = "optNameEmail"
+        Me._optNameEmail_0.Text = "Email Address"
+        Me._optNameEmail_0.UseVisualStyleBackColor = False
         '
         '_optCustFLNamePhone_0
         '

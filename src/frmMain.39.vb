@@ -71,14 +71,14 @@ Partial Friend Class frmMain
 
         WhereAT = "Get Items CC ISTC"
 
-        fnDebug("Get Items doing items collection " & chkBypassItemQuery.CheckState, 5, False, True, True, False, False, 100000, 10000000L)
+        fnDebug("Get Items doing items collection " & FormSettingsBase.chkBypassItemQuery.CheckState, 5, False, True, True, False, False, 100000, 10000000L)
 
         ' When the bypass box is checked, the lists keep only their blank entries, no arrays
         ' are filled, and the function returns False.
-        If chkBypassItemQuery.Checked Then Exit Function
+        If FormSettingsBase.chkBypassItemQuery.Checked Then Exit Function
 
 
-        If ChkCachingEnabled.Checked Then
+        If FormSettingsBase.chkCachingEnabled.Checked Then
 
             WhereAT = "b4 BuildItem XFrom Cache"
             BuildListARsFromCache("")

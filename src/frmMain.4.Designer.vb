@@ -13,7 +13,7 @@ Partial Class frmMain
     Public WithEvents _optCust1Name_0 As System.Windows.Forms.RadioButton
     Public WithEvents _optCustNamePhone_0 As System.Windows.Forms.RadioButton
     Public WithEvents _optCustNameOnly_0 As System.Windows.Forms.RadioButton
-    Public WithEvents _optCustFLName_8 As System.Windows.Forms.RadioButton
+    Public WithEvents _optNameEmail_0 As System.Windows.Forms.RadioButton
     Public WithEvents _optCustFLNamePhone_0 As System.Windows.Forms.RadioButton
     Public WithEvents _optCustLFName_0 As System.Windows.Forms.RadioButton
     Public WithEvents _optCustFLName_0 As System.Windows.Forms.RadioButton

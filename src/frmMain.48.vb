@@ -12,6 +12,7 @@ Partial Friend Class frmMain
     ''' filXLS currently shows.
     ''' </summary>
     Public CDOpen As System.Windows.Forms.OpenFileDialog
+    Public CDSave As System.Windows.Forms.SaveFileDialog
 
     ''' <summary>
     ''' Runs a download for every channel in cboStoreCurrent in turn. It moves the combo's selection

@@ -73,8 +73,7 @@ Partial Friend Class frmMain
         MakeCtlArray(_optCustLFName_0, optCustLFName, MaxNoOfStores, Me, False, False, True)
         MakeCtlArray(_optCustNamePhone_0, optCustNamePhone, MaxNoOfStores, Me, False, False, True)
         MakeCtlArray(_optCustNotSetUp_0, optCustNotSetUp, MaxNoOfStores, Me, False, False, True)
-        ' optNameEmail is seeded from _optCustFLName_8, not from a control ending in _0.
-        MakeCtlArray(_optCustFLName_8, optNameEmail, MaxNoOfStores, Me, False, False, True)
+        MakeCtlArray(_optNameEmail_0, optNameEmail, MaxNoOfStores, Me, False, False, True)
         MakeCtlArray(_txtAuthCode_0, txtAuthCode, MaxNoOfStores, Me, False, False, True)
         MakeCtlArray(_txtBaseURL_0, txtBaseURL, MaxNoOfStores, Me, False, False, True)
         MakeCtlArray(_txtCartDiscountID_0, txtCartDiscountID, MaxNoOfStores, Me, False, False, True)

@@ -205,7 +205,7 @@ Partial Class frmMain
         Me._optCust1Name_0 = New System.Windows.Forms.RadioButton
         Me._optCustNamePhone_0 = New System.Windows.Forms.RadioButton
         Me._optCustNameOnly_0 = New System.Windows.Forms.RadioButton
-        Me._optCustFLName_8 = New System.Windows.Forms.RadioButton
+        Me._optNameEmail_0 = New System.Windows.Forms.RadioButton
         Me._optCustFLNamePhone_0 = New System.Windows.Forms.RadioButton
         Me._optCustLFName_0 = New System.Windows.Forms.RadioButton
         Me._optCustFLName_0 = New System.Windows.Forms.RadioButton

@@ -12,6 +12,8 @@ Partial Class frmMain
     Public mUseCustNm As String = ""
     Public MainUseFirstName As String = ""
     Public MainUseLastName As String = ""
+    Private components As System.ComponentModel.IContainer
+    Private bx As Boolean
 
     <System.Diagnostics.DebuggerNonUserCode()> _
     Public Sub New()

@@ -40,7 +40,7 @@ Partial Class frmSettings
 		Me.dtpErrorIfPrior.Name = "dtpErrorIfPrior"
 		Me.dtpErrorIfPrior.Size = New System.Drawing.Size(128, 20)
 		Me.dtpErrorIfPrior.TabIndex = 429
-		Me.dtpErrorIfPrior.Tag = "dtpDupNumStart"
+		Me.dtpErrorIfPrior.Tag = "dtpErrorIfPrior"
 		Me.fraInputFileDisposition.BackColor = System.Drawing.SystemColors.Control
 		Me.fraInputFileDisposition.Controls.Add(optDispRenameFileWithPrefix)
 		Me.fraInputFileDisposition.Controls.Add(txtDispRenameFileWithPrefix)

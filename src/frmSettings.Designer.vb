@@ -26,6 +26,10 @@ Partial Class frmSettings
         End If
         MyBase.Dispose(Disposing)
     End Sub
+    Private dl As Boolean
+    Private Sub Form_Terminate_Renamed()
+        Me.Hide()
+    End Sub
 
     Public WithEvents cboSort As System.Windows.Forms.ComboBox
     Public WithEvents cmdReturn As System.Windows.Forms.Button

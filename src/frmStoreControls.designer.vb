@@ -22,6 +22,8 @@ Partial Class frmStoreControls
         End If
         MyBase.Dispose(Disposing)
     End Sub
+    Private dw As Boolean
+    Private dx As Boolean
 
     Public WithEvents cmdStoreAdvanced As System.Windows.Forms.Button
     Public WithEvents cmdSaveSettings As System.Windows.Forms.Button

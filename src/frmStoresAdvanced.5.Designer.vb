@@ -886,6 +886,997 @@ Partial Class frmStoresAdvanced
 		Me.InitializeComponentPart12()
 		Me.InitializeComponentPart13()
 	End Sub
+	' The part of InitializeComponent between Part5 and Part7: the cart payment and discount items of
+	' the interfaces 5 to 8, the form's buttons, the tab control and the first interface's tab.
+	<System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponentPart6()
+		'
+		'_txtCartPaymentItem_4
+		'
+		Me._txtCartPaymentItem_4.Size = New System.Drawing.Size(131, 20)
+		Me._txtCartPaymentItem_4.TabIndex = 339
+		Me._txtCartPaymentItem_4.Tag = "txtCartPaymentItem"
+		'
+		'_txtCartDiscountItem_4
+		'
+		Me._txtCartDiscountItem_4.AcceptsReturn = True
+		Me._txtCartDiscountItem_4.BackColor = System.Drawing.SystemColors.Window
+		Me._txtCartDiscountItem_4.Cursor = System.Windows.Forms.Cursors.IBeam
+		Me._txtCartDiscountItem_4.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me._txtCartDiscountItem_4.ForeColor = System.Drawing.SystemColors.WindowText
+		Me._txtCartDiscountItem_4.Location = New System.Drawing.Point(8, 135)
+		Me._txtCartDiscountItem_4.MaxLength = 0
+		Me._txtCartDiscountItem_4.Name = "_txtCartDiscountItem_4"
+		Me._txtCartDiscountItem_4.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._txtCartDiscountItem_4.Size = New System.Drawing.Size(132, 20)
+		Me._txtCartDiscountItem_4.TabIndex = 338
+		Me._txtCartDiscountItem_4.Tag = "txtCartDiscountItem"
+		'
+		'Label112
+		'
+		Me.Label112.AutoSize = True
+		Me.Label112.BackColor = System.Drawing.SystemColors.Control
+		Me.Label112.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label112.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.Label112.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label112.Location = New System.Drawing.Point(5, 175)
+		Me.Label112.Name = "Label112"
+		Me.Label112.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label112.Size = New System.Drawing.Size(48, 14)
+		Me.Label112.TabIndex = 371
+		Me.Label112.Text = "Payment"
+		'
+		'Label113
+		'
+		Me.Label113.AutoSize = True
+		Me.Label113.BackColor = System.Drawing.SystemColors.Control
+		Me.Label113.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label113.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.Label113.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label113.Location = New System.Drawing.Point(8, 119)
+		Me.Label113.Name = "Label113"
+		Me.Label113.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label113.Size = New System.Drawing.Size(49, 14)
+		Me.Label113.TabIndex = 370
+		Me.Label113.Text = "Discount"
+		'
+		'_txtCartPaymentItem_5
+		'
+		Me._txtCartPaymentItem_5.AcceptsReturn = True
+		Me._txtCartPaymentItem_5.BackColor = System.Drawing.SystemColors.Window
+		Me._txtCartPaymentItem_5.Cursor = System.Windows.Forms.Cursors.IBeam
+		Me._txtCartPaymentItem_5.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me._txtCartPaymentItem_5.ForeColor = System.Drawing.SystemColors.WindowText
+		Me._txtCartPaymentItem_5.Location = New System.Drawing.Point(6, 191)
+		Me._txtCartPaymentItem_5.MaxLength = 0
+		Me._txtCartPaymentItem_5.Name = "_txtCartPaymentItem_5"
+		Me._txtCartPaymentItem_5.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._txtCartPaymentItem_5.Size = New System.Drawing.Size(131, 20)
+		Me._txtCartPaymentItem_5.TabIndex = 369
+		Me._txtCartPaymentItem_5.Tag = "txtCartPaymentItem"
+		'
+		'_txtCartDiscountItem_5
+		'
+		Me._txtCartDiscountItem_5.AcceptsReturn = True
+		Me._txtCartDiscountItem_5.BackColor = System.Drawing.SystemColors.Window
+		Me._txtCartDiscountItem_5.Cursor = System.Windows.Forms.Cursors.IBeam
+		Me._txtCartDiscountItem_5.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me._txtCartDiscountItem_5.ForeColor = System.Drawing.SystemColors.WindowText
+		Me._txtCartDiscountItem_5.Location = New System.Drawing.Point(8, 135)
+		Me._txtCartDiscountItem_5.MaxLength = 0
+		Me._txtCartDiscountItem_5.Name = "_txtCartDiscountItem_5"
+		Me._txtCartDiscountItem_5.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._txtCartDiscountItem_5.Size = New System.Drawing.Size(132, 20)
+		Me._txtCartDiscountItem_5.TabIndex = 368
+		Me._txtCartDiscountItem_5.Tag = "txtCartDiscountItem"
+		'
+		'Label114
+		'
+		Me.Label114.AutoSize = True
+		Me.Label114.BackColor = System.Drawing.SystemColors.Control
+		Me.Label114.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label114.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.Label114.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label114.Location = New System.Drawing.Point(5, 175)
+		Me.Label114.Name = "Label114"
+		Me.Label114.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label114.Size = New System.Drawing.Size(48, 14)
+		Me.Label114.TabIndex = 43
+		Me.Label114.Text = "Payment"
+		'
+		'Label115
+		'
+		Me.Label115.AutoSize = True
+		Me.Label115.BackColor = System.Drawing.SystemColors.Control
+		Me.Label115.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label115.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.Label115.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label115.Location = New System.Drawing.Point(8, 119)
+		Me.Label115.Name = "Label115"
+		Me.Label115.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label115.Size = New System.Drawing.Size(49, 14)
+		Me.Label115.TabIndex = 42
+		Me.Label115.Text = "Discount"
+		'
+		'_txtCartPaymentItem_6
+		'
+		Me._txtCartPaymentItem_6.AcceptsReturn = True
+		Me._txtCartPaymentItem_6.BackColor = System.Drawing.SystemColors.Window
+		Me._txtCartPaymentItem_6.Cursor = System.Windows.Forms.Cursors.IBeam
+		Me._txtCartPaymentItem_6.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me._txtCartPaymentItem_6.ForeColor = System.Drawing.SystemColors.WindowText
+		Me._txtCartPaymentItem_6.Location = New System.Drawing.Point(6, 191)
+		Me._txtCartPaymentItem_6.MaxLength = 0
+		Me._txtCartPaymentItem_6.Name = "_txtCartPaymentItem_6"
+		Me._txtCartPaymentItem_6.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._txtCartPaymentItem_6.Size = New System.Drawing.Size(131, 20)
+		Me._txtCartPaymentItem_6.TabIndex = 41
+		Me._txtCartPaymentItem_6.Tag = "txtCartPaymentItem"
+		'
+		'_txtCartDiscountItem_6
+		'
+		Me._txtCartDiscountItem_6.AcceptsReturn = True
+		Me._txtCartDiscountItem_6.BackColor = System.Drawing.SystemColors.Window
+		Me._txtCartDiscountItem_6.Cursor = System.Windows.Forms.Cursors.IBeam
+		Me._txtCartDiscountItem_6.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me._txtCartDiscountItem_6.ForeColor = System.Drawing.SystemColors.WindowText
+		Me._txtCartDiscountItem_6.Location = New System.Drawing.Point(8, 135)
+		Me._txtCartDiscountItem_6.MaxLength = 0
+		Me._txtCartDiscountItem_6.Name = "_txtCartDiscountItem_6"
+		Me._txtCartDiscountItem_6.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._txtCartDiscountItem_6.Size = New System.Drawing.Size(132, 20)
+		Me._txtCartDiscountItem_6.TabIndex = 40
+		Me._txtCartDiscountItem_6.Tag = "txtCartDiscountItem"
+		'
+		'Label116
+		'
+		Me.Label116.AutoSize = True
+		Me.Label116.BackColor = System.Drawing.SystemColors.Control
+		Me.Label116.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label116.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.Label116.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label116.Location = New System.Drawing.Point(5, 175)
+		Me.Label116.Name = "Label116"
+		Me.Label116.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label116.Size = New System.Drawing.Size(48, 14)
+		Me.Label116.TabIndex = 62
+		Me.Label116.Text = "Payment"
+		'
+		'Label117
+		'
+		Me.Label117.AutoSize = True
+		Me.Label117.BackColor = System.Drawing.SystemColors.Control
+		Me.Label117.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label117.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.Label117.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label117.Location = New System.Drawing.Point(8, 119)
+		Me.Label117.Name = "Label117"
+		Me.Label117.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label117.Size = New System.Drawing.Size(49, 14)
+		Me.Label117.TabIndex = 61
+		Me.Label117.Text = "Discount"
+		'
+		'_txtCartPaymentItem_7
+		'
+		Me._txtCartPaymentItem_7.AcceptsReturn = True
+		Me._txtCartPaymentItem_7.BackColor = System.Drawing.SystemColors.Window
+		Me._txtCartPaymentItem_7.Cursor = System.Windows.Forms.Cursors.IBeam
+		Me._txtCartPaymentItem_7.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me._txtCartPaymentItem_7.ForeColor = System.Drawing.SystemColors.WindowText
+		Me._txtCartPaymentItem_7.Location = New System.Drawing.Point(6, 191)
+		Me._txtCartPaymentItem_7.MaxLength = 0
+		Me._txtCartPaymentItem_7.Name = "_txtCartPaymentItem_7"
+		Me._txtCartPaymentItem_7.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._txtCartPaymentItem_7.Size = New System.Drawing.Size(131, 20)
+		Me._txtCartPaymentItem_7.TabIndex = 60
+		Me._txtCartPaymentItem_7.Tag = "txtCartPaymentItem"
+		'
+		'_txtCartDiscountItem_7
+		'
+		Me._txtCartDiscountItem_7.AcceptsReturn = True
+		Me._txtCartDiscountItem_7.BackColor = System.Drawing.SystemColors.Window
+		Me._txtCartDiscountItem_7.Cursor = System.Windows.Forms.Cursors.IBeam
+		Me._txtCartDiscountItem_7.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me._txtCartDiscountItem_7.ForeColor = System.Drawing.SystemColors.WindowText
+		Me._txtCartDiscountItem_7.Location = New System.Drawing.Point(8, 135)
+		Me._txtCartDiscountItem_7.MaxLength = 0
+		Me._txtCartDiscountItem_7.Name = "_txtCartDiscountItem_7"
+		Me._txtCartDiscountItem_7.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._txtCartDiscountItem_7.Size = New System.Drawing.Size(132, 20)
+		Me._txtCartDiscountItem_7.TabIndex = 59
+		Me._txtCartDiscountItem_7.Tag = "txtCartDiscountItem"
+		'
+		'cmdClose
+		'
+		Me.cmdClose.BackColor = System.Drawing.SystemColors.ControlLight
+		Me.cmdClose.Cursor = System.Windows.Forms.Cursors.Default
+		Me.cmdClose.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.cmdClose.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.cmdClose.Location = New System.Drawing.Point(855, 12)
+		Me.cmdClose.Name = "cmdClose"
+		Me.cmdClose.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.cmdClose.Size = New System.Drawing.Size(80, 50)
+		Me.cmdClose.TabIndex = 20
+		Me.cmdClose.Text = "Close (Save Settings)"
+		Me.cmdClose.UseVisualStyleBackColor = False
+		'
+		'cmdReturn
+		'
+		Me.cmdReturn.BackColor = System.Drawing.SystemColors.ControlLight
+		Me.cmdReturn.CausesValidation = False
+		Me.cmdReturn.Cursor = System.Windows.Forms.Cursors.Default
+		Me.cmdReturn.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.cmdReturn.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.cmdReturn.Location = New System.Drawing.Point(855, 68)
+		Me.cmdReturn.Name = "cmdReturn"
+		Me.cmdReturn.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.cmdReturn.Size = New System.Drawing.Size(80, 50)
+		Me.cmdReturn.TabIndex = 21
+		Me.cmdReturn.Text = "Return (do not save the settings)"
+		Me.cmdReturn.UseVisualStyleBackColor = False
+		'
+		'cmdSaveSettings
+		'
+		Me.cmdSaveSettings.BackColor = System.Drawing.SystemColors.ControlLight
+		Me.cmdSaveSettings.Cursor = System.Windows.Forms.Cursors.Default
+		Me.cmdSaveSettings.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.cmdSaveSettings.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.cmdSaveSettings.Location = New System.Drawing.Point(855, 124)
+		Me.cmdSaveSettings.Name = "cmdSaveSettings"
+		Me.cmdSaveSettings.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.cmdSaveSettings.Size = New System.Drawing.Size(80, 50)
+		Me.cmdSaveSettings.TabIndex = 22
+		Me.cmdSaveSettings.Text = "Save Settings"
+		Me.cmdSaveSettings.UseVisualStyleBackColor = False
+		'
+		'cmdAddlSettings
+		'
+		Me.cmdAddlSettings.BackColor = System.Drawing.SystemColors.ControlLight
+		Me.cmdAddlSettings.Cursor = System.Windows.Forms.Cursors.Default
+		Me.cmdAddlSettings.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.cmdAddlSettings.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.cmdAddlSettings.Location = New System.Drawing.Point(855, 180)
+		Me.cmdAddlSettings.Name = "cmdAddlSettings"
+		Me.cmdAddlSettings.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.cmdAddlSettings.Size = New System.Drawing.Size(80, 50)
+		Me.cmdAddlSettings.TabIndex = 23
+		Me.cmdAddlSettings.Text = "Interface  Settings"
+		Me.cmdAddlSettings.UseVisualStyleBackColor = False
+		'
+		'cmdCompanySettings
+		'
+		Me.cmdCompanySettings.BackColor = System.Drawing.SystemColors.ControlLight
+		Me.cmdCompanySettings.Cursor = System.Windows.Forms.Cursors.Default
+		Me.cmdCompanySettings.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.cmdCompanySettings.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.cmdCompanySettings.Location = New System.Drawing.Point(855, 236)
+		Me.cmdCompanySettings.Name = "cmdCompanySettings"
+		Me.cmdCompanySettings.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.cmdCompanySettings.Size = New System.Drawing.Size(80, 50)
+		Me.cmdCompanySettings.TabIndex = 24
+		Me.cmdCompanySettings.Text = "Company Settings"
+		Me.cmdCompanySettings.UseVisualStyleBackColor = False
+		'
+		'cmdQuit
+		'
+		Me.cmdQuit.BackColor = System.Drawing.SystemColors.ControlLight
+		Me.cmdQuit.CausesValidation = False
+		Me.cmdQuit.Cursor = System.Windows.Forms.Cursors.Default
+		Me.cmdQuit.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.cmdQuit.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.cmdQuit.Location = New System.Drawing.Point(855, 292)
+		Me.cmdQuit.Name = "cmdQuit"
+		Me.cmdQuit.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.cmdQuit.Size = New System.Drawing.Size(80, 50)
+		Me.cmdQuit.TabIndex = 25
+		Me.cmdQuit.Text = "Quit Program (no Save)"
+		Me.cmdQuit.UseVisualStyleBackColor = False
+		'
+		'SSTab1
+		'
+		Me.SSTab1.Controls.Add(Me._SSTab1_TabPage0)
+		Me.SSTab1.Controls.Add(Me._SSTab1_TabPage1)
+		Me.SSTab1.Controls.Add(Me._SSTab1_TabPage2)
+		Me.SSTab1.Controls.Add(Me._SSTab1_TabPage3)
+		Me.SSTab1.Controls.Add(Me._SSTab1_TabPage4)
+		Me.SSTab1.Controls.Add(Me._SSTab1_TabPage5)
+		Me.SSTab1.Controls.Add(Me._SSTab1_TabPage6)
+		Me.SSTab1.Controls.Add(Me._SSTab1_TabPage7)
+		Me.SSTab1.Controls.Add(Me._SSTab1_TabPage8)
+		Me.SSTab1.Controls.Add(Me._SSTab1_TabPage9)
+		Me.SSTab1.Controls.Add(Me._SSTab1_TabPage10)
+		Me.SSTab1.Controls.Add(Me._SSTab1_TabPage11)
+		Me.SSTab1.Controls.Add(Me._SSTab1_TabPage12)
+		Me.SSTab1.Controls.Add(Me._SSTab1_TabPage13)
+		Me.SSTab1.Controls.Add(Me._SSTab1_TabPage14)
+		Me.SSTab1.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.SSTab1.ItemSize = New System.Drawing.Size(42, 18)
+		Me.SSTab1.Location = New System.Drawing.Point(8, 8)
+		Me.SSTab1.Name = "SSTab1"
+		Me.SSTab1.SelectedIndex = 0
+		Me.SSTab1.Size = New System.Drawing.Size(841, 590)
+		Me.SSTab1.TabIndex = 2
+		'
+		'_SSTab1_TabPage0
+		'
+		Me._SSTab1_TabPage0.BackColor = System.Drawing.SystemColors.Control
+		Me._SSTab1_TabPage0.Controls.Add(Me._fraBase_0)
+		Me._SSTab1_TabPage0.Location = New System.Drawing.Point(4, 22)
+		Me._SSTab1_TabPage0.Name = "_SSTab1_TabPage0"
+		Me._SSTab1_TabPage0.Size = New System.Drawing.Size(833, 564)
+		Me._SSTab1_TabPage0.TabIndex = 0
+		Me._SSTab1_TabPage0.Text = "Interface  1"
+		'
+		'_fraBase_0
+		'
+		Me._fraBase_0.BackColor = System.Drawing.SystemColors.Control
+		Me._fraBase_0.Controls.Add(Me._pnlUploadMultiStore_0)
+		Me._fraBase_0.Controls.Add(Me._fraStoreTime_0)
+		Me._fraBase_0.Controls.Add(Me.Label17)
+		Me._fraBase_0.Controls.Add(Me._txtStatusNotDone_0)
+		Me._fraBase_0.Controls.Add(Me._txtStatusDone_0)
+		Me._fraBase_0.Controls.Add(Me._lstOptsStore_0)
+		Me._fraBase_0.Controls.Add(Me.grpOptions)
+		Me._fraBase_0.Controls.Add(Me._fraOT_0)
+		Me._fraBase_0.Controls.Add(Me._txtS_0)
+		Me._fraBase_0.Controls.Add(Me._Frame1_0)
+		Me._fraBase_0.Controls.Add(Me._Frame2_0)
+		Me._fraBase_0.Controls.Add(Me._txtRowDLM_0)
+		Me._fraBase_0.Controls.Add(Me._lbl_90)
+		Me._fraBase_0.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me._fraBase_0.ForeColor = System.Drawing.SystemColors.ControlText
+		Me._fraBase_0.Location = New System.Drawing.Point(3, 3)
+		Me._fraBase_0.Name = "_fraBase_0"
+		Me._fraBase_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._fraBase_0.Size = New System.Drawing.Size(827, 546)
+		Me._fraBase_0.TabIndex = 212
+		Me._fraBase_0.TabStop = False
+		'
+		'_pnlUploadMultiStore_0
+		'
+		Me._pnlUploadMultiStore_0.AutoScroll = True
+		Me._pnlUploadMultiStore_0.Controls.Add(Me._grpUploadMultiStore_0)
+		Me._pnlUploadMultiStore_0.Location = New System.Drawing.Point(393, 394)
+		Me._pnlUploadMultiStore_0.Name = "_pnlUploadMultiStore_0"
+		Me._pnlUploadMultiStore_0.Size = New System.Drawing.Size(411, 146)
+		Me._pnlUploadMultiStore_0.TabIndex = 391
+		Me._pnlUploadMultiStore_0.Visible = False
+		'
+		'_grpUploadMultiStore_0
+		'
+		Me._grpUploadMultiStore_0.Controls.Add(Me._grpUploadMultiStore620_0)
+		Me._grpUploadMultiStore_0.Controls.Add(Me._chkUploadMultiStoreExclQOH_0)
+		Me._grpUploadMultiStore_0.Controls.Add(Me._chkUploadMultiStoreExclude4_0)
+		Me._grpUploadMultiStore_0.Controls.Add(Me._chkUploadMultiStoreExclude3_0)
+		Me._grpUploadMultiStore_0.Controls.Add(Me._chkUploadMultiStoreExclude2_0)
+		Me._grpUploadMultiStore_0.Controls.Add(Me._chkUploadMultiStoreExclude1_0)
+		Me._grpUploadMultiStore_0.Controls.Add(Me.Label118)
+		Me._grpUploadMultiStore_0.Controls.Add(Me._chkUploadMultiStoreExclude0_0)
+		Me._grpUploadMultiStore_0.Location = New System.Drawing.Point(5, 4)
+		Me._grpUploadMultiStore_0.Name = "_grpUploadMultiStore_0"
+		Me._grpUploadMultiStore_0.Size = New System.Drawing.Size(403, 139)
+		Me._grpUploadMultiStore_0.TabIndex = 22
+		Me._grpUploadMultiStore_0.TabStop = False
+		Me._grpUploadMultiStore_0.Text = "Multi-Store -Stores 1-5  Platinum Edition or Better"
+		'
+		'_grpUploadMultiStore620_0
+		'
+		Me._grpUploadMultiStore620_0.Controls.Add(Me._chkUploadMultiStoreExclude7_0)
+		Me._grpUploadMultiStore620_0.Controls.Add(Me._chkUploadMultiStoreExclude14_0)
+		Me._grpUploadMultiStore620_0.Controls.Add(Me._chkUploadMultiStoreExclude19_0)
+		Me._grpUploadMultiStore620_0.Controls.Add(Me._chkUploadMultiStoreExclude9_0)
+		Me._grpUploadMultiStore620_0.Controls.Add(Me._chkUploadMultiStoreExclude13_0)
+		Me._grpUploadMultiStore620_0.Controls.Add(Me._chkUploadMultiStoreExclude8_0)
+		Me._grpUploadMultiStore620_0.Controls.Add(Me._chkUploadMultiStoreExclude18_0)
+		Me._grpUploadMultiStore620_0.Controls.Add(Me._chkUploadMultiStoreExclude12_0)
+		Me._grpUploadMultiStore620_0.Controls.Add(Me._chkUploadMultiStoreExclude6_0)
+		Me._grpUploadMultiStore620_0.Controls.Add(Me._chkUploadMultiStoreExclude17_0)
+		Me._grpUploadMultiStore620_0.Controls.Add(Me._chkUploadMultiStoreExclude11_0)
+		Me._grpUploadMultiStore620_0.Controls.Add(Me._chkUploadMultiStoreExclude5_0)
+		Me._grpUploadMultiStore620_0.Controls.Add(Me._chkUploadMultiStoreExclude16_0)
+		Me._grpUploadMultiStore620_0.Controls.Add(Me._chkUploadMultiStoreExclude10_0)
+		Me._grpUploadMultiStore620_0.Controls.Add(Me._chkUploadMultiStoreExclude15_0)
+		Me._grpUploadMultiStore620_0.Location = New System.Drawing.Point(6, 48)
+		Me._grpUploadMultiStore620_0.Name = "_grpUploadMultiStore620_0"
+		Me._grpUploadMultiStore620_0.Size = New System.Drawing.Size(391, 95)
+		Me._grpUploadMultiStore620_0.TabIndex = 26
+		Me._grpUploadMultiStore620_0.TabStop = False
+		Me._grpUploadMultiStore620_0.Text = "Stores 6-20 - Diamond Edition or Better"
+		'
+		'_chkUploadMultiStoreExclude7_0
+		'
+		Me._chkUploadMultiStoreExclude7_0.AutoSize = True
+		Me._chkUploadMultiStoreExclude7_0.BackColor = System.Drawing.Color.Transparent
+		Me._chkUploadMultiStoreExclude7_0.Location = New System.Drawing.Point(138, 19)
+		Me._chkUploadMultiStoreExclude7_0.Name = "_chkUploadMultiStoreExclude7_0"
+		Me._chkUploadMultiStoreExclude7_0.Size = New System.Drawing.Size(61, 18)
+		Me._chkUploadMultiStoreExclude7_0.TabIndex = 26
+		Me._chkUploadMultiStoreExclude7_0.Tag = "chkUploadMultiStoreExclude7"
+		Me._chkUploadMultiStoreExclude7_0.Text = "Store 8"
+		Me._chkUploadMultiStoreExclude7_0.UseVisualStyleBackColor = False
+		'
+		'_chkUploadMultiStoreExclude14_0
+		'
+		Me._chkUploadMultiStoreExclude14_0.AutoSize = True
+		Me._chkUploadMultiStoreExclude14_0.BackColor = System.Drawing.Color.Transparent
+		Me._chkUploadMultiStoreExclude14_0.Location = New System.Drawing.Point(280, 42)
+		Me._chkUploadMultiStoreExclude14_0.Name = "_chkUploadMultiStoreExclude14_0"
+		Me._chkUploadMultiStoreExclude14_0.Size = New System.Drawing.Size(67, 18)
+		Me._chkUploadMultiStoreExclude14_0.TabIndex = 20
+		Me._chkUploadMultiStoreExclude14_0.Tag = "chkUploadMultiStoreExclude14"
+		Me._chkUploadMultiStoreExclude14_0.Text = "Store 15"
+		Me._chkUploadMultiStoreExclude14_0.UseVisualStyleBackColor = False
+		'
+		'_chkUploadMultiStoreExclude19_0
+		'
+		Me._chkUploadMultiStoreExclude19_0.AutoSize = True
+		Me._chkUploadMultiStoreExclude19_0.BackColor = System.Drawing.Color.Transparent
+		Me._chkUploadMultiStoreExclude19_0.Location = New System.Drawing.Point(280, 63)
+		Me._chkUploadMultiStoreExclude19_0.Name = "_chkUploadMultiStoreExclude19_0"
+		Me._chkUploadMultiStoreExclude19_0.Size = New System.Drawing.Size(67, 18)
+		Me._chkUploadMultiStoreExclude19_0.TabIndex = 25
+		Me._chkUploadMultiStoreExclude19_0.Tag = "chkUploadMultiStoreExclude19"
+		Me._chkUploadMultiStoreExclude19_0.Text = "Store 20"
+		Me._chkUploadMultiStoreExclude19_0.UseVisualStyleBackColor = False
+		'
+		'_chkUploadMultiStoreExclude9_0
+		'
+		Me._chkUploadMultiStoreExclude9_0.AutoSize = True
+		Me._chkUploadMultiStoreExclude9_0.BackColor = System.Drawing.Color.Transparent
+		Me._chkUploadMultiStoreExclude9_0.Location = New System.Drawing.Point(279, 19)
+		Me._chkUploadMultiStoreExclude9_0.Name = "_chkUploadMultiStoreExclude9_0"
+		Me._chkUploadMultiStoreExclude9_0.Size = New System.Drawing.Size(67, 18)
+		Me._chkUploadMultiStoreExclude9_0.TabIndex = 14
+		Me._chkUploadMultiStoreExclude9_0.Tag = "chkUploadMultiStoreExclude9"
+		Me._chkUploadMultiStoreExclude9_0.Text = "Store 10"
+		Me._chkUploadMultiStoreExclude9_0.UseVisualStyleBackColor = False
+		'
+		'_chkUploadMultiStoreExclude13_0
+		'
+		Me._chkUploadMultiStoreExclude13_0.AutoSize = True
+		Me._chkUploadMultiStoreExclude13_0.BackColor = System.Drawing.Color.Transparent
+		Me._chkUploadMultiStoreExclude13_0.Location = New System.Drawing.Point(204, 42)
+		Me._chkUploadMultiStoreExclude13_0.Name = "_chkUploadMultiStoreExclude13_0"
+		Me._chkUploadMultiStoreExclude13_0.Size = New System.Drawing.Size(67, 18)
+		Me._chkUploadMultiStoreExclude13_0.TabIndex = 19
+		Me._chkUploadMultiStoreExclude13_0.Tag = "chkUploadMultiStoreExclude13"
+		Me._chkUploadMultiStoreExclude13_0.Text = "Store 14"
+		Me._chkUploadMultiStoreExclude13_0.UseVisualStyleBackColor = False
+		'
+		'_chkUploadMultiStoreExclude8_0
+		'
+		Me._chkUploadMultiStoreExclude8_0.AutoSize = True
+		Me._chkUploadMultiStoreExclude8_0.BackColor = System.Drawing.Color.Transparent
+		Me._chkUploadMultiStoreExclude8_0.Location = New System.Drawing.Point(204, 19)
+		Me._chkUploadMultiStoreExclude8_0.Name = "_chkUploadMultiStoreExclude8_0"
+		Me._chkUploadMultiStoreExclude8_0.Size = New System.Drawing.Size(61, 18)
+		Me._chkUploadMultiStoreExclude8_0.TabIndex = 13
+		Me._chkUploadMultiStoreExclude8_0.Tag = "chkUploadMultiStoreExclude8"
+		Me._chkUploadMultiStoreExclude8_0.Text = "Store 9"
+		Me._chkUploadMultiStoreExclude8_0.UseVisualStyleBackColor = False
+		'
+		'_chkUploadMultiStoreExclude18_0
+		'
+		Me._chkUploadMultiStoreExclude18_0.AutoSize = True
+		Me._chkUploadMultiStoreExclude18_0.BackColor = System.Drawing.Color.Transparent
+		Me._chkUploadMultiStoreExclude18_0.Location = New System.Drawing.Point(204, 63)
+		Me._chkUploadMultiStoreExclude18_0.Name = "_chkUploadMultiStoreExclude18_0"
+		Me._chkUploadMultiStoreExclude18_0.Size = New System.Drawing.Size(67, 18)
+		Me._chkUploadMultiStoreExclude18_0.TabIndex = 24
+		Me._chkUploadMultiStoreExclude18_0.Tag = "chkUploadMultiStoreExclude18"
+		Me._chkUploadMultiStoreExclude18_0.Text = "Store 19"
+		Me._chkUploadMultiStoreExclude18_0.UseVisualStyleBackColor = False
+		'
+		'_chkUploadMultiStoreExclude12_0
+		'
+		Me._chkUploadMultiStoreExclude12_0.AutoSize = True
+		Me._chkUploadMultiStoreExclude12_0.BackColor = System.Drawing.Color.Transparent
+		Me._chkUploadMultiStoreExclude12_0.Location = New System.Drawing.Point(138, 42)
+		Me._chkUploadMultiStoreExclude12_0.Name = "_chkUploadMultiStoreExclude12_0"
+		Me._chkUploadMultiStoreExclude12_0.Size = New System.Drawing.Size(67, 18)
+		Me._chkUploadMultiStoreExclude12_0.TabIndex = 18
+		Me._chkUploadMultiStoreExclude12_0.Tag = "chkUploadMultiStoreExclude12"
+		Me._chkUploadMultiStoreExclude12_0.Text = "Store 13"
+		Me._chkUploadMultiStoreExclude12_0.UseVisualStyleBackColor = False
+		'
+		'_chkUploadMultiStoreExclude6_0
+		'
+		Me._chkUploadMultiStoreExclude6_0.AutoSize = True
+		Me._chkUploadMultiStoreExclude6_0.BackColor = System.Drawing.Color.Transparent
+		Me._chkUploadMultiStoreExclude6_0.Location = New System.Drawing.Point(72, 19)
+		Me._chkUploadMultiStoreExclude6_0.Name = "_chkUploadMultiStoreExclude6_0"
+		Me._chkUploadMultiStoreExclude6_0.Size = New System.Drawing.Size(61, 18)
+		Me._chkUploadMultiStoreExclude6_0.TabIndex = 11
+		Me._chkUploadMultiStoreExclude6_0.Tag = "chkUploadMultiStoreExclude6"
+		Me._chkUploadMultiStoreExclude6_0.Text = "Store 7"
+		Me._chkUploadMultiStoreExclude6_0.UseVisualStyleBackColor = False
+		'
+		'_chkUploadMultiStoreExclude17_0
+		'
+		Me._chkUploadMultiStoreExclude17_0.AutoSize = True
+		Me._chkUploadMultiStoreExclude17_0.BackColor = System.Drawing.Color.Transparent
+		Me._chkUploadMultiStoreExclude17_0.Location = New System.Drawing.Point(138, 63)
+		Me._chkUploadMultiStoreExclude17_0.Name = "_chkUploadMultiStoreExclude17_0"
+		Me._chkUploadMultiStoreExclude17_0.Size = New System.Drawing.Size(67, 18)
+		Me._chkUploadMultiStoreExclude17_0.TabIndex = 23
+		Me._chkUploadMultiStoreExclude17_0.Tag = "chkUploadMultiStoreExclude17"
+		Me._chkUploadMultiStoreExclude17_0.Text = "Store 18"
+		Me._chkUploadMultiStoreExclude17_0.UseVisualStyleBackColor = False
+		'
+		'_chkUploadMultiStoreExclude11_0
+		'
+		Me._chkUploadMultiStoreExclude11_0.AutoSize = True
+		Me._chkUploadMultiStoreExclude11_0.BackColor = System.Drawing.Color.Transparent
+		Me._chkUploadMultiStoreExclude11_0.Location = New System.Drawing.Point(72, 40)
+		Me._chkUploadMultiStoreExclude11_0.Name = "_chkUploadMultiStoreExclude11_0"
+		Me._chkUploadMultiStoreExclude11_0.Size = New System.Drawing.Size(67, 18)
+		Me._chkUploadMultiStoreExclude11_0.TabIndex = 17
+		Me._chkUploadMultiStoreExclude11_0.Tag = "chkUploadMultiStoreExclude11"
+		Me._chkUploadMultiStoreExclude11_0.Text = "Store 12"
+		Me._chkUploadMultiStoreExclude11_0.UseVisualStyleBackColor = False
+		'
+		'_chkUploadMultiStoreExclude5_0
+		'
+		Me._chkUploadMultiStoreExclude5_0.AutoSize = True
+		Me._chkUploadMultiStoreExclude5_0.BackColor = System.Drawing.Color.Transparent
+		Me._chkUploadMultiStoreExclude5_0.Location = New System.Drawing.Point(6, 19)
+		Me._chkUploadMultiStoreExclude5_0.Name = "_chkUploadMultiStoreExclude5_0"
+		Me._chkUploadMultiStoreExclude5_0.Size = New System.Drawing.Size(61, 18)
+		Me._chkUploadMultiStoreExclude5_0.TabIndex = 10
+		Me._chkUploadMultiStoreExclude5_0.Tag = "chkUploadMultiStoreExclude5"
+		Me._chkUploadMultiStoreExclude5_0.Text = "Store 6"
+		Me._chkUploadMultiStoreExclude5_0.UseVisualStyleBackColor = False
+		'
+		'_chkUploadMultiStoreExclude16_0
+		'
+		Me._chkUploadMultiStoreExclude16_0.AutoSize = True
+		Me._chkUploadMultiStoreExclude16_0.BackColor = System.Drawing.Color.Transparent
+		Me._chkUploadMultiStoreExclude16_0.Location = New System.Drawing.Point(72, 63)
+		Me._chkUploadMultiStoreExclude16_0.Name = "_chkUploadMultiStoreExclude16_0"
+		Me._chkUploadMultiStoreExclude16_0.Size = New System.Drawing.Size(67, 18)
+		Me._chkUploadMultiStoreExclude16_0.TabIndex = 22
+		Me._chkUploadMultiStoreExclude16_0.Tag = "chkUploadMultiStoreExclude16"
+		Me._chkUploadMultiStoreExclude16_0.Text = "Store 17"
+		Me._chkUploadMultiStoreExclude16_0.UseVisualStyleBackColor = False
+		'
+		'_chkUploadMultiStoreExclude10_0
+		'
+		Me._chkUploadMultiStoreExclude10_0.AutoSize = True
+		Me._chkUploadMultiStoreExclude10_0.BackColor = System.Drawing.Color.Transparent
+		Me._chkUploadMultiStoreExclude10_0.Location = New System.Drawing.Point(6, 42)
+		Me._chkUploadMultiStoreExclude10_0.Name = "_chkUploadMultiStoreExclude10_0"
+		Me._chkUploadMultiStoreExclude10_0.Size = New System.Drawing.Size(66, 18)
+		Me._chkUploadMultiStoreExclude10_0.TabIndex = 16
+		Me._chkUploadMultiStoreExclude10_0.Tag = "chkUploadMultiStoreExclude10"
+		Me._chkUploadMultiStoreExclude10_0.Text = "Store 11"
+		Me._chkUploadMultiStoreExclude10_0.UseVisualStyleBackColor = False
+		'
+		'_chkUploadMultiStoreExclude15_0
+		'
+		Me._chkUploadMultiStoreExclude15_0.AutoSize = True
+		Me._chkUploadMultiStoreExclude15_0.BackColor = System.Drawing.Color.Transparent
+		Me._chkUploadMultiStoreExclude15_0.Location = New System.Drawing.Point(6, 63)
+		Me._chkUploadMultiStoreExclude15_0.Name = "_chkUploadMultiStoreExclude15_0"
+		Me._chkUploadMultiStoreExclude15_0.Size = New System.Drawing.Size(67, 18)
+		Me._chkUploadMultiStoreExclude15_0.TabIndex = 21
+		Me._chkUploadMultiStoreExclude15_0.Tag = "chkUploadMultiStoreExclude15"
+		Me._chkUploadMultiStoreExclude15_0.Text = "Store 16"
+		Me._chkUploadMultiStoreExclude15_0.UseVisualStyleBackColor = False
+		'
+		'_chkUploadMultiStoreExclQOH_0
+		'
+		Me._chkUploadMultiStoreExclQOH_0.AutoSize = True
+		Me._chkUploadMultiStoreExclQOH_0.BackColor = System.Drawing.Color.Transparent
+		Me._chkUploadMultiStoreExclQOH_0.Location = New System.Drawing.Point(262, 8)
+		Me._chkUploadMultiStoreExclQOH_0.Name = "_chkUploadMultiStoreExclQOH_0"
+		Me._chkUploadMultiStoreExclQOH_0.Size = New System.Drawing.Size(104, 18)
+		Me._chkUploadMultiStoreExclQOH_0.TabIndex = 15
+		Me._chkUploadMultiStoreExclQOH_0.Tag = "chkUploadMultiStoreExclQOH"
+		Me._chkUploadMultiStoreExclQOH_0.Text = "By Qty On Hand"
+		Me._chkUploadMultiStoreExclQOH_0.UseVisualStyleBackColor = False
+		'
+		'_chkUploadMultiStoreExclude4_0
+		'
+		Me._chkUploadMultiStoreExclude4_0.AutoSize = True
+		Me._chkUploadMultiStoreExclude4_0.BackColor = System.Drawing.Color.Transparent
+		Me._chkUploadMultiStoreExclude4_0.Location = New System.Drawing.Point(284, 32)
+		Me._chkUploadMultiStoreExclude4_0.Name = "_chkUploadMultiStoreExclude4_0"
+		Me._chkUploadMultiStoreExclude4_0.Size = New System.Drawing.Size(61, 18)
+		Me._chkUploadMultiStoreExclude4_0.TabIndex = 9
+		Me._chkUploadMultiStoreExclude4_0.Tag = "chkUploadMultiStoreExclude4"
+		Me._chkUploadMultiStoreExclude4_0.Text = "Store 5"
+		Me._chkUploadMultiStoreExclude4_0.UseVisualStyleBackColor = False
+		'
+		'_chkUploadMultiStoreExclude3_0
+		'
+		Me._chkUploadMultiStoreExclude3_0.AutoSize = True
+		Me._chkUploadMultiStoreExclude3_0.BackColor = System.Drawing.Color.Transparent
+		Me._chkUploadMultiStoreExclude3_0.Location = New System.Drawing.Point(209, 32)
+		Me._chkUploadMultiStoreExclude3_0.Name = "_chkUploadMultiStoreExclude3_0"
+		Me._chkUploadMultiStoreExclude3_0.Size = New System.Drawing.Size(61, 18)
+		Me._chkUploadMultiStoreExclude3_0.TabIndex = 8
+		Me._chkUploadMultiStoreExclude3_0.Tag = "chkUploadMultiStoreExclude3"
+		Me._chkUploadMultiStoreExclude3_0.Text = "Store 4"
+		Me._chkUploadMultiStoreExclude3_0.UseVisualStyleBackColor = False
+		'
+		'_chkUploadMultiStoreExclude2_0
+		'
+		Me._chkUploadMultiStoreExclude2_0.AutoSize = True
+		Me._chkUploadMultiStoreExclude2_0.BackColor = System.Drawing.Color.Transparent
+		Me._chkUploadMultiStoreExclude2_0.Location = New System.Drawing.Point(143, 32)
+		Me._chkUploadMultiStoreExclude2_0.Name = "_chkUploadMultiStoreExclude2_0"
+		Me._chkUploadMultiStoreExclude2_0.Size = New System.Drawing.Size(61, 18)
+		Me._chkUploadMultiStoreExclude2_0.TabIndex = 7
+		Me._chkUploadMultiStoreExclude2_0.Tag = "chkUploadMultiStoreExclude2"
+		Me._chkUploadMultiStoreExclude2_0.Text = "Store 3"
+		Me._chkUploadMultiStoreExclude2_0.UseVisualStyleBackColor = False
+		'
+		'_chkUploadMultiStoreExclude1_0
+		'
+		Me._chkUploadMultiStoreExclude1_0.AutoSize = True
+		Me._chkUploadMultiStoreExclude1_0.BackColor = System.Drawing.Color.Transparent
+		Me._chkUploadMultiStoreExclude1_0.Location = New System.Drawing.Point(77, 32)
+		Me._chkUploadMultiStoreExclude1_0.Name = "_chkUploadMultiStoreExclude1_0"
+		Me._chkUploadMultiStoreExclude1_0.Size = New System.Drawing.Size(61, 18)
+		Me._chkUploadMultiStoreExclude1_0.TabIndex = 6
+		Me._chkUploadMultiStoreExclude1_0.Tag = "chkUploadMultiStoreExclude1"
+		Me._chkUploadMultiStoreExclude1_0.Text = "Store 2"
+		Me._chkUploadMultiStoreExclude1_0.UseVisualStyleBackColor = False
+		'
+		'Label118
+		'
+		Me.Label118.AutoSize = True
+		Me.Label118.Location = New System.Drawing.Point(4, 16)
+		Me.Label118.Name = "Label118"
+		Me.Label118.Size = New System.Drawing.Size(217, 14)
+		Me.Label118.TabIndex = 5
+		Me.Label118.Text = "Exclude Inventory Quantity for these stores"
+		'
+		'_chkUploadMultiStoreExclude0_0
+		'
+		Me._chkUploadMultiStoreExclude0_0.AutoSize = True
+		Me._chkUploadMultiStoreExclude0_0.BackColor = System.Drawing.Color.Transparent
+		Me._chkUploadMultiStoreExclude0_0.Location = New System.Drawing.Point(11, 32)
+		Me._chkUploadMultiStoreExclude0_0.Name = "_chkUploadMultiStoreExclude0_0"
+		Me._chkUploadMultiStoreExclude0_0.Size = New System.Drawing.Size(61, 18)
+		Me._chkUploadMultiStoreExclude0_0.TabIndex = 4
+		Me._chkUploadMultiStoreExclude0_0.Tag = "_chkUploadMultiStoreExclude0"
+		Me._chkUploadMultiStoreExclude0_0.Text = "Store 1"
+		Me._chkUploadMultiStoreExclude0_0.UseVisualStyleBackColor = False
+		'
+		'_fraStoreTime_0
+		'
+		Me._fraStoreTime_0.BackColor = System.Drawing.SystemColors.Control
+		Me._fraStoreTime_0.Controls.Add(Me._txtStoreTimeDiff_0)
+		Me._fraStoreTime_0.Controls.Add(Me._chkStoreTimeIsGMT_0)
+		Me._fraStoreTime_0.Controls.Add(Me.Label22)
+		Me._fraStoreTime_0.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me._fraStoreTime_0.ForeColor = System.Drawing.SystemColors.ControlText
+		Me._fraStoreTime_0.Location = New System.Drawing.Point(506, 256)
+		Me._fraStoreTime_0.Name = "_fraStoreTime_0"
+		Me._fraStoreTime_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._fraStoreTime_0.Size = New System.Drawing.Size(225, 73)
+		Me._fraStoreTime_0.TabIndex = 387
+		Me._fraStoreTime_0.TabStop = False
+		Me._fraStoreTime_0.Text = "Interface  Time is from Local Time"
+		'
+		'_chkStoreTimeIsGMT_0
+		'
+		Me._chkStoreTimeIsGMT_0.BackColor = System.Drawing.SystemColors.Control
+		Me._chkStoreTimeIsGMT_0.Cursor = System.Windows.Forms.Cursors.Default
+		Me._chkStoreTimeIsGMT_0.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me._chkStoreTimeIsGMT_0.ForeColor = System.Drawing.SystemColors.ControlText
+		Me._chkStoreTimeIsGMT_0.Location = New System.Drawing.Point(8, 40)
+		Me._chkStoreTimeIsGMT_0.Name = "_chkStoreTimeIsGMT_0"
+		Me._chkStoreTimeIsGMT_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._chkStoreTimeIsGMT_0.Size = New System.Drawing.Size(113, 17)
+		Me._chkStoreTimeIsGMT_0.TabIndex = 135
+		Me._chkStoreTimeIsGMT_0.Tag = "chkStoreTimeIsGMT"
+		Me._chkStoreTimeIsGMT_0.Text = "Interface  Time is GMT"
+		Me._chkStoreTimeIsGMT_0.UseVisualStyleBackColor = False
+		'
+		'Label17
+		'
+		Me.Label17.BackColor = System.Drawing.SystemColors.Control
+		Me.Label17.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label17.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.Label17.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label17.Location = New System.Drawing.Point(567, 335)
+		Me.Label17.Name = "Label17"
+		Me.Label17.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label17.Size = New System.Drawing.Size(235, 21)
+		Me.Label17.TabIndex = 386
+		Me.Label17.Text = "Statuses Done                                   Not Done"
+		'
+		'_txtStatusNotDone_0
+		'
+		Me._txtStatusNotDone_0.AcceptsReturn = True
+		Me._txtStatusNotDone_0.BackColor = System.Drawing.SystemColors.Window
+		Me._txtStatusNotDone_0.Cursor = System.Windows.Forms.Cursors.IBeam
+		Me._txtStatusNotDone_0.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me._txtStatusNotDone_0.ForeColor = System.Drawing.SystemColors.WindowText
+		Me._txtStatusNotDone_0.Location = New System.Drawing.Point(737, 359)
+		Me._txtStatusNotDone_0.MaxLength = 0
+		Me._txtStatusNotDone_0.Name = "_txtStatusNotDone_0"
+		Me._txtStatusNotDone_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._txtStatusNotDone_0.Size = New System.Drawing.Size(65, 20)
+		Me._txtStatusNotDone_0.TabIndex = 385
+		Me._txtStatusNotDone_0.Tag = "txtStatusNotDone"
+		Me._txtStatusNotDone_0.Text = "New"
+		'
+		'_txtStatusDone_0
+		'
+		Me._txtStatusDone_0.AcceptsReturn = True
+		Me._txtStatusDone_0.BackColor = System.Drawing.SystemColors.Window
+		Me._txtStatusDone_0.Cursor = System.Windows.Forms.Cursors.IBeam
+		Me._txtStatusDone_0.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me._txtStatusDone_0.ForeColor = System.Drawing.SystemColors.WindowText
+		Me._txtStatusDone_0.Location = New System.Drawing.Point(570, 359)
+		Me._txtStatusDone_0.MaxLength = 0
+		Me._txtStatusDone_0.Name = "_txtStatusDone_0"
+		Me._txtStatusDone_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._txtStatusDone_0.Size = New System.Drawing.Size(146, 20)
+		Me._txtStatusDone_0.TabIndex = 384
+		Me._txtStatusDone_0.Tag = "txtStatusDone"
+		Me._txtStatusDone_0.Text = "LorveTor Imported To QBPOS"
+		'
+		'_lstOptsStore_0
+		'
+		Me._lstOptsStore_0.CheckOnClick = True
+		Me._lstOptsStore_0.FormattingEnabled = True
+		Me._lstOptsStore_0.Items.AddRange(New Object() {"Add Options to Item Name", "Don't Get Size And Attribute from Cart's Options", "Don't Add Size then Attriibute to Item Name", "Use Replaced (short) Size / Attribute for POS's Item's Size / Attribute", "Use Original (long) Size / Attribute for POS's Item's Name", "All Item Options are Items", "Size and Attribute MUST in in rep table", "Reverse Size and Attribute in ITEM", "Reverse Size and Attribute in OPTIONS", "Use Done Control for Flagging Orders", "Flag Order EVEN if HAS ERROR", "Ignore Tax Difference warning msg"})
+		Me._lstOptsStore_0.Location = New System.Drawing.Point(264, 19)
+		Me._lstOptsStore_0.Name = "_lstOptsStore_0"
+		Me._lstOptsStore_0.Size = New System.Drawing.Size(392, 109)
+		Me._lstOptsStore_0.TabIndex = 383
+		Me._lstOptsStore_0.Tag = "lstOptsStore"
+		'
+		'grpOptions
+		'
+		Me.grpOptions.Controls.Add(Me.Label94)
+		Me.grpOptions.Controls.Add(Me._txtAttrNames_0)
+		Me.grpOptions.Controls.Add(Me.Label15)
+		Me.grpOptions.Controls.Add(Me._txtSizeNames_0)
+		Me.grpOptions.Controls.Add(Me._txtSizeFieldNo_0)
+		Me.grpOptions.Controls.Add(Me.Label12)
+		Me.grpOptions.Controls.Add(Me._txtAttributeFieldNo_0)
+		Me.grpOptions.Controls.Add(Me.Label11)
+		Me.grpOptions.Controls.Add(Me.Label9)
+		Me.grpOptions.Controls.Add(Me._txtNameValSep_0)
+		Me.grpOptions.Controls.Add(Me._chkPutInAttributeName_0)
+		Me.grpOptions.Controls.Add(Me.Label4)
+		Me.grpOptions.Controls.Add(Me.Label3)
+		Me.grpOptions.Controls.Add(Me.Label2)
+		Me.grpOptions.Controls.Add(Me._cboOptionNameSeparator_0)
+		Me.grpOptions.Controls.Add(Me.Label1)
+		Me.grpOptions.Controls.Add(Me._cboOptionsSeparator_0)
+		Me.grpOptions.Controls.Add(Me._txtOptionRemoveChars_0)
+		Me.grpOptions.Location = New System.Drawing.Point(6, 143)
+		Me.grpOptions.Name = "grpOptions"
+		Me.grpOptions.Size = New System.Drawing.Size(494, 186)
+		Me.grpOptions.TabIndex = 382
+		Me.grpOptions.TabStop = False
+		Me.grpOptions.Text = "Options/Attributes Handling"
+		'
+		'Label94
+		'
+		Me.Label94.AutoSize = True
+		Me.Label94.Location = New System.Drawing.Point(272, 100)
+		Me.Label94.Name = "Label94"
+		Me.Label94.Size = New System.Drawing.Size(117, 14)
+		Me.Label94.TabIndex = 45
+		Me.Label94.Text = "Cart Name for Attribute"
+		'
+		'_txtAttrNames_0
+		'
+		Me._txtAttrNames_0.Location = New System.Drawing.Point(274, 116)
+		Me._txtAttrNames_0.Name = "_txtAttrNames_0"
+		Me._txtAttrNames_0.Size = New System.Drawing.Size(155, 20)
+		Me._txtAttrNames_0.TabIndex = 44
+		Me._txtAttrNames_0.Tag = "txtAttrNames"
+		'
+		'Label15
+		'
+		Me.Label15.AutoSize = True
+		Me.Label15.Location = New System.Drawing.Point(9, 104)
+		Me.Label15.Name = "Label15"
+		Me.Label15.Size = New System.Drawing.Size(230, 14)
+		Me.Label15.TabIndex = 43
+		Me.Label15.Text = "Cart Name for Size (separated by semicolon ;)"
+		'
+		'_txtSizeNames_0
+		'
+		Me._txtSizeNames_0.Location = New System.Drawing.Point(11, 120)
+		Me._txtSizeNames_0.Name = "_txtSizeNames_0"
+		Me._txtSizeNames_0.Size = New System.Drawing.Size(228, 20)
+		Me._txtSizeNames_0.TabIndex = 42
+		Me._txtSizeNames_0.Tag = "txtSizeNames"
+		'
+		'_txtSizeFieldNo_0
+		'
+		Me._txtSizeFieldNo_0.Location = New System.Drawing.Point(372, 77)
+		Me._txtSizeFieldNo_0.Name = "_txtSizeFieldNo_0"
+		Me._txtSizeFieldNo_0.Size = New System.Drawing.Size(38, 20)
+		Me._txtSizeFieldNo_0.TabIndex = 41
+		Me._txtSizeFieldNo_0.Tag = "txtSizeFieldNo"
+		'
+		'Label12
+		'
+		Me.Label12.AutoSize = True
+		Me.Label12.Location = New System.Drawing.Point(355, 60)
+		Me.Label12.Name = "Label12"
+		Me.Label12.Size = New System.Drawing.Size(71, 14)
+		Me.Label12.TabIndex = 40
+		Me.Label12.Text = "Size is field #"
+		'
+		'_txtAttributeFieldNo_0
+		'
+		Me._txtAttributeFieldNo_0.Location = New System.Drawing.Point(370, 37)
+		Me._txtAttributeFieldNo_0.Name = "_txtAttributeFieldNo_0"
+		Me._txtAttributeFieldNo_0.Size = New System.Drawing.Size(38, 20)
+		Me._txtAttributeFieldNo_0.TabIndex = 39
+		Me._txtAttributeFieldNo_0.Tag = "txtAttributeFieldNo"
+		'
+		'Label11
+		'
+		Me.Label11.AutoSize = True
+		Me.Label11.Location = New System.Drawing.Point(338, 19)
+		Me.Label11.Name = "Label11"
+		Me.Label11.Size = New System.Drawing.Size(88, 14)
+		Me.Label11.TabIndex = 38
+		Me.Label11.Text = "Atribute is field #"
+		'
+		'Label9
+		'
+		Me.Label9.AutoSize = True
+		Me.Label9.Location = New System.Drawing.Point(9, 143)
+		Me.Label9.Name = "Label9"
+		Me.Label9.Size = New System.Drawing.Size(299, 14)
+		Me.Label9.TabIndex = 34
+		Me.Label9.Text = "----------------------  During Download ----------------------------"
+		'
+		'_txtNameValSep_0
+		'
+		Me._txtNameValSep_0.Location = New System.Drawing.Point(275, 160)
+		Me._txtNameValSep_0.Name = "_txtNameValSep_0"
+		Me._txtNameValSep_0.Size = New System.Drawing.Size(38, 20)
+		Me._txtNameValSep_0.TabIndex = 32
+		Me._txtNameValSep_0.Tag = "txtNameValSep"
+		'
+		'_chkPutInAttributeName_0
+		'
+		Me._chkPutInAttributeName_0.AutoSize = True
+		Me._chkPutInAttributeName_0.Location = New System.Drawing.Point(11, 162)
+		Me._chkPutInAttributeName_0.Name = "_chkPutInAttributeName_0"
+		Me._chkPutInAttributeName_0.Size = New System.Drawing.Size(257, 18)
+		Me._chkPutInAttributeName_0.TabIndex = 31
+		Me._chkPutInAttributeName_0.Tag = "chkPutInAttributeName"
+		Me._chkPutInAttributeName_0.Text = "Put In Attribute Name - Separate from value with"
+		Me._chkPutInAttributeName_0.UseVisualStyleBackColor = True
+		'
+		'Label4
+		'
+		Me.Label4.AutoSize = True
+		Me.Label4.Location = New System.Drawing.Point(134, 58)
+		Me.Label4.Name = "Label4"
+		Me.Label4.Size = New System.Drawing.Size(70, 14)
+		Me.Label4.TabIndex = 30
+		Me.Label4.Text = "Name / Value"
+		'
+		'Label3
+		'
+		Me.Label3.AutoSize = True
+		Me.Label3.Location = New System.Drawing.Point(12, 58)
+		Me.Label3.Name = "Label3"
+		Me.Label3.Size = New System.Drawing.Size(70, 14)
+		Me.Label3.TabIndex = 29
+		Me.Label3.Text = "Options (set)"
+		'
+		'Label2
+		'
+		Me.Label2.AutoSize = True
+		Me.Label2.Location = New System.Drawing.Point(88, 44)
+		Me.Label2.Name = "Label2"
+		Me.Label2.Size = New System.Drawing.Size(61, 14)
+		Me.Label2.TabIndex = 28
+		Me.Label2.Text = "Separators"
+		'
+		'Label1
+		'
+		Me.Label1.AutoSize = True
+		Me.Label1.Location = New System.Drawing.Point(11, 20)
+		Me.Label1.Name = "Label1"
+		Me.Label1.Size = New System.Drawing.Size(103, 14)
+		Me.Label1.TabIndex = 2
+		Me.Label1.Text = "Remove Characters"
+		'
+		'_txtOptionRemoveChars_0
+		'
+		Me._txtOptionRemoveChars_0.Location = New System.Drawing.Point(120, 19)
+		Me._txtOptionRemoveChars_0.Name = "_txtOptionRemoveChars_0"
+		Me._txtOptionRemoveChars_0.Size = New System.Drawing.Size(112, 20)
+		Me._txtOptionRemoveChars_0.TabIndex = 0
+		Me._txtOptionRemoveChars_0.Tag = "txtOptionRemoveChars"
+		'
+		'_txtRowDLM_0
+		'
+		Me._txtRowDLM_0.AcceptsReturn = True
+		Me._txtRowDLM_0.BackColor = System.Drawing.SystemColors.Window
+		Me._txtRowDLM_0.Cursor = System.Windows.Forms.Cursors.IBeam
+		Me._txtRowDLM_0.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me._txtRowDLM_0.ForeColor = System.Drawing.SystemColors.WindowText
+		Me._txtRowDLM_0.Location = New System.Drawing.Point(478, 359)
+		Me._txtRowDLM_0.MaxLength = 0
+		Me._txtRowDLM_0.Name = "_txtRowDLM_0"
+		Me._txtRowDLM_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._txtRowDLM_0.Size = New System.Drawing.Size(65, 20)
+		Me._txtRowDLM_0.TabIndex = 213
+		Me._txtRowDLM_0.Tag = "txtRowDLM"
+		Me._txtRowDLM_0.Text = "|"
+		'
+		'_Frame2_0
+		'
+		Me._Frame2_0.BackColor = System.Drawing.SystemColors.Control
+		Me._Frame2_0.Controls.Add(Me._optDiscAreAmts_0)
+		Me._Frame2_0.Controls.Add(Me._optDiscArePCLetQBCalc_0)
+		Me._Frame2_0.Controls.Add(Me._optDiscArePCButCalcAmt_0)
+		Me._Frame2_0.Controls.Add(Me._optDiscArePCLetQBCalcSubtotal_0)
+		Me._Frame2_0.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me._Frame2_0.ForeColor = System.Drawing.SystemColors.ControlText
+		Me._Frame2_0.Location = New System.Drawing.Point(8, 16)
+		Me._Frame2_0.Name = "_Frame2_0"
+		Me._Frame2_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._Frame2_0.Size = New System.Drawing.Size(250, 121)
+		Me._Frame2_0.TabIndex = 232
+		Me._Frame2_0.TabStop = False
+		Me._Frame2_0.Text = "Discounts"
+		'
+		'_Frame1_0
+		'
+		Me._Frame1_0.BackColor = System.Drawing.SystemColors.Control
+		Me._Frame1_0.Controls.Add(Me.Label103)
+		Me._Frame1_0.Controls.Add(Me._lbl_6)
+		Me._Frame1_0.Controls.Add(Me._txtCartPaymentItem_0)
+		Me._Frame1_0.Controls.Add(Me._txtCartDiscountItem_0)
+		Me._Frame1_0.Controls.Add(Me._txtCartShippingItem_0)
+		Me._Frame1_0.Controls.Add(Me._txtCartTaxItem_0)
+		Me._Frame1_0.Controls.Add(Me._lbl_7)
+		Me._Frame1_0.Controls.Add(Me._lbl_42)
+		Me._Frame1_0.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me._Frame1_0.ForeColor = System.Drawing.SystemColors.ControlText
+		Me._Frame1_0.Location = New System.Drawing.Point(677, 16)
+		Me._Frame1_0.Name = "_Frame1_0"
+		Me._Frame1_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._Frame1_0.Size = New System.Drawing.Size(144, 223)
+		Me._Frame1_0.TabIndex = 237
+		Me._Frame1_0.TabStop = False
+		Me._Frame1_0.Text = "Interface  Items "
+		'
+		'_lbl_7
+		'
+		Me._lbl_7.BackColor = System.Drawing.SystemColors.Control
+		Me._lbl_7.Cursor = System.Windows.Forms.Cursors.Default
+		Me._lbl_7.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me._lbl_7.ForeColor = System.Drawing.SystemColors.ControlText
+		Me._lbl_7.Location = New System.Drawing.Point(6, 16)
+		Me._lbl_7.Name = "_lbl_7"
+		Me._lbl_7.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._lbl_7.Size = New System.Drawing.Size(105, 17)
+		Me._lbl_7.TabIndex = 241
+		Me._lbl_7.Text = "Shipping Item"
+		'
+		'_lbl_42
+		'
+		Me._lbl_42.BackColor = System.Drawing.SystemColors.Control
+		Me._lbl_42.Cursor = System.Windows.Forms.Cursors.Default
+		Me._lbl_42.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me._lbl_42.ForeColor = System.Drawing.SystemColors.ControlText
+		Me._lbl_42.Location = New System.Drawing.Point(4, 61)
+		Me._lbl_42.Name = "_lbl_42"
+		Me._lbl_42.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._lbl_42.Size = New System.Drawing.Size(79, 18)
+		Me._lbl_42.TabIndex = 240
+		Me._lbl_42.Text = "Tax Item"
+	End Sub
 #End Region 
 
 End Class

@@ -20,6 +20,7 @@ Partial Friend Class frmStoresAdvanced
 		End If
 		MyBase.Dispose(Disposing)
 	End Sub
+	Private dy As Boolean
     Public WithEvents cmdCompanySettings As System.Windows.Forms.Button
 	Public WithEvents cmdAddlSettings As System.Windows.Forms.Button
 	Public WithEvents cmdQuit As System.Windows.Forms.Button

@@ -27,5 +27,8 @@ Partial Class frmWebDownLoad
         End If
         MyBase.Dispose(Disposing)
     End Sub
+    Private Sub Form_Terminate_Renamed()
+        Me.Hide()
+    End Sub
 #End Region
 End Class
