@@ -65,7 +65,7 @@ DoErr1:
 
         End If
         ' Reports the error and leaves the function returning False with the outputs as preset.
-        DoErrorsNoReturn(msg, "ERROR" & aaaDelim & msg, "Click YES to continue, NO to terminate", vbYesNo, vbNo, False, False, True, vbOK, True, Nothing)
+        DoErrorsNoReturn(msg, "ERROR" & Ts4 & msg, "Click YES to continue, NO to terminate", vbYesNo, vbNo, False, False, True, vbOK, True, Nothing)
 
         Exit Function
 
@@ -113,7 +113,7 @@ DoErr1:
             System.Diagnostics.Debugger.Break()
             Resume
         End If
-        DoErrorsNoReturn(msg, "ERROR" & aaaDelim & msg, "Click YES to continue, NO to terminate", vbYesNo, vbNo, False, False, True, vbOK, True, Nothing)
+        DoErrorsNoReturn(msg, "ERROR" & Ts4 & msg, "Click YES to continue, NO to terminate", vbYesNo, vbNo, False, False, True, vbOK, True, Nothing)
         Exit Function
 
     End Function ' Get Pgm Ndx From Nm
@@ -278,7 +278,7 @@ NextHead:
             mWrk = ""
             If frmMain.cboStoreCurrent.Items.Count > 0 Then mWrk = vbCrLf & "Perhaps you did not select the correct store for this file?" & vbCrLf
             msg = "Column headings not found. Map does not match the file headings. " & mWrk
-            DoErrorsNoReturn(msg, "ERROR" & aaaDelim & msg, "Click YES to continue, NO to terminate, Cancel to STOP ", vbYesNoCancel, vbNo, True, False, True, vbOK, True, Nothing)
+            DoErrorsNoReturn(msg, "ERROR" & Ts4 & msg, "Click YES to continue, NO to terminate, Cancel to STOP ", vbYesNoCancel, vbNo, True, False, True, vbOK, True, Nothing)
             ' If retB holds Cancel after the dialog, the main form shows that the operation was
             ' aborted.
             If retB = vbCancel Then frmMain.lblMsg.Text = "Operation aborted (232)"
@@ -315,7 +315,7 @@ DoErr1:
             Resume
 
         End If
-        DoErrorsNoReturn(msg, "ERROR" & aaaDelim & msg, "Click YES to continue, NO to terminate", vbYesNo, vbNo, False, False, True, vbOK, True, Nothing)
+        DoErrorsNoReturn(msg, "ERROR" & Ts4 & msg, "Click YES to continue, NO to terminate", vbYesNo, vbNo, False, False, True, vbOK, True, Nothing)
         pOutReason = msg
         ' After reporting, control goes to the common exit, so the function returns False with the
         ' error text in pOutReason.
@@ -458,7 +458,7 @@ DoErr1:
         msg = "Get Map Name Err=" & ern & " " & erd
         If MyTesting Then System.Diagnostics.Debugger.Break()
 
-        DoErrorsNoReturn(msg, "ERROR" & aaaDelim & msg, "Click YES to continue, NO to terminate", vbYesNo, vbNo, False, False, True, vbOK, True, Nothing)
+        DoErrorsNoReturn(msg, "ERROR" & Ts4 & msg, "Click YES to continue, NO to terminate", vbYesNo, vbNo, False, False, True, vbOK, True, Nothing)
         ' On error, the function reports it and returns False with pOutMapName as it was last set.
         Resume DoExit
 

@@ -426,7 +426,7 @@ Err_:
         Dim lItem As String
 
         For Each ll In plstOptsName
-            lCtl = GetIndexFromEventSender(ll)
+            lCtl = GetCTLIndex(ll)
             If lCtl <> 0 Then
                 ll.Items.Clear()
                 lLast = plstOptsName(0).Items.count - 1
@@ -464,7 +464,7 @@ Err_:
         On Error GoTo Err_
 
         For Each CBO In pCBOListOf
-            lCtl = GetIndex(CBO)
+            lCtl = GetCTLIndex(CBO)
             If lCtl <> 0 Then
                 CBO.Items.Clear()
                 lLast = pCBOListOf(0).Items.Count - 1

@@ -50,9 +50,8 @@ Partial Module CommonM
             End If
         End If
 
-        ' The file name always comes from the store at aaaBase.ThisStoreNdx, while the values
-        ' printed below come from slot Ndx.
-        TheFFN = CTLPath & aaaBase.FormStores.cboStoreCurrent.Items(aaaBase.ThisStoreNdx).ToString & CTLLastOrderFn
+        ' The file is named after the store in slot Ndx, whose values are printed below.
+        TheFFN = CTLPath & StoreNdxx & CTLLastOrderFn
         I = FreeFile()
         WhereAT = "WLOF, open / print "
         fnDebug("Write Last Order File for This Store Opening " & TheFFN, 5, False, True, True, False, False, 100000, 10000000)

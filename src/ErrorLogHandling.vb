@@ -161,13 +161,13 @@ Module ErrorLogHandling
 
             ' Join over 17 slots ends with the empty slot 16, so the line ends in a tab and the
             ' first ErrLogHdr name starts its own column. After four more tabs come the open mode,
-            ' AppName, AppVer and the program folder.
+            ' cAppName, AppVer and the program folder.
             TmpS1A = TmpS1 & Join(ErrLogHdrAR, vbTab) _
                 & Replace(ErrLogHdr, ",", vbTab) _
                 & vbTab & vbTab & vbTab & vbTab _
                 & pHow _
                 & " Err Log Bld " _
-                & AppName & " " & AppVer _
+                & cAppName & " " & AppVer _
                 & " " & My.Application.Info.DirectoryPath
 
             If UCase(pHow) = "OUTPUT" Then
@@ -202,7 +202,7 @@ Module ErrorLogHandling
                 Else
                     ' Any other pHow leaves ErrLogOpened False, so the callers that write next
                     ' skip the file write.
-                    retB = MyMsgBox("Program err - invalid log open " & pHow, MsgBoxStyle.Critical, AppName, Nothing, Nothing, Nothing)
+                    retB = MyMsgBox("Program err - invalid log open " & pHow, MsgBoxStyle.Critical, cAppName, Nothing, Nothing, Nothing)
                 End If
             End If
         End If
@@ -222,7 +222,7 @@ L0:
         Msg = "Open Err Log err=" & Ern & " " & Erd
         If Ern = 70 OrElse Ern = 75 Then
             Msg = TheFFN & " is held by another process, retry?"
-            retB = MyMsgBox(Msg, MsgBoxStyle.YesNo, AppName, Nothing, Nothing, Nothing)
+            retB = MyMsgBox(Msg, MsgBoxStyle.YesNo, cAppName, Nothing, Nothing, Nothing)
             If retB = vbNo Then CloseEnd()
             Resume
         End If
@@ -621,7 +621,7 @@ L0:
                        OrElse (.optStopOnWarning.Checked AndAlso (((SevToRet = "ERROR") OrElse (SevToRet = "WARNING")) Or (iErrLvl >= 6))) _
                        OrElse (.optStopOnError.Checked AndAlso ((SevToRet = "ERROR") OrElse (iErrLvl >= 9))) Then
                 DoErr = True
-                retB = MyMsgBox(Msg2user, Vb, AppName & " " & SevToRet, Nothing, Nothing, Nothing)
+                retB = MyMsgBox(Msg2user, Vb, cAppName & " " & SevToRet, Nothing, Nothing, Nothing)
             End If
         End With
         Return DoErr
@@ -787,7 +787,7 @@ L0:
         fnDebug("Close w msg " & TmpMsg & ", inCnt = " & InCnt, 5, False, True, True, False, False, 100000, 10000000L)
 
         'Provide a simple string message to the user
-        MyMsgBox(TmpMsg, MsgBoxStyle.Critical, AppName, Nothing, Nothing, Nothing)
+        MyMsgBox(TmpMsg, MsgBoxStyle.Critical, cAppName, Nothing, Nothing, Nothing)
 
         If MyTesting Then Stop Else CloseEnd()
 

@@ -1151,7 +1151,7 @@ L1:
         CommonM.fnDebug("Get Currency For Stores Entry  ")
         J = -4
         For Each CommonM.CBO In frmMain.cboCurrency
-            I = CommonM.GetIndex(CommonM.CBO)
+            I = aaaBase.GetCTLIndex(CommonM.CBO)
             CurrCode = CommonM.CBO.Text
             If CurrCode <> "" Then
                 If CurrCode <> USD Then

@@ -50,7 +50,7 @@ Partial Module QBPOSCommon
             Else
                 If (Not Response.Detail Is Nothing) Then
                     ResponseType = Response.Type.GetValue
-                    If ResponseType = CStrRqXMLResponseType.rtCompanyQueryRs Then
+                    If ResponseType = qbposfc4.ENResponseType.rtCompanyQueryRs Then
                         ' Storing the detail in the module field matters because the tax-record
                         ' section of ParseCompanyRet reads CompanyRet directly rather than its
                         ' parameter.

@@ -275,7 +275,7 @@ Partial Module aaaBase
             End If
         End If
 
-        If ItIsTax Then ItemLogicalType = LogTax
+        If ItIsTax Then ItemLogicalType = ItemLogicalTypeTaxCon
 
 Exit0:
         fnDebug("Is It Tax Exit " & ItIsTax & " " & pOutReason & " Item=" & Item & " Name=" & TheName, 5, False, True, True, False, False, 100000, 10000000)
@@ -420,7 +420,7 @@ Exit0:
         ' A shipping line has its Item replaced by ShipMethod. A later IsItTax or IsItDiscount
         ' call on the same line therefore tests the shipping method's name, not the original item.
         If ItIsShipping Then
-            ItemLogicalType = LogShipping
+            ItemLogicalType = ItemLogicalTypeShippingCon
             Item = ShipMethod 'sets the item to ShipMethod (has to be a QB shipping method)
         End If
 
@@ -580,7 +580,7 @@ Err_Renamed:
         ' changes only on a match.
         IsItDiscount = ItIsDiscount
         If ItIsDiscount Then
-            ItemLogicalType = LogDiscount
+            ItemLogicalType = ItemLogicalTypeDiscCon
         End If
 
         fnDebug("Is It Discount Exit " & IsItDiscount & " " & pOutReason & " vals=" & RetVals & " opts=" & TestVals & " Item=" & Item & " Order=" & OrderIDStr, 5, False, True, True, False, False, 100000, 10000000)

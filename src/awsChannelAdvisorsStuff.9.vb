@@ -555,7 +555,7 @@ caxmlsoapdlerr:
         ' returned.
         If Ern = 70 Then
             'It's usually this (another app sitting on log file)
-            pOutReason = "Output file is being held by another process. Please free it then hit Yes." & vbCrLf & Msg & CRLF2 & Fn & CRLF2
+            pOutReason = "Output file is being held by another process. Please free it then hit Yes." & vbCrLf & Msg & NL2 & Fn & NL2
             ErrorLogHandling.DoErrorsNoReturn(pOutReason, "INFO" & vbTab & vbTab & pOutReason, "Click YES to continue, NO to terminate", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, True, False, True, MsgBoxResult.Ok, True, Nothing)
             If retB = vbYes Then Resume
             Resume alldone

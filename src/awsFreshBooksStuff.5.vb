@@ -54,12 +54,12 @@ Partial Module awsFreshBooksStuff
             If GenXMLReqStr = "" Then GenXMLReqStr = GetAuthCode(frmMain.txtAuthCode(ThisStoreNdx).Text, -2, -4)
             If GenXMLReqStr = "" Then
                 Msg = "Auth is missing "
-                DoErrorsNoReturn(Msg, "ERROR" & vbTB & Msg, "Click YES to continue, NO to terminate", 4, vbNo, False, False, True, vbOK, True)
+                DoErrorsNoReturn(Msg, "ERROR" & vbTab & Msg, "Click YES to continue, NO to terminate", 4, vbNo, False, False, True, vbOK, True)
                 Return False
             End If
             If URL = "" Then
                 Msg = "URL is missing "
-                DoErrorsNoReturn(Msg, "ERROR" & vbTB & Msg, "Click YES to continue, NO to terminate", 4, vbNo, False, False, True, vbOK, True)
+                DoErrorsNoReturn(Msg, "ERROR" & vbTab & Msg, "Click YES to continue, NO to terminate", 4, vbNo, False, False, True, vbOK, True)
                 Return False
             End If
             ' A blank password is replaced with a fixed non-empty value before it is passed to
@@ -294,7 +294,7 @@ ErrHand:
         Msg = "Send XML Request Err=" & Ern & " " & Erd
         If MyTesting Then Stop : Resume
         If URL = "" Then Msg = "URL is missing " & vbCrLf & Msg
-        DoErrorsNoReturn(Msg, "ERROR" & vbTB & vbTB & vbTB & Msg, "Click YES to continue, NO to terminate", 4, vbNo, False, False, True, vbOK, True)
+        DoErrorsNoReturn(Msg, "ERROR" & vbTab & vbTab & vbTab & Msg, "Click YES to continue, NO to terminate", 4, vbNo, False, False, True, vbOK, True)
         Return False
     End Function
 
@@ -400,7 +400,7 @@ ErrHand2:
         If Ern = 70 Then
             Msg = "Output file is being held by another process. Please free it then hit Yes." & vbCrLf & _
                 Msg & vbCrLf & Fn & vbCrLf
-            DoErrorsNoReturn(Msg, "INFO" & vbTB & vbTB & Msg, _
+            DoErrorsNoReturn(Msg, "INFO" & vbTab & vbTab & Msg, _
                             "Click YES to continue, NO to terminate", 3, vbNo, True, False, True, vbOK, True)
             If retB = vbYes Then Resume
             Exit Function

@@ -443,7 +443,7 @@ Module bellatiaChannelAdvisorItemMod
     ''' </summary>
     Private Sub ChannelAdvsiorItemSyncHouseKeeper()
         Dim lKWCnt As Short
-        If bellatiaChannelAdvisorsStuff.CApswd = "" Then Call bellatiaChannelAdvisorsStuff.XMLSoapHouseKeeper(-4)
+        If awsChannelAdvisorsStuff.CApswd = "" Then Call awsChannelAdvisorsStuff.XMLSoapHouseKeeper(-4)
         ' The order here fixes the En positions: entry 0 is %item%, entry 1 %Title%, and so on up
         ' to %MetaDesc% at 89. The trailing comma adds an empty entry at 90. Several keywords
         ' appear more than once, e.g. %SecondChanceOffer% at 23, 60 and 69.
@@ -538,7 +538,7 @@ Module bellatiaChannelAdvisorItemMod
                     ' The developer key, password and account placeholders are not among the
                     ' module keywords.
                     XMLRequest4ItemSync = CommFldsReplaceFun(XMLRequest4ItemSync, ChannelAdvisorSyncItemKWAR, ChannelAdvsiorSyncItemAR)
-                    XMLRequest4ItemSync = bellatiaChannelAdvisorsStuff.CAReplaceKWs(XMLRequest4ItemSync)
+                    XMLRequest4ItemSync = awsChannelAdvisorsStuff.CAReplaceKWs(XMLRequest4ItemSync)
                     '********************************End of Adding Begining of XML item Sync submit Code********************************
                 End If
 
@@ -546,7 +546,7 @@ Module bellatiaChannelAdvisorItemMod
                 ' first, then CAReplaceKWs runs, then RemoveBlankTags runs on the result, all
                 ' before the fragment is appended.
                 useCAItemSyncAddedtoXML = CommFldsReplaceFun(useCAItemSyncAddedtoXML, ChannelAdvisorSyncItemKWAR, ChannelAdvsiorSyncItemAR)
-                useCAItemSyncAddedtoXML = bellatiaChannelAdvisorsStuff.CAReplaceKWs(useCAItemSyncAddedtoXML)
+                useCAItemSyncAddedtoXML = awsChannelAdvisorsStuff.CAReplaceKWs(useCAItemSyncAddedtoXML)
                 useCAItemSyncAddedtoXML = RemoveBlankTags(useCAItemSyncAddedtoXML, "<web:InventoryItemSubmit>")
                 '********************************End of Replacing Keywords********************************
                 XMLRequest4ItemSync &= useCAItemSyncAddedtoXML
@@ -603,7 +603,7 @@ Module bellatiaChannelAdvisorItemMod
                         ItemUpdateSyncNdx += 1
                     End If
                     '********************************End of Complete the XML item Sync submit Code********************************
-                    bellatiaChannelAdvisorsStuff.XMLResponse = lXMLResponse
+                    awsChannelAdvisorsStuff.XMLResponse = lXMLResponse
                     ' The response is first kept in the shared XMLResponse, then searched as plain
                     ' text. A Failure status anywhere in it makes the call return False.
                     If InStr(lXMLResponse, "<Status>Failure</Status>") > 0 Then

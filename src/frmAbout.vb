@@ -325,7 +325,7 @@ GetKeyError: 'Cleanup After An Error Has Occured...
     ''' </summary>
     Private Sub lblCompany_DoubleClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles lblCompany.DoubleClick
         Dim retB As Object
-        retB = ShellExecute(0, Nothing, "https://www.LorveTor.example", Nothing, Nothing, SW_NORMAL)
+        retB = ShellExecute(0, Nothing, "https://www.LorveTor.example", Nothing, Nothing, SW_SHOWNORMAL)
     End Sub
     Private Sub cmdHelpSupport_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdHelpSupport.Click
         ' ver comes from pvLevelsAR at index thisPV, and extra puts thisPV between fixed text.
@@ -334,7 +334,7 @@ GetKeyError: 'Cleanup After An Error Has Occured...
                 "?prod=VelmeLor" & _
                 "&ver=" & pvLevelsAR(thisPV) & _
                 "&extra=39A" & thisPV & "203BE"
-        retB = ShellExecute(0, Nothing, "https://www.LorveTor.example/Support.php/" & enc, Nothing, LorveTorPath, SW_NORMAL)
+        retB = ShellExecute(0, Nothing, "https://www.LorveTor.example/Support.php/" & enc, Nothing, LorveTorPath, SW_SHOWNORMAL)
     End Sub
 
     Private Sub lblWorkingFolder_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblWorkingFolder.DoubleClick
@@ -356,7 +356,7 @@ GetKeyError: 'Cleanup After An Error Has Occured...
     End Sub
 
     Private Sub cmdAddendum_Click(sender As Object, e As EventArgs)
-        Dim Index As Integer = GetIndex(sender)
+        Dim Index As Integer = GetCTLIndex(sender)
         Dim pos As Integer = 0
         ' sender is late-bound, so Text is read at run time.
         Dim s As String = Replace(sender.text, " ", "") ' No spaces in the file name!
@@ -367,7 +367,7 @@ GetKeyError: 'Cleanup After An Error Has Occured...
         ' "Adobe(BusinessCatalyst/weltaVio)" without spaces, then "Adobe", giving
         ' AddendumAdobe.pdf. "1 Shopping Cart" has no bracket and gives Addendum1ShoppingCart.pdf.
         If pos > 0 Then s = Trim(Strings.Left(s, pos - 1))
-        retB = ShellExecute(0, Nothing, "http://www.LorveTor.example/doc/Addendums/Addendum" & s & ".pdf", Nothing, AaaTeXEXEPath, SW_NORMAL)
+        retB = ShellExecute(0, Nothing, "http://www.LorveTor.example/doc/Addendums/Addendum" & s & ".pdf", Nothing, AaaTeXEXEPath, SW_SHOWNORMAL)
 
     End Sub
 End Class

@@ -352,7 +352,7 @@ bye:
                     J = J + 1
                     For t1 = 0 To cboStatusAsType.Count - 1
                         CBO = cboStatusAsType.Item(t1)
-                        L2 = GetIndex(CBO)
+                        L2 = GetCTLIndex(CBO)
                         tU = CBO.Name
                         LastStr = ThisStoreNdx
                         ' Only combos whose name ends in "_" plus the current store index belong

@@ -78,7 +78,7 @@ Partial Friend Class frmMain
         If chkBypassItemQuery.Checked Then Exit Function
 
 
-        If ChkCachingEnabled.Checked Then
+        If FormSettingsBase.chkCachingEnabled.Checked Then
 
             WhereAT = "b4 BuildItem XFrom Cache"
             BuildListARsFromCache("")

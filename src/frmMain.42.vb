@@ -353,7 +353,7 @@ ERR_Renamed:
 	''' Any click on lbl2 re-enables filXLS.
 	''' </summary>
 	Private Sub lbl2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
-		Dim Index As Short = GetIndex(eventSender)
+		Dim Index As Short = GetCTLIndex(eventSender)
 		filXLS.Enabled = True
 	End Sub
 
@@ -499,7 +499,7 @@ ERR_Renamed:
 	''' </summary>
 	Private Sub txtPromoCode_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs)
 		Dim Cancel As Boolean = eventArgs.Cancel
-		Dim ndx As Short = GetIndex(eventSender)
+		Dim ndx As Short = GetCTLIndex(eventSender)
 		txtPromoCode.Item(ndx).Text = Trim(txtPromoCode.Item(ndx).Text)
 		If txtCartPath.Item(ndx).Text = "" Then Exit Sub
 		If Not MainComplete Then Exit Sub
@@ -516,7 +516,7 @@ ERR_Renamed:
 	Private Sub txtCartPath_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs)
 		Dim retI As Integer
 		Dim Cancel As Boolean = eventArgs.Cancel
-		Dim ndx As Short = GetIndex(eventSender)
+		Dim ndx As Short = GetCTLIndex(eventSender)
 		txtCartPath.Item(ndx).Text = Trim(txtCartPath.Item(ndx).Text)
 		If UCase(Strings.Left(txtCartPath.Item(ndx).Text, Len("FILE:"))) = "FILE:" Then
 			TheFFN = Mid(txtCartPath.Item(ndx).Text, Len("FILE:") + 1)

@@ -31,7 +31,7 @@ sParseExit:
         ' Works on a local copy of Cancel and writes it back to eventArgs at the end, so both
         ' failure branches only need to set the local flag.
         Dim Cancel As Boolean = eventArgs.Cancel
-        Dim Indx As Short = GetIndex(eventSender)
+        Dim Indx As Short = GetCTLIndex(eventSender)
         Dim NDigitsInPhone As Short = 0
         Dim NamePhoneDigitsLow As Short = 0
         Dim NamePhoneDigitsHi As Short
@@ -193,7 +193,7 @@ CheckNumericsErr:
     ''' </summary>
     Private Sub txtPW_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs)
         Dim Cancel As Boolean = eventArgs.Cancel
-        Dim Indx As Short = GetIndex(eventSender)
+        Dim Indx As Short = GetCTLIndex(eventSender)
         DoTxtPW(Indx)
     End Sub
 

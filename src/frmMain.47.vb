@@ -403,9 +403,9 @@ Err_Renamed:
     End Sub
 
     Private Sub cboCart_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
-        ' GetIndex finds which cboCart element raised the event, and that index picks the
+        ' GetCTLIndex finds which cboCart element raised the event, and that index picks the
         ' interface.
-        Dim Index As Short = GetIndex(eventSender)
+        Dim Index As Short = GetCTLIndex(eventSender)
         DoCBOCartClick(Index)
     End Sub
 
@@ -555,7 +555,7 @@ MsgSkip:
     ''' </summary>
     Private Sub cboCart_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs)
         Dim Cancel As Boolean = eventArgs.Cancel
-        Dim Index As Short = GetIndex(eventSender)
+        Dim Index As Short = GetCTLIndex(eventSender)
 
         If Not MainComplete Then Exit Sub
         If thisPV < 7 Then

@@ -259,11 +259,11 @@ ReturnNow:
         CheckTxtPattern()
     End Sub
     ''' <summary>
-    ''' GetIndex maps the sender to its position in chks. GetPVLevel returns the edition level a
+    ''' GetCTLIndex maps the sender to its position in chks. GetPVLevel returns the edition level a
     ''' feature needs and fills cCriteria with that edition's name for the message.
     ''' </summary>
     Private Sub chks_CheckStateChanged(eventSender As System.Object, eventArgs As System.EventArgs)
-        Dim index As Short = GetIndex(eventSender)
+        Dim index As Short = GetCTLIndex(eventSender)
         Dim ndx As Short
         Dim lvl As Short
         Dim FieldVariable As Short
@@ -349,7 +349,7 @@ ReturnNow:
     ''' </summary>
     Private Sub txtStoreName_Validating(eventSender As System.Object, eventArgs As System.ComponentModel.CancelEventArgs)
         Dim Cancel As Boolean = eventArgs.Cancel
-        Dim index As Short = GetIndex(eventSender)
+        Dim index As Short = GetCTLIndex(eventSender)
         Dim ndx As Short
         Dim RecNdx As Short
         Dim cTable As String
@@ -460,14 +460,14 @@ ErrorHandler:
     ''' The prefix is cleared whenever ValidateCtls rejects its row.
     ''' </summary>
     Private Sub txtTrnsNoPrefix_TextChanged(eventSender As System.Object, eventArgs As System.EventArgs)
-        Dim index As Short = GetIndex(eventSender)
+        Dim index As Short = GetCTLIndex(eventSender)
         If ValidateCtls(index, B) = False Then
             txtTrnsNoPrefix(index).Text = ""
         End If
     End Sub
     Private Sub txtTrnsNoPrefix_Validating(eventSender As System.Object, eventArgs As System.ComponentModel.CancelEventArgs)
         Dim Cancel As Boolean = eventArgs.Cancel
-        Dim index As Short = GetIndex(eventSender)
+        Dim index As Short = GetCTLIndex(eventSender)
 
         If ValidateCtls(index, Cancel) = False Then Cancel = True
     End Sub

@@ -155,12 +155,12 @@ Partial Friend Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Shared Validating handler for the per-store auth code boxes; GetIndex gives the store index
+    ''' Shared Validating handler for the per-store auth code boxes; GetCTLIndex gives the store index
     ''' of the box that raised the event.
     ''' </summary>
     Private Sub txtAuthCode_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs)
         Dim Cancel As Boolean = eventArgs.Cancel
-        Dim TheIndex As Short = GetIndex(eventSender)
+        Dim TheIndex As Short = GetCTLIndex(eventSender)
         Dim Reason As Object
 
         ' The guard comes before On Error is set, so validation during setup cannot reach the
@@ -199,7 +199,7 @@ Err_Renamed:
         Dim Reason As String = ""
 
         If MainComplete = False Then Exit Sub
-        Dim TheIndex As Short = GetIndex(eventSender)
+        Dim TheIndex As Short = GetCTLIndex(eventSender)
         ' ThisStoreNdx must be set before anything else, because GetInterfaceNdx and
         ' DoAuthCodeObtain read the store's settings through it.
         ThisStoreNdx = TheIndex

@@ -201,9 +201,9 @@ Partial Friend Class frmMain
         LineAmtDbl = Math.Round(PriceDbl * Val(QtyStr), 2)
 
         If ThisItemNdx > -1 Then
-            ' For an RTFGNonInv item the amount equals the unit price, and the quantity is blanked
+            ' For a non-inventory item the amount equals the unit price, and the quantity is blanked
             ' both in QtyStr and on the line.
-            If ROS4(ThisItemNdx) = RTFGNonInv Then
+            If QBPOSCommon.ItemXTypeAR(ThisItemNdx) = Interop.qbposfc4.ENItemType.itNonInventory Then
                 LineAmtDbl = PriceDbl
                 QtyStr = ""
                 PutFldIfThere(QtyStr, pgmFLineQty, LinesHorizontalOffset)

@@ -475,7 +475,7 @@ CheckIPNumberDone:
 
         ' Opens the support page with the default handler, using AaaTeXEXEPath as the working
         ' directory.
-        retB = CommonM.ShellExecute(0, vbNullString, "https://www.LorveTor.com/Support.htm", vbNullString, OSCommon.AaaTeXEXEPath, conSwShownormal)
+        retB = CommonM.ShellExecute(0, vbNullString, "https://www.LorveTor.com/Support.htm", vbNullString, OSCommon.AaaTeXEXEPath, SW_SHOWNORMAL)
     End Sub
 
     'Private 
@@ -487,13 +487,13 @@ CheckIPNumberDone:
         ' program.
         FFN = ProdPath & RepFFN
         If My.Computer.FileSystem.FileExists(FFN) Then
-            retB = CommonM.ShellExecute(0, Nothing, FFN, Nothing, OSCommon.AaaTeXEXEPath, conSwShownormal)
+            retB = CommonM.ShellExecute(0, Nothing, FFN, Nothing, OSCommon.AaaTeXEXEPath, SW_SHOWNORMAL)
         Else
             'if no local data path for VelmeLor was file there?
             RetB = MsgBox(RepFFN & " not available. Try downloading from our web site?")
             RepFFN = "https://www.LorveTor.com/Doc/VelmeLor/" & RepFFN
 
-            retB = CommonM.ShellExecute(0, vbNullString, RepFFN, vbNullString, OSCommon.AaaTeXEXEPath, conSwShownormal)
+            retB = CommonM.ShellExecute(0, vbNullString, RepFFN, vbNullString, OSCommon.AaaTeXEXEPath, SW_SHOWNORMAL)
         End If
     End Sub
 
@@ -504,7 +504,7 @@ CheckIPNumberDone:
         RepFFN = "https://www.LorveTor.com/Doc/VelmeLor/" & RepFFN
 
         ' Always opens the web copy, even when a local one exists.
-        retB = CommonM.ShellExecute(0, vbNullString, RepFFN, vbNullString, OSCommon.AaaTeXEXEPath, conSwShownormal)
+        retB = CommonM.ShellExecute(0, vbNullString, RepFFN, vbNullString, OSCommon.AaaTeXEXEPath, SW_SHOWNORMAL)
     End Sub
 
     'IT14305

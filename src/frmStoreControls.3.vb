@@ -136,7 +136,7 @@ Err_:
 	End Sub
 	
 	''' <summary>
-	''' Every frame whose GetIndex is not 0 is given frame 0's Top, Left, Height and Width. For
+	''' Every frame whose GetCTLIndex is not 0 is given frame 0's Top, Left, Height and Width. For
 	''' example, if frame 0 is at Top 40, Left 8 and is 600 by 400, every other frame gets those
 	''' same four values.
 	''' </summary>
@@ -151,7 +151,7 @@ Err_:
 		Dim CtlName As String
         
         For Each FRA In fraBase
-            NDX = GetIndex(FRA)
+            NDX = GetCTLIndex(FRA)
             If NDX <> 0 Then
 				FRA.Top = fraBase(0).Top
 				FRA.Left = fraBase(0).Left

@@ -337,7 +337,7 @@ lstOptsStoresJobOrderRev_Error:
 	End Sub
 	Private Sub lstOptsStore_SelectedIndexChanged(ByVal eventSender As Object, ByVal e As EventArgs)
 
-		Dim Index As Short = GetIndex(eventSender)
+		Dim Index As Short = GetCTLIndex(eventSender)
 		Dim Selected As Integer = eventSender.SelectedIndex
 		Dim cnt As Short
 		' CalledOnce stops re-entry: any SelectedIndexChanged raised while the calls below run

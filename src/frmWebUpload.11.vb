@@ -347,7 +347,7 @@ ErrorHandler:
     ''' with 0 minutes backward.
     ''' </summary>
     Private Sub cmdDoUpdateThisStoreItems_Click(eventSender As Object, eventArgs As EventArgs)
-        Dim Index As Short = GetIndex(eventSender)
+        Dim Index As Short = GetCTLIndex(eventSender)
         Dim sVal As Short = 0
         Dim DoErrMsg As String = ""
         ThisStoreNdx = Index
@@ -376,7 +376,7 @@ ErrorHandler:
     ''' index.
     ''' </summary>
     Private Sub cmdDoAddThisStoreItems_Click(eventSender As Object, eventArgs As EventArgs)
-        Dim Index As Short = GetIndex(eventSender)
+        Dim Index As Short = GetCTLIndex(eventSender)
         Dim Ndx As Short = Index
         ThisStoreName = lblUpdateChannelItems.Item(Index).Text ''call this before GetCartProfile
 

@@ -174,11 +174,11 @@ ErrorHandler:
         If Not CartDefaultsShow(pOutReason) Then lblMsg.Text = pOutReason
     End Sub
     Private Sub cboQtyIfNotPositive_DropDown(sender As Object, e As EventArgs)
-        Dim i As Integer = GetIndex(sender)
+        Dim i As Integer = GetCTLIndex(sender)
         cboQtyIfNotPositive(i).Width = OrigWidthQtyIfNeg * 3
     End Sub
     Private Sub cboQtyIfNotPositive_LostFocus(sender As Object, e As EventArgs)
-        Dim i As Integer = GetIndex(sender)
+        Dim i As Integer = GetCTLIndex(sender)
         cboQtyIfNotPositive(i).Width = OrigWidthQtyIfNeg
     End Sub
     ''' <summary>
@@ -187,7 +187,7 @@ ErrorHandler:
     ''' focus in the box.
     ''' </summary>
     Private Sub cboQtyIfNotPositive_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs)
-        Dim i As Integer = GetIndex(sender)
+        Dim i As Integer = GetCTLIndex(sender)
         cboQtyIfNotPositive(i).Text = Trim(cboQtyIfNotPositive(i).Text)
         If cboQtyIfNotPositive(i).Text = "" Then Exit Sub
         If cboQtyIfNotPositive(i).Text.StartsWith("--") Then Exit Sub
