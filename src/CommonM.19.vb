@@ -272,7 +272,7 @@ Module CommonWeb
         t = 1000 * Val(FormSettings.txtWebDelayUp.Text)
         RegPage = "" : HTMLPage = ""
         retries = 0
-        With ExcelStuffM.WB
+        With frmWebDownLoad.WB
             i = 1
             Do While i > 0
                 ' Replaces every "&amp;" with "&": Left keeps up to and including the "&" and Mid
@@ -364,7 +364,7 @@ L5:
                     Msg = "Unable to complete download - max retries" : fnDebug(Msg, 5, False, True, True, False, False, 100000, 10000000L)
                     Call DoErrorsNoReturn(Msg, "INFO" & vbTab & vbTab & vbTab & vbTab & Msg, MsgYesNo, MsgBoxStyle.YesNo, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
                     If MyTesting Then
-                        ExcelStuffM.WB.Visible = True
+                        frmWebDownLoad.WB.Visible = True
                     End If
                     Exit Function
                 End If

@@ -240,7 +240,7 @@ Partial Module CommonM
         End If
         ' Day and month are zero-padded, so day 5 gives "05". The two-digit year is the year minus
         ' 2000, padded to two digits, and the four-digit form is padded to four.
-        iCurrDD = Day(Today)
+        iCurrDD = DateAndTime.Day(Today)
         sCurrDD = VB6.Format(iCurrDD, "00")
         iCurrMM = Month(Today)
         sCurrMM = VB6.Format(iCurrMM, "00")

@@ -162,7 +162,7 @@ ErrorHandler:
         End If
 
         mm = VB6.Format(Month(pDate), "00")
-        DD = VB6.Format(Day(pDate), "00")
+        DD = VB6.Format(DateAndTime.Day(pDate), "00")
 
         ' Month and day are always padded to two digits, so month 3 comes out as 03.
         YYYYmmDD = YYYY & "-" & mm & "-" & DD
@@ -192,7 +192,7 @@ ErrorHandler:
         End If
 
         mm = VB6.Format(Month(pDate), "00")
-        DD = VB6.Format(Day(pDate), "00")
+        DD = VB6.Format(DateAndTime.Day(pDate), "00")
         hh = Format(Hour(pDate), "00")
         mn = Format(Minute(pDate), "00")
         ss = Format(Second(pDate), "00")
@@ -255,7 +255,7 @@ ErrorHandler:
 
         takeout = t2
 
-        DtStr = VB6.Format(Val(CStr(Year(d))), "0000") & VB6.Format(Val(CStr(Month(d))), "00") & VB6.Format(Val(CStr(Day(d))), "00")
+        DtStr = VB6.Format(Val(CStr(Year(d))), "0000") & VB6.Format(Val(CStr(Month(d))), "00") & VB6.Format(Val(CStr(DateAndTime.Day(d))), "00")
         loc2 = Split(takeout, ":")
         loc = UBound(loc2)
         B2 = 0

@@ -214,7 +214,7 @@ Partial Module CommonM
             If IsDate(o) Then
                 d0 = o
                 y2 = VB6.Format(Month(d0), "00")
-                y3 = VB6.Format(Day(d0), "00")
+                y3 = VB6.Format(DateAndTime.Day(d0), "00")
                 y1 = VB6.Format(Year(d0), "00")
                 If Len(y1) = 2 Then y1 = "20" & y1
                 pTo = y2 & "/" & y3 & "/" & y1
@@ -227,7 +227,7 @@ Partial Module CommonM
                     If IsDate(q) Then
                         d0 = q
                         y2 = VB6.Format(Month(d0), "00")
-                        y3 = VB6.Format(Day(d0), "00")
+                        y3 = VB6.Format(DateAndTime.Day(d0), "00")
                         y1 = VB6.Format(Year(d0), "00")
                         If Len(y1) = 2 Then y1 = "20" & y1
                         pTo = y2 & "/" & y3 & "/" & y1
@@ -243,7 +243,7 @@ Partial Module CommonM
                         d0 = DateAdd(DateInterval.Second, D2, d1)  ' epoch base
                         Q2 = Year(d0)
                         If Len(Q2) = 2 Then Q2 = "20" & Q2
-                        pTo = Format(Month(d0), "00") & "/" & Format(Day(d0), "00") & "/" & Q2
+                        pTo = Format(Month(d0), "00") & "/" & Format(DateAndTime.Day(d0), "00") & "/" & Q2
                         mX = mX
                     Else
                         'invalid format

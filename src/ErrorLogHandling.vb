@@ -445,7 +445,7 @@ L0:
     ''' name X is logged as "ERROR", 12, X, the reference and "Bad qty", followed by "Rec#=12,
     ''' Name=X ".
     ''' </summary>
-    Public Function DoErrorsNoReturnStd(ByRef pMsg As String, ByRef pErrCode As String _
+    Public Function DoErrorsNoReturnStd(ByRef pMsg As String, Optional ByRef pErrCode As String = "" _
         , Optional ByRef pMsgYesNo As String = "Click YES to continue, NO to terminate" _
         , Optional ByRef pVbYesNo As MsgBoxStyle = MsgBoxStyle.YesNo _
         , Optional ByRef pTermOn As MsgBoxResult = MsgBoxResult.No _
@@ -538,7 +538,7 @@ L0:
     ''' Returns True only when a message box was shown. The severity is the first tab field of
     ''' Msg2File, and retB ends up holding either the user's answer or pRetBDefault.
     ''' </summary>
-    Public Function DoErrors(ByVal Msg2user As String, ByVal Vb As Object, ByVal Msg2File As String _
+    Public Function DoErrors(ByVal Msg2user As String, Optional ByVal Vb As Object = MsgBoxStyle.OkOnly, Optional ByVal Msg2File As String = "" _
         , Optional ByVal pForce As Boolean = False, Optional ByVal pUseMyBox As Boolean = False _
     , Optional ByVal pDoDontAsk As Boolean = True, Optional ByVal pCountErrs As Boolean = True _
     , Optional ByVal pRetBDefault As Object = MsgBoxResult.Ok _
@@ -632,7 +632,7 @@ L0:
     ''' Cancel is not pTermOn, so it ends the loop and is left in retB for the caller.
     ''' </summary>
     Public Function DoErrorsNoReturnStdCancel(ByVal pMsg As String _
-        , ByVal pErrCode As String _
+        , Optional ByVal pErrCode As String = "" _
         , Optional ByVal pMsgYesNo As String = "Click YES to continue, NO to terminate, Cancel to STOP " _
         , Optional ByVal pVbYesNo As MsgBoxStyle = MsgBoxStyle.YesNoCancel _
         , Optional ByVal pTermOn As MsgBoxResult = MsgBoxResult.No _
@@ -691,7 +691,7 @@ L0:
     ''' Same file line as DoErrorsNoReturnStdOld, but the default box offers Cancel, which returns
     ''' to the caller through retB.
     ''' </summary>
-    Public Function DoErrorsNoReturnCancelStop(ByVal pMsg As String, ByVal pErrCode As String _
+    Public Function DoErrorsNoReturnCancelStop(ByVal pMsg As String, Optional ByVal pErrCode As String = "" _
      , Optional ByVal pMsgYesNo As String = "Click YES to continue, NO to terminate, Cancel to STOP " _
         , Optional ByVal pVbYesNo As MsgBoxStyle = MsgBoxStyle.YesNoCancel, Optional ByVal pTermOn As MsgBoxResult = MsgBoxResult.No _
         , Optional ByVal pForce As Boolean = False, Optional ByVal pUseMyBox As Boolean = False _
@@ -718,7 +718,7 @@ L0:
     ''' pMsg1 plus pMsgYesNo is what the user sees, and pMsg2 is what gets logged. The result is
     ''' whether the last pass showed a box. The caller reads the answer from retB.
     ''' </summary>
-    Public Function DoErrorsNoReturn(ByVal pMsg1 As String, ByVal pMsg2 As String _
+    Public Function DoErrorsNoReturn(ByVal pMsg1 As String, Optional ByVal pMsg2 As String = "" _
           , Optional ByVal pMsgYesNo As String = "Click YES to continue, NO to terminate" _
         , Optional ByVal pVbYesNo As MsgBoxStyle = MsgBoxStyle.YesNo, Optional ByVal pTermOn As MsgBoxResult = MsgBoxResult.No _
         , Optional ByVal pForce As Boolean = False, Optional ByVal pUseMyBox As Boolean = False _
@@ -756,8 +756,8 @@ L0:
     ''' name X, type "Item" and message "added" give "INFO", "3", "X", "" and "Item added ref#=R1".
     ''' The last field matches " ADDED" and "ITEM", so it lands on tab 2.
     ''' </summary>
-    Public Function WriteLogFormated(ByVal pName As String, ByVal pRefNo As String _
-        , ByVal pRow As Short, ByRef pMsg As String, ByVal pType As Object _
+    Public Function WriteLogFormated(ByVal pName As String, Optional ByVal pRefNo As String = "" _
+        , Optional ByVal pRow As Short = 0, Optional ByRef pMsg As String = "", Optional ByVal pType As Object = "" _
         , Optional ByVal pErrCode As String = "INFO", Optional ByVal pListID As String = "" _
         , Optional ByVal pTxnID As String = "", Optional ByVal pEditSequence As String = "" _
         , Optional ByVal pDisplay As Boolean = False) As Boolean

@@ -540,7 +540,7 @@ L3:     Ern = Err.Number : Erd = Err.Description
             LL = Mid("abcdefghijklmnopqrstuvwxyz9876543210", DMY, 1) : Key = Key & LL
         Next
 
-        J = Year(Today) : DMY = Month(Today) : IL = Day(Today)
+        J = Year(Today) : DMY = Month(Today) : IL = DateAndTime.Day(Today)
 
         If ISAPIKeyLen <= 0 Then ISAPIKeyLen = 32
         ' The input must split into exactly three parts on "|||". Otherwise the function jumps to

@@ -8,7 +8,7 @@ Partial Module QBPOSCommon
     '****************************
     '* Common Functions 
     '****************************
-    Public Function GetThisItemNdx(ByVal pS As String, pSize As String, pAttribute As String,
+    Public Function GetThisItemNdx(ByVal pS As String, Optional pSize As String = "", Optional pAttribute As String = "",
                                    Optional ByRef pDoItemQuery As Boolean = False,
                                    Optional pAddToCol As Boolean = False,
                                    Optional ByRef pOutItemRet As IItemInventoryRet = Nothing,

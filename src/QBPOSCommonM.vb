@@ -207,7 +207,7 @@ End Function
 ''' reports which field was used: 0 ALU, 1 item number, 2 UPC, 3 Desc1, 4 Desc2, or -9 when no
 ''' option is checked. Passing Nothing still sets pOutIndex and returns an empty string.
 ''' </summary>
-Public Function QBPOSGetItemLookUPValue(ByVal pItemInventoryRet As Interop.qbposfc4.IItemInventoryRet, ByRef pOutIndex As Integer) As String
+Public Function QBPOSGetItemLookUPValue(Optional ByVal pItemInventoryRet As Interop.qbposfc4.IItemInventoryRet = Nothing, Optional ByRef pOutIndex As Integer = -9) As String
     Dim tIntVals As Integer
     Dim tstrvals As String = ""
     On Error GoTo ErrorHandler

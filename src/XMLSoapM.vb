@@ -195,7 +195,7 @@ Module XMLSoapM
         LogFFn = ProdPath & FNam
 
         WhereAT = "XMLS2 Date Calc"
-        i = Day(Today)
+        i = DateAndTime.Day(Today)
         jj = Month(Today)
         k = Year(Today)
         ' The value is built from today's day, month and year. For day 10 and month 3 it is 30 +

@@ -47,8 +47,8 @@ fnDebug("Web SQL Exec Entered " & pURLSQL)
       End If
     End With
 
-    Dim ST As Object = Timer
-    Dim FT As Object = Timer
+    Dim ST As Object = DateAndTime.Timer
+    Dim FT As Object = DateAndTime.Timer
     frmMain.lblMsg.Text = "Updating Web database Time=" & TimeOfDay
     ' The body always reaches Exit Do or Exit Function, so each call sends exactly one request.
     Do
@@ -92,7 +92,7 @@ fnDebug("Web SQL Exec Entered " & pURLSQL)
         Msg = "Err in web interface" & vbCrLf & Msg
         DoErrorsNoReturnStd(Msg, "WARNING", "Click YES to continue, NO to terminate", MsgBoxStyle.YesNo, MsgBoxResult.No, , False)
       End If
-      FT = Timer
+      FT = DateAndTime.Timer
       frmMain.lblMsg.Text = "Updated Web database Time=" & FT
       ' V is reused to hold the elapsed seconds between the two Timer readings. That number goes
       ' to the status label and the final debug line.

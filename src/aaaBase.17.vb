@@ -15,11 +15,11 @@ Partial Module aaaBase
         ' character position.
         Dim LenPswd As Integer = Len(frmMain.txtPW(ThisStoreNdx).Text)
         Dim UTimer As Integer
-        Dim STimer1 As Integer = Timer
+        Dim STimer1 As Integer = DateAndTime.Timer
         ' Pauses for three times the number formed by the last two characters of Timer's text, so
         ' the two timestamps read before and after the pause usually differ.
-        CommonM.Sleep(Right(Timer, 2) * 3)
-        Dim STimer2 As Integer = Timer
+        CommonM.Sleep(Right(DateAndTime.Timer, 2) * 3)
+        Dim STimer2 As Integer = DateAndTime.Timer
         PSWD = frmMain.txtPW(ThisStoreNdx).Text
         ' Wraps the password in the last 4 digits of the first seconds-since-midnight count and
         ' the last 5 of the second, e.g. "AB" at 43210 and 43211 becomes "3210AB43211".

@@ -150,7 +150,7 @@ Partial Module awsChannelAdvisorsStuff
 
         ' In testing mode the raw reply is saved to a file named with the counter, a timestamp and
         ' the seconds since midnight, so repeated calls write separate files.
-        If MyTesting = True Then XMLDeb(xmlStr, True,, , "CAResp" & Format(gcnt, "0000") & "_" & Format(Now, "yyyyMMddHHmmss") & "_" & Timer & ".xml")
+        If MyTesting = True Then XMLDeb(xmlStr, True,, , "CAResp" & Format(gcnt, "0000") & "_" & Format(Now, "yyyyMMddHHmmss") & "_" & DateAndTime.Timer & ".xml")
 
         DoEvents()
 

@@ -378,7 +378,7 @@ L3:
             XMLDebCnt3 += 1
             If MyTesting Then
 
-                My.Computer.FileSystem.WriteAllText(Ztemp & "CAReq_" & XMLDebCnt3.ToString("0000") & "_" & Now.ToString("yyyyMMddHHmmss") & "_" & Timer & ".xml", vRequest, False)
+                My.Computer.FileSystem.WriteAllText(Ztemp & "CAReq_" & XMLDebCnt3.ToString("0000") & "_" & Now.ToString("yyyyMMddHHmmss") & "_" & DateAndTime.Timer & ".xml", vRequest, False)
 
             End If
 

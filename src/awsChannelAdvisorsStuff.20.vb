@@ -204,8 +204,8 @@ Partial Module awsChannelAdvisorsStuff
         ReqNo += 1
 
         If MyTesting Then
-            XMLDeb(StrBody, True, "", "", "CAReq" & Format(ReqNo, "0000") & "_" & Format(Now, "yyyyMMddHHmmss") & "_" & Timer & ".xml")
-            My.Computer.FileSystem.WriteAllText(Ztemp & "~CAReq" & Format(ReqNo, "0000") & "_" & Format(Now, "yyyyMMddHHmmss") & "_" & Timer & ".xml", StrBody, False)
+            XMLDeb(StrBody, True, "", "", "CAReq" & Format(ReqNo, "0000") & "_" & Format(Now, "yyyyMMddHHmmss") & "_" & DateAndTime.Timer & ".xml")
+            My.Computer.FileSystem.WriteAllText(Ztemp & "~CAReq" & Format(ReqNo, "0000") & "_" & Format(Now, "yyyyMMddHHmmss") & "_" & DateAndTime.Timer & ".xml", StrBody, False)
         End If
 
         If bStop Then
@@ -323,7 +323,7 @@ Partial Module awsChannelAdvisorsStuff
             ' replaces it.
             If MyTesting Then
                 strDoc = txtReceived2
-                XMLDeb(strDoc, True, "", "", "CAResp" & Format(ReqNo, "0000") & "_" & Format(Now, "yyyyMMddHHmmss") & "_" & Timer & ".xml")
+                XMLDeb(strDoc, True, "", "", "CAResp" & Format(ReqNo, "0000") & "_" & Format(Now, "yyyyMMddHHmmss") & "_" & DateAndTime.Timer & ".xml")
                 txtReceived2 = strDoc
             End If
 

@@ -1144,7 +1144,7 @@ Get_done:
 
             ' This number is computed from today's date and passed as the first argument, ahead of
             ' the named switches.
-            D = Day(Today) * 129 + Month(Today) * 157 + Year(Today) * 13 + Year(Today)
+            D = DateAndTime.Day(Today) * 129 + Month(Today) * 157 + Year(Today) * 13 + Year(Today)
             tempStr1 = CStr(D)
             parmStr = tempStr1 & " " & parmStr
             tempStr = TheFFN & " " & parmStr

@@ -362,7 +362,7 @@ L1:
         TestStt = weltaVioGetOrders(y, False, TheGoodTagsAR, TheBadTagsAR, fnd, possibleParmValAR,
                                     , , , CartStr, weltaVioPossibleParmsCon, , ,
                                       "OrderDetails",
-                                    , , , , , "<", ">",
+                                    , , , , "<", ">",
                                     "<response>", "</response>", "<OrderDetails>", "</response>",
                                     "</start>", "yyyy-MM-ddTHH:mm:ss",
                                     , TheAction, "text/xml", "close", True, "moreRecords", "recordStart", pOutReason)

@@ -84,8 +84,8 @@ Partial Friend Class frmMain
             For ChangeIdx = 0 To TotalMapsI
                 ' Strips one leading and one trailing double quote and writes the result back, so
                 ' later readers of MapKeyValAR see the bare value, e.g. "12" in quotes becomes 12.
-                If Left(MapKeyValAR(ChangeIdx), 1) = """" Then MapKeyValAR(ChangeIdx) = Mid(MapKeyValAR(ChangeIdx), 2)
-                If Right(MapKeyValAR(ChangeIdx), 1) = """" Then MapKeyValAR(ChangeIdx) = Left(MapKeyValAR(ChangeIdx), Len(MapKeyValAR(ChangeIdx)) - 1)
+                If Strings.Left(MapKeyValAR(ChangeIdx), 1) = """" Then MapKeyValAR(ChangeIdx) = Mid(MapKeyValAR(ChangeIdx), 2)
+                If Strings.Right(MapKeyValAR(ChangeIdx), 1) = """" Then MapKeyValAR(ChangeIdx) = Strings.Left(MapKeyValAR(ChangeIdx), Len(MapKeyValAR(ChangeIdx)) - 1)
 
                 ' Only HDRROW/STARTROW are upper-cased before comparing; every other branch
                 ' matches only if the stored keyword is already upper case.
@@ -103,8 +103,8 @@ Partial Friend Class frmMain
                         xIdx = UBound(sAR)
                         HdrRowId = UCase(sAR(0))
                         HdrRowIDCol = Val(sAR(1))
-                        If Left(HdrRowId, 1) = """" Then HdrRowId = Mid(HdrRowId, 2)
-                        If Right(HdrRowId, 1) = """" Then HdrRowId = Left(HdrRowId, Len(HdrRowId) - 1)
+                        If Strings.Left(HdrRowId, 1) = """" Then HdrRowId = Mid(HdrRowId, 2)
+                        If Strings.Right(HdrRowId, 1) = """" Then HdrRowId = Strings.Left(HdrRowId, Len(HdrRowId) - 1)
 
                         'look for the row, from here maybe it does not need to be the HdrRow necessarily
                     End If
@@ -161,7 +161,7 @@ Partial Friend Class frmMain
                     If ThisStoreNdx < 0 OrElse ThisStoreNdx = 20 Then
                         HdrRow = 1  'set it to the first row and let the map set it
                     Else
-                        If Right(cboCart(ThisStoreNdx).Text, Len("{ODBC}")) = "{ODBC}" Then
+                        If Strings.Right(cboCart(ThisStoreNdx).Text, Len("{ODBC}")) = "{ODBC}" Then
                             HdrRow = 1
                         Else
                             Msg = CartProfile & " map file does not have a valid HdrRow/StartRow="

@@ -27,7 +27,7 @@ Partial Friend Class frmMain
     '*******************************************************************************
     '**** Get Record from Input File or XLS object
     '*******************************************************************************
-    Function GetRec(ByRef pCopyPrev As Boolean, Optional ByRef pInit As Boolean = False, Optional ByRef pFFn As String = "", Optional ByRef pOutReason As String = "") As String
+    Function GetRec(Optional ByRef pCopyPrev As Boolean = False, Optional ByRef pInit As Boolean = False, Optional ByRef pFFn As String = "", Optional ByRef pOutReason As String = "") As String
         Dim iEof As Boolean
         Dim sTrNo As String
         Dim i As Short

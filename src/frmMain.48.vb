@@ -688,4 +688,16 @@ DoBrowse2ERR:
         End With
     End Sub
 
+    ''' <summary>
+    ''' Saves the settings now, as File > Save Settings and the Save Settings button ask.
+    ''' </summary>
+    Private Sub cmdSaveSettings_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSaveSettings.Click
+        If Not MainComplete Then Exit Sub
+        cmdSaveSettings.Enabled = False
+        iniChanged = True
+        SaveSettings(Nothing, "")
+        cmdSaveSettings.Enabled = True
+        lblMsg.Text = "Settings Saved"
+    End Sub
+
 End Class

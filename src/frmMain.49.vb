@@ -498,4 +498,63 @@ ErrorHandler:
     Private Sub cmdControl_Click()
         frmSQLControl.Show()
     End Sub
+
+    ''' <summary>
+    ''' Timer1 first hands the start-up over once the form shows (frmMain_Load names this form in
+    ''' TimerFunctionReturn); after that it drives polling: while PollingIsOn, a tick at or past
+    ''' NextPollTime runs PollItNow, which turns the timer off, so it is turned back on here.
+    ''' </summary>
+    Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
+        If TimerFunctionReturn = Me.Name Then
+            TimerFunctionReturn = ""
+            Call frmMain_logical_Form("")
+        ElseIf PollingIsOn AndAlso Not DoingPollNowBol AndAlso Now >= NextPollTime Then
+            Call PollItNow()
+            Timer1.Enabled = PollingIsOn
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Sets the polling interval from frmWebRemote's minutes (at least 1) and the next poll time
+    ''' from LastPollTime; pStage "1" is before the poll's work and "2" after it.
+    ''' </summary>
+    Public Sub PollingReCalc(ByVal pStage As String)
+        lngPollIntervalMins = Val(frmWebRemote.txtPollTimeMins.Text)
+        If lngPollIntervalMins < 1 Then lngPollIntervalMins = 1
+        lngPollIntervalMS = lngPollIntervalMins * 60000
+        NextPollTime = DateAdd(DateInterval.Minute, lngPollIntervalMins, LastPollTime)
+        lngPollIntervalToGoMins = Math.Max(0, DateDiff(DateInterval.Minute, Now, NextPollTime))
+        lngPollIntervalToGoMS = lngPollIntervalToGoMins * 60000
+        fnDebug("Polling ReCalc " & pStage & " next=" & NextPollTime & " mins=" & lngPollIntervalMins)
+    End Sub
+
+    ''' <summary>
+    ''' Ends polling: the timer stops and Start Polling is offered again.
+    ''' </summary>
+    Public Function PollingStop() As Boolean
+        PollingIsOn = False
+        Timer1.Enabled = False
+        mnuPollingStart.Enabled = True
+        mnuPollingStop.Enabled = False
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Starts polling the way frmWebRemote's Enabled box does (edition 7 or better, after
+    ''' start-up): the first poll runs on the next tick, then every interval until stopped.
+    ''' </summary>
+    Private Sub mnuPollingStart_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuPollingStart.Click
+        If thisPV < 7 OrElse Not MainComplete Then Exit Sub
+        PollingIsOn = True
+        NextPollTime = Now
+        mnuPollingStart.Enabled = False
+        mnuPollingStop.Enabled = True
+        lblMsg.Text = "Polling Started"
+        Timer1.Enabled = True
+    End Sub
+
+    Private Sub mnuPollingStop_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuPollingStop.Click
+        PollingStop()
+        lblMsg.Text = "Polling Stopped"
+    End Sub
 End Class

@@ -453,8 +453,8 @@ Partial Friend Class frmMain
                 ' When that code is UPC, the lookup is retried with the text in the second
                 ' argument and then in the fourth. If all three fail, the run stops.
                 If CodeStr = "UPC" Then
-                    If QBPOSItemQuerySub(, t, , , , , , , , , , , , , , , , oJunk, oItemOr, oItemType, QBPOSCommon.ItemNameIfListID(0), cJunk, , , , False, , , , , , , , , , , , CodeStr, , , , , , , , , pOutReason) = False Then
-                        If QBPOSItemQuerySub(, , , t, , , , , , , , , , , , , , oJunk, oItemOr, oItemType, QBPOSCommon.ItemNameIfListID(0), cJunk, , , , False, , , , , , , , , , , , CodeStr, , , , , , , , , pOutReason) = False Then
+                    If QBPOSItemQuerySub(, t, , , , , , , , , , , , , , , , oJunk, oItemOr, oItemType, QBPOSCommon.ItemNameIfListID(0), cJunk, , , , False, , , , , , , , , , , CodeStr, , , , , , , , , pOutReason) = False Then
+                        If QBPOSItemQuerySub(, , , t, , , , , , , , , , , , , , oJunk, oItemOr, oItemType, QBPOSCommon.ItemNameIfListID(0), cJunk, , , , False, , , , , , , , , , , CodeStr, , , , , , , , , pOutReason) = False Then
                             Msg = "NameIf Blank Item not found in QuickBooks Point Of Sale®"
                             DoErrorsNoReturn(Msg, "ERROR" & vbTab & vbTab & vbTab & Msg, "Click YES to continue, NO to terminate", 4, 7, False, False, True, 1, False)
                             bAnyTransErrs = False
@@ -490,9 +490,9 @@ Partial Friend Class frmMain
                 bResult = QBPOSItemQuerySub(, , , , , , , , , , , , , , , , , oJunk, oItemOr, oItemType, QBPOSCommon.ItemNameIfListID(1), cJunk, , , , True, t, , , , , , , , , , , , , , , , , , , pOutReason)
                 If bResult = False Then
                     If CodeStr = "UPC" Then
-                        bResult = QBPOSItemQuerySub(, t, , , , , , , , , , , , , , , , oJunk, oItemOr, oItemType, QBPOSCommon.ItemNameIfListID(NdxColon), cJunk, , , , False, , , , , , , , , , , , CodeStr, , , , , , , , , pOutReason)
+                        bResult = QBPOSItemQuerySub(, t, , , , , , , , , , , , , , , , oJunk, oItemOr, oItemType, QBPOSCommon.ItemNameIfListID(NdxColon), cJunk, , , , False, , , , , , , , , , , CodeStr, , , , , , , , , pOutReason)
                         If bResult = False Then
-                            bResult = QBPOSItemQuerySub(, , , t, , , , , , , , , , , , , , oJunk, oItemOr, oItemType, QBPOSCommon.ItemNameIfListID(NdxColon), cJunk, , , , False, , , , , , , , , , , , CodeStr, , , , , , , , , pOutReason)
+                            bResult = QBPOSItemQuerySub(, , , t, , , , , , , , , , , , , , oJunk, oItemOr, oItemType, QBPOSCommon.ItemNameIfListID(NdxColon), cJunk, , , , False, , , , , , , , , , , CodeStr, , , , , , , , , pOutReason)
                         End If
                     End If
                     If bResult = False Then

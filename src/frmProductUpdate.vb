@@ -315,7 +315,7 @@ Friend Class frmProductUpdate
 
 
             Dim v3 As Integer
-            Stime = CInt(Timer)
+            Stime = CInt(DateAndTime.Timer)
             While Not ((WB.ReadyState = WebBrowserReadyState.Complete) OrElse (WB.ReadyState = WebBrowserReadyState.Interactive))
                 If (WB.ReadyState = WebBrowserReadyState.Complete) OrElse (WB.ReadyState = WebBrowserReadyState.Interactive) Then Exit While
 
@@ -336,7 +336,7 @@ Friend Class frmProductUpdate
                     End If
 
                 End If
-                Ntime = CInt(Timer)
+                Ntime = CInt(DateAndTime.Timer)
                 v3 = Ntime - Stime
                 Me.lblMsg.Text = "Nav Loop - Timer=" & CStr(v3) & " " & CStr(Ntime) & ", Status = " & WB.ReadyState
 

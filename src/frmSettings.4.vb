@@ -50,7 +50,7 @@ vbErrHandler:
             Stop : Resume
         End If
         Msg = "The Special Process has failed" & vbNewLine & vbNewLine & Msg
-        ErrorLogHandling.DoErrorsNoReturnStd(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, DEFAULT_RESULT:=MsgBoxResult.No)
+        ErrorLogHandling.DoErrorsNoReturnStd(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, pRetBDefault:=MsgBoxResult.No)
         ' The function result is never set on this path, so it returns False.
         If retB = MsgBoxResult.Cancel Then frmMain.lblMsg.Text = "Operation Canceled (DSP2275)"
     End Function
@@ -105,7 +105,7 @@ vbErrHandler:
             Stop : Resume
         End If
         Msg = "DO Special Lookup failed" & vbNewLine & vbNewLine & Msg
-        ErrorLogHandling.DoErrorsNoReturnStd(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, DEFAULT_RESULT:=MsgBoxResult.No)
+        ErrorLogHandling.DoErrorsNoReturnStd(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, pRetBDefault:=MsgBoxResult.No)
         If retB = MsgBoxResult.Cancel Then frmMain.lblMsg.Text = "Operation Canceled (DSP2275B)"
 
     End Function
@@ -214,7 +214,7 @@ vbErrHandler:
         If MyTesting Then
             Stop : Resume
         End If
-        ErrorLogHandling.DoErrorsNoReturnStd(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, DEFAULT_RESULT:=MsgBoxResult.No)
+        ErrorLogHandling.DoErrorsNoReturnStd(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, pRetBDefault:=MsgBoxResult.No)
         If retB = MsgBoxResult.Cancel Then frmMain.lblMsg.Text = "Operation Canceled (DSP2275)"
 
     End Function

@@ -5,7 +5,7 @@ Partial Class frmStoresAdvanced
     ''' Each call subscribes again, so a second call runs the handler twice per change.
     ''' </summary>
     Private Sub AddHandlers()
-        For Each chk In lstOptsStore
+        For Each chk As CheckedListBox In lstOptsStore
             AddHandler chk.SelectedIndexChanged, AddressOf lstOptsStore_SelectedIndexChanged
         Next
     End Sub

@@ -41,7 +41,7 @@ Partial Friend Class frmWebDownLoad
         '
         If Usr1Tabs > 0 Then System.Windows.Forms.SendKeys.SendWait("{TAB " & Usr1Tabs & "}")
         ' The store's cart ID is typed as the user name.
-        MySendKeys(frmMain.txtCartID.Item(ThisStoreNdx), True)
+        MySendKeys(frmMain.txtCartID.Item(ThisStoreNdx).Text, True)
         ' Next Tab to User Password.
         If Usr2ToPwdTabs > 0 Then System.Windows.Forms.SendKeys.SendWait("{TAB " & Usr2ToPwdTabs & "}")
         ' Waits half a second before typing the password and 0.3 seconds after it.

@@ -172,8 +172,8 @@ ErrHand:
             GoTo ExitFunc
         End If
 
-        ItemNo = ItemChangedItemNoAR.Item(pItemChangedPtr)
-        Desc = ItemChangedDesc1AR.Item(pItemChangedPtr)
+        ItemNo = ItemChangedItemNoAR(pItemChangedPtr)
+        Desc = ItemChangedDesc1AR(pItemChangedPtr)
         ' An empty value list means no filter, so the item qualifies.
         If StoreCriteriaStr = "" Then
             pOutReason = "No Criteria Time last moded=" & Ps
@@ -184,11 +184,11 @@ ErrHand:
             ' Field names are compared in upper case. The text fields only load TestValue here.
             ' NUMBER and QTY run the numeric test at once and leave on failure.
             Select Case UCase$(StoreCriteriaFldStr)
-                Case "ALU" : TestValue = ItemChangedALUAR.Item(pItemChangedPtr)
-                Case "ITEM NAME (DESC1)" : TestValue = ItemChangedDesc1AR.Item(pItemChangedPtr)
-                Case "DESC (DESC2)" : TestValue = ItemChangedDesc2AR.Item(pItemChangedPtr)
+                Case "ALU" : TestValue = ItemChangedALUAR(pItemChangedPtr)
+                Case "ITEM NAME (DESC1)" : TestValue = ItemChangedDesc1AR(pItemChangedPtr)
+                Case "DESC (DESC2)" : TestValue = ItemChangedDesc2AR(pItemChangedPtr)
                 Case "NUMBER"
-                    IsNumericCriteria = True : TestValueNum = Val(ItemChangedItemNoAR.Item(pItemChangedPtr))
+                    IsNumericCriteria = True : TestValueNum = Val(ItemChangedItemNoAR(pItemChangedPtr))
                     If (Not IsItemEligibleGenericNum(TestValueNum, StoreCriteriaStr, TestValueStr, pOutReason)) Then
                         GoTo NotEligible
                     End If
@@ -199,8 +199,8 @@ ErrHand:
                     If (Not IsItemEligibleGenericNum(TestValueNum, StoreCriteriaStr, TestValueStr, pOutReason)) Then
                         GoTo NotEligible
                     End If
-                Case "VENDOR CODE" : TestValue = ItemChangedVendorCodeAR.Item(pItemChangedPtr)
-                Case "VENDOR COMPANY" : TestValue = ItemChangedVendorCompanyAR.Item(pItemChangedPtr)
+                Case "VENDOR CODE" : TestValue = ItemChangedVendorCodeAR(pItemChangedPtr)
+                Case "VENDOR COMPANY" : TestValue = ItemChangedVendorCompanyAR(pItemChangedPtr)
             End Select
             If TestValueStr <> "" Then
                 IsNumericCriteria = True
@@ -246,8 +246,8 @@ ErrHand:
             End If
             ' The department check runs only when the item has a department code. Here
             ' IsItemEligibleByDept is called with an empty second argument.
-            If ItemChangedDeptCodeAR.Item(pItemChangedPtr) <> "" Then
-                Dim DeptCode As String = ItemChangedDeptCodeAR.Item(pItemChangedPtr)
+            If ItemChangedDeptCodeAR(pItemChangedPtr) <> "" Then
+                Dim DeptCode As String = ItemChangedDeptCodeAR(pItemChangedPtr)
                 If Not IsItemEligibleByDept(DeptCode, "") Then
                     IsItemFlaggedForWebUpdateByEComm = True : GoTo ExitFunc
                 End If
