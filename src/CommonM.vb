@@ -108,12 +108,21 @@ Partial Module CommonM
     ''' Blocks the calling thread for the given number of milliseconds. Called on the UI thread, it
     ''' freezes every form for that time.
     ''' </summary>
-    Public Declare Sub Sleep Lib "Kernel32" (ByVal dwMilliseconds As Integer)
+    Public Sub Sleep(ByVal dwMilliseconds As Integer)
+        System.Threading.Thread.Sleep(dwMilliseconds)
+    End Sub
     ''' <summary>
-    ''' ANSI form of the shell launch call. A return above 32 means success; 32 or less is an error
-    ''' code. nShowCmd takes values such as SW_SHOWNORMAL.
+    ''' Hands a file or address to the system's opener. A return above 32 means success; 32 or less
+    ''' is an error code (2, not found). nShowCmd takes values such as SW_SHOWNORMAL.
     ''' </summary>
-    Public Declare Function ShellExecute Lib "shell32.dll" Alias "ShellExecuteA" (ByVal hwnd As Integer, ByVal lpOperation As String, ByVal lpFile As String, ByVal lpParameters As String, ByVal lpDirectory As String, ByVal nShowCmd As Integer) As Integer
+    Public Function ShellExecute(ByVal hwnd As Integer, ByVal lpOperation As String, ByVal lpFile As String, ByVal lpParameters As String, ByVal lpDirectory As String, ByVal nShowCmd As Integer) As Integer
+        Try
+            Process.Start(New ProcessStartInfo(lpFile, lpParameters) With {.UseShellExecute = True, .WorkingDirectory = lpDirectory})
+            Return 33
+        Catch ex As Exception
+            Return 2
+        End Try
+    End Function
 
 
     Public Const TIME_ZONE_ID_UNKNOWN As Integer = 1

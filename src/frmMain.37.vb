@@ -139,7 +139,9 @@ ChkREPITEMCSC:
         Dim ct2 As Short = 0
         Dim ErrorMessage As String = ""
         Try
-            ' The wiring below runs only while ProdPath is still empty.
+            ' With ProdPath still empty the form was started first (application framework): the
+            ' development-path check runs and Main is called below. The wiring runs either way, so
+            ' it is also in place when Sub Main started the program and shows this form.
             If ProdPath = "" Then
                 ' A program folder matching either development path switches the testing flags on
                 ' and turns off the trial mode.
@@ -152,6 +154,7 @@ ChkREPITEMCSC:
                 End If
 
                 AppFrameWorkOn = True
+            End If
 
                 ' Several global form references, including the splash, store and company ones,
                 ' are pointed at this same window. Code that addresses them therefore reaches this
@@ -182,10 +185,9 @@ ChkREPITEMCSC:
 
                 Call DesignerExtensions("")
 
-                Call Main()
+                If AppFrameWorkOn Then Call Main()
                 lblMsgCurr = lblMsg
 
-            End If
 
             Call fnDebug("Form_Load Entered " & RegisteredOwner & "/" & RegisteredOrg &
                      " " & OSProductName & " ver " & OSCurrentVersion, 5, False, True, True, False, False, 100000, 10000000L)

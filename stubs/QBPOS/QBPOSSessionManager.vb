@@ -21,6 +21,11 @@ Namespace Interop.qbposfc4
             Return If(Environment.GetEnvironmentVariable("QBPOS_DATA_DIR"), Directory.GetCurrentDirectory())
         End Function
 
+        ' The company the host has when its data folder holds none yet: QBPOS_COMPANY, else "My Store".
+        Private Shared Function DefaultCompany() As String
+            Return If(Environment.GetEnvironmentVariable("QBPOS_COMPANY"), "My Store")
+        End Function
+
         Public Sub OpenConnection(pAppID As String, pAppName As String)
         End Sub
 
@@ -29,7 +34,8 @@ Namespace Interop.qbposfc4
 
         ''' <summary>
         ''' "Computer Name=..;Company Data=..;Version=.." opens that company's file, starting it with the
-        ''' company and one store when it is new; an empty string opens the only company file there is.
+        ''' company and one store when it is new; an empty string opens the only company file there is, or
+        ''' starts the host's own company (DefaultCompany) when there is none yet.
         ''' </summary>
         Public Sub BeginSession(pConnection As String)
             Dim parts As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
@@ -39,6 +45,7 @@ Namespace Interop.qbposfc4
             Dim company = If(parts.ContainsKey("Company Data"), parts("Company Data"), "")
             If company = "" Then
                 Dim files = Directory.GetFiles(DataDir(), "QBPOS-*.xml")
+                If files.Length = 0 Then company = DefaultCompany() : files = {Path.Combine(DataDir(), "QBPOS-" & company & ".xml")}
                 If files.Length <> 1 Then Throw New COMException("No QuickBooks Point of Sale company to open in " & DataDir(), CannotConnect)
                 mFile = files(0)
             Else
@@ -65,6 +72,10 @@ Namespace Interop.qbposfc4
         ''' <summary>The companies whose files are in the data folder, as the XML the program parses.</summary>
         Public Function POSServers(pPractice As Boolean) As String
             Dim servers As New XElement("POSServers")
+            If Directory.GetFiles(DataDir(), "QBPOS-*.xml").Length = 0 Then
+                servers.Add(New XElement("POSServer", New XElement("ServerName", Environment.MachineName),
+                    New XElement("CompanyName", DefaultCompany()), New XElement("Version", "")))
+            End If
             For Each f In Directory.GetFiles(DataDir(), "QBPOS-*.xml")
                 Dim d = XElement.Load(f)
                 servers.Add(New XElement("POSServer", New XElement("ServerName", CStr(d.Attribute("Server"))),

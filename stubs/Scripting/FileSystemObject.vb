@@ -35,6 +35,7 @@ Namespace Scripting
 
         ' The drive part of a path: "C:" for "C:\x", "\\server\share" for a share, "" otherwise.
         Public Function GetDriveName(Path As String) As String
+            If Path Is Nothing Then Return ""
             If Path Like "[A-Za-z]:*" Then Return Left(Path, 2)
             If Path.StartsWith("\\") Then
                 Dim parts = Path.Substring(2).Split("\"c)

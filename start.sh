@@ -1,0 +1,17 @@
+#!/usr/bin/env bash
+# Starts the program under Mono. Its data folders (src/OSCommon.vb reads them from environment variables),
+# its registry and the QuickBooks POS stand-in's data file go into one folder of the run: $VELMELOR_DATA,
+# else ./run. Arguments are handed to the program (its command line: a file name, /DOWNLOAD, /TIMER).
+set -euo pipefail
+here="$(cd "$(dirname "$0")" && pwd)"
+data="$(mkdir -p "${VELMELOR_DATA:-$PWD/run}" && cd "${VELMELOR_DATA:-$PWD/run}" && pwd)"
+export ALLUSERSPROFILE="$data" PUBLIC="$data" ProgramData="$data" APPDATA="$data/AppData" USERPROFILE="$data/User"
+export MONO_REGISTRY_PATH="$data/registry" QBPOS_DATA_DIR="$data" MONO_IOMAP=all
+# The installed .NET Framework version, where Windows keeps it (checked at start-up): Mono runs the 4.8 profile.
+key="$MONO_REGISTRY_PATH/LocalMachine/software/microsoft/net framework setup/ndp/v4/full"
+[ -f "$key/values.xml" ] || { mkdir -p "$key"; echo '<values><value name="Version" type="string">4.8.04084</value></values>' > "$key/values.xml"; }
+exe="$here/src/bin/Debug/net48/VelmeLor.exe"
+[ -f "$exe" ] || dotnet build "$here/src/VelmeLor.vbproj" -v q -nologo
+if [ -z "${DISPLAY:-}" ]; then run=(xvfb-run -a -s "-screen 0 1400x1000x24"); else run=(); fi
+cd "$(dirname "$exe")"
+exec "${run[@]}" mono "$exe" "$@"
