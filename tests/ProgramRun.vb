@@ -1,0 +1,105 @@
+Imports System.Reflection
+Imports System.Threading
+Imports System.Windows.Forms
+Imports VelmeLor
+
+''' <summary>
+''' Runs the program once for the whole test run, from its own Sub Main (aaaBase.Main), on a UI thread of
+''' its own, in a data folder of the run (the environment variables src/OSCommon.vb reads, Mono's
+''' registry and the QuickBooks POS stand-in's company file). The message boxes it shows are answered:
+''' by the first rule of Answers whose text the message contains, else with the box's default button.
+''' The program's forms belong to the UI thread: tests reach them through OnUi.
+''' </summary>
+Public NotInheritable Class ProgramRun
+    Public Shared ReadOnly DataDir As String = Path.Combine(Path.GetTempPath(), "velmelor-tests-" & Process.GetCurrentProcess().Id)
+    ''' <summary>Message text (part) to the button to press, e.g. ("different edition", "No").</summary>
+    Public Shared ReadOnly Answers As New List(Of KeyValuePair(Of String, String)) From {
+        New KeyValuePair(Of String, String)("run as a different edition", "No")}
+    ''' <summary>Every message the program showed, in order.</summary>
+    Public Shared ReadOnly Messages As New List(Of String)
+    Private Shared UiThread As Thread
+    Private Shared ReadOnly Gate As New Object
+
+    ''' <summary>Starts the program once and waits until its start-up has completed (MainComplete).</summary>
+    Public Shared Sub Start()
+        SyncLock Gate
+            If UiThread IsNot Nothing Then Return
+            Directory.CreateDirectory(DataDir)
+            For Each v In {"ALLUSERSPROFILE", "PUBLIC", "ProgramData", "QBPOS_DATA_DIR"}
+                Environment.SetEnvironmentVariable(v, DataDir)
+            Next
+            Environment.SetEnvironmentVariable("APPDATA", Path.Combine(DataDir, "AppData"))
+            Environment.SetEnvironmentVariable("USERPROFILE", Path.Combine(DataDir, "User"))
+            Environment.SetEnvironmentVariable("MONO_REGISTRY_PATH", Path.Combine(DataDir, "registry"))
+            ' What start.sh gives a run: the framework version where Windows keeps it, and a settings file
+            ' that skips the update check (it waits two minutes for a page that no browser engine loads).
+            Dim key = Path.Combine(DataDir, "registry", "LocalMachine", "software", "microsoft", "net framework setup", "ndp", "v4", "full")
+            Directory.CreateDirectory(key)
+            IO.File.WriteAllText(Path.Combine(key, "values.xml"), "<values><value name=""Version"" type=""string"">4.8.04084</value></values>")
+            Dim prod = Path.Combine(DataDir, "Documents", "LorveTor", "VelmeLor")
+            Directory.CreateDirectory(prod)
+            IO.File.WriteAllText(Path.Combine(prod, "VelmeLor.ini"), "[frmSettings]" & vbCrLf & "chkDontCheckUpdates=True" & vbCrLf & "[]" & vbCrLf)
+
+            Dim ownCommand = Interaction.Command()
+            UiThread = New Thread(AddressOf aaaBase.Main) With {.IsBackground = True}
+            UiThread.SetApartmentState(ApartmentState.STA)
+            UiThread.Start()
+            Dim answerer As New Thread(AddressOf AnswerDialogs) With {.IsBackground = True}
+            answerer.Start()
+            ' Sub Main copies the command line into MyCommand; this process's is the test runner's, not
+            ' the program's, so it is taken back before the start-up reads it.
+            Dim limit = Date.Now.AddMinutes(3)
+            While aaaBase.MyCommand <> ownCommand AndAlso ownCommand <> "" AndAlso Date.Now < limit
+                Thread.Sleep(1)
+            End While
+            aaaBase.MyCommand = ""
+            While Not CommonM.MainComplete AndAlso Date.Now < limit
+                Thread.Sleep(100)
+            End While
+        End SyncLock
+    End Sub
+
+    ''' <summary>Runs f on the program's UI thread and returns its result.</summary>
+    Public Shared Function OnUi(Of T)(f As Func(Of T)) As T
+        Return CType(aaaBase.FormMain.Invoke(f), T)
+    End Function
+
+    Public Shared Sub OnUi(a As Action)
+        aaaBase.FormMain.Invoke(a)
+    End Sub
+
+    Private Shared Sub AnswerDialogs()
+        Do
+            Thread.Sleep(200)
+            Try
+                For Each f In Application.OpenForms.Cast(Of Form)().ToArray()
+                    If f.GetType().Name = "MessageBoxForm" AndAlso f.IsHandleCreated AndAlso f.Visible Then
+                        f.Invoke(Sub() Answer(f))
+                    End If
+                Next
+            Catch ex As InvalidOperationException
+            End Try
+        Loop
+    End Sub
+
+    Private Shared Sub Answer(box As Form)
+        If box.IsDisposed OrElse Not box.Visible Then Return
+        Dim textField = box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Dim text = If(textField Is Nothing, box.Text, CStr(textField.GetValue(box)))
+        Dim buttons = box.Controls.OfType(Of Button)().ToList()
+        Dim pick As Button = Nothing
+        SyncLock Messages
+            Messages.Add(text)
+            For Each rule In Answers
+                If text.Contains(rule.Key) Then pick = buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = rule.Value) : Exit For
+            Next
+        End SyncLock
+        If pick Is Nothing Then pick = If(TryCast(box.AcceptButton, Button), buttons.FirstOrDefault())
+        pick?.PerformClick()
+    End Sub
+End Class
+
+''' <summary>All tests share the one running program, so they run one after another.</summary>
+<CollectionDefinition("Program")>
+Public Class ProgramCollection
+End Class

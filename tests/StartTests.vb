@@ -1,0 +1,15 @@
+Imports VelmeLor
+
+<Collection("Program")>
+Public Class StartTests
+    ''' <summary>Sub Main's housekeeping, the main window and the timer's hand-off to frmMain_logical_Form.</summary>
+    <Fact>
+    Public Sub StartFromSubMainCompletesAsTrial()
+        ProgramRun.Start()
+        Assert.True(CommonM.MainComplete)
+        Assert.Contains(ProgramRun.Messages, Function(m) m.Trim().StartsWith("Trial Ends in"))
+        Assert.Equal("Ready, Select Interface from dropdown, then either one of the Download Buttons or select file and Import File",
+                     ProgramRun.OnUi(Function() aaaBase.FormMain.lblMsg.Text))
+        Assert.True(IO.File.Exists(Path.Combine(ProgramRun.DataDir, "QBPOS-My Store.xml")))
+    End Sub
+End Class
