@@ -260,6 +260,8 @@ crash:
         End If
         ' ShowDialog blocks until the main window closes, and is skipped when AppFrameWorkOn is
         ' set. Everything after it runs as shutdown work.
+        RemoveHandler Application.Idle, AddressOf ModalWatch
+        AddHandler Application.Idle, AddressOf ModalWatch
         If Not AppFrameWorkOn Then frmMain.ShowDialog()
         Dim MCMsg As String
         ' The result of MCHouseKeeper and its message are not acted on.
@@ -273,6 +275,48 @@ crash:
         ' ends the program through CloseEnd.
         retB = MyMsgBox(ModName & " crashed " & Err.Number & "=" & Err.Description, MsgBoxStyle.Critical, "VelmeLor", Nothing, Nothing, Nothing)
         CloseEnd()
+    End Sub
+
+    ''' <summary>
+    ''' The forms end their dialogs by hiding themselves (Return, Close). Mono then ends ShowDialog
+    ''' too, but it gives back the forms that ShowDialog disabled (the main window among them) only
+    ''' when a dialog closes, in its list disabled_by_showdialog; so each form seen shown modally
+    ''' gives them back as it hides. Mono also makes each showing a new window, in which a tab that
+    ''' was selected while the form was hidden shows under the page shown before: on showing, only
+    ''' the selected pages are shown. Where that list does not exist nothing is done.
+    ''' </summary>
+    Private ReadOnly DisabledByShowDialog As Reflection.FieldInfo = GetType(Form).GetField("disabled_by_showdialog", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+    Private ReadOnly ModalSeen As New List(Of Form)
+    Private Sub ModalWatch(sender As Object, e As EventArgs)
+        If DisabledByShowDialog Is Nothing Then Exit Sub
+        For Each f As Form In Application.OpenForms
+            If f.Modal AndAlso Not ModalSeen.Contains(f) Then
+                ModalSeen.Add(f)
+                AddHandler f.VisibleChanged, AddressOf ModalVisibleChanged
+            End If
+        Next
+    End Sub
+    Private Sub ModalVisibleChanged(sender As Object, e As EventArgs)
+        Dim Disabled As ArrayList = DisabledByShowDialog.GetValue(sender)
+        If CType(sender, Form).Visible Then
+            SelectedPagesOnly(sender)
+            Exit Sub
+        End If
+        For Each f As Form In Disabled
+            f.Enabled = True
+        Next
+        Disabled.Clear()
+    End Sub
+    Private Sub SelectedPagesOnly(ByVal pCtl As Control)
+        For Each Ctl As Control In pCtl.Controls
+            If TypeOf Ctl Is TabControl Then
+                For Each Page As TabPage In CType(Ctl, TabControl).TabPages
+                    ' TabPage's own Visible does nothing; the page is hidden as a control.
+                    DirectCast(Page, Control).Visible = Page Is CType(Ctl, TabControl).SelectedTab
+                Next
+            End If
+            SelectedPagesOnly(Ctl)
+        Next
     End Sub
 
 End Module

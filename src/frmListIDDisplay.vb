@@ -249,4 +249,8 @@ Err_Renamed:
 
     End Sub
 
+    Private Sub cmdReturn_Click(sender As Object, e As EventArgs) Handles cmdReturn.Click
+        Me.Hide()
+    End Sub
+
 End Class

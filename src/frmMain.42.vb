@@ -29,6 +29,7 @@ Partial Friend Class frmMain
 		Dim tm As String
 		Dim tt As String
 		On Error GoTo ERR_Renamed
+		mnuCloseQB.Enabled = QBPOSOpened
 		Call SetUpVariablesFromCart()
 
 		QBPOSCommon.Country = cboQBCountry.Text

@@ -619,6 +619,20 @@ MsgSkip:
     End Sub
 
     ''' <summary>
+    ''' As on the interface forms, the store follows the tab: an interface tab (TabStore1 is
+    ''' interface 0) picked after start-up makes its interface the current one through
+    ''' cboStoreCurrent. The other tabs, and interfaces not in the list, leave it as it is.
+    ''' </summary>
+    Private Sub SSTab1_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles SSTab1.SelectedIndexChanged
+        If Not MainComplete OrElse SSTab1.SelectedTab Is Nothing Then Exit Sub
+        If Not UCase(SSTab1.SelectedTab.Name).StartsWith("TABSTORE") Then Exit Sub
+        Dim Ndx As Integer = CInt(Val(Mid(SSTab1.SelectedTab.Name, Len("TabStore") + 1))) - 1
+        If Ndx >= 0 AndAlso Ndx < cboStoreCurrent.Items.Count AndAlso Ndx <> cboStoreCurrent.SelectedIndex Then
+            cboStoreCurrent.SelectedIndex = Ndx
+        End If
+    End Sub
+
+    ''' <summary>
     ''' Housekeeping runs first, then every download is started with an empty argument.
     ''' </summary>
     Private Sub cmdAllDownloads_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAllDownloads.Click

@@ -342,9 +342,10 @@ cmdDownloadExit:
         End If
         DoQBOpen()
     End Sub
-    Private Sub mnuCloseQuickBooks_Click()
+    Private Sub mnuCloseQuickBooks_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuCloseQB.Click
         fnDebug("Mnu Close QB ", 5, False, True, True, False, False, 100000, 10000000)
         QBPOSCommon.QBPOSClose("")
+        mnuCloseQB.Enabled = False
         lblMsg.Text = "QuickBooks Point Of Sale® has been closed"
     End Sub
     ''' <summary>
@@ -405,6 +406,31 @@ cmdDownloadExit:
             Exit Sub
         End If
         GoStuff()
+    End Sub
+    ''' <summary>
+    ''' Merges (Yahoo) or parses (EIS{ODBC}) the downloaded files of the current interface in the
+    ''' file folder, then shows the folder again.
+    ''' </summary>
+    Private Sub cmdMergeDownloadedFiles_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdMergeDownloadedFiles.Click
+        If Not MainComplete Then
+            Exit Sub
+        End If
+        fnDebug("cmd Merge Downloaded Files Click Entered ", 5, False, True, True, False, False, 100000, 10000000)
+        DoMergeDownloadedFiles("", "", "", "")
+        filXLS.Refresh()
+    End Sub
+    ''' <summary>
+    ''' Opens the upload form, from which the quantities and items go to the web interfaces.
+    ''' </summary>
+    Private Sub cmdUpload_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdUpload.Click
+        If Not MainComplete Then
+            Exit Sub
+        End If
+        With FormWebUpload
+            If .Logical_Form_Load() Then
+                .ShowDialog()
+            End If
+        End With
     End Sub
     ''' <summary>
     ''' Imports the chosen file for the current channel. It refreshes the lookup length, clears

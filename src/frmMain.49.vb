@@ -515,14 +515,18 @@ ErrorHandler:
     End Sub
 
     ''' <summary>
-    ''' Sets the polling interval from frmWebRemote's minutes (at least 1) and the next poll time
-    ''' from LastPollTime; pStage "1" is before the poll's work and "2" after it.
+    ''' Sets the polling interval from frmWebRemote's minutes, or seconds when "Seconds Not Minutes"
+    ''' is checked (at least 1), and the next poll time from the start of the last poll
+    ''' (LastPollTime), or from its end when "From END of LAST Poll" is chosen; pStage "1" is before
+    ''' the poll's work and "2" after it. The timer ticks at least as often as the interval.
     ''' </summary>
     Public Sub PollingReCalc(ByVal pStage As String)
+        Dim Unit As DateInterval = If(frmWebRemote.chkPollTimeSecs.Checked, DateInterval.Second, DateInterval.Minute)
         lngPollIntervalMins = Val(frmWebRemote.txtPollTimeMins.Text)
         If lngPollIntervalMins < 1 Then lngPollIntervalMins = 1
-        lngPollIntervalMS = lngPollIntervalMins * 60000
-        NextPollTime = DateAdd(DateInterval.Minute, lngPollIntervalMins, LastPollTime)
+        lngPollIntervalMS = lngPollIntervalMins * If(Unit = DateInterval.Second, 1000, 60000)
+        Timer1.Interval = Math.Min(CInt(TimerSave), lngPollIntervalMS)
+        NextPollTime = DateAdd(Unit, lngPollIntervalMins, If(pStage = "2" AndAlso frmWebRemote.optPollMethTimeFromLast.Checked, Now, LastPollTime))
         lngPollIntervalToGoMins = Math.Max(0, DateDiff(DateInterval.Minute, Now, NextPollTime))
         lngPollIntervalToGoMS = lngPollIntervalToGoMins * 60000
         fnDebug("Polling ReCalc " & pStage & " next=" & NextPollTime & " mins=" & lngPollIntervalMins)

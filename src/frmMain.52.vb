@@ -462,6 +462,12 @@ Err_Renamed:
 
         FormStoreControls.ShowDialog()  '  must come first to set up the list boxes etc
     End Sub
+    Private Sub mnuStoreSettingsAddtl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuStoreSettingsAddtl.Click
+        StoreSettingsAddtlToolStripMenuItem_Click(StoreSettingsAddtlToolStripMenuItem, New System.EventArgs())
+    End Sub
+    Private Sub mnuStoreSettingsAdvanced_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuStoreSettingsAdvanced.Click
+        StoreSettingsAdvancedToolStripMenuItem_Click(StoreSettingsAdvancedToolStripMenuItem, New System.EventArgs())
+    End Sub
     Private Sub StoreSettingsAdvancedToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StoreSettingsAdvancedToolStripMenuItem.Click
 
         fnDebug("StoreSettingsAdvancedToolStripMenuItem_Click entered Vis=" & FormStoresAdvanced.Visible & " Loaded=" & FormStoresAdvanced.FormLoaded)
@@ -598,6 +604,13 @@ Err_Renamed:
         FCreated = Format(My.Computer.FileSystem.GetFileInfo(FName).Length / 1024000, "#,###,###.##MB")
         lblMsg.Text = "File Last Modified " & FModified & ", size " & FCreated & " Name=" & filXLS.SelectedItem.ToString
 
+    End Sub
+
+    ''' <summary>
+    ''' Imports the double-clicked file, as Import File does with the selected one.
+    ''' </summary>
+    Private Sub filXLS_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles filXLS.DoubleClick
+        cmdGo_Click(cmdGo, New System.EventArgs())
     End Sub
 
 End Class

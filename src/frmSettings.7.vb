@@ -37,4 +37,61 @@ Partial Friend Class frmSettings
             Return False
         End Try
     End Function
+
+    ''' <summary>
+    ''' Callers run Logical_Form_Load before they show the form; one shown without it gets it here.
+    ''' </summary>
+    Private Sub frmSettings_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+        If Not iniRead Then Logical_Form_Load(Nothing, "")
+    End Sub
+
+    ''' <summary>
+    ''' Closing is cancelled and the form only hidden, so the instance and its values stay for the
+    ''' next showing, as Return does.
+    ''' </summary>
+    Private Sub frmSettings_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        e.Cancel = True
+        Me.Hide()
+    End Sub
+
+    Private Sub cmdClose_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdClose.Click
+        iniChanged = True
+        SaveSettings(Nothing, "")
+        Me.Hide()
+    End Sub
+
+    Private Sub cmdReturn_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdReturn.Click
+        Me.Hide()
+    End Sub
+
+    ''' <summary>
+    ''' The forms are printed only while Set To Print is checked on the main window (the import
+    ''' reports it then); this warns when the box is ticked without it and leaves both as they are.
+    ''' </summary>
+    Private Sub chkPrintFormsAfterImport_Validating(eventSender As Object, eventArgs As System.ComponentModel.CancelEventArgs) Handles chkPrintFormsAfterImport.Validating
+        If Not MainComplete Then Exit Sub
+        If chkPrintFormsAfterImport.Checked AndAlso Not frmMain.chkSetToPrint.Checked Then
+            MsgBox("Set To Print is not checked on the main window, Print commands will not be executed")
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' A prefix is taken as typed; of the texts starting with "--" DoSpecialProcessB4Dyna knows
+    ''' only "-- Blank --" and "-- Use Default --", so any other is refused here.
+    ''' </summary>
+    Private Sub txtPayPlanTrnsNoPrefix_Validating(eventSender As Object, eventArgs As System.ComponentModel.CancelEventArgs) Handles txtPayPlanTrnsNoPrefix.Validating
+        Dim Index As Short = txtPayPlanTrnsNoPrefix.GetIndex(eventSender)
+
+        txtPayPlanTrnsNoPrefix(Index).Text = Trim(txtPayPlanTrnsNoPrefix(Index).Text)
+        If Not MainComplete Then Exit Sub
+
+        Select Case txtPayPlanTrnsNoPrefix(Index).Text
+            Case "-- Blank --", "-- Use Default --"
+            Case Else
+                If Strings.Left(txtPayPlanTrnsNoPrefix(Index).Text, Len("--")) = "--" Then
+                    MsgBox("Invalid, use a prefix, -- Blank -- or -- Use Default --")
+                    eventArgs.Cancel = True
+                End If
+        End Select
+    End Sub
 End Class

@@ -200,6 +200,14 @@ Friend Class frmSettingsBase
         Me.Hide()
     End Sub
 
+    Private Sub cmdSaveSettings_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSaveSettings.Click
+        cmdSaveSettings.Enabled = False
+        iniChanged = True
+        SaveSettings(Nothing, "")
+        cmdSaveSettings.Enabled = True
+        lblMsg.Text = "Settings Saved"
+    End Sub
+
     Private Sub txtLastDateTimeNowLessSecs_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles txtLastDateTimeNowLessSecs.Validating
         Dim Cancel As Boolean = eventArgs.Cancel
         Dim LowNumber As Short, HighNumber As Short

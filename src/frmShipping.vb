@@ -171,6 +171,24 @@ L0:
         ErrorLogHandling.DoErrorsNoReturn(CommonM.Msg, "INFO" & vbTab & vbTab & vbTab & vbTab & CommonM.Msg,  "Click YES to continue, NO to terminate")
 	End Function
 	
+	Private Sub cmdClose_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdClose.Click
+		CommonM.iniChanged = True
+		CommonM.SaveSettings(Nothing, "")
+		Me.Hide()
+	End Sub
+	
+	Private Sub cmdReturn_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdReturn.Click
+		Me.Hide()
+	End Sub
+	
+	Private Sub cmdSaveSettings_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSaveSettings.Click
+		cmdSaveSettings.Enabled = False
+		CommonM.iniChanged = True
+		CommonM.SaveSettings(Nothing, "")
+		cmdSaveSettings.Enabled = True
+		lblMsg.Text = "Settings Saved"
+	End Sub
+	
 	''' <summary>
 	''' Appends nothing; it writes one sale's shipping record to the carrier's output file. The
 	''' record holds name, address, phone, e-mail and the caller's package values. It returns True

@@ -94,6 +94,13 @@ CSCopyTheCtls_Error:
 	Private Sub cmdReturn_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles cmdReturn.Click
 		Me.Hide()
 	End Sub
+	Private Sub cmdSaveSettings_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles cmdSaveSettings.Click
+		cmdSaveSettings.Enabled = False
+		iniChanged = True
+		SaveSettings(Nothing, "")
+		cmdSaveSettings.Enabled = True
+		lblMsg.Text = "Settings Saved"
+	End Sub
 	Private Sub cmdQuit_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles cmdQuit.Click
 		CloseEnd()
 	End Sub

@@ -481,4 +481,35 @@ eCommValidE:
 
     End Sub
 
+    ''' <summary>
+    ''' The set-up of Logical_Form_Load, which the callers run before showing the form, once.
+    ''' </summary>
+    Private Sub frmWebDownLoad_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+        fnDebug("Web Download - Load Form " & ThisStoreNdx, 5, False, True, True, False, False, 100000, 10000000L)
+        If Not iniRead Then
+            DesignerExtensions()
+            CreateCtlCollection(Me, -3)
+            ReadIni(Me, True, True, Nothing, "")
+            iniRead = True
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The per-store lists are indexed by ThisStoreNdx, which is the selected tab: the tab of an
+    ''' interface in the list, picked while the form is shown (not while Logical_Form_Load fills it),
+    ''' becomes the store, named in the caption as Logical_Form_Load names it.
+    ''' </summary>
+    Private Sub ssTabWebs_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ssTabWebs.SelectedIndexChanged
+        If WDIgnoreEvents OrElse Not Visible OrElse ssTabWebs.SelectedIndex < 0 OrElse ssTabWebs.SelectedIndex >= frmMain.cboStoreCurrent.Items.Count Then Exit Sub
+        ThisStoreNdx = ssTabWebs.SelectedIndex
+        Text = WebDownloadCaptionOrig & " from " & frmMain.cboCart(ThisStoreNdx).Text & " " & ssTabWebs.SelectedTab.Text
+    End Sub
+
+    ''' <summary>
+    ''' Like a click on the form body, a double-click on the tabs checks the store's range.
+    ''' </summary>
+    Private Sub ssTabWebs_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ssTabWebs.DoubleClick
+        CommonValidate()
+    End Sub
+
 End Class

@@ -502,7 +502,7 @@ Partial Class frmWebUpload
         Me.Label26.Text = "20"
         Me.Button11.BackColor = System.Drawing.Color.Chartreuse
         Me.Button11.Location = New System.Drawing.Point(24, 10)
-        Me.Button11.Name = "Button11"
+        Me.Button11.Name = "_cmdDoAddThisStoreItems_19"
         Me.Button11.Size = New System.Drawing.Size(28, 19)
         Me.Button11.TabIndex = 35
         Me.Button11.Tag = ""
@@ -510,7 +510,7 @@ Partial Class frmWebUpload
         Me.Button11.UseVisualStyleBackColor = False
         Me.Label27.AutoSize = True
         Me.Label27.Location = New System.Drawing.Point(154, 11)
-        Me.Label27.Name = "Label27"
+        Me.Label27.Name = "_lblUpdateChannelItems_19"
         Me.Label27.Size = New System.Drawing.Size(39, 13)
         Me.Label27.TabIndex = 17
         Me.Label27.Text = "Label6"
@@ -536,7 +536,7 @@ Partial Class frmWebUpload
         Me._chkUpdateAutoActiveItems_19.UseVisualStyleBackColor = True
         Me.Button12.BackColor = System.Drawing.Color.Chartreuse
         Me.Button12.Location = New System.Drawing.Point(99, 12)
-        Me.Button12.Name = "Button12"
+        Me.Button12.Name = "_cmdDoUpdateThisStoreItems_19"
         Me.Button12.Size = New System.Drawing.Size(28, 19)
         Me.Button12.TabIndex = 36
         Me.Button12.Tag = "\Update for this store"
@@ -614,7 +614,7 @@ Partial Class frmWebUpload
         Me.Label28.Text = "19"
         Me.Label29.AutoSize = True
         Me.Label29.Location = New System.Drawing.Point(154, 12)
-        Me.Label29.Name = "Label29"
+        Me.Label29.Name = "_lblUpdateChannelItems_18"
         Me.Label29.Size = New System.Drawing.Size(39, 13)
         Me.Label29.TabIndex = 15
         Me.Label29.Text = "Label6"
@@ -640,7 +640,7 @@ Partial Class frmWebUpload
         Me._chkUpdateAutoActiveItems_18.UseVisualStyleBackColor = True
         Me.Button13.BackColor = System.Drawing.Color.Chartreuse
         Me.Button13.Location = New System.Drawing.Point(26, 12)
-        Me.Button13.Name = "Button13"
+        Me.Button13.Name = "_cmdDoAddThisStoreItems_18"
         Me.Button13.Size = New System.Drawing.Size(28, 19)
         Me.Button13.TabIndex = 34
         Me.Button13.Tag = ""
@@ -648,7 +648,7 @@ Partial Class frmWebUpload
         Me.Button13.UseVisualStyleBackColor = False
         Me.Button14.BackColor = System.Drawing.Color.Chartreuse
         Me.Button14.Location = New System.Drawing.Point(99, 7)
-        Me.Button14.Name = "Button14"
+        Me.Button14.Name = "_cmdDoUpdateThisStoreItems_18"
         Me.Button14.Size = New System.Drawing.Size(28, 19)
         Me.Button14.TabIndex = 35
         Me.Button14.Tag = "\Update for this store"
@@ -726,7 +726,7 @@ Partial Class frmWebUpload
         Me.Label30.Text = "18"
         Me.Label31.AutoSize = True
         Me.Label31.Location = New System.Drawing.Point(154, 7)
-        Me.Label31.Name = "Label31"
+        Me.Label31.Name = "_lblUpdateChannelItems_17"
         Me.Label31.Size = New System.Drawing.Size(39, 13)
         Me.Label31.TabIndex = 13
         Me.Label31.Text = "Label6"
@@ -752,7 +752,7 @@ Partial Class frmWebUpload
         Me._chkUpdateAutoActiveItems_17.UseVisualStyleBackColor = True
         Me.Button15.BackColor = System.Drawing.Color.Chartreuse
         Me.Button15.Location = New System.Drawing.Point(25, 5)
-        Me.Button15.Name = "Button15"
+        Me.Button15.Name = "_cmdDoAddThisStoreItems_17"
         Me.Button15.Size = New System.Drawing.Size(28, 19)
         Me.Button15.TabIndex = 33
         Me.Button15.Tag = ""
@@ -760,7 +760,7 @@ Partial Class frmWebUpload
         Me.Button15.UseVisualStyleBackColor = False
         Me.Button16.BackColor = System.Drawing.Color.Chartreuse
         Me.Button16.Location = New System.Drawing.Point(99, 5)
-        Me.Button16.Name = "Button16"
+        Me.Button16.Name = "_cmdDoUpdateThisStoreItems_17"
         Me.Button16.Size = New System.Drawing.Size(28, 19)
         Me.Button16.TabIndex = 34
         Me.Button16.Tag = "\Update for this store"

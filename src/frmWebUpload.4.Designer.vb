@@ -33,7 +33,7 @@ Partial Class frmWebUpload
         '
         Me.Label33.AutoSize = True
         Me.Label33.Location = New System.Drawing.Point(154, 7)
-        Me.Label33.Name = "Label33"
+        Me.Label33.Name = "_lblUpdateChannelItems_16"
         Me.Label33.Size = New System.Drawing.Size(39, 13)
         Me.Label33.TabIndex = 11
         Me.Label33.Text = "Label6"
@@ -68,7 +68,7 @@ Partial Class frmWebUpload
         '
         Me.Button17.BackColor = System.Drawing.Color.Chartreuse
         Me.Button17.Location = New System.Drawing.Point(25, 7)
-        Me.Button17.Name = "Button17"
+        Me.Button17.Name = "_cmdDoAddThisStoreItems_16"
         Me.Button17.Size = New System.Drawing.Size(28, 19)
         Me.Button17.TabIndex = 32
         Me.Button17.Tag = ""
@@ -79,7 +79,7 @@ Partial Class frmWebUpload
         '
         Me.Button18.BackColor = System.Drawing.Color.Chartreuse
         Me.Button18.Location = New System.Drawing.Point(99, 7)
-        Me.Button18.Name = "Button18"
+        Me.Button18.Name = "_cmdDoUpdateThisStoreItems_16"
         Me.Button18.Size = New System.Drawing.Size(28, 19)
         Me.Button18.TabIndex = 33
         Me.Button18.Tag = "\Update for this store"
@@ -181,7 +181,7 @@ Partial Class frmWebUpload
         '
         Me.Label35.AutoSize = True
         Me.Label35.Location = New System.Drawing.Point(154, 10)
-        Me.Label35.Name = "Label35"
+        Me.Label35.Name = "_lblUpdateChannelItems_15"
         Me.Label35.Size = New System.Drawing.Size(39, 13)
         Me.Label35.TabIndex = 9
         Me.Label35.Text = "Label6"
@@ -216,7 +216,7 @@ Partial Class frmWebUpload
         '
         Me.Button19.BackColor = System.Drawing.Color.Chartreuse
         Me.Button19.Location = New System.Drawing.Point(25, 7)
-        Me.Button19.Name = "Button19"
+        Me.Button19.Name = "_cmdDoAddThisStoreItems_15"
         Me.Button19.Size = New System.Drawing.Size(28, 19)
         Me.Button19.TabIndex = 31
         Me.Button19.Tag = ""
@@ -227,7 +227,7 @@ Partial Class frmWebUpload
         '
         Me.Button20.BackColor = System.Drawing.Color.Chartreuse
         Me.Button20.Location = New System.Drawing.Point(99, 6)
-        Me.Button20.Name = "Button20"
+        Me.Button20.Name = "_cmdDoUpdateThisStoreItems_15"
         Me.Button20.Size = New System.Drawing.Size(28, 19)
         Me.Button20.TabIndex = 32
         Me.Button20.Tag = "\Update for this store"
@@ -329,7 +329,7 @@ Partial Class frmWebUpload
         '
         Me.Button21.BackColor = System.Drawing.Color.Chartreuse
         Me.Button21.Location = New System.Drawing.Point(24, 10)
-        Me.Button21.Name = "Button21"
+        Me.Button21.Name = "_cmdDoAddThisStoreItems_14"
         Me.Button21.Size = New System.Drawing.Size(28, 19)
         Me.Button21.TabIndex = 35
         Me.Button21.Tag = ""
@@ -340,7 +340,7 @@ Partial Class frmWebUpload
         '
         Me.Label37.AutoSize = True
         Me.Label37.Location = New System.Drawing.Point(154, 11)
-        Me.Label37.Name = "Label37"
+        Me.Label37.Name = "_lblUpdateChannelItems_14"
         Me.Label37.Size = New System.Drawing.Size(39, 13)
         Me.Label37.TabIndex = 17
         Me.Label37.Text = "Label6"
@@ -375,7 +375,7 @@ Partial Class frmWebUpload
         '
         Me.Button22.BackColor = System.Drawing.Color.Chartreuse
         Me.Button22.Location = New System.Drawing.Point(99, 12)
-        Me.Button22.Name = "Button22"
+        Me.Button22.Name = "_cmdDoUpdateThisStoreItems_14"
         Me.Button22.Size = New System.Drawing.Size(28, 19)
         Me.Button22.TabIndex = 36
         Me.Button22.Tag = "\Update for this store"
@@ -477,7 +477,7 @@ Partial Class frmWebUpload
         '
         Me.Label39.AutoSize = True
         Me.Label39.Location = New System.Drawing.Point(154, 12)
-        Me.Label39.Name = "Label39"
+        Me.Label39.Name = "_lblUpdateChannelItems_13"
         Me.Label39.Size = New System.Drawing.Size(39, 13)
         Me.Label39.TabIndex = 15
         Me.Label39.Text = "Label6"
@@ -512,7 +512,7 @@ Partial Class frmWebUpload
         '
         Me.Button23.BackColor = System.Drawing.Color.Chartreuse
         Me.Button23.Location = New System.Drawing.Point(26, 12)
-        Me.Button23.Name = "Button23"
+        Me.Button23.Name = "_cmdDoAddThisStoreItems_13"
         Me.Button23.Size = New System.Drawing.Size(28, 19)
         Me.Button23.TabIndex = 34
         Me.Button23.Tag = ""
@@ -523,7 +523,7 @@ Partial Class frmWebUpload
         '
         Me.Button24.BackColor = System.Drawing.Color.Chartreuse
         Me.Button24.Location = New System.Drawing.Point(99, 7)
-        Me.Button24.Name = "Button24"
+        Me.Button24.Name = "_cmdDoUpdateThisStoreItems_13"
         Me.Button24.Size = New System.Drawing.Size(28, 19)
         Me.Button24.TabIndex = 35
         Me.Button24.Tag = "\Update for this store"
@@ -625,7 +625,7 @@ Partial Class frmWebUpload
         '
         Me.Label41.AutoSize = True
         Me.Label41.Location = New System.Drawing.Point(154, 7)
-        Me.Label41.Name = "Label41"
+        Me.Label41.Name = "_lblUpdateChannelItems_12"
         Me.Label41.Size = New System.Drawing.Size(39, 13)
         Me.Label41.TabIndex = 13
         Me.Label41.Text = "Label6"
@@ -660,7 +660,7 @@ Partial Class frmWebUpload
         '
         Me.Button25.BackColor = System.Drawing.Color.Chartreuse
         Me.Button25.Location = New System.Drawing.Point(25, 5)
-        Me.Button25.Name = "Button25"
+        Me.Button25.Name = "_cmdDoAddThisStoreItems_12"
         Me.Button25.Size = New System.Drawing.Size(28, 19)
         Me.Button25.TabIndex = 33
         Me.Button25.Tag = ""
@@ -671,7 +671,7 @@ Partial Class frmWebUpload
         '
         Me.Button26.BackColor = System.Drawing.Color.Chartreuse
         Me.Button26.Location = New System.Drawing.Point(99, 5)
-        Me.Button26.Name = "Button26"
+        Me.Button26.Name = "_cmdDoUpdateThisStoreItems_12"
         Me.Button26.Size = New System.Drawing.Size(28, 19)
         Me.Button26.TabIndex = 34
         Me.Button26.Tag = "\Update for this store"
@@ -773,7 +773,7 @@ Partial Class frmWebUpload
         '
         Me.Label43.AutoSize = True
         Me.Label43.Location = New System.Drawing.Point(154, 7)
-        Me.Label43.Name = "Label43"
+        Me.Label43.Name = "_lblUpdateChannelItems_11"
         Me.Label43.Size = New System.Drawing.Size(39, 13)
         Me.Label43.TabIndex = 11
         Me.Label43.Text = "Label6"
@@ -808,7 +808,7 @@ Partial Class frmWebUpload
         '
         Me.Button27.BackColor = System.Drawing.Color.Chartreuse
         Me.Button27.Location = New System.Drawing.Point(25, 7)
-        Me.Button27.Name = "Button27"
+        Me.Button27.Name = "_cmdDoAddThisStoreItems_11"
         Me.Button27.Size = New System.Drawing.Size(28, 19)
         Me.Button27.TabIndex = 32
         Me.Button27.Tag = ""
@@ -819,7 +819,7 @@ Partial Class frmWebUpload
         '
         Me.Button28.BackColor = System.Drawing.Color.Chartreuse
         Me.Button28.Location = New System.Drawing.Point(99, 7)
-        Me.Button28.Name = "Button28"
+        Me.Button28.Name = "_cmdDoUpdateThisStoreItems_11"
         Me.Button28.Size = New System.Drawing.Size(28, 19)
         Me.Button28.TabIndex = 33
         Me.Button28.Tag = "\Update for this store"
@@ -921,7 +921,7 @@ Partial Class frmWebUpload
         '
         Me.Label45.AutoSize = True
         Me.Label45.Location = New System.Drawing.Point(154, 10)
-        Me.Label45.Name = "Label45"
+        Me.Label45.Name = "_lblUpdateChannelItems_10"
         Me.Label45.Size = New System.Drawing.Size(39, 13)
         Me.Label45.TabIndex = 9
         Me.Label45.Text = "Label6"
@@ -956,7 +956,7 @@ Partial Class frmWebUpload
         '
         Me.Button29.BackColor = System.Drawing.Color.Chartreuse
         Me.Button29.Location = New System.Drawing.Point(25, 7)
-        Me.Button29.Name = "Button29"
+        Me.Button29.Name = "_cmdDoAddThisStoreItems_10"
         Me.Button29.Size = New System.Drawing.Size(28, 19)
         Me.Button29.TabIndex = 31
         Me.Button29.Tag = ""
@@ -967,7 +967,7 @@ Partial Class frmWebUpload
         '
         Me.Button30.BackColor = System.Drawing.Color.Chartreuse
         Me.Button30.Location = New System.Drawing.Point(99, 6)
-        Me.Button30.Name = "Button30"
+        Me.Button30.Name = "_cmdDoUpdateThisStoreItems_10"
         Me.Button30.Size = New System.Drawing.Size(28, 19)
         Me.Button30.TabIndex = 32
         Me.Button30.Tag = "\Update for this store"
