@@ -12,6 +12,10 @@ key="$MONO_REGISTRY_PATH/LocalMachine/software/microsoft/net framework setup/ndp
 [ -f "$key/values.xml" ] || { mkdir -p "$key"; echo '<values><value name="Version" type="string">4.8.04084</value></values>' > "$key/values.xml"; }
 exe="$here/src/bin/Debug/net48/VelmeLor.exe"
 [ -f "$exe" ] || dotnet build "$here/src/VelmeLor.vbproj" -v q -nologo
+# The installer's part: the map and SQL files beside the exe go into the working folder's MAPs\ and SQL\,
+# where the program reads them (files already there are kept).
+prod="$data/Documents/LorveTor/VelmeLor"
+for d in MAPs SQL; do mkdir -p "$prod/$d"; cp -n "$(dirname "$exe")/$d/"* "$prod/$d/"; done
 if [ -z "${DISPLAY:-}" ]; then run=(xvfb-run -a -s "-screen 0 1400x1000x24"); else run=(); fi
 cd "$(dirname "$exe")"
 exec "${run[@]}" mono "$exe" "$@"

@@ -412,6 +412,7 @@ bye:
     Public Function CloseFileNo(Optional ByRef pNo As Object = 1, Optional ByRef pCloseFSOs As Object = True) As Boolean
         On Error Resume Next
         If pNo > 0 Then FileClose(pNo)
+        If pCloseFSOs AndAlso GenTextStr IsNot Nothing Then GenTextStr.Close() : GenTextStr = Nothing
         Return True
     End Function
 

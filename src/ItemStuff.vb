@@ -124,14 +124,16 @@ Module ItemStuff
             GetFldIfThere(QBPOSCommon.ItemType, pgmFItemType, False, pOffSet)
 
             ' Scans the 15 item-name field slots. With store option 33 checked, the first
-            ' non-empty slot wins. Otherwise the loop runs through every slot, so Item ends with
-            ' whatever the last read leaves.
+            ' non-empty slot wins. Otherwise the item is the first slot, and the others are
+            ' appended below as sub-items.
             For iv = pgmFInvItem To (pgmFInvItem + 15 - 1)
                 GetFldIfThere(QBPOSCommon.Item, iv, False, pOffSet, B3)
                 If FormStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(33) Then ' Run Event Specified by Name 2019/01/13
                     If QBPOSCommon.Item <> "" Then
                         Exit For
                     End If
+                Else
+                    Exit For
                 End If
             Next
 

@@ -120,6 +120,7 @@ Partial Module QBPOSCommon
 			Else
 				' Each memo field found is put in front of the running text. For example, Memo "A"
 				' and Memo2 "B" give "B A".
+				TempStr24 = ""
 				For I = pgmFMemo To pgmFMemo9
 					GetFldIfThere(Datestr, I, False, 0, Found, Nothing, True)
 					If Found AndAlso Datestr <> "" Then

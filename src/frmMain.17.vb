@@ -87,6 +87,7 @@ Partial Friend Class frmMain
             For fldNdx = 1 To TI
                 nxtFlds(fldNdx) = War(1, fldNdx)
             Next
+            ln = Join(nxtFlds, vbTab) ' the heading row, as the text path's first record
             fldNdx = fldNdx
 
 
@@ -188,8 +189,8 @@ Partial Friend Class frmMain
             Next
         End If
 
-        ' On the spreadsheet path ln is still empty here, so this always reads at least one more
-        ' record there. A marker line or an empty line causes up to two further reads.
+        ' ln holds the first record read (on the spreadsheet path, the heading row). A marker line
+        ' or an empty line causes up to two further reads.
         If Strings.Left(nxtFlds(1), Len("AaaTeXdownload")) = "AaaTeXdownload" OrElse ln = "" Then
             ln = GetRec(True) 'have to read in the first record to make everything start OK
 

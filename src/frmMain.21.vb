@@ -392,7 +392,7 @@ Partial Friend Class frmMain
                             Ndx = Ndx
                         End If
                     Else
-                        D = GetTaxAmt(, True)
+                        D = GetTaxAmt(False, True)
                         dTotalTaxSetIn4Line += D
                     End If
                 End If

@@ -75,9 +75,9 @@ Partial Friend Class frmMain
                 TCnt = TCnt
             End If
 
-            ' An empty amount means the slot is unused, so it changes neither the discount nor the
-            ' tender totals.
-            If sDiscV <> "" Then
+            ' A zero amount (GetAmt gives "0.00" for an unmapped slot) means the slot is unused, so it
+            ' changes neither the discount nor the tender totals.
+            If Val(sDiscV) <> 0 Then
                 'these are the only 2 with amounts
                 If FormStoresAdvanced.optDiscAreAmts(ThisStoreNdx).Checked = True AndAlso sDiscV.Contains("%") = False Then
                     TCnt = TCnt

@@ -68,12 +68,10 @@ Partial Friend Class frmMain
 
         ElseIf optTempSalesReceipt.Checked = True Then
             pOutTypeStr = "SR"
-            ' pNo is passed as the reference-number filter; on success the fetched document is
-            ' read from QBPOSCommon.SalesReceiptRet rather than from the return value.
-            rslt = QBPOSCommon.SalesReceiptQuerySub("", pNo, "", "", "", "", "", "", "", Nothing, Nothing, True, 500, True, "", "", Nothing, Nothing, "", "")
-            If rslt Then
-                pOutObj = QBPOSCommon.SalesReceiptRet
-            End If
+            ' pNo is passed as the reference-number filter. The query also returns True when nothing
+            ' matches, so only a receipt handed back counts as found.
+            QBPOSCommon.SalesReceiptQuerySub("", pNo, "", "", "", "", "", "", "", Nothing, Nothing, True, 500, True, "", "", Nothing, pOutObj, "", "")
+            rslt = pOutObj IsNot Nothing
         ElseIf optTempSalesOrder.Checked = True Then
             pOutTypeStr = "SO"
             ' Same pattern as the receipt branch, but the result is read from

@@ -17,6 +17,8 @@ Public NotInheritable Class ProgramRun
         New KeyValuePair(Of String, String)("run as a different edition", "No")}
     ''' <summary>Every message the program showed, in order.</summary>
     Public Shared ReadOnly Messages As New List(Of String)
+    ''' <summary>The main window's status line when the start-up has completed (later jobs change it).</summary>
+    Public Shared StartMessage As String
     Private Shared UiThread As Thread
     Private Shared ReadOnly Gate As New Object
 
@@ -39,6 +41,13 @@ Public NotInheritable Class ProgramRun
             Dim prod = Path.Combine(DataDir, "Documents", "LorveTor", "VelmeLor")
             Directory.CreateDirectory(prod)
             IO.File.WriteAllText(Path.Combine(prod, "VelmeLor.ini"), "[frmSettings]" & vbCrLf & "chkDontCheckUpdates=True" & vbCrLf & "[]" & vbCrLf)
+            ' And what it installs: the map and SQL files beside the program, in the working folder.
+            For Each folderName In {"MAPs", "SQL"}
+                Directory.CreateDirectory(Path.Combine(prod, folderName))
+                For Each fileName In Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, folderName))
+                    IO.File.Copy(fileName, Path.Combine(prod, folderName, Path.GetFileName(fileName)), True)
+                Next
+            Next
 
             Dim ownCommand = Interaction.Command()
             UiThread = New Thread(AddressOf aaaBase.Main) With {.IsBackground = True}
@@ -56,6 +65,7 @@ Public NotInheritable Class ProgramRun
             While Not CommonM.MainComplete AndAlso Date.Now < limit
                 Thread.Sleep(100)
             End While
+            StartMessage = OnUi(Function() aaaBase.FormMain.lblMsg.Text)
         End SyncLock
     End Sub
 

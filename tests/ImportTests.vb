@@ -1,0 +1,126 @@
+Imports System.Xml.Linq
+Imports VelmeLor
+
+''' <summary>
+''' Import File (issue 13): an order file in the main window's file list, through cmdGo, into the QuickBooks
+''' POS stand-in, with the interface set up as a user sets it: a CustomCart{File} cart with the shipped map,
+''' customers added, order flagging with the done-control file.
+''' </summary>
+<Collection("Program")>
+Public Class ImportTests
+    Private Const Heading As String = "Order Number,Order Date,First Name,Last Name,Email,Phone,Address,City,State,Zip,Item,Description,Quantity,Price,Shipping,Ship Method,Tax,Discount,Order Total,Payment Method,Note"
+    Private Shared ReadOnly DataFolder As String = Path.Combine(ProgramRun.DataDir, "Documents", "LorveTor", "VelmeLor", "Data")
+    Private Shared SetUp As Boolean
+
+    ''' <summary>Two lines of one order: the customer is added and both items, already in QBPOS, are found.</summary>
+    <Fact>
+    Public Sub CsvOrderBecomesSalesReceiptWithItsCustomerAndLines()
+        Dim msg = Import("imp5001.csv", Heading & vbCrLf &
+            "5001,12/03/2026,Tess,Tester,tess@example.com,555-0501,5 Test Rd,Albany,NY,12207,IMP-MUG,Mug,2,8.00,3.00,UPS,0.00,1.00,24.00,Visa,Ring bell" & vbCrLf &
+            "5001,12/03/2026,Tess,Tester,tess@example.com,555-0501,5 Test Rd,Albany,NY,12207,IMP-CUP,Cup,1,6.00,3.00,UPS,0.00,1.00,24.00,Visa,Ring bell" & vbCrLf)
+        Assert.Contains("Orders=1,", msg)
+        Assert.Contains("Customers added=1,", msg)
+
+        Dim data = QBPOSData()
+        Dim customer = data.Elements("CustomerRet").Single(Function(c) c.Element("LastName")?.Value = "Tester")
+        Assert.Equal("Tess", customer.Element("FirstName").Value)
+        Assert.Equal("Albany", customer.Element("BillAddress").Element("City").Value)
+        Dim receipt = data.Elements("SalesReceiptRet").Single(Function(r) r.Element("CustomerListID").Value = customer.Element("ListID").Value)
+        Assert.Equal({"IMP-MUG 2 8.00", "IMP-CUP 1 6.00"}, receipt.Elements("SalesReceiptItemRet").Select(Function(l) l.Element("ALU").Value & " " & l.Element("Qty").Value & " " & l.Element("Price").Value).ToArray())
+        Assert.Equal("3.00", receipt.Element("ShippingInformation").Element("Shipping").Value)
+        Assert.Equal("1", receipt.Element("Discount").Value)
+        Assert.Equal("24", receipt.Element("TenderCreditCardRet").Element("TenderAmount").Value)
+        Assert.Equal("Ring bell", receipt.Element("Memo").Value)
+    End Sub
+
+    ''' <summary>The done-control file flags an imported order, so a second import of the same file skips it.</summary>
+    <Fact>
+    Public Sub OrderImportedOnceIsSkippedTheSecondTime()
+        Dim file = Heading & vbCrLf & "5101,12/03/2026,Dan,Twice,dan@example.com,555-0511,1 Dup St,Troy,NY,12180,IMP-MUG,Mug,1,8.00,0.00,,0.00,0.00,8.00,Visa," & vbCrLf
+        Assert.Contains("Orders=1,", Import("imp5101.csv", file))
+        Assert.Contains("Orders=0,", Import("imp5101.csv", file))
+        Assert.Single(ReceiptsOf("Twice"))
+        Assert.Contains("5101", IO.File.ReadAllText(Path.Combine(ProgramRun.DataDir, "Documents", "LorveTor", "VelmeLor", "CTL", "TestShopDone.ctl")))
+    End Sub
+
+    ''' <summary>With Add Item off, an order whose item QBPOS lacks is reported and not imported.</summary>
+    <Fact>
+    Public Sub MissingItemWithAddItemOffIsReported()
+        Dim msg = Import("imp5201.csv", Heading & vbCrLf & "5201,12/03/2026,Nia,Noitem,nia@example.com,555-0521,2 Gap Rd,Utica,NY,13501,IMP-NONE,Ghost,1,5.00,0.00,,0.00,0.00,5.00,Visa," & vbCrLf)
+        Assert.Contains("Orders=0,", msg)
+        Assert.Empty(ReceiptsOf("Noitem"))
+        Assert.Contains(ProgramRun.Messages, Function(m) m.Contains("IMP-NONE"))
+    End Sub
+
+    ''' <summary>A file whose headings the map doesn't know, an empty file and a file of junk: reported, nothing imported.</summary>
+    <Theory>
+    <InlineData("imp5301.csv", "Ref,When,Who,What,How Many" & vbCrLf & "5301,12/03/2026,Wes,IMP-MUG,1" & vbCrLf, "Column headings not found")>
+    <InlineData("imp5302.csv", "", "No orders in file")>
+    <InlineData("imp5303.csv", "%%%%%%%%%%%%" & vbCrLf & "!!!!!!!!" & vbCrLf, "Column headings not found")>
+    Public Sub BadFileIsReportedAndNothingImported(pFile As String, pContent As String, pReport As String)
+        Ready()
+        Dim before = QBPOSData().Elements("SalesReceiptRet").Count()
+        Import(pFile, pContent)
+        Assert.Contains(ProgramRun.Messages, Function(m) m.Contains(pReport))
+        Assert.Equal(before, QBPOSData().Elements("SalesReceiptRet").Count())
+        Assert.True(ProgramRun.OnUi(Function() aaaBase.FormMain.cmdGo.Enabled))
+    End Sub
+
+    ''' <summary>Writes the file into the Data folder, selects it in filXLS, picks Sales Receipt and clicks Import File.</summary>
+    Private Shared Function Import(pFile As String, pContent As String) As String
+        Ready()
+        IO.File.WriteAllText(Path.Combine(DataFolder, pFile), pContent)
+        Return ProgramRun.OnUi(Function()
+                                   Dim f = aaaBase.FormMain
+                                   f.SSTab1.SelectedIndex = 0
+                                   If Not f.filXLS.Visible Then f.cmdShowStatus.PerformClick()
+                                   f.txtPattern.Text = "*.csv"
+                                   f.cmdRefresh.PerformClick()
+                                   f.filXLS.ClearSelected()
+                                   f.filXLS.SetSelected(f.filXLS.Items.IndexOf(pFile), True)
+                                   f.optSalesReceipt.Checked = True
+                                   f.cmdGo.PerformClick()
+                                   Return f.lblMsg.Text
+                               End Function)
+    End Function
+
+    ''' <summary>
+    ''' The store's items in QBPOS, then the interface as a user sets it up: the cart (not restarting), its
+    ''' name, the settings the import checks for, and order flagging.
+    ''' </summary>
+    Private Shared Sub Ready()
+        ProgramRun.Start()
+        If SetUp Then Return
+        SetUp = True
+        ProgramRun.Answers.Add(New KeyValuePair(Of String, String)("program must restart", "No"))
+        ProgramRun.OnUi(Sub()
+                            For Each alu In {"IMP-MUG", "IMP-CUP"}
+                                QBPOSCommon.QBPOSSessionManager.DoRequestsFromXMLString("<QBPOSXML><QBPOSXMLMsgsRq><ItemInventoryAddRq><ItemInventoryAdd>" &
+                                    "<ItemType t=""ENItemType"">itInventory</ItemType><ALU>" & alu & "</ALU><Desc1>" & alu & "</Desc1><Price1>1.00</Price1>" &
+                                    "</ItemInventoryAdd></ItemInventoryAddRq></QBPOSXMLMsgsRq></QBPOSXML>")
+                            Next
+                            Dim f = aaaBase.FormMain
+                            f.cboCart(0).Text = "CustomCart{File}"
+                            f.txtStoreName(0).Text = "TestShop"
+                            f.FillStoreCurrent()
+                            f.cboStoreCurrent.SelectedIndex = 0
+                            f.chkAddCust.Checked = True
+                            f.chkAddItem.Checked = False
+                            aaaBase.FormSettings.cboTaxCategory.Text = "Tax"
+                            aaaBase.FormSettings.cboNonTaxItem.Text = "Non"
+                            aaaBase.FormStoresAdvanced.lstOptsStore(0).SetItemChecked(9, True)
+                            aaaBase.FormWebDownload.chkSQLTransOK(0).Checked = True
+                            aaaBase.FormWebDownload.txtTrnsOKSQLStringFFN(0).Text = "Dummy.cmd"
+                        End Sub)
+    End Sub
+
+    Private Shared Function QBPOSData() As XElement
+        Return XElement.Load(Directory.GetFiles(ProgramRun.DataDir, "QBPOS-*.xml").Single())
+    End Function
+
+    Private Shared Function ReceiptsOf(pLastName As String) As IEnumerable(Of XElement)
+        Dim data = QBPOSData()
+        Dim ids = data.Elements("CustomerRet").Where(Function(c) c.Element("LastName")?.Value = pLastName).Select(Function(c) c.Element("ListID").Value).ToList()
+        Return data.Elements("SalesReceiptRet").Where(Function(r) ids.Contains(r.Element("CustomerListID")?.Value)).ToList()
+    End Function
+End Class
