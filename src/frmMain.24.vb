@@ -407,6 +407,12 @@ VbErr:
         End If
 
         tVR = ""
+        ' With "If not found bring up Not Found Dialog" the user adds, maps or skips the item there.
+        If chkItemNotFoundAsk.Checked Then
+            TestNotFound()
+            PreAddTheItem = True
+            GoTo L0
+        End If
         PreAddTheItem = AddTheItem(tItem, tAmtSell, tIITP, tInvRet, tIncAcct, tCOGSAcct, tBthAcct, tExpAcct, PriceStr, sCost, tCat4TaxSt, "", tCOGS, tVR)
 
 L0:
