@@ -251,6 +251,7 @@ Partial Class frmMain
 			Me._Frame2_0.Controls.Add(_optCustLFNamePhone_1)
 			Me._Frame2_0.Controls.Add(_optCustFLName_1)
 			Me._Frame2_0.Controls.Add(_optCustLFName_1)
+			Me._Frame2_0.Controls.Add(_optCustBlankThenEmail_1)
 			Me._Frame2_0.Controls.Add(_optCustFLNamePhone_1)
 			Me._Frame2_0.Controls.Add(_optNameEmail_1)
 			Me._Frame2_0.Controls.Add(_optCustNameOnly_1)
@@ -375,6 +376,19 @@ Partial Class frmMain
 			Me._optCustLFName_1.Text = "Last, First Name"
 			ToolTip1.SetToolTip(Me._optCustLFName_1, "Last comma space first")
 			Me._optCustLFName_1.UseVisualStyleBackColor = False
+			Me._optCustBlankThenEmail_1.AutoSize = True
+			Me._optCustBlankThenEmail_1.BackColor = System.Drawing.SystemColors.Control
+			Me._optCustBlankThenEmail_1.Cursor = System.Windows.Forms.Cursors.Default
+			Me._optCustBlankThenEmail_1.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+			Me._optCustBlankThenEmail_1.ForeColor = System.Drawing.SystemColors.ControlText
+			Me._optCustBlankThenEmail_1.Location = New System.Drawing.Point(261, 144)
+			Me._optCustBlankThenEmail_1.Name = "_optCustBlankThenEmail_1"
+			Me._optCustBlankThenEmail_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+			Me._optCustBlankThenEmail_1.Size = New System.Drawing.Size(124, 18)
+			Me._optCustBlankThenEmail_1.TabIndex = 504
+			Me._optCustBlankThenEmail_1.Tag = "optCustBlankThenEmail"
+			Me._optCustBlankThenEmail_1.Text = "Use Email if no name"
+			Me._optCustBlankThenEmail_1.UseVisualStyleBackColor = False
 			Me._optCustFLNamePhone_1.AutoSize = True
 			Me._optCustFLNamePhone_1.BackColor = System.Drawing.SystemColors.Control
 			Me._optCustFLNamePhone_1.Cursor = System.Windows.Forms.Cursors.Default

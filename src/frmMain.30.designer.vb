@@ -56,6 +56,7 @@ Partial Class frmMain
     Friend WithEvents Label115 As System.Windows.Forms.Label
     Friend WithEvents _lstFTPOptions_0 As System.Windows.Forms.CheckedListBox
     Public WithEvents _optCustBlankThenEmail_0 As System.Windows.Forms.RadioButton
+    Public WithEvents _optCustBlankThenEmail_1 As System.Windows.Forms.RadioButton
     Friend WithEvents TabControl2 As System.Windows.Forms.TabControl
     Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
     Friend WithEvents TabPage4 As System.Windows.Forms.TabPage

@@ -196,6 +196,7 @@ Partial Class frmMain
         Me._txtBaseURL_0 = New System.Windows.Forms.TextBox
         Me._Frame2_1 = New System.Windows.Forms.GroupBox
         Me._optCustBlankThenEmail_0 = New System.Windows.Forms.RadioButton
+        Me._optCustBlankThenEmail_1 = New System.Windows.Forms.RadioButton
         Me._optCustLastAndFirst_0 = New System.Windows.Forms.RadioButton
         Me._optCustLName_0 = New System.Windows.Forms.RadioButton
         Me.Label50 = New System.Windows.Forms.Label
