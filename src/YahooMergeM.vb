@@ -127,7 +127,7 @@ Module YahooMergeM
             If frmSettings.chkDontUseExcelForYahoo.Checked Then
 
                 Dim hdr As String = LineInput(ArchAR(i))
-                If Not ParseCSV(hdr, CommonM.Flds) Then
+                If Not ParseCSV(hdr, CommonM.Flds, pStartNo:=1) Then
                     Call CloseWmsg("Yahoo Merge ParseCSV failed")
                 End If
                 yHdrAR(i) = hdr
@@ -174,7 +174,7 @@ Module YahooMergeM
                 If EOF(Pflddta3) Then Exit For
                 If Row > 1 Then
                     ln = LineInput(Pflddta3)
-                    If Not ParseCSV(ln, CommonM.Flds, ",", , 90) Then
+                    If Not ParseCSV(ln, CommonM.Flds, ",", , 90, pStartNo:=1) Then
 
                         Call CloseWmsg("Yahoo Merge ParseCSV failed (p)")
                     End If
@@ -213,7 +213,7 @@ Module YahooMergeM
                 If EOF(Pflddta1) Then Exit For
                 If Row > 1 Then
                     ln = LineInput(Pflddta1)
-                    If Not ParseCSV(ln, CommonM.Flds) Then
+                    If Not ParseCSV(ln, CommonM.Flds, pStartNo:=1) Then
 
                         Call CloseWmsg("Yahoo Merge ParseCSV failed (o)")
                     End If
@@ -247,7 +247,7 @@ Module YahooMergeM
                 If EOF(Pflddta2) Then Exit For
                 If Row > 1 Then
                     ln = LineInput(Pflddta2)
-                    If Not ParseCSV(ln, CommonM.Flds, , , 72) Then
+                    If Not ParseCSV(ln, CommonM.Flds, , , 72, pStartNo:=1) Then
 
                         Call CloseWmsg("Yahoo Merge ParseCSV failed (cf)")
                     End If
@@ -353,7 +353,7 @@ Module YahooMergeM
                 If EOF(Pflddta_shipzone) Then Exit For
                 If Row > 1 Then
                     ln = LineInput(Pflddta_shipzone)
-                    If Not ParseCSV(ln, CommonM.Flds, , , 72) Then
+                    If Not ParseCSV(ln, CommonM.Flds, , , 72, pStartNo:=1) Then
 
                         Call CloseWmsg("Yahoo Merge ParseCSV failed (I)")
                     End If

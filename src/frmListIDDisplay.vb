@@ -216,6 +216,7 @@ Exit_Sub:
 
             Case Is = "Vendor"
 
+                Name = Trim(txtEntityName.Text)
                 ' The name is passed as the fourth argument, and the search-by-ListID argument is
                 ' left empty.
                 If Not VendorQuerySub(ListID, VendorRet, cJunk, Name, "", "", "", "", "", "", Nothing, "", False, True, 300, False, ErrDesc) Then

@@ -180,6 +180,7 @@ ChkREPITEMCSC:
                 FormProductUpdate = frmProductUpdate
                 FormCartDefaults = frmSettings
                 FormQBPOSStoresToSites = frmQBPOSStoresToSites
+                FormInventorySites = frmInventorySites
 
                 FormCustomFlds = frmCustomFlds
 

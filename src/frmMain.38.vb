@@ -548,8 +548,9 @@ CheckDesignerStudBegin:
         If Len(MyCommand) > 0 Then ' set in Sub Main
             ' With no slash, DoTheFile is called. Otherwise the text after the first slash is
             ' trimmed and uppercased. 'DOWNLOAD' starts a download as if the menu were clicked,
-            ' 'TIMER' does nothing here, and anything else, including text with '=', closes the
-            ' program with an unknown-command message.
+            ' 'TIMER' starts polling as File > Start Polling does (both clear MyCommand, which
+            ' PreDoIt would take as the file to import), and anything else, including text with
+            ' '=', closes the program with an unknown-command message.
             j = InStr(MyCommand, "/")
 
             If j = 0 Then
@@ -560,9 +561,11 @@ CheckDesignerStudBegin:
                 k = UBound(CommonM.sAR) ' if theser is a parameter
                 If S1 = "DOWNLOAD" Then
                     fnDebug("Main - command download ", 5, False, True, True, False, False, 100000, 10000000)
+                    MyCommand = ""
                     Call mnuDownload_Click(mnuDownload, New System.EventArgs())
                 ElseIf S1 = "TIMER" Then
-                    j = j
+                    MyCommand = ""
+                    Call mnuPollingStart_Click(mnuPollingStart, New System.EventArgs())
                 Else ' 20150409
                     CloseWmsg("Unknown line command " & MyCommand)
                 End If

@@ -405,7 +405,7 @@ ERR_Renamed:
 				Else
 					If FormSettings.optViewLogNotePad.Checked Then
 						cmd = pPgm & " """ & TheFFNT & """"
-						Call Shell(cmd, AppWinStyle.NormalFocus)
+						If pPgm = "Notepad" Then retB = ShellExecute(0, vbNullString, TheFFNT, vbNullString, OSCommon.LorveTorPath, 1) Else Call Shell(cmd, AppWinStyle.NormalFocus)
 						' DoEvents and the one-second sleep give the viewer time to open the copy.
 						' Only this branch reopens the log for appending when it was open before.
 						System.Windows.Forms.Application.DoEvents()

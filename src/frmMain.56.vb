@@ -424,7 +424,7 @@ DoStoreCreditErr:
 
     Private Sub CloseErrLogsToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles CloseErrLogsToolStripMenuItem.Click
 
-        If ErrLogOpened Then
+        If Not ErrLogOpened Then
             lblMsg.Text = "Err logs already closed"
         Else
             lblMsg.Text = "Err logs closed "

@@ -17,6 +17,8 @@ Public NotInheritable Class ProgramRun
         New KeyValuePair(Of String, String)("run as a different edition", "No")}
     ''' <summary>Every message the program showed, in order.</summary>
     Public Shared ReadOnly Messages As New List(Of String)
+    ''' <summary>The main window's message when the start-up had completed (later tests change it).</summary>
+    Public Shared ReadyMessage As String
     Private Shared UiThread As Thread
     Private Shared ReadOnly Gate As New Object
 
@@ -56,6 +58,7 @@ Public NotInheritable Class ProgramRun
             While Not CommonM.MainComplete AndAlso Date.Now < limit
                 Thread.Sleep(100)
             End While
+            ReadyMessage = OnUi(Function() aaaBase.FormMain.lblMsg.Text)
         End SyncLock
     End Sub
 

@@ -9,7 +9,7 @@ Public Class StartTests
         Assert.True(CommonM.MainComplete)
         Assert.Contains(ProgramRun.Messages, Function(m) m.Trim().StartsWith("Trial Ends in"))
         Assert.Equal("Ready, Select Interface from dropdown, then either one of the Download Buttons or select file and Import File",
-                     ProgramRun.OnUi(Function() aaaBase.FormMain.lblMsg.Text))
+                     ProgramRun.ReadyMessage)
         Assert.True(IO.File.Exists(Path.Combine(ProgramRun.DataDir, "QBPOS-My Store.xml")))
     End Sub
 End Class

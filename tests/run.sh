@@ -6,6 +6,7 @@
 set -euo pipefail
 cd "$(dirname "$0")/.."
 dotnet build tests/VelmeLor.Tests.vbproj -v q -nologo
+dotnet build stubs/CartServer/CartServer.vbproj -v q -nologo
 runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe"
 export MONO_IOMAP=all
 

@@ -1,0 +1,351 @@
+Imports System.Threading
+Imports System.Windows.Forms
+Imports Newtonsoft.Json.Linq
+Imports VelmeLor
+
+''' <summary>
+''' The main window's other jobs (issue 17), each driven from its menu item or button in the running
+''' program: Download All Channels, polling, Merge Downloaded Files, Write Pick Tickets File, the upload
+''' form, ListID lookups, POS Stores to Sites, Clear Authorizations, the logs, Open QuickBooks POS and
+''' change server, and the generic interfaces' script download.
+''' </summary>
+<Collection("Program")>
+Public Class OtherJobsTests
+    Private Const CartPort As Integer = 8116
+
+    ''' <summary>A click as the control gets it from the user (also for buttons on a tab not shown).</summary>
+    Private Shared Sub Click(c As Object)
+        Dim t = If(TypeOf c Is ToolStripItem, GetType(ToolStripItem), GetType(Control))
+        t.GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>
+    ''' The interfaces a user sets on the Interface tabs: each "name|cart|base URL" fills one row (with an
+    ''' empty map of the interface's name), the other rows are emptied, and the list is rebuilt.
+    ''' </summary>
+    Private Shared Sub Interfaces(ParamArray rows As String())
+        ProgramRun.OnUi(Sub()
+                            Dim f = aaaBase.FormMain
+                            aaaBase.DefaultCart = rows(0).Split("|"c)(1)
+                            aaaBase.FormSettings.chkTaxNone.Checked = True
+                            For i = 0 To f.txtBaseURL.Count - 1
+                                Dim r = If(i < rows.Length, rows(i), "||").Split("|"c)
+                                f.cboCart(i).SelectedIndex = Math.Max(0, f.cboCart(i).Items.IndexOf(r(1)))
+                                f.txtStoreName(i).Text = r(0)
+                                f.txtBaseURL(i).Text = r(2)
+                                If r(0) <> "" Then IO.File.WriteAllText(CommonM.MapPath.Replace("\", "/") & r(0) & ".Map", "")
+                            Next
+                            f.FillStoreCurrent()
+                            f.cboStoreCurrent.SelectedIndex = 0
+                        End Sub)
+    End Sub
+
+    ''' <summary>The cart web API stand-in, answering from its own data folder until it is killed.</summary>
+    Private Shared Function StartCarts(data As String) As Process
+        Directory.CreateDirectory(data)
+        Dim exe = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", "CartServer", "bin", "Debug", "net48", "CartServer.exe"))
+        Dim p = Process.Start(New ProcessStartInfo("mono", """" & exe & """ --port " & CartPort & " --data """ & data & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        p.StandardOutput.ReadLine()
+        Return p
+    End Function
+
+    Private Shared Function Requests(data As String) As String
+        Dim f = Path.Combine(data, "requests.log")
+        Return If(IO.File.Exists(f), IO.File.ReadAllText(f), "")
+    End Function
+
+    Private Shared Function Wait(done As Func(Of Boolean), seconds As Integer) As Boolean
+        Dim limit = Date.Now.AddSeconds(seconds)
+        While Not done() AndAlso Date.Now < limit
+            Thread.Sleep(200)
+        End While
+        Return done()
+    End Function
+
+    Private Shared Function QBPOSRequest(xml As String) As String
+        Return ProgramRun.OnUi(Function() QBPOSCommon.QBPOSSessionManager.DoRequestsFromXMLString("<QBPOSXML><QBPOSXMLMsgsRq onError=""stopOnError"">" & xml & "</QBPOSXMLMsgsRq></QBPOSXML>").ToXMLString())
+    End Function
+
+    <Fact>
+    Public Sub DownloadAllChannelsDownloadsEachActiveInterface()
+        ProgramRun.Start()
+        Dim data = Path.Combine(ProgramRun.DataDir, "carts-all")
+        Dim carts = StartCarts(data)
+        Try
+            Interfaces("All A|ProductCart{API}|http://127.0.0.1:" & CartPort & "/a/gateway.asp",
+                       "All B|ProductCart{API}|http://127.0.0.1:" & CartPort & "/b/gateway.asp",
+                       "All C|ProductCart{API}|http://127.0.0.1:" & CartPort & "/c/gateway.asp")
+            ProgramRun.OnUi(Sub()
+                                VelmeLor.My.MyProject.Forms.frmWebDownLoad.chkStoreInActive(2).Checked = True
+                                aaaBase.FormMain.cboStoreCurrent.SelectedIndex = 1
+                                Click(aaaBase.FormMain.cmdAllDownloads)
+                            End Sub)
+            Dim log = Requests(data)
+            Assert.Contains("/a/gateway.asp", log)
+            Assert.Contains("/b/gateway.asp", log)
+            Assert.DoesNotContain("/c/gateway.asp", log)
+            Assert.Equal(1, ProgramRun.OnUi(Function() aaaBase.FormMain.cboStoreCurrent.SelectedIndex))
+            Assert.True(ProgramRun.OnUi(Function() aaaBase.FormMain.cmdAllDownloads.Enabled))
+        Finally
+            ProgramRun.OnUi(Sub() VelmeLor.My.MyProject.Forms.frmWebDownLoad.chkStoreInActive(2).Checked = False)
+            carts.Kill()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub StartPollingDownloadsOnTimer1UntilStopped()
+        ProgramRun.Start()
+        Dim data = Path.Combine(ProgramRun.DataDir, "carts-poll")
+        Dim carts = StartCarts(data)
+        Try
+            Interfaces("Poll Shop|ProductCart{API}|http://127.0.0.1:" & CartPort & "/poll/gateway.asp")
+            ProgramRun.OnUi(Sub() Click(aaaBase.FormMain.mnuPollingStart))
+            Assert.True(Wait(Function() Requests(data).Contains("/poll/gateway.asp"), 60))
+            Assert.True(Wait(Function() Not aaaBase.DoingPollNowBol, 30))
+            Assert.True(ProgramRun.OnUi(Function() aaaBase.PollingIsOn AndAlso aaaBase.FormMain.Timer1.Enabled AndAlso aaaBase.NextPollTime > aaaBase.LastPollTime))
+        Finally
+            ProgramRun.OnUi(Sub() Click(aaaBase.FormMain.mnuPollingStop))
+            carts.Kill()
+        End Try
+        Assert.False(ProgramRun.OnUi(Function() aaaBase.PollingIsOn OrElse aaaBase.FormMain.Timer1.Enabled))
+    End Sub
+
+    ''' <summary>
+    ''' The Yahoo export's five files are joined on the order ID (orders, custom fields), on the order
+    ''' and line IDs (options) and on the product ID (products), one line for each item row.
+    ''' </summary>
+    <Fact>
+    Public Sub MergeDownloadedFilesJoinsTheYahooFilesPerItem()
+        ProgramRun.Start()
+        Interfaces("Yahoo Shop|Yahoo|")
+        Dim dir = ProgramRun.OnUi(Function() CommonM.Pth).Replace("\", "/")
+        IO.File.WriteAllText(dir & "orders.txt", "Order ID,Date,Ship Name" & vbCrLf & "Y-1001,12/01/2026,Jane Doe" & vbCrLf)
+        IO.File.WriteAllText(dir & "items.txt", "Order ID,Line ID,Product ID,Quantity" & vbCrLf & "Y-1001,1,SKU-A,2" & vbCrLf & "Y-1001,2,SKU-B,1" & vbCrLf)
+        IO.File.WriteAllText(dir & "options.txt", "Order ID,Line ID,Option Name,Option Value" & vbCrLf & "Y-1001,2,Color,Red" & vbCrLf)
+        IO.File.WriteAllText(dir & "CustomFields.txt", "Order ID,Gift Message" & vbCrLf & "Y-1001,Hello" & vbCrLf)
+        IO.File.WriteAllText(dir & "Products.txt", "Product ID,Name" & vbCrLf & "SKU-A,Widget" & vbCrLf & "SKU-B,Gadget" & vbCrLf)
+        ProgramRun.OnUi(Sub()
+                            aaaBase.FormMain.txtPattern.Text = "orders.txt"
+                            aaaBase.FormMain.DoMergeDownloadedFiles("", "", "", "")
+                        End Sub)
+        Dim merged = Directory.GetFiles(dir, "YahooCombined_*.txt").OrderBy(Function(f) f).Last()
+        Dim lines = IO.File.ReadAllLines(merged).Select(Function(l) l.Split(vbTab(0)).Where(Function(c) c <> "").ToArray()).ToArray()
+        Assert.Equal({"Y-1001", "1", "SKU-A", "2", "SKU-A", "Widget", "Hello", "12/01/2026", "Jane Doe"}, lines(1))
+        Assert.Equal({"Y-1001", "2", "SKU-B", "1", "Color", "Red", "SKU-B", "Gadget", "Hello", "12/01/2026", "Jane Doe"}, lines(2))
+    End Sub
+
+    ''' <summary>CustomCart{File2Merge}: Import File on the order file joins each item row of its "B" file with its order.</summary>
+    <Fact>
+    Public Sub ImportFileMergesTheFile2MergeOrderAndItemFiles()
+        ProgramRun.Start()
+        Interfaces("Merge Shop|CustomCart{File2Merge}|")
+        Dim T = vbTab
+        Dim dir = ProgramRun.OnUi(Function() CommonM.Pth).Replace("\", "/")
+        IO.File.WriteAllText(ProgramRun.OnUi(Function() CommonM.MapPath).Replace("\", "/") & "Merge Shop.Map", String.Join(vbCrLf, {"DocNum" & T & "Order No", "InvItem" & T & "SKU", "LineQty" & T & "Qty", "LinePrice" & T & "Price", "Desc" & T & "Desc", "Name" & T & "Name", "Amt" & T & "Total", "EMAIL" & T & "Email", "TrnsDate" & T & "Date"}))
+        IO.File.WriteAllText(dir & "M2ORD.txt", String.Join("|", {"Order No" & T & "Name" & T & "Total" & T & "Email" & T & "Date", "2001" & T & "Ann" & T & "10.00" & T & "a@x.example" & T & "12/01/2026", "2002" & T & "Bob" & T & "4.00" & T & "b@x.example" & T & "12/02/2026"}))
+        IO.File.WriteAllText(dir & "M2ORDB.txt", String.Join("|", {"Order No" & T & "SKU" & T & "Qty" & T & "Price" & T & "Desc", "2001" & T & "A1" & T & "1" & T & "6.00" & T & "a", "2001" & T & "A2" & T & "2" & T & "2.00" & T & "b", "2002" & T & "A1" & T & "1" & T & "4.00" & T & "c"}))
+        ProgramRun.OnUi(Sub()
+                            With aaaBase.FormMain
+                                .filXLS.Path = CommonM.Pth
+                                .filXLS.Pattern = "M2ORD.txt"
+                                .filXLS.Refresh()
+                                .filXLS.SetSelected(0, True)
+                                Click(.cmdGo)
+                            End With
+                        End Sub)
+        Assert.Equal({"Order No" & T & "SKU" & T & "Qty" & T & "Price" & T & "Desc" & T & "Order No" & T & "Name" & T & "Total" & T & "Email" & T & "Date",
+                      "2001" & T & "A1" & T & "1" & T & "6.00" & T & "a" & T & "2001" & T & "Ann" & T & "10.00" & T & "a@x.example" & T & "12/01/2026",
+                      "2001" & T & "A2" & T & "2" & T & "2.00" & T & "b" & T & "2001" & T & "Ann" & T & "10.00" & T & "a@x.example" & T & "12/01/2026",
+                      "2002" & T & "A1" & T & "1" & T & "4.00" & T & "c" & T & "2002" & T & "Bob" & T & "4.00" & T & "b@x.example" & T & "12/02/2026"},
+                     IO.File.ReadAllLines(OSCommon.ProdPath.Replace("\", "/") & "M2ORD.tdt"))
+    End Sub
+
+    ''' <summary>The picks of two imported orders for the same item are written as one line of their total.</summary>
+    <Fact>
+    Public Sub WritePickTicketsFileWritesTheImportedPicks()
+        ProgramRun.Start()
+        Dim folder = Path.Combine(ProgramRun.DataDir, "picks") & "/"
+        Directory.CreateDirectory(folder)
+        ProgramRun.OnUi(Sub()
+                            With aaaBase.FormSettings
+                                .optPickNever.Checked = False
+                                .optPickFtype(2).Checked = True
+                                .tagPickAddDateTOFn.Checked = False
+                                .txtPickFolder.Text = folder
+                                .txtPickFn.Text = "Picks.tsv"
+                                .txtPickFldOrder(0).Text = "1" : .txtPickFldOrder(1).Text = "2" : .txtPickFldOrder(2).Text = "" : .txtPickFldOrder(3).Text = "3"
+                            End With
+                            QBPOSCommon.CheckItemXBounds(False, 1000, 1000, -99, False)
+                            Dim x = QBPOSCommon.ItemXndx
+                            QBPOSCommon.ItemXDesc1AR(x) = "Pick Lamp" : QBPOSCommon.ItemXFNAR(x) = "PL-1" : QBPOSCommon.ItemXVendorAR(x) = ""
+                            QBPOSCommon.ItemXQtyOnCustomerOrderAR(x) = 0
+                            aaaBase.PicksNdx = 0
+                            ReDim aaaBase.PicksQtyThisOrderLngAR(100), aaaBase.PicksPtrToItemXAR(100), aaaBase.PicksItemThisOrderAR(100), aaaBase.PicksVendorOrderAR(100)
+                            ReDim aaaBase.PicksQtyThisOrderLngTempAR(100), aaaBase.PicksPtrToItemXTempAR(100), aaaBase.PicksItemThisOrderTempAR(100), aaaBase.PicksVendorOrderTempAR(100)
+                            For Each qty In {2, 3}
+                                aaaBase.PicksTempNdx = 1
+                                aaaBase.PicksItemThisOrderTempAR(0) = "PL-1" : aaaBase.PicksPtrToItemXTempAR(0) = x
+                                aaaBase.PicksQtyThisOrderLngTempAR(0) = qty : aaaBase.PicksVendorOrderTempAR(0) = ""
+                                aaaBase.FormSettings.PickTicketsAdd2ItemX()
+                            Next
+                            Click(aaaBase.FormMain.mnuPickTicketsWrite)
+                        End Sub)
+        Dim lines = IO.File.ReadAllLines(folder & "Picks.tsv")
+        Assert.StartsWith("Qty" & vbTab & "Desc" & vbTab & "ItemFullName" & vbTab, lines(1))
+        Assert.Equal("5" & vbTab & """Pick Lamp""" & vbTab & "PL-1" & vbTab, lines(2))
+    End Sub
+
+    ''' <summary>The interface's "U" button on the upload form sends each POS item's quantity to its cart.</summary>
+    <Fact>
+    Public Sub UploadFormUpdateSendsTheQuantitiesToTheCart()
+        ProgramRun.Start()
+        Dim data = Path.Combine(ProgramRun.DataDir, "carts-up")
+        Directory.CreateDirectory(data)
+        IO.File.WriteAllText(Path.Combine(data, "items.json"), "{""ProductCart"": [{""ItemCode"": ""UPL-1"", ""QtyOH"": 0}, {""ItemCode"": ""UPL-2"", ""QtyOH"": 0}]}")
+        Dim carts = StartCarts(data)
+        Try
+            For Each it In {"UPL-1|7", "UPL-2|3"}
+                Dim p = it.Split("|"c)
+                QBPOSRequest("<ItemInventoryAddRq><ItemInventoryAdd><ItemType t=""ENItemType"">itInventory</ItemType><Desc1>" & p(0) & "</Desc1><ALU>" & p(0) & "</ALU><QuantityOnHand t=""Double"">" & p(1) & "</QuantityOnHand></ItemInventoryAdd></ItemInventoryAddRq>")
+            Next
+            Interfaces("Up Shop|ProductCart{API}|http://127.0.0.1:" & CartPort & "/up/gateway.asp")
+            ProgramRun.OnUi(Sub()
+                                Dim u = VelmeLor.My.MyProject.Forms.frmWebUpload
+                                Assert.True(u.Logical_Form_Load())
+                                u.chkUploadAddItemsActive.Checked = False
+                                u.optUpLoadAllItems.Checked = True
+                                u.chkUpdateAutoActiveItems(0).Checked = True
+                                Click(u.cmdDoUpdateThisStoreItems(0))
+                            End Sub)
+            Dim items = JObject.Parse(IO.File.ReadAllText(Path.Combine(data, "items.json")))("ProductCart")
+            Assert.Equal({7, 3}, items.Select(Function(i) CInt(i("QtyOH"))).ToArray())
+        Finally
+            carts.Kill()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ListIdLookupsFindEachEntityByListIdAndByName()
+        ProgramRun.Start()
+        Dim id = Function(xml As String) XElement.Parse(xml).Descendants("ListID").First().Value
+        Dim cust = id(QBPOSRequest("<CustomerAddRq><CustomerAdd><FirstName>Lu</FirstName><LastName>Lookup</LastName></CustomerAdd></CustomerAddRq>"))
+        Dim item = id(QBPOSRequest("<ItemInventoryAddRq><ItemInventoryAdd><ItemType t=""ENItemType"">itInventory</ItemType><Desc1>Lookup Lamp</Desc1><ALU>LK-1</ALU></ItemInventoryAdd></ItemInventoryAddRq>"))
+        Dim vend = id(QBPOSRequest("<VendorAddRq><VendorAdd><CompanyName>Lookup Supply</CompanyName><Name>Lookup Supply</Name></VendorAdd></VendorAddRq>"))
+        ProgramRun.OnUi(Sub()
+                            Click(aaaBase.FormMain.ListIdLookupsToolStripMenuItem1)
+                            Dim f = VelmeLor.My.MyProject.Forms.frmListIDDisplay
+                            Dim byId = Function(type As String, listId As String)
+                                           f.cboType.Text = type : f.txtListID.Text = listId : f.txtEntityName.Text = ""
+                                           Click(f.cmdDisplayFromListID)
+                                           Return f.txtEntityName.Text
+                                       End Function
+                            Dim byName = Function(type As String, name As String, alu As String)
+                                             f.cboType.Text = type : f.txtEntityName.Text = name : f.txtALU.Text = alu : f.txtListID.Text = ""
+                                             Click(f.cmdDisplayFromName)
+                                             Return f.txtListID.Text
+                                         End Function
+                            Assert.Equal({"Lu Lookup", "Lookup Lamp", "Lookup Supply"}, {byId("Customer", cust), byId("Item", item), byId("Vendor", vend)})
+                            Assert.Equal({cust, item, vend}, {byName("Customer", "Lu Lookup", ""), byName("Item", "", "LK-1"), byName("Vendor", "Lookup Supply", "")})
+                            f.Hide()
+                        End Sub)
+    End Sub
+
+    ''' <summary>Each row of POS Stores to Sites is captioned from the company's store list; rows with no store are hidden.</summary>
+    <Fact>
+    Public Sub PosStoresToSitesCaptionsTheCompanysStores()
+        ProgramRun.Start()
+        ProgramRun.OnUi(Sub()
+                            Dim f = VelmeLor.My.MyProject.Forms.frmQBPOSStoresToSites
+                            Assert.True(f.Logical_Form_Load())
+                            Assert.Equal("(1) 1 - My Store", f.grpPOSSStore(0).Text)
+                            Assert.False(f.grpPOSSStore(1).Visible)
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ClearAuthorizationsDeletesTheSavedLoginsAndBlanksTheCodes()
+        ProgramRun.Start()
+        ProgramRun.OnUi(Sub()
+                            Dim extra = OSCommon.ProdPath & QBPOSCommon.QBCompanyName & "extra.dat"
+                            IO.File.WriteAllText(extra, "saved")
+                            aaaBase.FormMain.txtAuthCode(0).Text = "CODE-0"
+                            Click(aaaBase.FormMain.ClearAuthorizationsToolStripMenuItem)
+                            Assert.False(IO.File.Exists(extra))
+                            Assert.Equal("", aaaBase.FormMain.txtAuthCode(0).Text)
+                            Assert.True(CommonM.MainComplete)
+                        End Sub)
+    End Sub
+
+    ''' <summary>See Log copies the log for the viewer; Close Err Logs and Close Err/Trans Logs close open logs; New Debug Log starts a new file.</summary>
+    <Fact>
+    Public Sub LogMenusCopyCloseAndRenewTheLogs()
+        ProgramRun.Start()
+        ProgramRun.OnUi(Sub()
+                            Dim f = aaaBase.FormMain
+                            ErrorLogHandling.OpenErrLog("APPEND", True, True)
+                            Click(f.mnuHelpSeeLog)
+                            Dim parts = CommonM.TheErrFFN.Split("\"c)
+                            parts(parts.Length - 1) = "~" & parts(parts.Length - 1)
+                            Assert.True(IO.File.Exists(String.Join("\", parts)))
+                            Assert.DoesNotContain(ProgramRun.Messages, Function(m) m.Contains("See Log Err"))
+                            Assert.True(CommonM.ErrLogOpened)
+                            Click(f.CloseErrLogsToolStripMenuItem)
+                            Assert.False(CommonM.ErrLogOpened)
+                            Assert.EndsWith("Err logs closed", IO.File.ReadAllText(CommonM.TheErrAllFFn).TrimEnd())
+                            ErrorLogHandling.OpenErrLog("APPEND", True, True)
+                            Click(f.CloseErrTransLogsToolStripMenuItem)
+                            Assert.False(CommonM.ErrLogOpened)
+                            Dim before = CommonM.TheDebugFFN
+                            Click(f.mnuNewDebugLog)
+                            Assert.NotEqual(before, CommonM.TheDebugFFN)
+                            Assert.True(IO.File.Exists(CommonM.TheDebugFFN))
+                        End Sub)
+    End Sub
+
+    ''' <summary>Open QuickBooks opens the company again after it was closed; picking another server in the list opens that company.</summary>
+    <Fact>
+    Public Sub OpenQuickBooksAndChangeServer()
+        ProgramRun.Start()
+        Dim other As New Interop.qbposfc4.QBPOSSessionManager
+        other.BeginSession("Computer Name=Branch PC;Company Data=Branch Shop;Version=18")
+        other.EndSession()
+        ProgramRun.OnUi(Sub()
+                            Dim f = aaaBase.FormMain
+                            QBPOSCommon.QBPOSClose("")
+                            Click(f.mnuOpenQB)
+                            Assert.True(QBPOSCommon.QBPOSOpened)
+                            QBPOSCommon.GetNewServers("")
+                            Try
+                                f.cboServers.SelectedItem = "Branch PC - Branch Shop - 18"
+                                Assert.Equal("Branch Shop", QBPOSCommon.QBCompanyName)
+                            Finally
+                                f.cboServers.SelectedItem = f.cboServers.Items.Cast(Of String).First(Function(s) s.Contains(" - My Store - "))
+                                IO.File.Delete(Path.Combine(ProgramRun.DataDir, "QBPOS-Branch Shop.xml"))
+                            End Try
+                            Assert.Equal("My Store", QBPOSCommon.QBCompanyName)
+                        End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' A generic interface downloads through the cart-side script in the embedded web browser, which has
+    ''' no engine under Mono: the download times out after the time-out setting and says so.
+    ''' </summary>
+    <Fact>
+    Public Sub ScriptDownloadTimesOutAndReportsIt()
+        ProgramRun.Start()
+        Interfaces("Script Shop|CS-Cart{Download}|http://127.0.0.1:" & CartPort & "/cart/")
+        Dim started = Date.Now
+        ProgramRun.OnUi(Sub()
+                            aaaBase.FormSettings.txtTimeOut.Text = "3"
+                            Click(aaaBase.FormMain.cmdAllDownloads)
+                        End Sub)
+        Dim url = ProgramRun.OnUi(Function()
+                                      ' GetWeb shows the download window with its browser; the user closes it.
+                                      VelmeLor.My.MyProject.Forms.frmWebDownLoad.Hide()
+                                      Return VelmeLor.My.MyProject.Forms.frmWebDownLoad.lblURL.Text
+                                  End Function)
+        Assert.Contains(ProgramRun.Messages, Function(m) m.Contains("Time out attempting to download"))
+        Assert.StartsWith("http://127.0.0.1:" & CartPort & "/cart/?", url)
+        Assert.InRange((Date.Now - started).TotalSeconds, 3, 60)
+    End Sub
+End Class
