@@ -264,10 +264,10 @@ Partial Module ODBCm
         ' statement it stays the whole flattened text.
         If NoList > 0 Then SQLString = Trim(SQLOrigAR(0))
         ' A trailing ";" leaves an empty last element, which is dropped. For example, "SELECT
-        ' a;SELECT b;" splits into three elements and keeps two. j still holds the split's upper
-        ' bound and drives every later loop over the extra queries.
+        ' a;SELECT b;" splits into three elements and keeps two. j is the upper bound of the
+        ' statements kept and drives every later loop over the extra queries.
         If SQLOrigAR(NoList) = "" Then ReDim Preserve SQLOrigAR(NoList - 1)
-        j = NoList
+        j = UBound(SQLOrigAR)
         ' SQLModAR and ODBCRSAR start with room for three extra queries. They grow only when the
         ' split has more.
         If j > UBound(SQLModAR) Then
@@ -932,16 +932,6 @@ Partial Module ODBCm
 
                     ' start with header if any (or empty)
                     ' use rs.fields().count
-                    NoList = ODBCRS2.Fields.Count
-                    ReDim RS2DataAR(NoList)
-                    For iFldNdx = 0 To NoList - 1
-                        C = ""
-                        ODBCRS_Value = ODBCRS2.Fields(iFldNdx).Value
-                        If Not IsDBNull(ODBCRS_Value) Then C = ODBCRS_Value
-                        sTots = sTots & ODBCRS2.Fields(iFldNdx).Value & vbTab
-                        RS2DataAR(iFldNdx) = C
-                    Next
-
                     ' The trial mode stops reading the totals rows after the 25th, shows a message
                     ' and keeps the rows read so far.
                     iRs2 = iRs2 + 1
@@ -953,6 +943,15 @@ Partial Module ODBCm
                             Exit While
                         End If
                     End If
+                    NoList = ODBCRS2.Fields.Count
+                    ReDim RS2DataAR(NoList)
+                    For iFldNdx = 0 To NoList - 1
+                        C = ""
+                        ODBCRS_Value = ODBCRS2.Fields(iFldNdx).Value
+                        If Not IsDBNull(ODBCRS_Value) Then C = ODBCRS_Value
+                        sTots = sTots & ODBCRS2.Fields(iFldNdx).Value & vbTab
+                        RS2DataAR(iFldNdx) = C
+                    Next
                     ' need to fix the %'s
                     frmMain.lblMsg.Text = "Doing 2nd SQL cnt=" & Format(iRs2, "#,###,##0") & " out of " & Format(ODBCRS2.RecordCount, "#,###,##0") & " to go=" & Format((ODBCRS2.RecordCount - iRs2), "#,###,##0")
                     frmWebDownLoad.lblMsg.Text = frmMain.lblMsg.Text
@@ -1034,8 +1033,8 @@ Partial Module ODBCm
                     End If
                     ' Each row of the extra query is appended field by field. Here CR and LF are
                     ' dropped and tabs become spaces, unlike the escaping used for the main
-                    ' columns. The loop leaves after the row on which iOptRecs exceeds
-                    ' DBOptsMaxFieldsAR(SQLNdx - 1).
+                    ' columns. The loop leaves after the row on which iOptRecs reaches
+                    ' DBOptsMaxFieldsAR(SQLNdx - 1), the number of slots the header gives the query.
                     Dim iOptRecs As Integer = 0
                     Dim iOptFlds As Integer = 0
                     While ODBCRSAR(SQLNdx).EOF = False
@@ -1049,7 +1048,7 @@ Partial Module ODBCm
 
                             Rec = Rec & C & vbTab
                         Next
-                        If iOptRecs > DBOptsMaxFieldsAR(SQLNdx - 1) Then Exit While
+                        If iOptRecs >= DBOptsMaxFieldsAR(SQLNdx - 1) Then Exit While
                         ODBCRSAR(SQLNdx).MoveNext()
                     End While
                     i = i

@@ -105,7 +105,9 @@ NextCustomersCbo:
         ' changed items.
         lblMsg.Text = "Doing Rec #" & InCnt - 1 & ", Errs=" & TheCountsAR(0) & ", Warnings=" & TheCountsAR(1) & ", Added Items=" & TheCountsAR(5) & ", Changed Items=" & TheCountsAR(6) & ", Item=" & Item
 
-        If CheckAndUpdateItems(0, "") = False Then Return False
+        ' An item that QBPOS lacks makes CheckAndUpdateItems return False with no index, as it
+        ' does on an order line; only a cancel (retB = 2) ends the download.
+        If CheckAndUpdateItems(0, "") = False AndAlso retB = 2 Then Return False
 
         ' A negative ThisItemNdx means CheckAndUpdateItems found no existing item, so it is added
         ' here.

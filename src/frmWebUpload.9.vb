@@ -56,7 +56,7 @@ Partial Public Class frmWebUpload
                 For sqlcnt = 0 To UBound(UpLoadSQLAR)
                     i = InStr(UpLoadSQLAR(sqlcnt), " ")
                     If i = 0 Then
-                        i = Len(UpLoadSQLAR(sqlcnt))
+                        i = Len(UpLoadSQLAR(sqlcnt)) + 1
                     End If
                     TheUpdateSQLNum = UCase(Trim(Strings.Left(UpLoadSQLAR(sqlcnt), i - 1)))
                     If MyTesting Then i = i
