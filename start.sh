@@ -17,5 +17,7 @@ exe="$here/src/bin/Debug/net48/VelmeLor.exe"
 prod="$data/Documents/LorveTor/VelmeLor"
 for d in MAPs SQL; do mkdir -p "$prod/$d"; cp -n "$(dirname "$exe")/$d/"* "$prod/$d/"; done
 if [ -z "${DISPLAY:-}" ]; then run=(xvfb-run -a -s "-screen 0 1400x1000x24"); else run=(); fi
+# And the cart downloads' XSLT files into its XMLs\.
+mkdir -p "$prod/XMLs"; cp -n "$(dirname "$exe")/XMLs/"* "$prod/XMLs/"
 cd "$(dirname "$exe")"
 exec "${run[@]}" mono "$exe" "$@"

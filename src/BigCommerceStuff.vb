@@ -279,10 +279,13 @@ Module BigCommerceStuff
         web_request = HttpWebRequest.Create(pURL)
         web_request.Method = pMethod
         web_request.Headers.Add("AuthenticationType", "Global HTPP Settings")
-        web_request.ContentLength = postArray.Length
-        requestStream = web_request.GetRequestStream()
-        requestStream.Write(postArray, 0, postArray.Length)
-        requestStream.Close()
+        ' A GET carries no body.
+        If pMethod <> "GET" Then
+            web_request.ContentLength = postArray.Length
+            requestStream = web_request.GetRequestStream()
+            requestStream.Write(postArray, 0, postArray.Length)
+            requestStream.Close()
+        End If
         response = web_request.GetResponse()
         ' Any status other than 200 with the description 'OK' is shown on the main form and
         ' returned as the reason; 4xx and 5xx statuses make GetResponse throw a WebException
@@ -290,6 +293,7 @@ Module BigCommerceStuff
         If response.StatusCode <> Net.HttpStatusCode.OK OrElse response.StatusDescription <> "OK" Then
             FormMain.lblMsg.Text = "BigCommerce Authentication Http Err  " & CInt(response.StatusCode) & " " & response.StatusDescription
             FormMain.lblMsg.Refresh()
+            response.Close()
             pOutReason = FormMain.lblMsg.Text
             GoTo L1
         End If
@@ -919,6 +923,7 @@ L1:
             ' success code ends paging with its status in pOutReason, and the function still
             ' returns True after the loop.
             If httpResponse.StatusCode <> Net.HttpStatusCode.OK OrElse httpResponse.StatusDescription <> "OK" Then
+                httpResponse.Close()
                 If httpResponse.StatusCode = Net.HttpStatusCode.NoContent Then
                     fnDebug("Big Commerce Get Order Pages nothing " & CInt(httpResponse.StatusCode) & " " & httpResponse.StatusDescription)
                     Exit Do
@@ -1310,8 +1315,8 @@ L1:
 
     ''' <summary>
     ''' Pages through the base URL plus '/catalog/products' with page size and page count both taken
-    ''' from the Limit Records box, parsing replies that pass its '&lt;xml' test and handing each
-    ''' top node to GetSKUandIDFromSingleResponse to fill BigCProductDict. Returns the text 'True'
+    ''' from the Limit Records box, parsing the XML replies and handing each product node of the
+    ''' list to GetSKUandIDFromSingleResponse to fill BigCProductDict. Returns the text 'True'
     ''' or 'False' from the final count test, since the Boolean is stored in a String; a failed
     ''' request jumps to the exit and returns ''.
     ''' </summary>
@@ -1350,13 +1355,13 @@ L1:
                     GoTo L2
                 End If
                 If pOutResponse <> "" Then
-                    If pOutReason.StartsWith("<xml") Then
+                    If pOutResponse.StartsWith("<") Then
                         Dim ProductXML As New XmlDocument
                         ProductXML.LoadXml(pOutResponse)
-                        For Each order0 In ProductXML
+                        For Each order0 In ProductXML.DocumentElement
                             'get the variants for this product
                             'then get the SKU and the ProductID
-                            If GetSKUandIDFromSingleResponse(order0.InnerXml, ,, True, BigCProductDict, pOutReason) = False Then Cnt = Cnt
+                            If GetSKUandIDFromSingleResponse(order0.OuterXml, ,, True, BigCProductDict, pOutReason) = False Then Cnt = Cnt
                         Next
 
                     End If
@@ -1541,6 +1546,7 @@ Optional ByVal pErrorLevelStr As String = "INFO", Optional pClear As Boolean = T
         responseDetail = request.GetResponse
 
         Dim Jsonstr As String = New StreamReader(responseDetail.GetResponseStream).ReadToEnd
+        responseDetail.Close()
         BigCommerceDoUpload1Item = Not Jsonstr.Contains("failure")
         ' Only the "result":"success" test decides the result; the assignment before it has no
         ' effect on the outcome.
@@ -1572,10 +1578,10 @@ L2:
     End Function
 
     ''' <summary>
-    ''' Looks pItem up in BigCProductDict only and returns the product id stored for it, or '' when
-    ''' the cache is missing, empty or lacks that key; no request is made, so an earlier product
-    ''' listing is what makes items findable. Keys compare with the default ordinal comparer, so
-    ''' 'abc' and 'ABC' are different items.
+    ''' Looks pItem up in BigCProductDict, which the store's product listing
+    ''' (BigCommerceGetAllProducts) fills when nothing has filled it yet, and returns the product id
+    ''' stored for it, or '' when the cache is empty or lacks that key. Keys compare with the
+    ''' default ordinal comparer, so 'abc' and 'ABC' are different items.
     ''' </summary>
     Private Function BigCommerceGetProductID(pItem As String, Optional pOutResponse As String = "", Optional ByRef pOutReason As String = "") As String
         Dim rv As String = ""
@@ -1583,6 +1589,8 @@ L2:
         Dim pURL As String = FormStores.txtBaseURL(ThisStoreNdx).Text & "/catalog/products/"
         pOutResponse = ""
         Try
+            ' The cache is filled from the store's product list when nothing has filled it yet.
+            If BigCProductDict Is Nothing Then BigCommerceGetAllProducts(pItem, , pOutReason)
             If BigCProductDict IsNot Nothing Then
                 If BigCProductDict.Count > 0 Then
                     If BigCProductDict.ContainsKey(pItem) Then
@@ -1693,7 +1701,7 @@ L2:
         Return rv
     End Function
     ''' <summary>
-    ''' When its '&lt;xml' test passes, loads pProductResponse and, for each product node, reads
+    ''' When pProductResponse is XML, loads it and, for each product node, reads
     ''' 'sku' and 'product_id' from a variant into the ByRef outputs, adding the pair to the shared
     ''' BigCProductDict when pPutInDict is set. Returns True only when that branch completes; any
     ''' exception, including a duplicate SKU from Add, is caught and becomes the reason.
@@ -1710,16 +1718,15 @@ L2:
                 If BigCProductDict Is Nothing Then BigCProductDict = New Generic.Dictionary(Of String, String)
             End If
             If pProductResponse <> "" Then
-                If pOutReason.StartsWith("<xml") Then
+                If pProductResponse.StartsWith("<") Then
 
                     Dim xd As New XmlDocument
                     xd.LoadXml(pProductResponse)
                     For Each Xn As XmlNode In xd
                         'Now get variants
                         For Each XnC As XmlNode In Xn("variants")
-                            XnC = Xn("variants")(0)
-                            pOutSKU = XnC("sku").Value
-                            pOutProductID = XnC("product_id").Value
+                            pOutSKU = XnC("sku").InnerText
+                            pOutProductID = XnC("product_id").InnerText
                             If pPutInDict Then BigCProductDict.Add(pOutSKU, pOutProductID)
                         Next
                     Next

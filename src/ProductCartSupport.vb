@@ -817,7 +817,7 @@ L2:
         ' UTF-8.
         Dim outputFile As XmlTextWriter = New XmlTextWriter(FileToImport, Nothing)
 
-        My.Computer.FileSystem.WriteAllText(FileToImport.ToLower.Replace(".tdt", ".xml"), EntireXMLResponse, False)
+        My.Computer.FileSystem.WriteAllText(IO.Path.ChangeExtension(FileToImport, ".xml"), EntireXMLResponse, False)
         If EntireXMLResponse <> "" Then
             ' With no resolver, LoadXml does not fetch any external DTD or entity that the reply
             ' refers to.

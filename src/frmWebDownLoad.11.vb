@@ -467,7 +467,7 @@ eCommValidE:
     ''' </summary>
     Private Sub frmWebDownLoad_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
         fnDebug("Web Download -Closing Form ", 5, False, True, True, False, False, 100000, 10000000L)
-        If e.CloseReason = CloseReason.UserClosing Then
+        If e.CloseReason = CloseReason.UserClosing AndAlso Visible Then
             FileToImport = ""
         End If
         If e.CloseReason = CloseReason.WindowsShutDown Or e.CloseReason = CloseReason.FormOwnerClosing Then

@@ -50,6 +50,11 @@ Public NotInheritable Class ProgramRun
             Next
 
             Dim ownCommand = Interaction.Command()
+            ' The cart downloads' XSLT files likewise go into its XMLs folder.
+            Directory.CreateDirectory(Path.Combine(prod, "XMLs"))
+            For Each fileName In Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "XMLs"))
+                IO.File.Copy(fileName, Path.Combine(prod, "XMLs", Path.GetFileName(fileName)), True)
+            Next
             UiThread = New Thread(AddressOf aaaBase.Main) With {.IsBackground = True}
             UiThread.SetApartmentState(ApartmentState.STA)
             UiThread.Start()

@@ -7,7 +7,8 @@ Namespace CartServer
     ''' The store's base URL setting is http://127.0.0.1:&lt;port&gt;/api/v2/ (any path may come
     ''' before /api/v2). orders.json "BigCommerce": orders with id, customer_id, date_created,
     ''' status_id, is_deleted, coupon_discount and the lists products, shipping_addresses and coupons
-    ''' beside their other fields. items.json "BigCommerce": items with sku and inventory_level.
+    ''' beside their other fields. items.json "BigCommerce": products with id, sku, inventory_level
+    ''' and their list of variants (id, product_id, sku).
     ''' </summary>
     Module BigCommerceCart
         Private Const Cart As String = "BigCommerce"
@@ -26,6 +27,8 @@ Namespace CartServer
             pServer.AddRoute("GET", Api & "/orders/?$", Function(r) Orders(Store, r))
             ' GetSubNodes, through the href of each order's list
             pServer.AddRoute("GET", Api & "/orders/(?<id>\d+)/(?<list>products|shipping_addresses|coupons)/?$", Function(r) OrderList(Store, r))
+            ' BigCommerceGetAllProducts, which fills the SKU to product id cache of the upload
+            pServer.AddRoute("GET", Api & "/+catalog/products/?$", Function(r) Products(Store, r))
             ' BigCommerceDoUpload1Item
             pServer.AddRoute("PUT", Api & "/editor/items/edit/?$", Function(r) EditItemStock(Store, r, Cart, "sku", "inventory_level"))
         End Sub
@@ -68,6 +71,13 @@ Namespace CartServer
                 Root.Add(E)
             Next
             Return CartResponse.Xml(Root)
+        End Function
+
+        ''' <summary>A page (page, limit: 50 unless given) of the products; past the last, 204 No Content.</summary>
+        Private Function Products(pStore As DataStore, pReq As CartRequest) As CartResponse
+            Dim Page As List(Of JObject) = PageOf(pStore.Records("items", Cart).OfType(Of JObject), Num(pReq.Arg("page"), 1), Math.Min(Num(pReq.Arg("limit"), 50), 250))
+            If Page.Count = 0 Then Return New CartResponse With {.Status = 204}
+            Return CartResponse.Xml(ToXml("products", New JArray(Page), Style))
         End Function
 
         ''' <summary>An order's products (products/product), shipping addresses (addresses/address) or coupons.</summary>

@@ -1,0 +1,186 @@
+Imports System.Threading
+Imports System.Xml.Linq
+Imports Newtonsoft.Json.Linq
+Imports VelmeLor
+
+''' <summary>
+''' The download, flag-back and upload jobs of the carts whose base URL or store host is a setting
+''' (BigCommerce, Shopify, WooCommerce, Volusion, ProductCart, SureDone), run through the program's own
+''' code against the cart server stand-in (CartServerRun). Each test sets Interface 1 up as a user does.
+''' </summary>
+<Collection("Program")>
+Public Class RestCartTests
+    Public Sub New()
+        SyncLock ProgramRun.Messages
+            Dim rule As New KeyValuePair(Of String, String)("Initial Cart set", "No")
+            If Not ProgramRun.Answers.Contains(rule) Then ProgramRun.Answers.Add(rule)
+        End SyncLock
+        ProgramRun.Start()
+        CartServerRun.Start()
+    End Sub
+
+    ''' <summary>Items the store sells, in QuickBooks POS with their quantity on hand.</summary>
+    Private Shared Sub AddItems(ParamArray items As String())
+        ProgramRun.OnUi(Sub()
+                            For Each item In items
+                                Dim parts = item.Split("="c)
+                                QBPOSCommon.QBPOSSessionManager.DoRequestsFromXMLString("<QBPOSXML><QBPOSXMLMsgsRq><ItemInventoryAddRq><ItemInventoryAdd>" &
+                                    "<ItemType t=""ENItemType"">itInventory</ItemType><ALU>" & parts(0) & "</ALU><Desc1>" & parts(0) & "</Desc1><Price1>1.00</Price1>" &
+                                    "<QuantityOnHand>" & parts(1) & "</QuantityOnHand></ItemInventoryAdd></ItemInventoryAddRq></QBPOSXMLMsgsRq></QBPOSXML>")
+                            Next
+                        End Sub)
+    End Sub
+
+    ''' <summary>Interface 1 set to the cart, as picked in its combo and typed into its boxes.</summary>
+    Private Shared Sub SetUpInterface(cart As String, name As String, baseUrl As String, Optional user As String = "", Optional authCode As String = "", Optional cartPath As String = "")
+        ProgramRun.OnUi(Sub()
+                            Dim f = aaaBase.FormMain
+                            aaaBase.ThisStoreNdx = 0
+                            aaaBase.FormSettings.chkTaxNone.Checked = True
+                            f.chkAddCust.Checked = True
+                            f.chkAddItem.Checked = False
+                            f.optSalesReceipt.Checked = True
+                            f.cboCart(0).SelectedIndex = f.cboCart(0).Items.IndexOf(cart)
+                            f.optCustLastAndFirst(0).Checked = True
+                            f.txtStoreName(0).Text = name
+                            f.txtBaseURL(0).Text = baseUrl
+                            f.txtCartPath(0).Text = cartPath
+                            f.txtCartID(0).Text = user
+                            f.txtAuthCode(0).Text = authCode
+                            aaaBase.DoAuthCodeValidate(0)
+                            f.FillStoreCurrent()
+                            f.cboStoreCurrent.SelectedIndex = 0
+                        End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Download Orders, then in the download dialog "No parameters" and DownLoad and Import, as a user
+    ''' clicks them. Returns the file that was downloaded (FileToImport).
+    ''' </summary>
+    Private Shared Function DownloadAndImport() As String
+        Dim done As New ManualResetEventSlim
+        Dim file As String = ""
+        ProgramRun.OnUi(Sub() aaaBase.FormMain.BeginInvoke(Sub()
+                                                              Try
+                                                                  aaaBase.FormMain.DoCmdDownload()
+                                                              Finally
+                                                                  done.Set()
+                                                              End Try
+                                                          End Sub))
+        Dim limit = Date.Now.AddMinutes(2)
+        While Not ProgramRun.OnUi(Function() aaaBase.FormWebDownload.Visible) AndAlso Not done.IsSet AndAlso Date.Now < limit
+            Thread.Sleep(200)
+        End While
+        Assert.False(done.IsSet, "no download dialog: " & String.Join(" | ", ProgramRun.Messages))
+        Thread.Sleep(500) ' a user clicks once the dialog is shown and idle
+        ProgramRun.OnUi(Sub()
+                            aaaBase.FormWebDownload.optNoParms(0).Checked = True
+                            aaaBase.FormWebDownload.cmdGoAndImport.PerformClick()
+                            file = aaaBase.FileToImport
+                            ' A failed download leaves the dialog open, as it does for the user.
+                            If aaaBase.FormWebDownload.Visible Then aaaBase.FormWebDownload.cmdCloseNoImport.PerformClick()
+                        End Sub)
+        Assert.True(done.Wait(TimeSpan.FromMinutes(3)), "download and import did not end")
+        Return file
+    End Function
+
+    <Fact>
+    Public Sub BigCommerceDownloadsOrdersIntoAFileThatImports()
+        CartServerRun.Write("orders", "BigCommerce", JArray.Parse("[
+            {""id"": 5101, ""customer_id"": 7, ""date_created"": ""Tue, 15 Dec 2026 10:00:00 +0000"", ""status_id"": 11, ""is_deleted"": false,
+             ""coupon_discount"": ""0.0000"", ""subtotal_inc_tax"": ""20.0000"", ""total_inc_tax"": ""25.0000"", ""shipping_cost_inc_tax"": ""5.0000"",
+             ""billing_address"": {""first_name"": ""Ann"", ""last_name"": ""Lee"", ""street_1"": ""1 Main St"", ""city"": ""Springfield"", ""state"": ""IL"", ""zip"": ""62701"", ""country"": ""United States"", ""phone"": ""5550101"", ""email"": ""ann@example.com""},
+             ""products"": [{""id"": 1, ""order_id"": 5101, ""sku"": ""BC-MUG"", ""name"": ""Mug"", ""quantity"": 2, ""price_inc_tax"": ""10.0000""}],
+             ""shipping_addresses"": [{""id"": 1, ""first_name"": ""Ann"", ""last_name"": ""Lee"", ""street_1"": ""1 Main St"", ""city"": ""Springfield"", ""state"": ""IL"", ""zip"": ""62701"", ""country"": ""United States"", ""shipping_method"": ""Ground""}],
+             ""coupons"": []},
+            {""id"": 5102, ""customer_id"": 8, ""date_created"": ""Wed, 16 Dec 2026 11:30:00 +0000"", ""status_id"": 11, ""is_deleted"": false,
+             ""coupon_discount"": ""0.0000"", ""subtotal_inc_tax"": ""15.0000"", ""total_inc_tax"": ""15.0000"", ""shipping_cost_inc_tax"": ""0.0000"",
+             ""billing_address"": {""first_name"": ""Bob"", ""last_name"": ""Ray"", ""street_1"": ""2 Oak Ave"", ""city"": ""Dayton"", ""state"": ""OH"", ""zip"": ""45402"", ""country"": ""United States"", ""phone"": ""5550102"", ""email"": ""bob@example.com""},
+             ""products"": [{""id"": 2, ""order_id"": 5102, ""sku"": ""BC-CAP"", ""name"": ""Cap"", ""quantity"": 1, ""price_inc_tax"": ""15.0000""}],
+             ""shipping_addresses"": [{""id"": 2, ""first_name"": ""Bob"", ""last_name"": ""Ray"", ""street_1"": ""2 Oak Ave"", ""city"": ""Dayton"", ""state"": ""OH"", ""zip"": ""45402"", ""country"": ""United States"", ""shipping_method"": ""Ground""}],
+             ""coupons"": []}]"))
+        AddItems("BC-MUG=0", "BC-CAP=0")
+        SetUpInterface("BigCommerce{API}", "BigC", CartServerRun.BaseUrl & "api/v2/", "bcuser", "bctoken")
+        Dim seen = ProgramRun.Messages.Count
+        Dim file = DownloadAndImport()
+        Assert.Equal("", String.Join(" | ", ProgramRun.Messages.Skip(seen)))
+        Assert.Equal(3, IO.File.ReadAllLines(file).Length)
+        Assert.Equal({"BC-MUG 2"}, ReceiptLines("Lee"))
+        Assert.Equal({"BC-CAP 1"}, ReceiptLines("Ray"))
+    End Sub
+
+    <Fact>
+    Public Sub BigCommerceUploadSendsTheItemsQuantity()
+        CartServerRun.Write("items", "BigCommerce", JArray.Parse("[{""id"": 301, ""sku"": ""BC-LAMP"", ""name"": ""Lamp"", ""inventory_level"": 0,
+            ""variants"": [{""id"": 3011, ""product_id"": 301, ""sku"": ""BC-LAMP""}]}]"))
+        AddItems("BC-LAMP=7")
+        SetUpInterface("BigCommerce{API}", "BigC", CartServerRun.BaseUrl & "api/v2/", "bcuser", "bctoken")
+        Dim msg = Upload()
+        Assert.True(CInt(CartServerRun.Records("items", "BigCommerce")(0)("inventory_level")) = 7, msg)
+    End Sub
+
+    ''' <summary>The import flags each order back at the gateway (MarkOrderExported), so the next download skips it.</summary>
+    <Fact>
+    Public Sub ProductCartDownloadsOrdersIntoAFileThatImportsAndFlagsThemExported()
+        CartServerRun.Write("orders", "ProductCart", JArray.Parse("[
+            {""OrderID"": 6101, ""RefNumber"": ""A-6101"", ""OrderDate"": ""12/15/2026 10:00:00 AM"", ""PayStatus"": ""PAID"", ""ShipStatus"": ""PENDING"", ""Exported"": false,
+             ""CustomerId"": 11, ""CustomerEmail"": ""cy@example.com"", ""BillFirstName"": ""Cy"", ""BillLastName"": ""Pace"", ""BillAddress1"": ""3 Elm St"", ""BillCity"": ""Reno"", ""BillState"": ""NV"",
+             ""BillZip"": ""89501"", ""BillCountry"": ""US"", ""BillPhone"": ""5550201"", ""ShipMethod"": ""UPS"", ""ShipFee"": ""4.00"", ""Tax"": ""0.00"", ""Discount"": ""0.00"", ""Total"": ""16.00"",
+             ""Items"": [{""ItemCode"": ""PC-PEN"", ""ItemName"": ""Pen"", ""Qty"": 3, ""Price"": ""4.00""}]},
+            {""OrderID"": 6102, ""RefNumber"": ""A-6102"", ""OrderDate"": ""12/16/2026 09:30:00 AM"", ""PayStatus"": ""PAID"", ""ShipStatus"": ""PENDING"", ""Exported"": false,
+             ""CustomerId"": 12, ""CustomerEmail"": ""di@example.com"", ""BillFirstName"": ""Di"", ""BillLastName"": ""Quinn"", ""BillAddress1"": ""4 Ash Rd"", ""BillCity"": ""Boise"", ""BillState"": ""ID"",
+             ""BillZip"": ""83702"", ""BillCountry"": ""US"", ""BillPhone"": ""5550202"", ""ShipMethod"": ""UPS"", ""ShipFee"": ""0.00"", ""Tax"": ""0.00"", ""Discount"": ""0.00"", ""Total"": ""9.00"",
+             ""Items"": [{""ItemCode"": ""PC-INK"", ""ItemName"": ""Ink"", ""Qty"": 1, ""Price"": ""9.00""}]}]"))
+        AddItems("PC-PEN=0", "PC-INK=0")
+        SetUpInterface("ProductCart{API}", "PCart", CartServerRun.BaseUrl & "pc/gateway.asp", "pcuser")
+        FlagOrdersBack()
+        Dim file = DownloadAndImport()
+        Assert.Equal(3, IO.File.ReadAllLines(file).Length)
+        Assert.Equal({"PC-PEN 3"}, ReceiptLines("Pace"))
+        Assert.Equal({"PC-INK 1"}, ReceiptLines("Quinn"))
+        Assert.All(CartServerRun.Records("orders", "ProductCart"), Sub(o) Assert.True(CBool(o("Exported"))))
+    End Sub
+
+    <Fact>
+    Public Sub ProductCartUploadSendsTheItemsQuantity()
+        CartServerRun.Write("items", "ProductCart", JArray.Parse("[{""ItemId"": 401, ""ItemCode"": ""PC-PAD"", ""QtyOH"": 0}]"))
+        AddItems("PC-PAD=5")
+        SetUpInterface("ProductCart{API}", "PCart", CartServerRun.BaseUrl & "pc/gateway.asp", "pcuser")
+        Dim msg = Upload()
+        Assert.True(CInt(CartServerRun.Records("items", "ProductCart")(0)("QtyOH")) = 5, msg)
+    End Sub
+
+    ''' <summary>Order flagging as a user sets it: the flag SQL after each order, no done-control file.</summary>
+    Private Shared Sub FlagOrdersBack()
+        ProgramRun.OnUi(Sub()
+                            aaaBase.FormStoresAdvanced.lstOptsStore(0).SetItemChecked(9, False)
+                            aaaBase.FormWebDownload.chkSQLTransOK(0).Checked = True
+                        End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' The upload form made ready as the main window's Upload button makes it, Interface 1 ticked for
+    ''' the upload of all items (or of new items), then the upload its Upload All Checked button runs.
+    ''' Returns the reason and the form's status line.
+    ''' </summary>
+    Private Shared Function Upload(Optional newItems As Boolean = False) As String
+        Return ProgramRun.OnUi(Function()
+                                   Dim u = aaaBase.FormWebUpload
+                                   u.Logical_Form_Load()
+                                   u.chkUpdateAutoActiveItems(0).Checked = True
+                                   u.optUpLoadAllItems.Checked = True
+                                   u.chkUploadAddItemsActive.Checked = newItems
+                                   Dim reason = ""
+                                   u.DoUpload(False, 0, -3, -3, reason)
+                                   Return reason & " " & u.lblMsg.Text
+                               End Function)
+    End Function
+
+    ''' <summary>The lines (item and quantity) of the sales receipts of the customer in QuickBooks POS.</summary>
+    Private Shared Function ReceiptLines(lastName As String) As String()
+        Dim data = XElement.Load(Directory.GetFiles(ProgramRun.DataDir, "QBPOS-*.xml").Single())
+        Dim ids = data.Elements("CustomerRet").Where(Function(c) c.Element("LastName")?.Value = lastName).Select(Function(c) c.Element("ListID").Value).ToList()
+        Return data.Elements("SalesReceiptRet").Where(Function(r) ids.Contains(r.Element("CustomerListID")?.Value)).
+            SelectMany(Function(r) r.Elements("SalesReceiptItemRet")).Select(Function(l) l.Element("ALU").Value & " " & l.Element("Qty").Value).ToArray()
+    End Function
+End Class
