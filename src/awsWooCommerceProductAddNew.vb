@@ -6,10 +6,26 @@ Imports WooCommerceNET.WooCommerce.v3
 Imports VelmeLor.Extensions
 
 Module awsWooCommerceProductAddNew
-    Const WCUrl = "dev.store.example" ' Shop URL
+    ''' <summary>
+    ''' The shop, its consumer key and secret: the interface's base URL (without its scheme and final
+    ''' slash), Cart ID and password, as awsWooCommerceAPI.WooCommerceAPISend reads them.
+    ''' </summary>
+    ReadOnly Property WCUrl As String
+        Get
+            Return Regex.Replace(Trim(FormStores.txtBaseURL(ThisStoreNdx).Text), "^https?://|/+$", "")
+        End Get
+    End Property
     Const WCEndpoint As String = "/wp-json/wc/v3/"
-    Const WCKey = "ck_YOUR_CONSUMER_KEY" 'Generate this key in your Woocommerce
-    Const WCSecret = "cs_YOUR_CONSUMER_SECRET"
+    ReadOnly Property WCKey As String
+        Get
+            Return FormStores.txtCartID(ThisStoreNdx).Text
+        End Get
+    End Property
+    ReadOnly Property WCSecret As String
+        Get
+            Return DecodePSWD(FormStores.txtPW(ThisStoreNdx).Text)
+        End Get
+    End Property
     ''' <summary>
     ''' Cache of attribute terms, keyed by uppercased option text, filled by CreateAttributeTerm. As
     ''' a module field it lives for the whole run and is shared by every product uploaded.
@@ -929,6 +945,8 @@ cExit:
         Dim pSlug As String = Name.ToUrlSlug
 
         pCategory = wc.Category.Add(pCategory)
+        ' The full list that CreateProduct checks the product's categories against gets it too.
+        If allCategories IsNot Nothing Then allCategories.Add(pCategory)
         CreateCategory = pCategory.id.Value
     End Function
     ''' <summary>

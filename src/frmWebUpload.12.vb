@@ -123,9 +123,9 @@ Partial Public Class frmWebUpload
             myItemColl = New Collection
             If Not myItemRet2 Is Nothing Then
                 ' Reorders the results by Desc1 so items sharing a description sit next to each
-                ' other, which the WooCommerce grouping loop below depends on. The description is
-                ' also the collection key.
-                For Each keyValPair In myItemRet2.OrderBy(Function(ky) ky.Value.Desc1.GetValue).ToDictionary(Function(ky) ky.Value.Desc1.GetValue, Function(el) el.Value)
+                ' other, which the WooCommerce grouping loop below depends on. The query's own key
+                ' stays the collection key, as the items of a group share their description.
+                For Each keyValPair In myItemRet2.OrderBy(Function(ky) ky.Value.Desc1.GetValue).ToDictionary(Function(ky) ky.Key, Function(el) el.Value)
                     myItemColl.Add(keyValPair.Value, keyValPair.Key)
                 Next
             End If

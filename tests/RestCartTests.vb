@@ -10,6 +10,9 @@ Imports VelmeLor
 ''' </summary>
 <Collection("Program")>
 Public Class RestCartTests
+    ''' <summary>The WooCommerce store, at a host name the run maps to the cart server (https only, as the new-item upload calls it).</summary>
+    Private Const WooStore As String = "https://woo.velmelor.example/"
+
     Public Sub New()
         SyncLock ProgramRun.Messages
             Dim rule As New KeyValuePair(Of String, String)("Initial Cart set", "No")
@@ -19,14 +22,19 @@ Public Class RestCartTests
         CartServerRun.Start()
     End Sub
 
-    ''' <summary>Items the store sells, in QuickBooks POS with their quantity on hand.</summary>
+    ''' <summary>
+    ''' Items the store sells, in QuickBooks POS: "ALU=quantity on hand", or "ALU=quantity;description;size;color"
+    ''' for the items of one product in several sizes or colors (department APP).
+    ''' </summary>
     Private Shared Sub AddItems(ParamArray items As String())
         ProgramRun.OnUi(Sub()
                             For Each item In items
-                                Dim parts = item.Split("="c)
+                                Dim f = (item & ";;;").Split("="c, ";"c)
                                 QBPOSCommon.QBPOSSessionManager.DoRequestsFromXMLString("<QBPOSXML><QBPOSXMLMsgsRq><ItemInventoryAddRq><ItemInventoryAdd>" &
-                                    "<ItemType t=""ENItemType"">itInventory</ItemType><ALU>" & parts(0) & "</ALU><Desc1>" & parts(0) & "</Desc1><Price1>1.00</Price1>" &
-                                    "<QuantityOnHand>" & parts(1) & "</QuantityOnHand></ItemInventoryAdd></ItemInventoryAddRq></QBPOSXMLMsgsRq></QBPOSXML>")
+                                    "<ItemType t=""ENItemType"">itInventory</ItemType><ALU>" & f(0) & "</ALU><Desc1>" & If(f(2) = "", f(0), f(2)) & "</Desc1><Price1>1.00</Price1>" &
+                                    "<QuantityOnHand>" & f(1) & "</QuantityOnHand><Size>" & f(3) & "</Size><Attribute>" & f(4) & "</Attribute>" &
+                                    If(f(3) = "", "", "<DepartmentCode>APP</DepartmentCode>") &
+                                    "</ItemInventoryAdd></ItemInventoryAddRq></QBPOSXMLMsgsRq></QBPOSXML>")
                             Next
                         End Sub)
     End Sub
@@ -148,6 +156,56 @@ Public Class RestCartTests
         SetUpInterface("ProductCart{API}", "PCart", CartServerRun.BaseUrl & "pc/gateway.asp", "pcuser")
         Dim msg = Upload()
         Assert.True(CInt(CartServerRun.Records("items", "ProductCart")(0)("QtyOH")) = 5, msg)
+    End Sub
+
+    ''' <summary>The import flags each order back with the store's Status Done (PUT orders/id), so the next download skips it.</summary>
+    <Fact>
+    Public Sub WooCommerceDownloadsOrdersIntoAFileThatImportsAndFlagsThemCompleted()
+        CartServerRun.Write("orders", "WooCommerce", JArray.Parse("[
+            {""id"": 7101, ""number"": ""7101"", ""status"": ""processing"", ""currency"": ""USD"", ""date_created"": ""2026-12-15T10:00:00"", ""date_modified"": ""2026-12-15T10:00:00"",
+             ""customer_id"": 21, ""payment_method_title"": ""Visa"", ""discount_total"": ""0.00"", ""shipping_total"": ""2.00"", ""total_tax"": ""0.00"", ""total"": ""12.00"",
+             ""billing"": {""first_name"": ""Eve"", ""last_name"": ""Stone"", ""address_1"": ""5 Pine St"", ""city"": ""Akron"", ""state"": ""OH"", ""postcode"": ""44308"", ""country"": ""US"", ""email"": ""eve@example.com"", ""phone"": ""5550301""},
+             ""shipping"": {""first_name"": ""Eve"", ""last_name"": ""Stone"", ""address_1"": ""5 Pine St"", ""city"": ""Akron"", ""state"": ""OH"", ""postcode"": ""44308"", ""country"": ""US""},
+             ""shipping_lines"": [{""method_title"": ""Flat rate""}],
+             ""line_items"": [{""id"": 1, ""product_id"": 90, ""variation_id"": 0, ""sku"": ""WC-TEE"", ""name"": ""Tee"", ""quantity"": 2, ""price"": 5, ""subtotal"": ""10.00"", ""total"": ""10.00"", ""total_tax"": ""0.00""}]},
+            {""id"": 7102, ""number"": ""7102"", ""status"": ""processing"", ""currency"": ""USD"", ""date_created"": ""2026-12-16T11:00:00"", ""date_modified"": ""2026-12-16T11:00:00"",
+             ""customer_id"": 22, ""payment_method_title"": ""Visa"", ""discount_total"": ""0.00"", ""shipping_total"": ""0.00"", ""total_tax"": ""0.00"", ""total"": ""7.00"",
+             ""billing"": {""first_name"": ""Fay"", ""last_name"": ""Trent"", ""address_1"": ""6 Oak Ln"", ""city"": ""Toledo"", ""state"": ""OH"", ""postcode"": ""43604"", ""country"": ""US"", ""email"": ""fay@example.com"", ""phone"": ""5550302""},
+             ""shipping"": {""first_name"": ""Fay"", ""last_name"": ""Trent"", ""address_1"": ""6 Oak Ln"", ""city"": ""Toledo"", ""state"": ""OH"", ""postcode"": ""43604"", ""country"": ""US""},
+             ""shipping_lines"": [],
+             ""line_items"": [{""id"": 2, ""product_id"": 91, ""variation_id"": 0, ""sku"": ""WC-MAT"", ""name"": ""Mat"", ""quantity"": 1, ""price"": 7, ""subtotal"": ""7.00"", ""total"": ""7.00"", ""total_tax"": ""0.00""}]}]"))
+        AddItems("WC-TEE=0", "WC-MAT=0")
+        SetUpInterface("WooCommerce{API}", "Woo", WooStore, "ck_test")
+        FlagOrdersBack()
+        Dim file = DownloadAndImport()
+        Assert.Equal(3, IO.File.ReadAllLines(file).Length)
+        Assert.Equal({"WC-TEE 2"}, ReceiptLines("Stone"))
+        Assert.Equal({"WC-MAT 1"}, ReceiptLines("Trent"))
+        Dim statusDone = ProgramRun.OnUi(Function() aaaBase.FormStoresAdvanced.txtStatusDone(0).Text)
+        Assert.All(CartServerRun.Records("orders", "WooCommerce"), Sub(o) Assert.Equal(statusDone, CStr(o("status"))))
+    End Sub
+
+    ''' <summary>
+    ''' New items go up as a variable product with a variation for each size, its stock the quantity on hand
+    ''' (the items of one product share their description; its category is their department).
+    ''' </summary>
+    <Fact>
+    Public Sub WooCommerceUploadAddsNewItemsWithTheirVariations()
+        CartServerRun.Write("attributes", "WooCommerce", JArray.Parse("[{""id"": 1, ""name"": ""Color"", ""slug"": ""pa_color""}, {""id"": 2, ""name"": ""Size"", ""slug"": ""pa_size""}]"))
+        AddItems("WC-HOOD-S=4;Hoodie;S;Red", "WC-HOOD-M=6;Hoodie;M;Red")
+        ' Their department, then File > Open QuickBooks, which reads the departments again.
+        ProgramRun.OnUi(Sub()
+                            QBPOSCommon.QBPOSSessionManager.DoRequestsFromXMLString("<QBPOSXML><QBPOSXMLMsgsRq><DepartmentAddRq><DepartmentAdd>" &
+                                "<DepartmentCode>APP</DepartmentCode><DepartmentName>Apparel</DepartmentName></DepartmentAdd></DepartmentAddRq></QBPOSXMLMsgsRq></QBPOSXML>")
+                            aaaBase.FormMain.mnuOpenQB.PerformClick()
+                        End Sub)
+        SetUpInterface("WooCommerce{API}", "Woo", WooStore, "ck_test")
+        Dim msg = Upload(newItems:=True)
+        Dim items = CartServerRun.Records("items", "WooCommerce")
+        Dim hoodie = items.Single(Function(p) CStr(p("name")) = "Hoodie")
+        Assert.True(CStr(hoodie("type")) = "variable", msg)
+        Dim variations = items.Where(Function(v) CStr(v("parent_id")) = CStr(hoodie("id"))).ToList()
+        Assert.Equal({"M 6", "S 4"}, variations.Select(Function(v) CStr(v("attributes").Last()("option")) & " " & CStr(v("stock_quantity"))).OrderBy(Function(x) x).ToArray())
     End Sub
 
     ''' <summary>Order flagging as a user sets it: the flag SQL after each order, no done-control file.</summary>
