@@ -1291,6 +1291,7 @@ ErrRtn:
 
             'process the response
             pOutResponse = New StreamReader(response.GetResponseStream()).ReadToEnd
+            response.Close()
             ' A reply counts as success unless it contains a failure result, whatever else it
             ' holds.
             SureDoneDoUpload1Item = Not pOutResponse.Contains("""result"":""failure""")

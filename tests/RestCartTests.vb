@@ -12,6 +12,8 @@ Imports VelmeLor
 Public Class RestCartTests
     ''' <summary>The WooCommerce store, at a host name the run maps to the cart server (https only, as the new-item upload calls it).</summary>
     Private Const WooStore As String = "https://woo.velmelor.example/"
+    ''' <summary>The SureDone API's own address of the orders, a fixed host the run maps to the cart server.</summary>
+    Private Const SureDoneOrders As String = "https://api.suredone.com/v1/orders"
 
     Public Sub New()
         SyncLock ProgramRun.Messages
@@ -206,6 +208,33 @@ Public Class RestCartTests
         Assert.True(CStr(hoodie("type")) = "variable", msg)
         Dim variations = items.Where(Function(v) CStr(v("parent_id")) = CStr(hoodie("id"))).ToList()
         Assert.Equal({"M 6", "S 4"}, variations.Select(Function(v) CStr(v("attributes").Last()("option")) & " " & CStr(v("stock_quantity"))).OrderBy(Function(x) x).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub SureDoneDownloadsOrdersIntoAFileThatImports()
+        CartServerRun.Write("orders", "SureDone", JArray.Parse("[
+            {""oid"": 8101, ""order"": ""SD-8101"", ""date"": ""2026-12-15 10:00:00"", ""shipdate"": ""0000-00-00"", ""email"": ""gus@example.com"", ""total"": ""9.00"", ""shippingtotal"": ""1.00"",
+             ""billingfirstname"": ""Gus"", ""billinglastname"": ""Hale"", ""billingaddress1"": ""7 Bay Rd"", ""billingcity"": ""Erie"", ""billingstate"": ""PA"", ""billingzip"": ""16501"", ""billingcountry"": ""US"", ""billingphone"": ""5550401"",
+             ""item"": [{""sku"": ""SD-CUP"", ""guid"": ""SD-CUP"", ""title"": ""Cup"", ""order_qty"": 2, ""order_price"": ""4.00""}]},
+            {""oid"": 8102, ""order"": ""SD-8102"", ""date"": ""2026-12-16 12:00:00"", ""shipdate"": ""0000-00-00"", ""email"": ""ida@example.com"", ""total"": ""6.00"", ""shippingtotal"": ""0.00"",
+             ""billingfirstname"": ""Ida"", ""billinglastname"": ""Knox"", ""billingaddress1"": ""8 Elm Ct"", ""billingcity"": ""Utica"", ""billingstate"": ""NY"", ""billingzip"": ""13501"", ""billingcountry"": ""US"", ""billingphone"": ""5550402"",
+             ""item"": [{""sku"": ""SD-BOWL"", ""guid"": ""SD-BOWL"", ""title"": ""Bowl"", ""order_qty"": 1, ""order_price"": ""6.00""}]}]"))
+        AddItems("SD-CUP=0", "SD-BOWL=0")
+        SetUpInterface("SureDone{API}", "SDone", SureDoneOrders, "sduser", "sdtoken")
+        Dim file = DownloadAndImport()
+        Assert.Equal(3, IO.File.ReadAllLines(file).Length)
+        Assert.Equal({"SD-CUP 2"}, ReceiptLines("Hale"))
+        Assert.Equal({"SD-BOWL 1"}, ReceiptLines("Knox"))
+    End Sub
+
+    ''' <summary>The stock edit goes to the API's own host (api.suredone.com), whatever the base URL.</summary>
+    <Fact>
+    Public Sub SureDoneUploadSendsTheItemsQuantity()
+        CartServerRun.Write("items", "SureDone", JArray.Parse("[{""guid"": ""SD-JUG"", ""title"": ""Jug"", ""stock"": 0}]"))
+        AddItems("SD-JUG=9")
+        SetUpInterface("SureDone{API}", "SDone", SureDoneOrders, "sduser", "sdtoken")
+        Dim msg = Upload()
+        Assert.True(CInt(CartServerRun.Records("items", "SureDone")(0)("stock")) = 9, msg)
     End Sub
 
     ''' <summary>Order flagging as a user sets it: the flag SQL after each order, no done-control file.</summary>
