@@ -347,10 +347,9 @@ L2:
             Stop
         End If
 
-        ' theURL is passed as the existing URL. ShopifyReplaces builds from URLStartCon plus this
-        ' order path only when theURL is empty; otherwise it fills placeholders in the URL as
-        ' given.
-        theURL = ShopifyReplaces(theURL, URLStartCon, Replace(XMLStr, "%OrderID%", OrderIDStr), pOutReason)
+        ' An empty URL makes ShopifyReplaces build it from URLStartCon plus this order path, rather
+        ' than fill the one the last download left in theURL.
+        theURL = ShopifyReplaces("", URLStartCon, Replace(XMLStr, "%OrderID%", OrderIDStr), pOutReason)
 
         fnDebug("Shopify Order Ctl Sub ULR=" & Replace(Replace(theURL, ShopifyPasswordMD5, "...."), ShopifyKey, "...."), 5, False, True, True)
         If bStop Then

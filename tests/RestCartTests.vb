@@ -1,4 +1,5 @@
 Imports System.Threading
+Imports System.Windows.Forms
 Imports System.Xml.Linq
 Imports Newtonsoft.Json.Linq
 Imports VelmeLor
@@ -14,6 +15,8 @@ Public Class RestCartTests
     Private Const WooStore As String = "https://woo.velmelor.example/"
     ''' <summary>The SureDone API's own address of the orders, a fixed host the run maps to the cart server.</summary>
     Private Const SureDoneOrders As String = "https://api.suredone.com/v1/orders"
+    ''' <summary>The Shopify store as the base URL names it (www.[yourstorename].MyShopify.com): the program calls velmelor.myshopify.com, which the run maps.</summary>
+    Private Const ShopifyStore As String = "www.velmelor.myshopify.com"
 
     Public Sub New()
         SyncLock ProgramRun.Messages
@@ -64,33 +67,21 @@ Public Class RestCartTests
     End Sub
 
     ''' <summary>
-    ''' Download Orders, then in the download dialog "No parameters" and DownLoad and Import, as a user
-    ''' clicks them. Returns the file that was downloaded (FileToImport).
+    ''' Download Orders, then in the download dialog "No parameters" (or the order range "from-to") and
+    ''' DownLoad and Import, as a user clicks them. Returns the file that was downloaded (FileToImport).
     ''' </summary>
-    Private Shared Function DownloadAndImport() As String
-        Dim done As New ManualResetEventSlim
+    Private Shared Function DownloadAndImport(Optional orderRange As String = "") As String
         Dim file As String = ""
-        ProgramRun.OnUi(Sub() aaaBase.FormMain.BeginInvoke(Sub()
-                                                              Try
-                                                                  aaaBase.FormMain.DoCmdDownload()
-                                                              Finally
-                                                                  done.Set()
-                                                              End Try
-                                                          End Sub))
-        Dim limit = Date.Now.AddMinutes(2)
-        While Not ProgramRun.OnUi(Function() aaaBase.FormWebDownload.Visible) AndAlso Not done.IsSet AndAlso Date.Now < limit
-            Thread.Sleep(200)
-        End While
-        Assert.False(done.IsSet, "no download dialog: " & String.Join(" | ", ProgramRun.Messages))
-        Thread.Sleep(500) ' a user clicks once the dialog is shown and idle
-        ProgramRun.OnUi(Sub()
-                            aaaBase.FormWebDownload.optNoParms(0).Checked = True
-                            aaaBase.FormWebDownload.cmdGoAndImport.PerformClick()
-                            file = aaaBase.FileToImport
-                            ' A failed download leaves the dialog open, as it does for the user.
-                            If aaaBase.FormWebDownload.Visible Then aaaBase.FormWebDownload.cmdCloseNoImport.PerformClick()
-                        End Sub)
-        Assert.True(done.Wait(TimeSpan.FromMinutes(3)), "download and import did not end")
+        InDownloadDialog(Sub(d)
+                             d.optNoParms(0).Checked = orderRange = ""
+                             If orderRange <> "" Then
+                                 d.optOrderRange(0).Checked = True
+                                 d.txtFromOrder(0).Text = orderRange.Split("-"c)(0)
+                                 d.txtToOrder(0).Text = orderRange.Split("-"c)(1)
+                             End If
+                             d.cmdGoAndImport.PerformClick()
+                             file = aaaBase.FileToImport
+                         End Sub)
         Return file
     End Function
 
@@ -235,6 +226,64 @@ Public Class RestCartTests
         SetUpInterface("SureDone{API}", "SDone", SureDoneOrders, "sduser", "sdtoken")
         Dim msg = Upload()
         Assert.True(CInt(CartServerRun.Records("items", "SureDone")(0)("stock")) = 9, msg)
+    End Sub
+
+    ''' <summary>
+    ''' Reset Database Flags with an order id range reopens the closed orders of the range (the download
+    ''' takes open orders only), after the two prompts, answered Yes (reopen) and Yes (confirm).
+    ''' </summary>
+    <Fact>
+    Public Sub ShopifyResetReopensTheOrdersOfTheRange()
+        CartServerRun.Write("orders", "Shopify", JArray.Parse("[{""id"": 9201, ""closed_at"": ""2026-12-17T10:00:00-05:00"", ""line_items"": []},
+            {""id"": 9202, ""closed_at"": ""2026-12-17T10:00:00-05:00"", ""line_items"": []}, {""id"": 9203, ""closed_at"": ""2026-12-17T10:00:00-05:00"", ""line_items"": []}]"))
+        SetUpInterface("Shopify{API}", "Shop", ShopifyStore, "", "shtoken")
+        InDownloadDialog(Sub(d)
+                             d.optIDRange(0).Checked = True
+                             d.txtFromOrderID(0).Text = "9201"
+                             d.txtToOrderID(0).Text = "9202"
+                             d.cmdDataBaseReset.PerformClick()
+                         End Sub)
+        Assert.Equal({True, True, False}, CartServerRun.Records("orders", "Shopify").Select(Function(o) o("closed_at").Type = JTokenType.Null).ToArray())
+    End Sub
+
+    ''' <summary>
+    ''' Double-clicking the blank auth code asks for the store's token: the install page of the store's app,
+    ''' given to the browser and the clipboard, answers with the access token the user pastes into the box.
+    ''' </summary>
+    <Fact>
+    Public Sub ShopifyAuthCodeDoubleClickGivesTheStoresInstallPageWithItsToken()
+        SetUpInterface("Shopify{API}", "Shop", ShopifyStore, "", "")
+        Dim url = ProgramRun.OnUi(Function()
+                                      Dim box = aaaBase.FormMain.txtAuthCode(0)
+                                      GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, {EventArgs.Empty})
+                                      Return Clipboard.GetText()
+                                  End Function)
+        Assert.StartsWith("https://velmelor.myshopify.com/admin/api/auth?api_key=", url)
+        Dim page = New Net.WebClient().DownloadString(url)
+        Assert.Matches("Access token: <b>[0-9a-f]{32}</b>", page)
+    End Sub
+
+    ''' <summary>Download Orders, then the action on the download dialog, then its Close but do not Import.</summary>
+    Private Shared Sub InDownloadDialog(action As Action(Of frmWebDownLoad))
+        Dim done As New ManualResetEventSlim
+        ProgramRun.OnUi(Sub() aaaBase.FormMain.BeginInvoke(Sub()
+                                                              Try
+                                                                  aaaBase.FormMain.DoCmdDownload()
+                                                              Finally
+                                                                  done.Set()
+                                                              End Try
+                                                          End Sub))
+        Dim limit = Date.Now.AddMinutes(2)
+        While Not ProgramRun.OnUi(Function() aaaBase.FormWebDownload.Visible) AndAlso Not done.IsSet AndAlso Date.Now < limit
+            Thread.Sleep(200)
+        End While
+        Assert.False(done.IsSet, "no download dialog: " & String.Join(" | ", ProgramRun.Messages))
+        Thread.Sleep(500) ' a user clicks once the dialog is shown and idle
+        ProgramRun.OnUi(Sub()
+                            action(aaaBase.FormWebDownload)
+                            If aaaBase.FormWebDownload.Visible Then aaaBase.FormWebDownload.cmdCloseNoImport.PerformClick()
+                        End Sub)
+        Assert.True(done.Wait(TimeSpan.FromMinutes(3)), "the download dialog did not close")
     End Sub
 
     ''' <summary>Order flagging as a user sets it: the flag SQL after each order, no done-control file.</summary>
