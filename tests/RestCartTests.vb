@@ -1,0 +1,322 @@
+Imports System.Threading
+Imports System.Windows.Forms
+Imports System.Xml.Linq
+Imports Newtonsoft.Json.Linq
+Imports VelmeLor
+
+''' <summary>
+''' The download, flag-back and upload jobs of the carts whose base URL or store host is a setting
+''' (BigCommerce, Shopify, WooCommerce, Volusion, ProductCart, SureDone), run through the program's own
+''' code against the cart server stand-in (CartServerRun). Each test sets Interface 1 up as a user does.
+''' </summary>
+<Collection("Program")>
+Public Class RestCartTests
+    ''' <summary>The WooCommerce store, at a host name the run maps to the cart server (https only, as the new-item upload calls it).</summary>
+    Private Const WooStore As String = "https://woo.velmelor.example/"
+    ''' <summary>The SureDone API's own address of the orders, a fixed host the run maps to the cart server.</summary>
+    Private Const SureDoneOrders As String = "https://api.suredone.com/v1/orders"
+    ''' <summary>The Shopify store as the base URL names it (www.[yourstorename].MyShopify.com): the program calls velmelor.myshopify.com, which the run maps.</summary>
+    Private Const ShopifyStore As String = "www.velmelor.myshopify.com"
+
+    Public Sub New()
+        SyncLock ProgramRun.Messages
+            Dim rule As New KeyValuePair(Of String, String)("Initial Cart set", "No")
+            If Not ProgramRun.Answers.Contains(rule) Then ProgramRun.Answers.Add(rule)
+        End SyncLock
+        ProgramRun.Start()
+        CartServerRun.Start()
+    End Sub
+
+    ''' <summary>
+    ''' Items the store sells, in QuickBooks POS: "ALU=quantity on hand", or "ALU=quantity;description;size;color"
+    ''' for the items of one product in several sizes or colors (department APP).
+    ''' </summary>
+    Private Shared Sub AddItems(ParamArray items As String())
+        ProgramRun.OnUi(Sub()
+                            For Each item In items
+                                Dim f = (item & ";;;").Split("="c, ";"c)
+                                QBPOSCommon.QBPOSSessionManager.DoRequestsFromXMLString("<QBPOSXML><QBPOSXMLMsgsRq><ItemInventoryAddRq><ItemInventoryAdd>" &
+                                    "<ItemType t=""ENItemType"">itInventory</ItemType><ALU>" & f(0) & "</ALU><Desc1>" & If(f(2) = "", f(0), f(2)) & "</Desc1><Price1>1.00</Price1>" &
+                                    "<QuantityOnHand>" & f(1) & "</QuantityOnHand><Size>" & f(3) & "</Size><Attribute>" & f(4) & "</Attribute>" &
+                                    If(f(3) = "", "", "<DepartmentCode>APP</DepartmentCode>") &
+                                    "</ItemInventoryAdd></ItemInventoryAddRq></QBPOSXMLMsgsRq></QBPOSXML>")
+                            Next
+                        End Sub)
+    End Sub
+
+    ''' <summary>Interface 1 set to the cart, as picked in its combo and typed into its boxes.</summary>
+    Private Shared Sub SetUpInterface(cart As String, name As String, baseUrl As String, Optional user As String = "", Optional authCode As String = "", Optional cartPath As String = "")
+        ProgramRun.OnUi(Sub()
+                            Dim f = aaaBase.FormMain
+                            aaaBase.ThisStoreNdx = 0
+                            aaaBase.FormSettings.chkTaxNone.Checked = True
+                            f.chkAddCust.Checked = True
+                            f.chkAddItem.Checked = False
+                            f.optSalesReceipt.Checked = True
+                            f.cboCart(0).SelectedIndex = f.cboCart(0).Items.IndexOf(cart)
+                            f.optCustLastAndFirst(0).Checked = True
+                            f.txtStoreName(0).Text = name
+                            f.txtBaseURL(0).Text = baseUrl
+                            f.txtCartPath(0).Text = cartPath
+                            f.txtCartID(0).Text = user
+                            f.txtAuthCode(0).Text = authCode
+                            aaaBase.DoAuthCodeValidate(0)
+                            f.FillStoreCurrent()
+                            f.cboStoreCurrent.SelectedIndex = 0
+                        End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Download Orders, then in the download dialog "No parameters" (or the order range "from-to") and
+    ''' DownLoad and Import, as a user clicks them. Returns the file that was downloaded (FileToImport).
+    ''' </summary>
+    Private Shared Function DownloadAndImport(Optional orderRange As String = "") As String
+        Dim file As String = ""
+        InDownloadDialog(Sub(d)
+                             d.optNoParms(0).Checked = orderRange = ""
+                             If orderRange <> "" Then
+                                 d.optOrderRange(0).Checked = True
+                                 d.txtFromOrder(0).Text = orderRange.Split("-"c)(0)
+                                 d.txtToOrder(0).Text = orderRange.Split("-"c)(1)
+                             End If
+                             d.cmdGoAndImport.PerformClick()
+                             file = aaaBase.FileToImport
+                         End Sub)
+        Return file
+    End Function
+
+    <Fact>
+    Public Sub BigCommerceDownloadsOrdersIntoAFileThatImports()
+        CartServerRun.Write("orders", "BigCommerce", JArray.Parse("[
+            {""id"": 5101, ""customer_id"": 7, ""date_created"": ""Tue, 15 Dec 2026 10:00:00 +0000"", ""status_id"": 11, ""is_deleted"": false,
+             ""coupon_discount"": ""0.0000"", ""subtotal_inc_tax"": ""20.0000"", ""total_inc_tax"": ""25.0000"", ""shipping_cost_inc_tax"": ""5.0000"",
+             ""billing_address"": {""first_name"": ""Ann"", ""last_name"": ""Lee"", ""street_1"": ""1 Main St"", ""city"": ""Springfield"", ""state"": ""IL"", ""zip"": ""62701"", ""country"": ""United States"", ""phone"": ""5550101"", ""email"": ""ann@example.com""},
+             ""products"": [{""id"": 1, ""order_id"": 5101, ""sku"": ""BC-MUG"", ""name"": ""Mug"", ""quantity"": 2, ""price_inc_tax"": ""10.0000""}],
+             ""shipping_addresses"": [{""id"": 1, ""first_name"": ""Ann"", ""last_name"": ""Lee"", ""street_1"": ""1 Main St"", ""city"": ""Springfield"", ""state"": ""IL"", ""zip"": ""62701"", ""country"": ""United States"", ""shipping_method"": ""Ground""}],
+             ""coupons"": []},
+            {""id"": 5102, ""customer_id"": 8, ""date_created"": ""Wed, 16 Dec 2026 11:30:00 +0000"", ""status_id"": 11, ""is_deleted"": false,
+             ""coupon_discount"": ""0.0000"", ""subtotal_inc_tax"": ""15.0000"", ""total_inc_tax"": ""15.0000"", ""shipping_cost_inc_tax"": ""0.0000"",
+             ""billing_address"": {""first_name"": ""Bob"", ""last_name"": ""Ray"", ""street_1"": ""2 Oak Ave"", ""city"": ""Dayton"", ""state"": ""OH"", ""zip"": ""45402"", ""country"": ""United States"", ""phone"": ""5550102"", ""email"": ""bob@example.com""},
+             ""products"": [{""id"": 2, ""order_id"": 5102, ""sku"": ""BC-CAP"", ""name"": ""Cap"", ""quantity"": 1, ""price_inc_tax"": ""15.0000""}],
+             ""shipping_addresses"": [{""id"": 2, ""first_name"": ""Bob"", ""last_name"": ""Ray"", ""street_1"": ""2 Oak Ave"", ""city"": ""Dayton"", ""state"": ""OH"", ""zip"": ""45402"", ""country"": ""United States"", ""shipping_method"": ""Ground""}],
+             ""coupons"": []}]"))
+        AddItems("BC-MUG=0", "BC-CAP=0")
+        SetUpInterface("BigCommerce{API}", "BigC", CartServerRun.BaseUrl & "api/v2/", "bcuser", "bctoken")
+        Dim seen = ProgramRun.Messages.Count
+        Dim file = DownloadAndImport()
+        Assert.Equal("", String.Join(" | ", ProgramRun.Messages.Skip(seen)))
+        Assert.Equal(3, IO.File.ReadAllLines(file).Length)
+        Assert.Equal({"BC-MUG 2"}, ReceiptLines("Lee"))
+        Assert.Equal({"BC-CAP 1"}, ReceiptLines("Ray"))
+    End Sub
+
+    <Fact>
+    Public Sub BigCommerceUploadSendsTheItemsQuantity()
+        CartServerRun.Write("items", "BigCommerce", JArray.Parse("[{""id"": 301, ""sku"": ""BC-LAMP"", ""name"": ""Lamp"", ""inventory_level"": 0,
+            ""variants"": [{""id"": 3011, ""product_id"": 301, ""sku"": ""BC-LAMP""}]}]"))
+        AddItems("BC-LAMP=7")
+        SetUpInterface("BigCommerce{API}", "BigC", CartServerRun.BaseUrl & "api/v2/", "bcuser", "bctoken")
+        Dim msg = Upload()
+        Assert.True(CInt(CartServerRun.Records("items", "BigCommerce")(0)("inventory_level")) = 7, msg)
+    End Sub
+
+    ''' <summary>The import flags each order back at the gateway (MarkOrderExported), so the next download skips it.</summary>
+    <Fact>
+    Public Sub ProductCartDownloadsOrdersIntoAFileThatImportsAndFlagsThemExported()
+        CartServerRun.Write("orders", "ProductCart", JArray.Parse("[
+            {""OrderID"": 6101, ""RefNumber"": ""A-6101"", ""OrderDate"": ""12/15/2026 10:00:00 AM"", ""PayStatus"": ""PAID"", ""ShipStatus"": ""PENDING"", ""Exported"": false,
+             ""CustomerId"": 11, ""CustomerEmail"": ""cy@example.com"", ""BillFirstName"": ""Cy"", ""BillLastName"": ""Pace"", ""BillAddress1"": ""3 Elm St"", ""BillCity"": ""Reno"", ""BillState"": ""NV"",
+             ""BillZip"": ""89501"", ""BillCountry"": ""US"", ""BillPhone"": ""5550201"", ""ShipMethod"": ""UPS"", ""ShipFee"": ""4.00"", ""Tax"": ""0.00"", ""Discount"": ""0.00"", ""Total"": ""16.00"",
+             ""Items"": [{""ItemCode"": ""PC-PEN"", ""ItemName"": ""Pen"", ""Qty"": 3, ""Price"": ""4.00""}]},
+            {""OrderID"": 6102, ""RefNumber"": ""A-6102"", ""OrderDate"": ""12/16/2026 09:30:00 AM"", ""PayStatus"": ""PAID"", ""ShipStatus"": ""PENDING"", ""Exported"": false,
+             ""CustomerId"": 12, ""CustomerEmail"": ""di@example.com"", ""BillFirstName"": ""Di"", ""BillLastName"": ""Quinn"", ""BillAddress1"": ""4 Ash Rd"", ""BillCity"": ""Boise"", ""BillState"": ""ID"",
+             ""BillZip"": ""83702"", ""BillCountry"": ""US"", ""BillPhone"": ""5550202"", ""ShipMethod"": ""UPS"", ""ShipFee"": ""0.00"", ""Tax"": ""0.00"", ""Discount"": ""0.00"", ""Total"": ""9.00"",
+             ""Items"": [{""ItemCode"": ""PC-INK"", ""ItemName"": ""Ink"", ""Qty"": 1, ""Price"": ""9.00""}]}]"))
+        AddItems("PC-PEN=0", "PC-INK=0")
+        SetUpInterface("ProductCart{API}", "PCart", CartServerRun.BaseUrl & "pc/gateway.asp", "pcuser")
+        FlagOrdersBack()
+        Dim file = DownloadAndImport()
+        Assert.Equal(3, IO.File.ReadAllLines(file).Length)
+        Assert.Equal({"PC-PEN 3"}, ReceiptLines("Pace"))
+        Assert.Equal({"PC-INK 1"}, ReceiptLines("Quinn"))
+        Assert.All(CartServerRun.Records("orders", "ProductCart"), Sub(o) Assert.True(CBool(o("Exported"))))
+    End Sub
+
+    <Fact>
+    Public Sub ProductCartUploadSendsTheItemsQuantity()
+        CartServerRun.Write("items", "ProductCart", JArray.Parse("[{""ItemId"": 401, ""ItemCode"": ""PC-PAD"", ""QtyOH"": 0}]"))
+        AddItems("PC-PAD=5")
+        SetUpInterface("ProductCart{API}", "PCart", CartServerRun.BaseUrl & "pc/gateway.asp", "pcuser")
+        Dim msg = Upload()
+        Assert.True(CInt(CartServerRun.Records("items", "ProductCart")(0)("QtyOH")) = 5, msg)
+    End Sub
+
+    ''' <summary>The import flags each order back with the store's Status Done (PUT orders/id), so the next download skips it.</summary>
+    <Fact>
+    Public Sub WooCommerceDownloadsOrdersIntoAFileThatImportsAndFlagsThemCompleted()
+        CartServerRun.Write("orders", "WooCommerce", JArray.Parse("[
+            {""id"": 7101, ""number"": ""7101"", ""status"": ""processing"", ""currency"": ""USD"", ""date_created"": ""2026-12-15T10:00:00"", ""date_modified"": ""2026-12-15T10:00:00"",
+             ""customer_id"": 21, ""payment_method_title"": ""Visa"", ""discount_total"": ""0.00"", ""shipping_total"": ""2.00"", ""total_tax"": ""0.00"", ""total"": ""12.00"",
+             ""billing"": {""first_name"": ""Eve"", ""last_name"": ""Stone"", ""address_1"": ""5 Pine St"", ""city"": ""Akron"", ""state"": ""OH"", ""postcode"": ""44308"", ""country"": ""US"", ""email"": ""eve@example.com"", ""phone"": ""5550301""},
+             ""shipping"": {""first_name"": ""Eve"", ""last_name"": ""Stone"", ""address_1"": ""5 Pine St"", ""city"": ""Akron"", ""state"": ""OH"", ""postcode"": ""44308"", ""country"": ""US""},
+             ""shipping_lines"": [{""method_title"": ""Flat rate""}],
+             ""line_items"": [{""id"": 1, ""product_id"": 90, ""variation_id"": 0, ""sku"": ""WC-TEE"", ""name"": ""Tee"", ""quantity"": 2, ""price"": 5, ""subtotal"": ""10.00"", ""total"": ""10.00"", ""total_tax"": ""0.00""}]},
+            {""id"": 7102, ""number"": ""7102"", ""status"": ""processing"", ""currency"": ""USD"", ""date_created"": ""2026-12-16T11:00:00"", ""date_modified"": ""2026-12-16T11:00:00"",
+             ""customer_id"": 22, ""payment_method_title"": ""Visa"", ""discount_total"": ""0.00"", ""shipping_total"": ""0.00"", ""total_tax"": ""0.00"", ""total"": ""7.00"",
+             ""billing"": {""first_name"": ""Fay"", ""last_name"": ""Trent"", ""address_1"": ""6 Oak Ln"", ""city"": ""Toledo"", ""state"": ""OH"", ""postcode"": ""43604"", ""country"": ""US"", ""email"": ""fay@example.com"", ""phone"": ""5550302""},
+             ""shipping"": {""first_name"": ""Fay"", ""last_name"": ""Trent"", ""address_1"": ""6 Oak Ln"", ""city"": ""Toledo"", ""state"": ""OH"", ""postcode"": ""43604"", ""country"": ""US""},
+             ""shipping_lines"": [],
+             ""line_items"": [{""id"": 2, ""product_id"": 91, ""variation_id"": 0, ""sku"": ""WC-MAT"", ""name"": ""Mat"", ""quantity"": 1, ""price"": 7, ""subtotal"": ""7.00"", ""total"": ""7.00"", ""total_tax"": ""0.00""}]}]"))
+        AddItems("WC-TEE=0", "WC-MAT=0")
+        SetUpInterface("WooCommerce{API}", "Woo", WooStore, "ck_test")
+        FlagOrdersBack()
+        Dim file = DownloadAndImport()
+        Assert.Equal(3, IO.File.ReadAllLines(file).Length)
+        Assert.Equal({"WC-TEE 2"}, ReceiptLines("Stone"))
+        Assert.Equal({"WC-MAT 1"}, ReceiptLines("Trent"))
+        Dim statusDone = ProgramRun.OnUi(Function() aaaBase.FormStoresAdvanced.txtStatusDone(0).Text)
+        Assert.All(CartServerRun.Records("orders", "WooCommerce"), Sub(o) Assert.Equal(statusDone, CStr(o("status"))))
+    End Sub
+
+    ''' <summary>
+    ''' New items go up as a variable product with a variation for each size, its stock the quantity on hand
+    ''' (the items of one product share their description; its category is their department).
+    ''' </summary>
+    <Fact>
+    Public Sub WooCommerceUploadAddsNewItemsWithTheirVariations()
+        CartServerRun.Write("attributes", "WooCommerce", JArray.Parse("[{""id"": 1, ""name"": ""Color"", ""slug"": ""pa_color""}, {""id"": 2, ""name"": ""Size"", ""slug"": ""pa_size""}]"))
+        AddItems("WC-HOOD-S=4;Hoodie;S;Red", "WC-HOOD-M=6;Hoodie;M;Red")
+        ' Their department, then File > Open QuickBooks, which reads the departments again.
+        ProgramRun.OnUi(Sub()
+                            QBPOSCommon.QBPOSSessionManager.DoRequestsFromXMLString("<QBPOSXML><QBPOSXMLMsgsRq><DepartmentAddRq><DepartmentAdd>" &
+                                "<DepartmentCode>APP</DepartmentCode><DepartmentName>Apparel</DepartmentName></DepartmentAdd></DepartmentAddRq></QBPOSXMLMsgsRq></QBPOSXML>")
+                            aaaBase.FormMain.mnuOpenQB.PerformClick()
+                        End Sub)
+        SetUpInterface("WooCommerce{API}", "Woo", WooStore, "ck_test")
+        Dim msg = Upload(newItems:=True)
+        Dim items = CartServerRun.Records("items", "WooCommerce")
+        Dim hoodie = items.Single(Function(p) CStr(p("name")) = "Hoodie")
+        Assert.True(CStr(hoodie("type")) = "variable", msg)
+        Dim variations = items.Where(Function(v) CStr(v("parent_id")) = CStr(hoodie("id"))).ToList()
+        Assert.Equal({"M 6", "S 4"}, variations.Select(Function(v) CStr(v("attributes").Last()("option")) & " " & CStr(v("stock_quantity"))).OrderBy(Function(x) x).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub SureDoneDownloadsOrdersIntoAFileThatImports()
+        CartServerRun.Write("orders", "SureDone", JArray.Parse("[
+            {""oid"": 8101, ""order"": ""SD-8101"", ""date"": ""2026-12-15 10:00:00"", ""shipdate"": ""0000-00-00"", ""email"": ""gus@example.com"", ""total"": ""9.00"", ""shippingtotal"": ""1.00"",
+             ""billingfirstname"": ""Gus"", ""billinglastname"": ""Hale"", ""billingaddress1"": ""7 Bay Rd"", ""billingcity"": ""Erie"", ""billingstate"": ""PA"", ""billingzip"": ""16501"", ""billingcountry"": ""US"", ""billingphone"": ""5550401"",
+             ""item"": [{""sku"": ""SD-CUP"", ""guid"": ""SD-CUP"", ""title"": ""Cup"", ""order_qty"": 2, ""order_price"": ""4.00""}]},
+            {""oid"": 8102, ""order"": ""SD-8102"", ""date"": ""2026-12-16 12:00:00"", ""shipdate"": ""0000-00-00"", ""email"": ""ida@example.com"", ""total"": ""6.00"", ""shippingtotal"": ""0.00"",
+             ""billingfirstname"": ""Ida"", ""billinglastname"": ""Knox"", ""billingaddress1"": ""8 Elm Ct"", ""billingcity"": ""Utica"", ""billingstate"": ""NY"", ""billingzip"": ""13501"", ""billingcountry"": ""US"", ""billingphone"": ""5550402"",
+             ""item"": [{""sku"": ""SD-BOWL"", ""guid"": ""SD-BOWL"", ""title"": ""Bowl"", ""order_qty"": 1, ""order_price"": ""6.00""}]}]"))
+        AddItems("SD-CUP=0", "SD-BOWL=0")
+        SetUpInterface("SureDone{API}", "SDone", SureDoneOrders, "sduser", "sdtoken")
+        Dim file = DownloadAndImport()
+        Assert.Equal(3, IO.File.ReadAllLines(file).Length)
+        Assert.Equal({"SD-CUP 2"}, ReceiptLines("Hale"))
+        Assert.Equal({"SD-BOWL 1"}, ReceiptLines("Knox"))
+    End Sub
+
+    ''' <summary>The stock edit goes to the API's own host (api.suredone.com), whatever the base URL.</summary>
+    <Fact>
+    Public Sub SureDoneUploadSendsTheItemsQuantity()
+        CartServerRun.Write("items", "SureDone", JArray.Parse("[{""guid"": ""SD-JUG"", ""title"": ""Jug"", ""stock"": 0}]"))
+        AddItems("SD-JUG=9")
+        SetUpInterface("SureDone{API}", "SDone", SureDoneOrders, "sduser", "sdtoken")
+        Dim msg = Upload()
+        Assert.True(CInt(CartServerRun.Records("items", "SureDone")(0)("stock")) = 9, msg)
+    End Sub
+
+    ''' <summary>
+    ''' Reset Database Flags with an order id range reopens the closed orders of the range (the download
+    ''' takes open orders only), after the two prompts, answered Yes (reopen) and Yes (confirm).
+    ''' </summary>
+    <Fact>
+    Public Sub ShopifyResetReopensTheOrdersOfTheRange()
+        CartServerRun.Write("orders", "Shopify", JArray.Parse("[{""id"": 9201, ""closed_at"": ""2026-12-17T10:00:00-05:00"", ""line_items"": []},
+            {""id"": 9202, ""closed_at"": ""2026-12-17T10:00:00-05:00"", ""line_items"": []}, {""id"": 9203, ""closed_at"": ""2026-12-17T10:00:00-05:00"", ""line_items"": []}]"))
+        SetUpInterface("Shopify{API}", "Shop", ShopifyStore, "", "shtoken")
+        InDownloadDialog(Sub(d)
+                             d.optIDRange(0).Checked = True
+                             d.txtFromOrderID(0).Text = "9201"
+                             d.txtToOrderID(0).Text = "9202"
+                             d.cmdDataBaseReset.PerformClick()
+                         End Sub)
+        Assert.Equal({True, True, False}, CartServerRun.Records("orders", "Shopify").Select(Function(o) o("closed_at").Type = JTokenType.Null).ToArray())
+    End Sub
+
+    ''' <summary>
+    ''' Double-clicking the blank auth code asks for the store's token: the install page of the store's app,
+    ''' given to the browser and the clipboard, answers with the access token the user pastes into the box.
+    ''' </summary>
+    <Fact>
+    Public Sub ShopifyAuthCodeDoubleClickGivesTheStoresInstallPageWithItsToken()
+        SetUpInterface("Shopify{API}", "Shop", ShopifyStore, "", "")
+        Dim url = ProgramRun.OnUi(Function()
+                                      Dim box = aaaBase.FormMain.txtAuthCode(0)
+                                      GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, {EventArgs.Empty})
+                                      Return Clipboard.GetText()
+                                  End Function)
+        Assert.StartsWith("https://velmelor.myshopify.com/admin/api/auth?api_key=", url)
+        Dim page = New Net.WebClient().DownloadString(url)
+        Assert.Matches("Access token: <b>[0-9a-f]{32}</b>", page)
+    End Sub
+
+    ''' <summary>Download Orders, then the action on the download dialog, then its Close but do not Import.</summary>
+    Private Shared Sub InDownloadDialog(action As Action(Of frmWebDownLoad))
+        Dim done As New ManualResetEventSlim
+        ProgramRun.OnUi(Sub() aaaBase.FormMain.BeginInvoke(Sub()
+                                                              Try
+                                                                  aaaBase.FormMain.DoCmdDownload()
+                                                              Finally
+                                                                  done.Set()
+                                                              End Try
+                                                          End Sub))
+        Dim limit = Date.Now.AddMinutes(2)
+        While Not ProgramRun.OnUi(Function() aaaBase.FormWebDownload.Visible) AndAlso Not done.IsSet AndAlso Date.Now < limit
+            Thread.Sleep(200)
+        End While
+        Assert.False(done.IsSet, "no download dialog: " & String.Join(" | ", ProgramRun.Messages))
+        Thread.Sleep(500) ' a user clicks once the dialog is shown and idle
+        ProgramRun.OnUi(Sub()
+                            action(aaaBase.FormWebDownload)
+                            If aaaBase.FormWebDownload.Visible Then aaaBase.FormWebDownload.cmdCloseNoImport.PerformClick()
+                        End Sub)
+        Assert.True(done.Wait(TimeSpan.FromMinutes(3)), "the download dialog did not close")
+    End Sub
+
+    ''' <summary>Order flagging as a user sets it: the flag SQL after each order, no done-control file.</summary>
+    Private Shared Sub FlagOrdersBack()
+        ProgramRun.OnUi(Sub()
+                            aaaBase.FormStoresAdvanced.lstOptsStore(0).SetItemChecked(9, False)
+                            aaaBase.FormWebDownload.chkSQLTransOK(0).Checked = True
+                        End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' The upload form made ready as the main window's Upload button makes it, Interface 1 ticked for
+    ''' the upload of all items (or of new items), then the upload its Upload All Checked button runs.
+    ''' Returns the reason and the form's status line.
+    ''' </summary>
+    Private Shared Function Upload(Optional newItems As Boolean = False) As String
+        Return ProgramRun.OnUi(Function()
+                                   Dim u = aaaBase.FormWebUpload
+                                   u.Logical_Form_Load()
+                                   u.chkUpdateAutoActiveItems(0).Checked = True
+                                   u.optUpLoadAllItems.Checked = True
+                                   u.chkUploadAddItemsActive.Checked = newItems
+                                   Dim reason = ""
+                                   u.DoUpload(False, 0, -3, -3, reason)
+                                   Return reason & " " & u.lblMsg.Text
+                               End Function)
+    End Function
+
+    ''' <summary>The lines (item and quantity) of the sales receipts of the customer in QuickBooks POS.</summary>
+    Private Shared Function ReceiptLines(lastName As String) As String()
+        Dim data = XElement.Load(Directory.GetFiles(ProgramRun.DataDir, "QBPOS-*.xml").Single())
+        Dim ids = data.Elements("CustomerRet").Where(Function(c) c.Element("LastName")?.Value = lastName).Select(Function(c) c.Element("ListID").Value).ToList()
+        Return data.Elements("SalesReceiptRet").Where(Function(r) ids.Contains(r.Element("CustomerListID")?.Value)).
+            SelectMany(Function(r) r.Elements("SalesReceiptItemRet")).Select(Function(l) l.Element("ALU").Value & " " & l.Element("Qty").Value).ToArray()
+    End Function
+End Class
