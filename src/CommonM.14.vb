@@ -384,7 +384,7 @@ L6:
         ' empty string if the failure came before the value was extracted.
         Resume L0
     End Function
-    Public Function GetTagDataNew(pS As String, pFnd As String, Optional pStartLng As Integer = 1, Optional pEndDlm As String = "<", Optional pEndTagDLM As String = ">", Optional ByRef pOutTagPtrLng As Integer = 0, Optional ByRef pOutEndPtrLng As Integer = 0, Optional ByRef pOutEndTagPtrLng As Integer = 0, Optional pFndAttribNotUsed As String = "", Optional pOrderIDAttrKW As String = "", Optional pSkipAttrbs As Boolean = False, Optional pDQ As String = """", Optional ByRef pOutFndPtr As Integer = 0) As String
+    Public Function GetTagDataNew(pS As String, pFnd As String, Optional pStartLng As Integer = 1, Optional pEndDlm As String = "<", Optional pEndTagDLM As String = ">", Optional ByRef pOutTagPtrLng As Integer = 0, Optional ByRef pOutEndPtrLng As Integer = 0, Optional ByRef pOutEndTagPtrLng As Integer = 0, Optional pFndAttribNotUsed As String = "", Optional pOrderIDAttrKW As String = "", Optional pSkipAttrbs As Boolean = True, Optional pDQ As String = """", Optional ByRef pOutFndPtr As Integer = 0) As String
         Dim nPos As Int32
         Dim nEnd As Int32
         Dim nEndTag As Int32

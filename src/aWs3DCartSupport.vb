@@ -665,7 +665,7 @@ ErrHand:
             ' The to date is always tomorrow, so orders placed today fall inside the window; on 10
             ' March, for example, the to date is 03/11.
             If .optLastOrderDate(ThisStoreNdx).Checked Then
-                PPTestDate = .dtpFromLast(ThisStoreNdx).Value & " " & .dtpFromLastTime(ThisStoreNdx).Value
+                PPTestDate = .dtpFromLast(ThisStoreNdx).Value.Date + .dtpFromLastTime(ThisStoreNdx).Value.TimeOfDay
                 If Not .chkLastDateIsGMT(ThisStoreNdx).Checked Then
                     PPTestDate = GetGMTTime(PPTestDate)
                 End If

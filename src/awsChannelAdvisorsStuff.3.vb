@@ -105,7 +105,7 @@ Partial Module awsChannelAdvisorsStuff
         Else
             ' Only the first AccountName tag is read, and the compare with the store name is
             ' case-sensitive, so "Shop" and "SHOP" fail here.
-            pOutAccountName = GetTagData(pOutResponse, "<AccountName>", 1, "<", ">", 0, 0, 0)
+            pOutAccountName = Replace(Replace(GetTagData(pOutResponse, "<AccountName>", 1, "<", ">", 0, 0, 0), vbCr, ""), vbLf, "")
             If pOutAccountName <> FormStores.txtStoreName(Y).Text Then
                 pOutReason = "Account Name <> Store Name "
             Else

@@ -49,6 +49,14 @@ Public NotInheritable Class ProgramRun
                 Next
             Next
 
+            ' An exception left unhandled on the program's UI thread is recorded: Mono's default ends the
+            ' application, whose close (CloseEnd) would end the test process, or hang the unload of the
+            ' test domain when the abort of the UI thread comes during a paint.
+            AddHandler Application.ThreadException, Sub(s, e)
+                                                        SyncLock Messages
+                                                            Messages.Add("Unhandled: " & e.Exception.Message)
+                                                        End SyncLock
+                                                    End Sub
             Dim ownCommand = Interaction.Command()
             UiThread = New Thread(AddressOf aaaBase.Main) With {.IsBackground = True}
             UiThread.SetApartmentState(ApartmentState.STA)
@@ -83,7 +91,8 @@ Public NotInheritable Class ProgramRun
             Thread.Sleep(200)
             Try
                 For Each f In Application.OpenForms.Cast(Of Form)().ToArray()
-                    If f.GetType().Name = "MessageBoxForm" AndAlso f.IsHandleCreated AndAlso f.Visible Then
+                    ' A message box, or an input box (a plain Form with a text box, as Mono's InputBox builds it).
+                    If (f.GetType().Name = "MessageBoxForm" OrElse (f.GetType() Is GetType(Form) AndAlso f.Controls.OfType(Of TextBox)().Any())) AndAlso f.IsHandleCreated AndAlso f.Visible Then
                         f.Invoke(Sub() Answer(f))
                     End If
                 Next
@@ -95,7 +104,7 @@ Public NotInheritable Class ProgramRun
     Private Shared Sub Answer(box As Form)
         If box.IsDisposed OrElse Not box.Visible Then Return
         Dim textField = box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-        Dim text = If(textField Is Nothing, box.Text, CStr(textField.GetValue(box)))
+        Dim text = If(textField Is Nothing, String.Join(" ", box.Controls.OfType(Of Label)().Select(Function(l) l.Text)), CStr(textField.GetValue(box)))
         Dim buttons = box.Controls.OfType(Of Button)().ToList()
         Dim pick As Button = Nothing
         SyncLock Messages

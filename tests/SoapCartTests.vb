@@ -1,0 +1,318 @@
+Imports System.Reflection
+Imports System.Threading
+Imports System.Windows.Forms
+Imports Newtonsoft.Json.Linq
+Imports VelmeLor
+
+''' <summary>
+''' The jobs of Magento{API}, 3DCart{API} and ChannelAdvisors, run from the program's own buttons and
+''' routines against the cart stand-in server (CartServerRun; api.channeladvisor.com and the Magento
+''' store's host answered over https as the run maps them), and a second one on port 80 for 3dcart's
+''' fixed plain-http address, http://api.3dcart.com/cart.asmx, on the same data folder.
+''' </summary>
+<Collection("Program")>
+Public Class SoapCartTests
+    Private Shared Server80 As Process
+
+    Public Sub New()
+        ProgramRun.Start()
+        CartServerRun.Start()
+        If Server80 Is Nothing Then
+            Dim Exe = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", "CartServer", "bin", "Debug", "net48", "CartServer.exe"))
+            Server80 = Process.Start(New ProcessStartInfo("mono", """" & Exe & """ --port 80 --host api.3dcart.com --data """ & CartServerRun.DataDir & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() If Not Server80.HasExited Then Server80.Kill()
+            Assert.StartsWith("CartServer listening", Server80.StandardOutput.ReadLine())
+        End If
+        SyncLock ProgramRun.Messages
+            For Each Rule In {"Initial Cart set, program must restart", "Restore defaults to change of carts"}
+                If Not ProgramRun.Answers.Any(Function(a) a.Key = Rule) Then ProgramRun.Answers.Add(New KeyValuePair(Of String, String)(Rule, "No"))
+            Next
+        End SyncLock
+    End Sub
+
+    Private Shared Sub ServerRecords(pCollection As String, pCart As String, pRecords As String)
+        CartServerRun.Write(pCollection, pCart, JArray.Parse(pRecords))
+    End Sub
+
+    Private Shared Function ServerRecord(pCollection As String, pCart As String, pField As String, pValue As String) As JObject
+        Return CartServerRun.Records(pCollection, pCart).OfType(Of JObject).First(Function(r) r(pField).ToString = pValue)
+    End Function
+
+    Private Shared Function ProdFile(pName As String) As String
+        Return Path.Combine(ProgramRun.DataDir, "Documents", "LorveTor", "VelmeLor", pName)
+    End Function
+
+    ''' <summary>
+    ''' Sets interface 1 up as the user does on its tab: the maps installed, the cart chosen in its
+    ''' combo, its name, base URL, cart ID, password and authorization code (each through its box's
+    ''' Validating handler), no sales tax; then selects it as the current interface.
+    ''' </summary>
+    Private Shared Sub UseStore(pCart As String, pName As String, Optional pBaseURL As String = "", Optional pCartID As String = "", Optional pPassword As String = "", Optional pAuthCode As String = "")
+        Dim Root = AppDomain.CurrentDomain.BaseDirectory
+        While Not Directory.Exists(Path.Combine(Root, "src", "MAPs"))
+            Root = Path.GetDirectoryName(Root.TrimEnd(Path.DirectorySeparatorChar))
+        End While
+        Directory.CreateDirectory(ProdFile("MAPs"))
+        For Each FFn In Directory.GetFiles(Path.Combine(Root, "src", "MAPs"))
+            IO.File.Copy(FFn, ProdFile(Path.Combine("MAPs", Path.GetFileName(FFn))), True)
+        Next
+        ProgramRun.OnUi(Sub()
+                            Dim F = aaaBase.FormMain
+                            aaaBase.FormSettings.chkTaxNone.Checked = True
+                            aaaBase.ThisStoreNdx = 0
+                            F.cboCart(0).SelectedIndex = F.cboCart(0).Items.IndexOf(pCart)
+                            F.txtStoreName(0).Text = pName
+                            F.txtBaseURL(0).Text = pBaseURL
+                            F.txtCartID(0).Text = pCartID
+                            F.txtPW(0).Text = pPassword
+                            If pPassword <> "" Then aaaBase.DoTxtPW(0)
+                            F.txtAuthCode(0).Text = pAuthCode
+                            aaaBase.DoAuthCodeValidate(0)
+                            F.FillStoreCurrent()
+                            F.cboStoreCurrent.SelectedIndex = 0
+                            F.CartSetup(pCart, False, "")
+                        End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' File > Download on the main window (the handler of Download Orders, which CartSetup may leave
+    ''' disabled); once the download dialog shows, runs pSteps in it and
+    ''' closes it without importing if pSteps left it open. Waits until the main window's download
+    ''' has returned.
+    ''' </summary>
+    Private Shared Sub InDownloadDialog(pSteps As Action(Of frmWebDownLoad))
+        Dim Done As New ManualResetEventSlim
+        ProgramRun.OnUi(Sub() aaaBase.FormMain.BeginInvoke(Sub()
+                                                                 Try
+                                                                     aaaBase.FormMain.mnuDownload_Click(aaaBase.FormMain.mnuDownload, EventArgs.Empty)
+                                                                 Finally
+                                                                     Done.Set()
+                                                                 End Try
+                                                             End Sub))
+        Dim Limit = Date.Now.AddMinutes(2)
+        While Not ProgramRun.OnUi(Function() aaaBase.FormWebDownload.Visible) AndAlso Not Done.IsSet AndAlso Date.Now < Limit
+            Thread.Sleep(200)
+        End While
+        Assert.False(Done.IsSet, "the download dialog did not show")
+        ProgramRun.OnUi(Sub()
+                            pSteps(aaaBase.FormWebDownload)
+                            If aaaBase.FormWebDownload.Visible Then aaaBase.FormWebDownload.cmdCloseNoImport.PerformClick()
+                        End Sub)
+        Assert.True(Done.Wait(TimeSpan.FromMinutes(5)), "the download did not return")
+    End Sub
+
+    ''' <summary>A user's click on a button or menu item that need not be on screen: its Click handlers run.</summary>
+    Private Shared Sub Click(pItem As Object)
+        pItem.GetType().GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {GetType(EventArgs)}, Nothing).Invoke(pItem, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>An inventory item put into QuickBooks POS, as the user adds it there.</summary>
+    Private Shared Sub AddQBPOSItem(pALU As String, pQty As Integer)
+        ProgramRun.OnUi(Sub() QBPOSCommon.QBPOSSessionManager.DoRequestsFromXMLString(
+            "<?xml version=""1.0""?><?qbposxml version=""3.0""?><QBPOSXML><QBPOSXMLMsgsRq onError=""stopOnError""><ItemInventoryAddRq><ItemInventoryAdd>" &
+            "<ItemType t=""ENItemType"">itInventory</ItemType><ALU>" & pALU & "</ALU><Desc1>" & pALU & "</Desc1><Price1>5.50</Price1><QuantityOnHand>" & pQty &
+            "</QuantityOnHand><QuantityOnOrder>0</QuantityOnOrder><QuantityOnPendingOrder>0</QuantityOnPendingOrder><QuantityOnCustomerOrder>0</QuantityOnCustomerOrder>" &
+            "</ItemInventoryAdd></ItemInventoryAddRq></QBPOSXMLMsgsRq></QBPOSXML>"))
+    End Sub
+
+    ''' <summary>
+    ''' Upload All Checked on the upload form, for the current interface, with all items and without
+    ''' adding new ones to the cart.
+    ''' </summary>
+    Private Shared Sub UploadAll()
+        ProgramRun.OnUi(Sub()
+                            Dim U = aaaBase.FormWebUpload
+                            U.chkUpdateAutoActiveItems(0).Checked = True
+                            U.chkUploadAddItemsActive.Checked = False
+                            U.optUpLoadAllItems.Checked = True
+                            Click(U.cmdUpload)
+                        End Sub)
+    End Sub
+
+    ''' <summary>The page files a download listed in its file names list, as one text.</summary>
+    Private Shared Function ListedPages(pNamesFile As String) As String
+        Dim Names = IO.File.ReadAllLines(ProdFile(Path.Combine("Data", pNamesFile)))
+        Return String.Join(vbLf, Names.Where(Function(n) n.Trim <> "").Select(Function(n) IO.File.ReadAllText(n.Trim.Replace("\", "/"))))
+    End Function
+
+    Private Shared Sub Use3DCart()
+        ServerRecords("orders", "3DCart", "[
+            {""OrderID"": 71, ""InvoiceNumber"": ""3001"", ""OrderDate"": """ & Today.AddDays(-3).ToString("MM/dd/yyyy") & """, ""OrderStatus"": ""New"",
+             ""BillingFirstName"": ""Ann"", ""BillingLastName"": ""Lee"", ""BillingEmail"": ""ann@example.com"",
+             ""OrderItems"": [{""ItemID"": ""3D-WIDGET"", ""ItemDescription"": ""Widget"", ""Quantity"": 2, ""UnitPrice"": 5.5}]},
+            {""OrderID"": 72, ""InvoiceNumber"": ""3002"", ""OrderDate"": """ & Today.AddDays(-2).ToString("MM/dd/yyyy") & """, ""OrderStatus"": ""New"",
+             ""BillingFirstName"": ""Bob"", ""BillingLastName"": ""Ray"", ""BillingEmail"": ""bob@example.com"",
+             ""OrderItems"": [{""ItemID"": ""3D-WIDGET"", ""ItemDescription"": ""Widget"", ""Quantity"": 1, ""UnitPrice"": 5.5},
+                            {""ItemID"": ""3D-GADGET"", ""ItemDescription"": ""Gadget"", ""Quantity"": 3, ""UnitPrice"": 2}]}]")
+        ServerRecords("items", "3DCart", "[{""ProductID"": ""3D-WIDGET"", ""Stock"": 1}]")
+        UseStore("3DCart{API}", "Store3D", "http://store3d.example/", pAuthCode:="3DKEY1")
+    End Sub
+
+    ''' <summary>The download, as WebDownloadDoGo runs it past its module check: the getOrder call and the page it saves.</summary>
+    <Fact>
+    Public Sub ThreeDCartDownloadGetsTheOrdersOfTheDatesIntoItsPage()
+        Use3DCart()
+        Dim Before = CartServerRun.Log().Length
+        InDownloadDialog(Sub(W)
+                             W.optLastOrderDate(0).Checked = True
+                             W.dtpFromLast(0).Value = Today.AddDays(-10)
+                             W.chkLastDateIsGMT(0).Checked = True
+                             aws3DCartSupport.a3DCartSOAPProcessing()
+                         End Sub)
+        Dim Calls = CartServerRun.Log().Substring(Before)
+        Assert.Contains("<dateFrom>" & Today.AddDays(-10).ToString("MM/dd/yyyy") & "</dateFrom>", Calls)
+        Assert.Contains("<userKey>3DKEY1</userKey>", Calls)
+        Dim Pages = ListedPages("LorveTorStore3DFileNames.DAT")
+        Assert.Contains("<InvoiceNumber>3001</InvoiceNumber>", Pages)
+        Assert.Contains("<InvoiceNumber>3002</InvoiceNumber>", Pages)
+    End Sub
+
+    ''' <summary>
+    ''' Reset Database Flags on an invoice range: a status the store does not have stops the range at
+    ''' its first invoice (Id 48); with the store's status, every invoice of the range gets it.
+    ''' </summary>
+    <Fact>
+    Public Sub ThreeDCartResetSetsTheImportedStatusOfTheRange()
+        Use3DCart()
+        ProgramRun.Answers.Insert(0, New KeyValuePair(Of String, String)("Is this to set to Import (YES), not (NO)", "No"))
+        ProgramRun.OnUi(Sub() aaaBase.FormStoresAdvanced.txtStatusDone(0).Text = "QBPOS Imported")
+        Dim Reset = Function() As String
+                        Dim Before = CartServerRun.Log().Length
+                        InDownloadDialog(Sub(W)
+                                             W.optOrderRange(0).Checked = True
+                                             W.txtFromOrder(0).Text = "3001"
+                                             W.txtToOrder(0).Text = "3002"
+                                             W.cmdDataBaseReset.PerformClick()
+                                         End Sub)
+                        Return CartServerRun.Log().Substring(Before)
+                    End Function
+        ServerRecords("statuses", "3DCart", "[]")
+        Dim Calls = Reset()
+        Assert.Equal(1, Calls.Split({"<updateOrderStatus "}, StringSplitOptions.None).Length - 1)
+        Assert.Contains("Status not found", ProgramRun.OnUi(Function() aaaBase.FormWebDownload.lblMsg.Text))
+
+        ServerRecords("statuses", "3DCart", "[{""name"": ""QBPOS Imported""}]")
+        Reset()
+        Assert.Equal("QBPOS Imported", ServerRecord("orders", "3DCart", "InvoiceNumber", "3001")("OrderStatus").ToString)
+        Assert.Equal("QBPOS Imported", ServerRecord("orders", "3DCart", "InvoiceNumber", "3002")("OrderStatus").ToString)
+    End Sub
+
+    <Fact>
+    Public Sub ThreeDCartUploadSetsTheProductsStock()
+        Use3DCart()
+        AddQBPOSItem("3D-WIDGET", 7)
+        UploadAll()
+        Assert.Equal("7", ServerRecord("items", "3DCart", "ProductID", "3D-WIDGET")("Stock").ToString)
+    End Sub
+
+    Private Shared Sub UseMagento()
+        ServerRecords("items", "Magento", "[{""product_id"": ""21"", ""sku"": ""MG-WIDGET"", ""qty"": 1, ""is_in_stock"": ""0""}]")
+        UseStore("Magento{API}", "MageShop", "magento.velmelor.example", "apiuser", "apikey123")
+    End Sub
+
+    ''' <summary>The download runs in the maker's separate helper program, which is not here: the run stops there.</summary>
+    <Fact>
+    Public Sub MagentoDownloadReachesItsHelperProgram()
+        UseMagento()
+        InDownloadDialog(Sub(W)
+                             W.optLastOrderDate(0).Checked = True
+                             W.cmdGoAndImport.PerformClick()
+                         End Sub)
+        Assert.Contains(ProgramRun.Messages, Function(m) m.Contains("Magento Support file not found") AndAlso m.Contains("LorveTorMagentoAPIServiceSOLE.exe"))
+    End Sub
+
+    ''' <summary>Login, the product's ID by its SKU, the stock update, and the session ended after the store's pass.</summary>
+    <Fact>
+    Public Sub MagentoUploadSetsTheProductsStock()
+        UseMagento()
+        AddQBPOSItem("MG-WIDGET", 4)
+        Dim Before = CartServerRun.Log().Length
+        UploadAll()
+        Dim Product = ServerRecord("items", "Magento", "sku", "MG-WIDGET")
+        Assert.Equal("4", Product("qty").ToString)
+        Assert.Equal("1", Product("is_in_stock").ToString)
+        Assert.Contains("<urn:endSession", CartServerRun.Log().Substring(Before))
+    End Sub
+
+    Private Shared Sub UseChannelAdvisor()
+        Dim Order = "{""OrderID"": %id%, ""ClientOrderIdentifier"": ""%id%"", ""OrderTimeGMT"": """ & Today.AddDays(-2).ToString("yyyy-MM-dd") & "T10:00:00"",
+            ""LastUpdateDate"": """ & Today.AddDays(-2).ToString("yyyy-MM-dd") & "T10:00:00"", ""OrderState"": ""Active"", ""ExportState"": ""NotExported"",
+            ""OrderStatus"": {""PaymentStatus"": ""Cleared"", ""CheckoutStatus"": ""Completed"", ""ShippingStatus"": ""Shipped""},
+            ""BuyerEmailAddress"": ""buyer%id%@example.com"", ""ShoppingCart"": {""LineItemSKUList"": {""OrderLineItemItem"": [{""SKU"": ""CA-WIDGET"", ""Title"": ""Widget"", ""Quantity"": 2, ""UnitPrice"": 5.5}]}}}"
+        ServerRecords("orders", "ChannelAdvisor", "[" & Order.Replace("%id%", "4501") & "," & Order.Replace("%id%", "4502") & "]")
+        ServerRecords("items", "ChannelAdvisor", "[{""Sku"": ""CA-WIDGET"", ""Quantity"": 1}]")
+        ServerRecords("accounts", "ChannelAdvisor", "[{""AccountID"": ""acct-ca-1"", ""LocalID"": ""12345"", ""AccountName"": ""CAShop"", ""AccountType"": ""merchant"", ""ResourceName"": ""/CAShop"", ""Status"": ""Enabled""}]")
+        UseStore("ChannelAdvisors", "CAShop", "", "CAShop", "12345", "acct-ca-1")
+        ' Each call is awaited in steps of the web delay (seconds).
+        ProgramRun.OnUi(Sub()
+                            aaaBase.FormSettings.txtWebDelay.Text = "1"
+                            aaaBase.FormSettings.txtWebDelayUp.Text = "1"
+                        End Sub)
+    End Sub
+
+    ''' <summary>The download, as WebDownloadDoGo runs it past its module check: GetOrderList and the pages it saves.</summary>
+    <Fact>
+    Public Sub ChannelAdvisorDownloadGetsTheNotExportedOrdersIntoItsPages()
+        UseChannelAdvisor()
+        Dim Before = CartServerRun.Log().Length
+        InDownloadDialog(Sub(W)
+                             W.optLastOrderDate(0).Checked = True
+                             W.dtpFromLast(0).Value = Today.AddDays(-10)
+                             awsChannelAdvisorsStuff.ChannelAdvisorsSOAPProcessing("")
+                         End Sub)
+        Dim Calls = CartServerRun.Log().Substring(Before)
+        Assert.Contains("<ord:ExportState>NotExported</ord:ExportState>", Calls)
+        Assert.Contains("<ord:OrderCreationFilterBeginTimeGMT>" & Today.AddDays(-10).ToString("yyyy-MM-dd"), Calls)
+        Dim Pages = ListedPages("LorveTorCAShopFileNames.dat")
+        Assert.Contains("4501</OrderID>", Pages)
+        Assert.Contains("4502</OrderID>", Pages)
+    End Sub
+
+    ''' <summary>Reset Database Flags on an order range, answered "not to import": each order is marked exported.</summary>
+    <Fact>
+    Public Sub ChannelAdvisorResetMarksTheRangeExported()
+        UseChannelAdvisor()
+        ProgramRun.Answers.Insert(0, New KeyValuePair(Of String, String)("Is this to RESET Exported flag", "No"))
+        InDownloadDialog(Sub(W)
+                             W.optOrderRange(0).Checked = True
+                             W.txtFromOrder(0).Text = "4501"
+                             W.txtToOrder(0).Text = "4502"
+                             W.cmdDataBaseReset.PerformClick()
+                         End Sub)
+        Assert.Equal("Exported", ServerRecord("orders", "ChannelAdvisor", "OrderID", "4501")("ExportState").ToString)
+        Assert.Equal("Exported", ServerRecord("orders", "ChannelAdvisor", "OrderID", "4502")("ExportState").ToString)
+    End Sub
+
+    <Fact>
+    Public Sub ChannelAdvisorUploadSetsTheItemsQuantity()
+        UseChannelAdvisor()
+        AddQBPOSItem("CA-WIDGET", 9)
+        UploadAll()
+        Assert.Equal("9", ServerRecord("items", "ChannelAdvisor", "Sku", "CA-WIDGET")("Quantity").ToString)
+    End Sub
+
+    ''' <summary>
+    ''' Test Connections on the Xtra Settings screen: the three services pinged, then the profile ID
+    ''' checked in both authorization lists; a profile the developer key has no account for fails both.
+    ''' </summary>
+    <Fact>
+    Public Sub ChannelAdvisorTestConnectionsPingsAndChecksTheProfile()
+        UseChannelAdvisor()
+        Dim Results = Function() As String
+                          Dim First = ProgramRun.Messages.Count
+                          ProgramRun.OnUi(Sub() Click(aaaBase.FormSettings.cmdCATestConnection))
+                          Return String.Join(vbLf, ProgramRun.Messages.Skip(First))
+                      End Function
+        Dim Text = Results()
+        Assert.Contains("Admin" & vbTab & "OK", Text)
+        Assert.Contains("Order" & vbTab & "OK", Text)
+        Assert.Contains("Inventory" & vbTab & "OK", Text)
+        Assert.Contains("Local/Profile ID=12345 OK (1)", Text)
+        Assert.Contains("OK (2)", Text)
+
+        ServerRecords("accounts", "ChannelAdvisor", "[]")
+        Text = Results()
+        Assert.Contains("problem (1)", Text)
+        Assert.Contains("problem (2) Account Name was not retured", Text)
+    End Sub
+End Class
