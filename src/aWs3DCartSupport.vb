@@ -826,7 +826,7 @@ StdExit:
             y = DataPath & Filenm & ".XML"
 
             ' If the conversion fails, FileToImport is cleared so nothing half-built is imported.
-            WebHaveSome = XMLSoapM.XMLSoap2tdtSub(y, -33, sX, "XMLSoap2TdtNP", DataPath, False, "", "")
+            WebHaveSome = XMLSoapM.XMLSoap2tdtSub(y, -33, sX, "XMLSoap2tdtNP", DataPath, False, "", "")
             If WebHaveSome Then
             Else
                 aaaBase.FileToImport = ""

@@ -43,19 +43,11 @@ Public Class SoapCartTests
     End Function
 
     ''' <summary>
-    ''' Sets interface 1 up as the user does on its tab: the maps installed, the cart chosen in its
-    ''' combo, its name, base URL, cart ID, password and authorization code (each through its box's
-    ''' Validating handler), no sales tax; then selects it as the current interface.
+    ''' Sets interface 1 up as the user does on its tab: the cart chosen in its combo, its name, base
+    ''' URL, cart ID, password and authorization code (each through its box's Validating handler), no
+    ''' sales tax; then selects it as the current interface, which sets the cart up.
     ''' </summary>
     Private Shared Sub UseStore(pCart As String, pName As String, Optional pBaseURL As String = "", Optional pCartID As String = "", Optional pPassword As String = "", Optional pAuthCode As String = "")
-        Dim Root = AppDomain.CurrentDomain.BaseDirectory
-        While Not Directory.Exists(Path.Combine(Root, "src", "MAPs"))
-            Root = Path.GetDirectoryName(Root.TrimEnd(Path.DirectorySeparatorChar))
-        End While
-        Directory.CreateDirectory(ProdFile("MAPs"))
-        For Each FFn In Directory.GetFiles(Path.Combine(Root, "src", "MAPs"))
-            IO.File.Copy(FFn, ProdFile(Path.Combine("MAPs", Path.GetFileName(FFn))), True)
-        Next
         ProgramRun.OnUi(Sub()
                             Dim F = aaaBase.FormMain
                             aaaBase.FormSettings.chkTaxNone.Checked = True
@@ -76,9 +68,8 @@ Public Class SoapCartTests
 
     ''' <summary>
     ''' File > Download on the main window (the handler of Download Orders, which CartSetup may leave
-    ''' disabled); once the download dialog shows, runs pSteps in it and
-    ''' closes it without importing if pSteps left it open. Waits until the main window's download
-    ''' has returned.
+    ''' disabled); once the download dialog shows, runs pSteps in it and closes it without importing if
+    ''' pSteps left it open. Waits until the main window's download has returned.
     ''' </summary>
     Private Shared Sub InDownloadDialog(pSteps As Action(Of frmWebDownLoad))
         Dim Done As New ManualResetEventSlim
@@ -93,12 +84,12 @@ Public Class SoapCartTests
         While Not ProgramRun.OnUi(Function() aaaBase.FormWebDownload.Visible) AndAlso Not Done.IsSet AndAlso Date.Now < Limit
             Thread.Sleep(200)
         End While
-        Assert.False(Done.IsSet, "the download dialog did not show")
+        Assert.False(Done.IsSet, "the download dialog did not show: " & String.Join(" | ", ProgramRun.Messages.Skip(ProgramRun.Messages.Count - 5)))
         ProgramRun.OnUi(Sub()
                             pSteps(aaaBase.FormWebDownload)
-                            If aaaBase.FormWebDownload.Visible Then aaaBase.FormWebDownload.cmdCloseNoImport.PerformClick()
+                            If aaaBase.FormWebDownload.Visible Then Click(aaaBase.FormWebDownload.cmdCloseNoImport)
                         End Sub)
-        Assert.True(Done.Wait(TimeSpan.FromMinutes(5)), "the download did not return")
+        Assert.True(Done.Wait(TimeSpan.FromMinutes(5)), "the download did not return: " & String.Join(" | ", Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible).Select(Function(f) f.GetType().Name & ":" & f.Text)) & " || " & String.Join(" | ", ProgramRun.Messages.Skip(ProgramRun.Messages.Count - 5)))
     End Sub
 
     ''' <summary>A user's click on a button or menu item that need not be on screen: its Click handlers run.</summary>
@@ -182,7 +173,7 @@ Public Class SoapCartTests
                                              W.optOrderRange(0).Checked = True
                                              W.txtFromOrder(0).Text = "3001"
                                              W.txtToOrder(0).Text = "3002"
-                                             W.cmdDataBaseReset.PerformClick()
+                                             Click(W.cmdDataBaseReset)
                                          End Sub)
                         Return CartServerRun.Log().Substring(Before)
                     End Function
@@ -216,7 +207,7 @@ Public Class SoapCartTests
         UseMagento()
         InDownloadDialog(Sub(W)
                              W.optLastOrderDate(0).Checked = True
-                             W.cmdGoAndImport.PerformClick()
+                             Click(W.cmdGoAndImport)
                          End Sub)
         Assert.Contains(ProgramRun.Messages, Function(m) m.Contains("Magento Support file not found") AndAlso m.Contains("LorveTorMagentoAPIServiceSOLE.exe"))
     End Sub
@@ -277,7 +268,7 @@ Public Class SoapCartTests
                              W.optOrderRange(0).Checked = True
                              W.txtFromOrder(0).Text = "4501"
                              W.txtToOrder(0).Text = "4502"
-                             W.cmdDataBaseReset.PerformClick()
+                             Click(W.cmdDataBaseReset)
                          End Sub)
         Assert.Equal("Exported", ServerRecord("orders", "ChannelAdvisor", "OrderID", "4501")("ExportState").ToString)
         Assert.Equal("Exported", ServerRecord("orders", "ChannelAdvisor", "OrderID", "4502")("ExportState").ToString)
@@ -314,5 +305,44 @@ Public Class SoapCartTests
         Text = Results()
         Assert.Contains("problem (1)", Text)
         Assert.Contains("problem (2) Account Name was not retured", Text)
+    End Sub
+
+    ''' <summary>
+    ''' The Channel Advisor linker, past its edition check (Platinum): Download Items of the other
+    ''' checked interface (AceFlex{ODBC} on the test database) hands each item to Channel Advisor in
+    ''' SynchInventoryItemList (its SKU, UPC and prices), which adds it to the cart's items.
+    ''' </summary>
+    <Fact>
+    Public Sub ChannelAdvisorLinkerSendsTheItemsOfTheOtherInterface()
+        Dim ConnStr = Environment.GetEnvironmentVariable("VELMELOR_ODBC")
+        For Each Statement In {"DROP TABLE IF EXISTS calink_items", "CREATE TABLE calink_items (item_no VARCHAR(32), description VARCHAR(64), price DECIMAL(15,4), qty INT, upc VARCHAR(14))",
+                               "INSERT INTO calink_items VALUES ('LINK-1', 'Link Hammer', 9.5, 3, '012345678929'), ('LINK-2', 'Link Saw', 19.75, 4, '012345678936')"}
+            Using Cn As New Data.Odbc.OdbcConnection(ConnStr), Cmd As New Data.Odbc.OdbcCommand(Statement, Cn)
+                Cn.Open()
+                Cmd.ExecuteNonQuery()
+            End Using
+        Next
+        IO.File.WriteAllText(ProdFile(Path.Combine("SQL", "AceFlex.SQL")), "SELECT item_no FROM calink_items" & vbLf)
+        IO.File.WriteAllText(ProdFile(Path.Combine("SQL", "AceFlexItems.SQL")), "SELECT item_no, description, price, qty, upc FROM calink_items" & vbLf)
+        IO.File.WriteAllText(ProdFile(Path.Combine("MAPs", "AceFlex.Map")), "HdrRow=1" & vbLf & "InvItem" & vbTab & "item_no" & vbLf & "Desc" & vbTab & "description" & vbLf &
+                             "LinePrice" & vbTab & "price" & vbLf & "LineQty" & vbTab & "qty" & vbLf & "UPC" & vbTab & "upc" & vbLf)
+        UseChannelAdvisor()
+        ProgramRun.OnUi(Sub()
+                            Dim F = aaaBase.FormMain
+                            aaaBase.ThisStoreNdx = 1
+                            F.cboCart(1).SelectedIndex = F.cboCart(1).Items.IndexOf("AceFlex{ODBC}")
+                            F.txtStoreName(1).Text = "AceShop"
+                            F.txtBaseURL(1).Text = ConnStr
+                            F.txtCartPath(1).Text = "FILE:AceFlex.SQL"
+                            aaaBase.ThisStoreNdx = 0
+                            F.FillStoreCurrent()
+                            Dim L = aaaBase.FormChannelAdvisorLinker
+                            L.Logical_Form_Load()
+                            L.chkTargetActive(1).Checked = True
+                            L.DoAllCmdUploads()
+                        End Sub)
+        Dim Item = Function(pSku As String) ServerRecord("items", "ChannelAdvisor", "Sku", pSku)
+        Assert.Equal("012345678929", Item("LINK-1")("UPC").ToString)
+        Assert.Equal("19.7500", Item("LINK-2")("PriceInfo")("RetailPrice").ToString)
     End Sub
 End Class

@@ -6,7 +6,7 @@ Namespace CartServer
     ''' The program posts every call to http://api.3dcart.com/cart.asmx, a fixed host that a run
     ''' maps to this machine; the store's base URL setting travels inside the call as storeUrl.
     ''' orders.json "3DCart": orders with InvoiceNumber, OrderDate and OrderStatus beside their other
-    ''' fields, a list written as its element repeated (e.g. "OrderItems": {"Item": [...]}).
+    ''' fields, a list written as its element repeated (e.g. "OrderItems": [...], an element a line).
     ''' items.json "3DCart": products with ProductID and Stock. statuses.json "3DCart": the store's own
     ''' order statuses (name), beside the built-in ones.
     ''' </summary>
