@@ -665,7 +665,7 @@ ErrHand:
             ' The to date is always tomorrow, so orders placed today fall inside the window; on 10
             ' March, for example, the to date is 03/11.
             If .optLastOrderDate(ThisStoreNdx).Checked Then
-                PPTestDate = .dtpFromLast(ThisStoreNdx).Value & " " & .dtpFromLastTime(ThisStoreNdx).Value
+                PPTestDate = .dtpFromLast(ThisStoreNdx).Value.Date + .dtpFromLastTime(ThisStoreNdx).Value.TimeOfDay
                 If Not .chkLastDateIsGMT(ThisStoreNdx).Checked Then
                     PPTestDate = GetGMTTime(PPTestDate)
                 End If
@@ -826,7 +826,7 @@ StdExit:
             y = DataPath & Filenm & ".XML"
 
             ' If the conversion fails, FileToImport is cleared so nothing half-built is imported.
-            WebHaveSome = XMLSoapM.XMLSoap2tdtSub(y, -33, sX, "XMLSoap2TdtNP", DataPath, False, "", "")
+            WebHaveSome = XMLSoapM.XMLSoap2tdtSub(y, -33, sX, "XMLSoap2tdtNP", DataPath, False, "", "")
             If WebHaveSome Then
             Else
                 aaaBase.FileToImport = ""

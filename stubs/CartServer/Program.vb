@@ -30,6 +30,9 @@ Namespace CartServer
             VolusionCart.Register(Srv)
             ProductCartCart.Register(Srv)
             SureDoneCart.Register(Srv)
+            MagentoCart.Register(Srv)
+            ThreeDCartCart.Register(Srv)
+            ChannelAdvisorCart.Register(Srv)
             RegistrationServer.Register(Srv)
 
             Srv.Run(Hosts, Port, HttpsPort)
