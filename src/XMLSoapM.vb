@@ -249,14 +249,14 @@ TryXMLSoapAgain:
         PutTogether = H & FileImportFFn
         ' If the converter program is missing, retB is set to 2 and the call falls through to
         ' EndTrailer returning False.
-        If Not My.Computer.FileSystem.FileExists(H) Then
+        If Not My.Computer.FileSystem.FileExists(Trim(H)) Then
             Msg = H & " does not exit "
             DoErrorsNoReturn(Msg, "CRITICAL" & vbTab & Msg, "Click YES to continue, NO to terminate", MsgBoxStyle.YesNo, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
             retB = 2
         Else
 
             ' PutTogether is reused here only to log the converter's file version.
-            PutTogether = sysFileObj.GetFileVersion(H)
+            PutTogether = sysFileObj.GetFileVersion(Trim(H))
             fnDebug("File Version of XML Soap 2 Tdt " & H & " is " & PutTogether, 5, False, True, True, False, False, 100000, 10000000L)
             Application.DoEvents()
             If bStop Then

@@ -461,13 +461,14 @@ eCommValidE:
     End Sub
 
     ''' <summary>
-    ''' A user close clears FileToImport. Windows shutdown or the owner closing lets the close go
+    ''' A user close of the shown form clears FileToImport; the end of the dialog that Hide gives
+    ''' (Close and Import) does not. Windows shutdown or the owner closing lets the close go
     ''' ahead and disposes the form. App-exit, user and unspecified closes are cancelled and the
     ''' form is hidden, so the instance and its control values are kept.
     ''' </summary>
     Private Sub frmWebDownLoad_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
         fnDebug("Web Download -Closing Form ", 5, False, True, True, False, False, 100000, 10000000L)
-        If e.CloseReason = CloseReason.UserClosing Then
+        If e.CloseReason = CloseReason.UserClosing AndAlso Visible Then
             FileToImport = ""
         End If
         If e.CloseReason = CloseReason.WindowsShutDown Or e.CloseReason = CloseReason.FormOwnerClosing Then

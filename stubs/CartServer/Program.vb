@@ -26,6 +26,7 @@ Namespace CartServer
             VolusionCart.Register(Srv)
             ProductCartCart.Register(Srv)
             SureDoneCart.Register(Srv)
+            NsCommerceCart.Register(Srv)
             RegistrationServer.Register(Srv)
 
             Srv.Run(Hosts, Port)

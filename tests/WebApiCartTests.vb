@@ -1,0 +1,139 @@
+Imports System.Threading
+Imports System.Windows.Forms
+Imports Newtonsoft.Json.Linq
+Imports VelmeLor
+
+''' <summary>
+''' The download and upload jobs of the SOAP and other web API carts (nsCommerce, weltaVio, PayPal,
+''' ProStores, Amazon, eBay), each run from the program's own button against the cart stand-in
+''' server on port 8114, started on a data folder of the test's own.
+''' </summary>
+<Collection("Program")>
+Public Class WebApiCartTests
+    Private Const Port As Integer = 8114
+    Private Shared Server As Process
+    Private Shared ReadOnly ServerData As String = Path.Combine(ProgramRun.DataDir, "cartserver")
+
+    ''' <summary>Starts the cart server once for the run, on a data folder of its own.</summary>
+    Private Shared Sub StartServer()
+        If Server IsNot Nothing Then Return
+        Directory.CreateDirectory(ServerData)
+        Dim Root = Path.GetDirectoryName(GetType(WebApiCartTests).Assembly.Location)
+        While Not Directory.Exists(Path.Combine(Root, "stubs"))
+            Root = Path.GetDirectoryName(Root)
+        End While
+        Dim Exe = Path.Combine(Root, "stubs", "CartServer", "bin", "Debug", "net48", "CartServer.exe")
+        Server = Process.Start(New ProcessStartInfo("mono", """" & Exe & """ --port " & Port & " --data """ & ServerData & """") With {.UseShellExecute = False})
+        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() If Not Server.HasExited Then Server.Kill()
+        Dim Limit = Date.Now.AddSeconds(30)
+        While Date.Now < Limit
+            Try
+                Using C As New Net.WebClient
+                    C.DownloadString("http://127.0.0.1:" & Port & "/")
+                End Using
+            Catch ex As Net.WebException When ex.Response IsNot Nothing
+                Return
+            Catch ex As Net.WebException
+                Thread.Sleep(200)
+            End Try
+        End While
+    End Sub
+
+    ''' <summary>Writes the cart's records of a collection (orders, items) into the server's data file.</summary>
+    Private Shared Sub ServerRecords(pCollection As String, pCart As String, pRecords As String)
+        Dim FFn = Path.Combine(ServerData, pCollection & ".json")
+        Dim Root = If(IO.File.Exists(FFn), JObject.Parse(IO.File.ReadAllText(FFn)), New JObject)
+        Root(pCart) = JArray.Parse(pRecords)
+        IO.File.WriteAllText(FFn, Root.ToString)
+    End Sub
+
+    Private Shared Function ServerRecord(pCollection As String, pCart As String, pField As String, pValue As String) As JObject
+        Return JObject.Parse(IO.File.ReadAllText(Path.Combine(ServerData, pCollection & ".json")))(pCart).OfType(Of JObject).First(Function(r) r(pField).ToString = pValue)
+    End Function
+
+    ''' <summary>
+    ''' Sets interface 1 up as the user does on its tab: the cart chosen in its combo (the restart
+    ''' and defaults prompts answered No), its name, base URL, cart ID, path, password and
+    ''' authorization code; then selects it as the current interface.
+    ''' </summary>
+    Private Shared Sub UseStore(pCart As String, pName As String, pBaseURL As String, Optional pCartID As String = "", Optional pCartPath As String = "", Optional pAuthCode As String = "")
+        SyncLock ProgramRun.Messages
+            For Each Rule In {"Initial Cart set, program must restart", "Restore defaults to change of carts"}
+                If Not ProgramRun.Answers.Any(Function(a) a.Key = Rule) Then ProgramRun.Answers.Add(New KeyValuePair(Of String, String)(Rule, "No"))
+            Next
+        End SyncLock
+        ProgramRun.OnUi(Sub()
+                            Dim F = aaaBase.FormMain
+                            aaaBase.FormSettings.chkTaxNone.Checked = True
+                            aaaBase.ThisStoreNdx = 0
+                            F.txtStoreName(0).Text = pName
+                            F.cboCart(0).SelectedIndex = F.cboCart(0).Items.IndexOf(pCart)
+                            F.txtBaseURL(0).Text = pBaseURL
+                            F.txtCartID(0).Text = pCartID
+                            F.txtCartPath(0).Text = pCartPath
+                            F.txtAuthCode(0).Text = pAuthCode
+                            aaaBase.DoAuthCodeValidate(0)
+                            F.FillStoreCurrent()
+                            F.cboStoreCurrent.SelectedIndex = 0
+                        End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Download Orders on the main window, then DownLoad and Import in the download dialog it
+    ''' shows; waits until the main window's download has returned.
+    ''' </summary>
+    Private Shared Sub DownloadAndImport()
+        Dim Done As New ManualResetEventSlim
+        ProgramRun.OnUi(Sub() aaaBase.FormMain.BeginInvoke(Sub()
+                                                                 Try
+                                                                     aaaBase.FormMain.cmdDownload.PerformClick()
+                                                                 Finally
+                                                                     Done.Set()
+                                                                 End Try
+                                                             End Sub))
+        Dim Limit = Date.Now.AddMinutes(3)
+        While Not ProgramRun.OnUi(Function() aaaBase.FormWebDownload.Visible) AndAlso Not Done.IsSet AndAlso Date.Now < Limit
+            Thread.Sleep(200)
+        End While
+        If Not Done.IsSet Then
+            ProgramRun.OnUi(Sub() aaaBase.FormWebDownload.cmdGoAndImport.PerformClick())
+            ' A failed download leaves the dialog open: Close but do not Import.
+            ProgramRun.OnUi(Sub() If aaaBase.FormWebDownload.Visible Then aaaBase.FormWebDownload.cmdCloseNoImport.PerformClick())
+        End If
+        Assert.True(Done.Wait(TimeSpan.FromMinutes(5)), "the download did not return")
+    End Sub
+
+    ''' <summary>What the installer puts in the working folder: the map files of src/MAPs in its MAPs folder.</summary>
+    Private Shared Sub InstallMaps()
+        Dim Root = Path.GetDirectoryName(GetType(WebApiCartTests).Assembly.Location)
+        While Not Directory.Exists(Path.Combine(Root, "src", "MAPs"))
+            Root = Path.GetDirectoryName(Root)
+        End While
+        For Each FFn In Directory.GetFiles(Path.Combine(Root, "src", "MAPs"))
+            IO.File.Copy(FFn, ProdFile(Path.Combine("MAPs", Path.GetFileName(FFn))), True)
+        Next
+    End Sub
+
+    Private Shared Function ProdFile(pName As String) As String
+        Return Path.Combine(ProgramRun.DataDir, "Documents", "LorveTor", "VelmeLor", pName)
+    End Function
+
+    <Fact>
+    Public Sub NsCommerceDownloadsTwoOrdersAndImportsThem()
+        ProgramRun.Start()
+        StartServer()
+        InstallMaps()
+        ServerRecords("orders", "nsCommerce", "[
+            {""OrderId"": 5001, ""OrderNumber"": 1001, ""CreateDate"": ""2026-01-05T10:00:00"", ""Status"": {""OrderStatusId"": 1, ""Name"": ""New""},
+             ""Customer"": {""FirstName"": ""Ann"", ""LastName"": ""Lee"", ""EmailAddress"": ""ann@example.com""},
+             ""LineItemList"": [{""PartNumber"": ""NS-WIDGET"", ""Name"": ""Widget"", ""Qty"": 2, ""UnitPrice"": 5.5}]},
+            {""OrderId"": 5002, ""OrderNumber"": 1002, ""CreateDate"": ""2026-01-06T11:00:00"", ""Status"": {""OrderStatusId"": 1, ""Name"": ""New""},
+             ""Customer"": {""FirstName"": ""Bob"", ""LastName"": ""Ray"", ""EmailAddress"": ""bob@example.com""},
+             ""LineItemList"": [{""PartNumber"": ""NS-WIDGET"", ""Name"": ""Widget"", ""Qty"": 1, ""UnitPrice"": 5.5},
+                               {""PartNumber"": ""NS-GADGET"", ""Name"": ""Gadget"", ""Qty"": 3, ""UnitPrice"": 2}]}]")
+        UseStore("nsCommerce{API}", "NSStore", "http://127.0.0.1:" & Port & "/ns/SoapService.asmx", pAuthCode:="NSTOKEN1")
+        DownloadAndImport()
+        Dim Tdt = IO.File.ReadAllText(ProdFile("LorveTorDownloadNSStorensCommerce.tdt"))
+        Assert.Contains("1002", Tdt)
+    End Sub
+End Class
