@@ -1438,10 +1438,10 @@ BAAD1:
                 ' ProStoreGIRespAR(1). Step 4 saved the XmlApi address there, so data requests
                 ' skip the meta step.
                 If FormStores.txtAuthCode(ThisStoreNdx).Text <> "" Then
-                    t = FormStores.txtBaseURL(ThisStoreNdx).Text
-                    i = InStr(t, "?")
-                    If i > 0 Then t = Left(t, i - 1)
-                    ProStoreGIRespAR(1) = t
+                    t2 = FormStores.txtBaseURL(ThisStoreNdx).Text
+                    i = InStr(t2, "?")
+                    If i > 0 Then t2 = Left(t2, i - 1)
+                    ProStoreGIRespAR(1) = t2
                 Else
                     'Required if no URL is returned or Token expired. Save and return off of page to set up
                 End If  'if FormStores.txtAuthCode(ThisStoreNdx).Text <> "" Then

@@ -158,6 +158,8 @@ Partial Friend Class frmMain
             CBO.Items.Add("ProductCart{ODBC}")
             ccProductCartODBC = CBO.Items.Count - 1
             CBO.Items.Add("ProductCart{API}")
+            CBO.Items.Add("ProStores")
+            ccProStores = CBO.Items.Count - 1
             CBO.Items.Add("Shopify{API}") ' 6/9/2022
             CBO.Items.Add("Shopify{File}") ' 6/9/2022
             CBO.Items.Add("SureDone{API}")

@@ -103,14 +103,18 @@ Public Class WebApiCartTests
         Assert.True(Done.Wait(TimeSpan.FromMinutes(5)), "the download did not return")
     End Sub
 
-    ''' <summary>What the installer puts in the working folder: the map files of src/MAPs in its MAPs folder.</summary>
-    Private Shared Sub InstallMaps()
+    ''' <summary>What the installer puts in the working folder: the files of src/MAPs, src/SQL and src/XMLs in its folders of those names.</summary>
+    Private Shared Sub InstallSupportFiles()
         Dim Root = Path.GetDirectoryName(GetType(WebApiCartTests).Assembly.Location)
         While Not Directory.Exists(Path.Combine(Root, "src", "MAPs"))
             Root = Path.GetDirectoryName(Root)
         End While
-        For Each FFn In Directory.GetFiles(Path.Combine(Root, "src", "MAPs"))
-            IO.File.Copy(FFn, ProdFile(Path.Combine("MAPs", Path.GetFileName(FFn))), True)
+        For Each Folder In {"MAPs", "SQL", "XMLs"}
+            If Not Directory.Exists(Path.Combine(Root, "src", Folder)) Then Continue For
+            Directory.CreateDirectory(ProdFile(Folder))
+            For Each FFn In Directory.GetFiles(Path.Combine(Root, "src", Folder))
+                IO.File.Copy(FFn, ProdFile(Path.Combine(Folder, Path.GetFileName(FFn))), True)
+            Next
         Next
     End Sub
 
@@ -122,7 +126,7 @@ Public Class WebApiCartTests
     Public Sub NsCommerceDownloadsTwoOrdersAndImportsThem()
         ProgramRun.Start()
         StartServer()
-        InstallMaps()
+        InstallSupportFiles()
         ServerRecords("orders", "nsCommerce", "[
             {""OrderId"": 5001, ""OrderNumber"": 1001, ""CreateDate"": ""2026-01-05T10:00:00"", ""Status"": {""OrderStatusId"": 1, ""Name"": ""New""},
              ""Customer"": {""FirstName"": ""Ann"", ""LastName"": ""Lee"", ""EmailAddress"": ""ann@example.com""},
@@ -135,5 +139,21 @@ Public Class WebApiCartTests
         DownloadAndImport()
         Dim Tdt = IO.File.ReadAllText(ProdFile("LorveTorDownloadNSStorensCommerce.tdt"))
         Assert.Contains("1002", Tdt)
+    End Sub
+
+    <Fact>
+    Public Sub ProStoresDownloadsTwoInvoicesAndImportsThem()
+        ProgramRun.Start()
+        StartServer()
+        InstallSupportFiles()
+        ServerRecords("orders", "ProStores", "[
+            {""InvoiceNumber"": 2001, ""EnterDate"": ""2026-02-01T09:00:00"", ""Status"": ""Paid"", ""BillToFirstName"": ""Cy"", ""BillToLastName"": ""Dow"",
+             ""BillToEmail"": ""cy@example.com"", ""BillToCity"": ""Reno"", ""InvoiceDetail"": [{""Product"": ""PS-MUG"", ""Quantity"": 2, ""LineItemPrice"": 7}]},
+            {""InvoiceNumber"": 2002, ""EnterDate"": ""2026-02-02T09:00:00"", ""Status"": ""Paid"", ""BillToFirstName"": ""Di"", ""BillToLastName"": ""Eve"",
+             ""BillToEmail"": ""di@example.com"", ""BillToCity"": ""Elko"", ""InvoiceDetail"": [{""Product"": ""PS-CUP"", ""Quantity"": 1, ""LineItemPrice"": 3}]}]")
+        UseStore("ProStores", "PSStore", "http://127.0.0.1:" & Port & "/servlet/xte/rest/mystore/xml", pCartPath:="mystore", pAuthCode:="PSTOKEN1")
+        DownloadAndImport()
+        Dim Tdt = IO.File.ReadAllText(ProdFile(Path.Combine("Data", "LorveTorDownloadPSStoreProStores.tdt")))
+        Assert.Contains("2002", Tdt)
     End Sub
 End Class

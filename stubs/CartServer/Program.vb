@@ -27,6 +27,7 @@ Namespace CartServer
             ProductCartCart.Register(Srv)
             SureDoneCart.Register(Srv)
             NsCommerceCart.Register(Srv)
+            ProStoresCart.Register(Srv)
             RegistrationServer.Register(Srv)
 
             Srv.Run(Hosts, Port)

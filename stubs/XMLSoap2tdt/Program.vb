@@ -12,8 +12,10 @@ Namespace XMLSoap2tdt
     ''' own file and is not read: the columns are named by the element paths, as the program's own
     ''' XML2File names them. Writes &lt;base&gt;.tdt, one row a line of an order (an order without
     ''' lines gives one row), its fields then its line's fields, each followed by a tab, under a
-    ''' heading row; then the status log &lt;folder&gt;XMLSoap2tdtNP&lt;name&gt;.log, "0,..." on
-    ''' success or "1,reason", in the base's folder, or its parent when that folder is Data.
+    ''' heading row; then the status log &lt;folder&gt;&lt;its own name&gt;&lt;name&gt;.log, "0,..." on
+    ''' success or "1,reason", in the base's folder, or its parent when that folder is Data. The
+    ''' program names it XMLSoap2tdtNP and XMLSoap2TdtNP: the build puts it beside the program
+    ''' under both names.
     ''' </summary>
     Module Program
         Function Main() As Integer
@@ -27,7 +29,7 @@ Namespace XMLSoap2tdt
             Dim Folder As String = Base.Substring(0, Cut + 1)
             Dim LogFolder As String = Folder
             If LogFolder.TrimEnd("\"c, "/"c).EndsWith("Data", StringComparison.OrdinalIgnoreCase) Then LogFolder = LogFolder.TrimEnd("\"c, "/"c).Substring(0, LogFolder.TrimEnd("\"c, "/"c).Length - 4)
-            Dim LogFFn As String = LogFolder & "XMLSoap2tdtNP" & Base.Substring(Cut + 1) & ".log"
+            Dim LogFFn As String = LogFolder & Path.GetFileNameWithoutExtension(Environment.GetCommandLineArgs(0)) & Base.Substring(Cut + 1) & ".log"
             Try
                 Dim Files As List(Of String) = If(Names <> "" AndAlso File.Exists(Names), File.ReadAllLines(Names).Where(Function(l) l.Trim <> "").ToList, New List(Of String) From {Base & ".XML"})
                 Dim Rows As New List(Of Dictionary(Of String, String))
