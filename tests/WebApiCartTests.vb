@@ -4,40 +4,42 @@ Imports Newtonsoft.Json.Linq
 Imports VelmeLor
 
 ''' <summary>
-''' The download and upload jobs of the SOAP and other web API carts (nsCommerce, weltaVio, PayPal,
-''' ProStores, Amazon, eBay), each run from the program's own button against the cart stand-in
-''' server on port 8114, started on a data folder of the test's own.
+''' The cart stand-in server (stubs/CartServer) on port 8114 and a data folder in the run's data
+''' folder, for the tests of one class; ended when they are done.
 ''' </summary>
-<Collection("Program")>
-Public Class WebApiCartTests
-    Private Const Port As Integer = 8114
-    Private Shared Server As Process
-    Private Shared ReadOnly ServerData As String = Path.Combine(ProgramRun.DataDir, "cartserver")
+Public NotInheritable Class CartServerOn8114
+    Implements IDisposable
+    Public Const Port As Integer = 8114
+    Public Shared ReadOnly DataDir As String = Path.Combine(ProgramRun.DataDir, "cartserver")
+    Private ReadOnly Server As Process
 
-    ''' <summary>Starts the cart server once for the run, on a data folder of its own.</summary>
-    Private Shared Sub StartServer()
-        If Server IsNot Nothing Then Return
-        Directory.CreateDirectory(ServerData)
-        Dim Root = Path.GetDirectoryName(GetType(WebApiCartTests).Assembly.Location)
+    Public Sub New()
+        Directory.CreateDirectory(DataDir)
+        Dim Root = Path.GetDirectoryName(GetType(CartServerOn8114).Assembly.Location)
         While Not Directory.Exists(Path.Combine(Root, "stubs"))
             Root = Path.GetDirectoryName(Root)
         End While
         Dim Exe = Path.Combine(Root, "stubs", "CartServer", "bin", "Debug", "net48", "CartServer.exe")
-        Server = Process.Start(New ProcessStartInfo("mono", """" & Exe & """ --port " & Port & " --data """ & ServerData & """") With {.UseShellExecute = False})
-        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() If Not Server.HasExited Then Server.Kill()
-        Dim Limit = Date.Now.AddSeconds(30)
-        While Date.Now < Limit
-            Try
-                Using C As New Net.WebClient
-                    C.DownloadString("http://127.0.0.1:" & Port & "/")
-                End Using
-            Catch ex As Net.WebException When ex.Response IsNot Nothing
-                Return
-            Catch ex As Net.WebException
-                Thread.Sleep(200)
-            End Try
-        End While
+        Server = Process.Start(New ProcessStartInfo("mono", """" & Exe & """ --port " & Port & " --data """ & DataDir & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim Line = Server.StandardOutput.ReadLine()
+        If Line Is Nothing OrElse Not Line.StartsWith("CartServer listening") Then Throw New InvalidOperationException("CartServer did not start on port " & Port & ": " & Line)
     End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Not Server.HasExited Then Server.Kill()
+    End Sub
+End Class
+
+''' <summary>
+''' The download and upload jobs of the SOAP and other web API carts (nsCommerce, weltaVio, PayPal,
+''' ProStores, Amazon, eBay), each run from the program's own button against the cart stand-in
+''' server.
+''' </summary>
+<Collection("Program")>
+Public Class WebApiCartTests
+    Implements IClassFixture(Of CartServerOn8114)
+    Private Const Port As Integer = CartServerOn8114.Port
+    Private Shared ReadOnly ServerData As String = CartServerOn8114.DataDir
 
     ''' <summary>Writes the cart's records of a collection (orders, items) into the server's data file.</summary>
     Private Shared Sub ServerRecords(pCollection As String, pCart As String, pRecords As String)
@@ -64,7 +66,10 @@ Public Class WebApiCartTests
         End SyncLock
         ProgramRun.OnUi(Sub()
                             Dim F = aaaBase.FormMain
-                            aaaBase.FormSettings.chkTaxNone.Checked = True
+                            aaaBase.FormSettings.cboTaxCategory.Text = "Tax"
+                            aaaBase.FormSettings.cboNonTaxItem.Text = "Non"
+                            F.chkAddCust.Checked = True
+                            F.chkAddItem.Checked = False
                             aaaBase.ThisStoreNdx = 0
                             F.txtStoreName(0).Text = pName
                             F.cboCart(0).SelectedIndex = F.cboCart(0).Items.IndexOf(pCart)
@@ -75,6 +80,17 @@ Public Class WebApiCartTests
                             aaaBase.DoAuthCodeValidate(0)
                             F.FillStoreCurrent()
                             F.cboStoreCurrent.SelectedIndex = 0
+                        End Sub)
+    End Sub
+
+    ''' <summary>The items the orders sell, as QuickBooks POS holds them (added through the host's session).</summary>
+    Private Shared Sub PosItems(ParamArray pALUs As String())
+        ProgramRun.OnUi(Sub()
+                            For Each ALU In pALUs
+                                QBPOSCommon.QBPOSSessionManager.DoRequestsFromXMLString("<QBPOSXML><QBPOSXMLMsgsRq><ItemInventoryAddRq><ItemInventoryAdd>" &
+                                    "<ItemType t=""ENItemType"">itInventory</ItemType><ALU>" & ALU & "</ALU><Desc1>" & ALU & "</Desc1><Price1>1.00</Price1>" &
+                                    "</ItemInventoryAdd></ItemInventoryAddRq></QBPOSXMLMsgsRq></QBPOSXML>")
+                            Next
                         End Sub)
     End Sub
 
@@ -125,7 +141,6 @@ Public Class WebApiCartTests
     <Fact>
     Public Sub NsCommerceDownloadsTwoOrdersAndImportsThem()
         ProgramRun.Start()
-        StartServer()
         InstallSupportFiles()
         ServerRecords("orders", "nsCommerce", "[
             {""OrderId"": 5001, ""OrderNumber"": 1001, ""CreateDate"": ""2026-01-05T10:00:00"", ""Status"": {""OrderStatusId"": 1, ""Name"": ""New""},
@@ -135,6 +150,7 @@ Public Class WebApiCartTests
              ""Customer"": {""FirstName"": ""Bob"", ""LastName"": ""Ray"", ""EmailAddress"": ""bob@example.com""},
              ""LineItemList"": [{""PartNumber"": ""NS-WIDGET"", ""Name"": ""Widget"", ""Qty"": 1, ""UnitPrice"": 5.5},
                                {""PartNumber"": ""NS-GADGET"", ""Name"": ""Gadget"", ""Qty"": 3, ""UnitPrice"": 2}]}]")
+        PosItems("NS-WIDGET", "NS-GADGET")
         UseStore("nsCommerce{API}", "NSStore", "http://127.0.0.1:" & Port & "/ns/SoapService.asmx", pAuthCode:="NSTOKEN1")
         DownloadAndImport()
         Dim Tdt = IO.File.ReadAllText(ProdFile("LorveTorDownloadNSStorensCommerce.tdt"))
@@ -144,13 +160,13 @@ Public Class WebApiCartTests
     <Fact>
     Public Sub ProStoresDownloadsTwoInvoicesAndImportsThem()
         ProgramRun.Start()
-        StartServer()
         InstallSupportFiles()
         ServerRecords("orders", "ProStores", "[
             {""InvoiceNumber"": 2001, ""EnterDate"": ""2026-02-01T09:00:00"", ""Status"": ""Paid"", ""BillToFirstName"": ""Cy"", ""BillToLastName"": ""Dow"",
              ""BillToEmail"": ""cy@example.com"", ""BillToCity"": ""Reno"", ""InvoiceDetail"": [{""Product"": ""PS-MUG"", ""Quantity"": 2, ""LineItemPrice"": 7}]},
             {""InvoiceNumber"": 2002, ""EnterDate"": ""2026-02-02T09:00:00"", ""Status"": ""Paid"", ""BillToFirstName"": ""Di"", ""BillToLastName"": ""Eve"",
              ""BillToEmail"": ""di@example.com"", ""BillToCity"": ""Elko"", ""InvoiceDetail"": [{""Product"": ""PS-CUP"", ""Quantity"": 1, ""LineItemPrice"": 3}]}]")
+        PosItems("PS-MUG", "PS-CUP")
         UseStore("ProStores", "PSStore", "http://127.0.0.1:" & Port & "/servlet/xte/rest/mystore/xml", pCartPath:="mystore", pAuthCode:="PSTOKEN1")
         DownloadAndImport()
         Dim Tdt = IO.File.ReadAllText(ProdFile(Path.Combine("Data", "LorveTorDownloadPSStoreProStores.tdt")))
