@@ -464,7 +464,8 @@ eCommValidE:
     ''' A user close of the shown form clears FileToImport; the end of the dialog that Hide gives
     ''' (Close and Import) does not. Windows shutdown or the owner closing lets the close go
     ''' ahead and disposes the form. App-exit, user and unspecified closes are cancelled and the
-    ''' form is hidden, so the instance and its control values are kept.
+    ''' form is hidden, so the instance and its control values are kept; the other forms get back the
+    ''' input that the shown dialog took from them (Mono gives it back only when a dialog closes).
     ''' </summary>
     Private Sub frmWebDownLoad_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
         fnDebug("Web Download -Closing Form ", 5, False, True, True, False, False, 100000, 10000000L)
@@ -476,7 +477,9 @@ eCommValidE:
         ElseIf e.CloseReason = CloseReason.FormOwnerClosing Or e.CloseReason = CloseReason.ApplicationExitCall _
             Or e.CloseReason = CloseReason.UserClosing Or e.CloseReason = CloseReason.None Then
             e.Cancel = True
-
+            For Each OtherForm As Form In Application.OpenForms
+                If OtherForm IsNot Me Then OtherForm.Enabled = True
+            Next
             Me.Hide()
         End If
 

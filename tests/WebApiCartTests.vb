@@ -99,6 +99,8 @@ Public Class WebApiCartTests
     ''' shows; waits until the main window's download has returned.
     ''' </summary>
     Private Shared Sub DownloadAndImport()
+        Dim NotReady = ProgramRun.OnUi(Function() If(aaaBase.FormMain.cmdDownload.Enabled AndAlso CommonM.MainComplete, "", "Download Orders is not enabled: " & aaaBase.FormMain.lblMsg.Text))
+        Assert.True(NotReady = "", NotReady)
         Dim Done As New ManualResetEventSlim
         ProgramRun.OnUi(Sub() aaaBase.FormMain.BeginInvoke(Sub()
                                                                  Try
