@@ -172,13 +172,13 @@ Partial Friend Class frmWebDownLoad
                 XSLTFn = CartProfile & ".XSLT"
                 XSLTD = "2013-06-08"
             Else
-                ' Four cart names share XMLConverter.exe and BusinessCatalyst.XSLT.
+                ' Four cart names share XMLConverter.exe; the XSLT is the one weltaVioGetOrders gives it, named by the cart.
                 If FormStores.cboCart(ThisStoreNdx).Text = "BusinessCatalyst{API}" OrElse CartProfile = "weltaVio" OrElse FormStores.cboCart(ThisStoreNdx).Text = "weltaVio" OrElse FormStores.cboCart(ThisStoreNdx).Text = "weltaVio{API}" Then
                     DLmod = "XMLConverter.exe"
                     Tx = OSCommon.LorveTorProdExePath & DLmod
                     A = SysFileObj.GetFileVersion(Tx)
                     fnDebug("File Version of eBay Downloader module " & Tx & " Is " & A)
-                    XSLTFn = "BusinessCatalyst.XSLT"
+                    XSLTFn = FormStores.cboCart(ThisStoreNdx).Text & ".XSLT"
                 End If
             End If
         End If

@@ -20,7 +20,7 @@ Public NotInheritable Class CartServerOn8114
             Root = Path.GetDirectoryName(Root)
         End While
         Dim Exe = Path.Combine(Root, "stubs", "CartServer", "bin", "Debug", "net48", "CartServer.exe")
-        Server = Process.Start(New ProcessStartInfo("mono", """" & Exe & """ --port " & Port & " --data """ & DataDir & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Server = Process.Start(New ProcessStartInfo("mono", """" & Exe & """ --port " & Port & " --data """ & DataDir & """ --host localhost") With {.UseShellExecute = False, .RedirectStandardOutput = True})
         Dim Line = Server.StandardOutput.ReadLine()
         If Line Is Nothing OrElse Not Line.StartsWith("CartServer listening") Then Throw New InvalidOperationException("CartServer did not start on port " & Port & ": " & Line)
     End Sub
@@ -55,10 +55,11 @@ Public Class WebApiCartTests
 
     ''' <summary>
     ''' Sets interface 1 up as the user does on its tab: the cart chosen in its combo (the restart
-    ''' and defaults prompts answered No), its name, base URL, cart ID, path, password and
-    ''' authorization code; then selects it as the current interface.
+    ''' and defaults prompts answered No), customers by last and first name (so that the cart's
+    ''' first-time defaults are not laid over the settings), its name, base URL, cart ID, path,
+    ''' password and authorization code; then selects it as the current interface.
     ''' </summary>
-    Private Shared Sub UseStore(pCart As String, pName As String, pBaseURL As String, Optional pCartID As String = "", Optional pCartPath As String = "", Optional pAuthCode As String = "")
+    Private Shared Sub UseStore(pCart As String, pName As String, pBaseURL As String, Optional pCartID As String = "", Optional pCartPath As String = "", Optional pAuthCode As String = "", Optional pPassword As String = "")
         SyncLock ProgramRun.Messages
             For Each Rule In {"Initial Cart set, program must restart", "Restore defaults to change of carts"}
                 If Not ProgramRun.Answers.Any(Function(a) a.Key = Rule) Then ProgramRun.Answers.Add(New KeyValuePair(Of String, String)(Rule, "No"))
@@ -73,10 +74,13 @@ Public Class WebApiCartTests
                             aaaBase.ThisStoreNdx = 0
                             F.txtStoreName(0).Text = pName
                             F.cboCart(0).SelectedIndex = F.cboCart(0).Items.IndexOf(pCart)
+                            F.optCustLastAndFirst(0).Checked = True
                             F.txtBaseURL(0).Text = pBaseURL
                             F.txtCartID(0).Text = pCartID
                             F.txtCartPath(0).Text = pCartPath
                             F.txtAuthCode(0).Text = pAuthCode
+                            F.txtPW(0).Text = pPassword
+                            If pPassword <> "" Then aaaBase.DoTxtPW(0)
                             aaaBase.DoAuthCodeValidate(0)
                             F.FillStoreCurrent()
                             F.cboStoreCurrent.SelectedIndex = 0
@@ -95,10 +99,10 @@ Public Class WebApiCartTests
     End Sub
 
     ''' <summary>
-    ''' Download Orders on the main window, then DownLoad and Import in the download dialog it
-    ''' shows; waits until the main window's download has returned.
+    ''' Download Orders on the main window, then (after pChoose, the user's choices in it) DownLoad and
+    ''' Import in the download dialog it shows; waits until the main window's download has returned.
     ''' </summary>
-    Private Shared Sub DownloadAndImport()
+    Private Shared Sub DownloadAndImport(Optional pChoose As Action = Nothing)
         Dim NotReady = ProgramRun.OnUi(Function() If(aaaBase.FormMain.cmdDownload.Enabled AndAlso CommonM.MainComplete, "", "Download Orders is not enabled: " & aaaBase.FormMain.lblMsg.Text))
         Assert.True(NotReady = "", NotReady)
         Dim Done As New ManualResetEventSlim
@@ -114,6 +118,7 @@ Public Class WebApiCartTests
             Thread.Sleep(200)
         End While
         If Not Done.IsSet Then
+            If pChoose IsNot Nothing Then ProgramRun.OnUi(pChoose)
             ProgramRun.OnUi(Sub() aaaBase.FormWebDownload.cmdGoAndImport.PerformClick())
             ' A failed download leaves the dialog open: Close but do not Import.
             ProgramRun.OnUi(Sub() If aaaBase.FormWebDownload.Visible Then aaaBase.FormWebDownload.cmdCloseNoImport.PerformClick())
@@ -173,5 +178,24 @@ Public Class WebApiCartTests
         DownloadAndImport()
         Dim Tdt = IO.File.ReadAllText(ProdFile(Path.Combine("Data", "LorveTorDownloadPSStoreProStores.tdt")))
         Assert.Contains("2002", Tdt)
+    End Sub
+
+    <Fact>
+    Public Sub WeltaVioDownloadsTwoOrdersWithTheirContactsAndImportsThem()
+        ProgramRun.Start()
+        InstallSupportFiles()
+        ServerRecords("orders", "weltaVio", "[
+            {""orderId"": 3001, ""entityId"": 701, ""orderType"": 2, ""createDate"": ""2026-03-01T08:00:00"", ""lastUpdateDate"": ""2026-03-01T08:00:00"",
+             ""products"": [{""productCode"": ""WV-HAT"", ""productName"": ""Hat"", ""units"": 1, ""unitPrice"": 12}]},
+            {""orderId"": 3002, ""entityId"": 702, ""orderType"": 2, ""createDate"": ""2026-03-02T08:00:00"", ""lastUpdateDate"": ""2026-03-02T08:00:00"",
+             ""products"": [{""productCode"": ""WV-HAT"", ""productName"": ""Hat"", ""units"": 2, ""unitPrice"": 12},
+                            {""productCode"": ""WV-SCARF"", ""productName"": ""Scarf"", ""units"": 1, ""unitPrice"": 9}]}]")
+        ServerRecords("contacts", "weltaVio", "[{""entityId"": 701, ""firstName"": ""Eli"", ""lastName"": ""Fox"", ""username"": ""eli@example.com""},
+            {""entityId"": 702, ""firstName"": ""Flo"", ""lastName"": ""Gee"", ""username"": ""flo@example.com""}]")
+        PosItems("WV-HAT", "WV-SCARF")
+        UseStore("weltaVio", "WVStore", "http://localhost:" & Port & "/CatalystWebService/CatalystCRMWebservice.asmx", pCartID:="wvuser", pCartPath:="4321", pPassword:="wvsecret")
+        DownloadAndImport(Sub() aaaBase.FormWebDownload.optNoParms(0).Checked = True)
+        Dim Tdt = IO.File.ReadAllText(Directory.GetFiles(ProdFile("Data"), "LorveTorDownloadWVStore*.tdt").Max())
+        Assert.Contains("3002" & vbTab & "2026-03-02T08:00:00" & vbTab & "Flo" & vbTab & "Gee", Tdt)
     End Sub
 End Class

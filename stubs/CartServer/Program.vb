@@ -28,6 +28,7 @@ Namespace CartServer
             SureDoneCart.Register(Srv)
             NsCommerceCart.Register(Srv)
             ProStoresCart.Register(Srv)
+            WeltaVioCart.Register(Srv)
             RegistrationServer.Register(Srv)
 
             Srv.Run(Hosts, Port)
