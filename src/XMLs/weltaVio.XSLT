@@ -7,11 +7,11 @@
   <xsl:output method="text" encoding="UTF-8"/>
   <xsl:variable name="tab" select="'&#9;'"/>
   <xsl:template match="/">
-    <xsl:text>Order ID	Order Date	First Name	Last Name	Email	Item	Description	Quantity	Price&#10;</xsl:text>
+    <xsl:text>Order ID	Order Type	Order Date	First Name	Last Name	Email	Item	Description	Quantity	Price&#10;</xsl:text>
     <xsl:for-each select="//OrderDetails/products/product">
       <xsl:variable name="o" select="../.."/>
       <xsl:variable name="c" select="$o/Contact_RetrieveByEntityIDResult"/>
-      <xsl:value-of select="concat($o/orderId, $tab, $o/createDate, $tab, $c/firstName, $tab, $c/lastName, $tab, $c/username, $tab)"/>
+      <xsl:value-of select="concat($o/orderId, $tab, $o/orderType, $tab, $o/createDate, $tab, $c/firstName, $tab, $c/lastName, $tab, $c/username, $tab)"/>
       <xsl:value-of select="concat(productCode, $tab, productName, $tab, units, $tab, unitPrice, '&#10;')"/>
     </xsl:for-each>
   </xsl:template>
