@@ -198,4 +198,30 @@ Public Class WebApiCartTests
         Dim Tdt = IO.File.ReadAllText(Directory.GetFiles(ProdFile("Data"), "LorveTorDownloadWVStore*.tdt").Max())
         Assert.Contains("3002" & vbTab & "2" & vbTab & "2026-03-02T08:00:00" & vbTab & "Flo" & vbTab & "Gee", Tdt)
     End Sub
+
+    <Fact>
+    Public Sub AmazonReportOfTwoOrdersIsDownloadedAndImported()
+        ProgramRun.Start()
+        InstallSupportFiles()
+        ServerRecords("orders", "Amazon", "[
+            {""order-id"": ""111-0000001-0000001"", ""purchase-date"": ""2026-04-02T10:00:00+00:00"", ""buyer-email"": ""gus@example.com"", ""buyer-name"": ""Gus Hale"",
+             ""recipient-name"": ""Gus Hale"", ""ship-city"": ""Provo"", ""ship-state"": ""UT"", ""ship-postal-code"": ""84601"", ""ship-country"": ""US"",
+             ""items"": [{""order-item-id"": ""1"", ""sku"": ""AZ-LAMP"", ""product-name"": ""Lamp"", ""quantity-purchased"": 1, ""item-price"": 20}]},
+            {""order-id"": ""111-0000002-0000002"", ""purchase-date"": ""2026-04-03T10:00:00+00:00"", ""buyer-email"": ""ida@example.com"", ""buyer-name"": ""Ida Jones"",
+             ""recipient-name"": ""Ida Jones"", ""ship-city"": ""Ogden"", ""ship-state"": ""UT"", ""ship-postal-code"": ""84401"", ""ship-country"": ""US"",
+             ""items"": [{""order-item-id"": ""2"", ""sku"": ""AZ-LAMP"", ""product-name"": ""Lamp"", ""quantity-purchased"": 2, ""item-price"": 40},
+                         {""order-item-id"": ""3"", ""sku"": ""AZ-BULB"", ""product-name"": ""Bulb"", ""quantity-purchased"": 4, ""item-price"": 8}]},
+            {""order-id"": ""111-0000003-0000003"", ""purchase-date"": ""2026-05-09T10:00:00+00:00"", ""buyer-email"": ""jo@example.com"", ""buyer-name"": ""Jo Kim"",
+             ""items"": [{""order-item-id"": ""4"", ""sku"": ""AZ-BULB"", ""product-name"": ""Bulb"", ""quantity-purchased"": 1, ""item-price"": 2}]}]")
+        PosItems("AZ-LAMP", "AZ-BULB")
+        UseStore("Amazon{API}", "AZStore", "http://127.0.0.1:" & Port & "/", pAuthCode:="A1MERCHANT", pPassword:="ATVPDKIKX0DER")
+        DownloadAndImport(Sub()
+                              aaaBase.FormWebDownload.optDateRange(0).Checked = True
+                              aaaBase.FormWebDownload.dtpFrom(0).Value = #4/1/2026#
+                              aaaBase.FormWebDownload.dtpTo(0).Value = #4/30/2026#
+                          End Sub)
+        Dim Report = IO.File.ReadAllLines(Directory.GetFiles(ProdFile("Data"), "LorveTorDownloadAZStore*.tdt").Max())
+        Assert.Equal(4, Report.Length)
+        Assert.Contains(Report, Function(l) l.StartsWith("111-0000002-0000002") AndAlso l.Contains(vbTab & "AZ-BULB" & vbTab))
+    End Sub
 End Class

@@ -29,6 +29,7 @@ Namespace CartServer
             NsCommerceCart.Register(Srv)
             ProStoresCart.Register(Srv)
             WeltaVioCart.Register(Srv)
+            AmazonCart.Register(Srv)
             RegistrationServer.Register(Srv)
 
             Srv.Run(Hosts, Port)
