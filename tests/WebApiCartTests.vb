@@ -215,6 +215,7 @@ Public Class WebApiCartTests
              ""items"": [{""order-item-id"": ""4"", ""sku"": ""AZ-BULB"", ""product-name"": ""Bulb"", ""quantity-purchased"": 1, ""item-price"": 2}]}]")
         PosItems("AZ-LAMP", "AZ-BULB")
         UseStore("Amazon{API}", "AZStore", "http://127.0.0.1:" & Port & "/", pAuthCode:="A1MERCHANT", pPassword:="ATVPDKIKX0DER")
+        ProgramRun.OnUi(Sub() aaaBase.FormMain.optCustNameOnly(0).Checked = True)
         DownloadAndImport(Sub()
                               aaaBase.FormWebDownload.optDateRange(0).Checked = True
                               aaaBase.FormWebDownload.dtpFrom(0).Value = #4/1/2026#
