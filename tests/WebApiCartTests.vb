@@ -4,54 +4,22 @@ Imports Newtonsoft.Json.Linq
 Imports VelmeLor
 
 ''' <summary>
-''' The cart stand-in server (stubs/CartServer) on port 8114 and a data folder in the run's data
-''' folder, for the tests of one class; ended when they are done.
-''' </summary>
-Public NotInheritable Class CartServerOn8114
-    Implements IDisposable
-    Public Const Port As Integer = 8114
-    Public Shared ReadOnly DataDir As String = Path.Combine(ProgramRun.DataDir, "cartserver")
-    Private ReadOnly Server As Process
-
-    Public Sub New()
-        Directory.CreateDirectory(DataDir)
-        Dim Root = Path.GetDirectoryName(GetType(CartServerOn8114).Assembly.Location)
-        While Not Directory.Exists(Path.Combine(Root, "stubs"))
-            Root = Path.GetDirectoryName(Root)
-        End While
-        Dim Exe = Path.Combine(Root, "stubs", "CartServer", "bin", "Debug", "net48", "CartServer.exe")
-        Server = Process.Start(New ProcessStartInfo("mono", """" & Exe & """ --port " & Port & " --data """ & DataDir & """ --host localhost") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Dim Line = Server.StandardOutput.ReadLine()
-        If Line Is Nothing OrElse Not Line.StartsWith("CartServer listening") Then Throw New InvalidOperationException("CartServer did not start on port " & Port & ": " & Line)
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        If Not Server.HasExited Then Server.Kill()
-    End Sub
-End Class
-
-''' <summary>
 ''' The download and upload jobs of the SOAP and other web API carts (nsCommerce, weltaVio, PayPal,
 ''' ProStores, Amazon, eBay), each run from the program's own button against the cart stand-in
 ''' server.
 ''' </summary>
 <Collection("Program")>
 Public Class WebApiCartTests
-    Implements IClassFixture(Of CartServerOn8114)
-    Private Const Port As Integer = CartServerOn8114.Port
-    Private Shared ReadOnly ServerData As String = CartServerOn8114.DataDir
+    Private Shared ReadOnly Port As Integer = CartServerRun.Port
 
-    ''' <summary>Writes the cart's records of a collection (orders, items) into the server's data file.</summary>
-    Private Shared Sub ServerRecords(pCollection As String, pCart As String, pRecords As String)
-        Dim FFn = Path.Combine(ServerData, pCollection & ".json")
-        Dim Root = If(IO.File.Exists(FFn), JObject.Parse(IO.File.ReadAllText(FFn)), New JObject)
-        Root(pCart) = JArray.Parse(pRecords)
-        IO.File.WriteAllText(FFn, Root.ToString)
+    Public Sub New()
+        ProgramRun.Start()
+        CartServerRun.Start()
     End Sub
 
-    Private Shared Function ServerRecord(pCollection As String, pCart As String, pField As String, pValue As String) As JObject
-        Return JObject.Parse(IO.File.ReadAllText(Path.Combine(ServerData, pCollection & ".json")))(pCart).OfType(Of JObject).First(Function(r) r(pField).ToString = pValue)
-    End Function
+    Private Shared Sub ServerRecords(pCollection As String, pCart As String, pRecords As String)
+        CartServerRun.Write(pCollection, pCart, JArray.Parse(pRecords))
+    End Sub
 
     ''' <summary>
     ''' Sets interface 1 up as the user does on its tab: the cart chosen in its combo (the restart
@@ -193,9 +161,9 @@ Public Class WebApiCartTests
         ServerRecords("contacts", "weltaVio", "[{""entityId"": 701, ""firstName"": ""Eli"", ""lastName"": ""Fox"", ""username"": ""eli@example.com""},
             {""entityId"": 702, ""firstName"": ""Flo"", ""lastName"": ""Gee"", ""username"": ""flo@example.com""}]")
         PosItems("WV-HAT", "WV-SCARF")
-        UseStore("weltaVio", "WVStore", "http://localhost:" & Port & "/CatalystWebService/CatalystCRMWebservice.asmx", pCartID:="wvuser", pCartPath:="4321", pPassword:="wvsecret")
+        UseStore("weltaVio", "wvstore", "https://wvstore.worldsecuresystems.com/CatalystWebService/CatalystCRMWebservice.asmx", pCartID:="wvuser", pCartPath:="4321", pPassword:="wvsecret")
         DownloadAndImport(Sub() aaaBase.FormWebDownload.optNoParms(0).Checked = True)
-        Dim Tdt = IO.File.ReadAllText(Directory.GetFiles(ProdFile("Data"), "LorveTorDownloadWVStore*.tdt").Max())
+        Dim Tdt = IO.File.ReadAllText(Directory.GetFiles(ProdFile("Data"), "LorveTorDownloadwvstore*.tdt").Max())
         Assert.Contains("3002" & vbTab & "2" & vbTab & "2026-03-02T08:00:00" & vbTab & "Flo" & vbTab & "Gee", Tdt)
     End Sub
 

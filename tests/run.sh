@@ -6,6 +6,10 @@
 set -euo pipefail
 cd "$(dirname "$0")/.."
 dotnet build tests/VelmeLor.Tests.vbproj -v q -nologo
+dotnet build stubs/CartServer/CartServer.vbproj -v q -nologo
+cleanup=""
+trap 'eval "$cleanup"' EXIT
+trap 'exit 1' TERM INT
 runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe"
 export MONO_IOMAP=all
 
@@ -20,12 +24,22 @@ if ! ping_db; then
   "$mariadbd" --no-defaults --datadir="$dbdir/data" --socket="$dbdir/sock" --pid-file="$dbdir/pid" \
     --port="$port" --bind-address=127.0.0.1 --user="$(id -un)" --log-error="$dbdir/error.log" >"$dbdir/out.log" 2>&1 &
   dbpid=$!
-  trap 'kill "$dbpid" 2>/dev/null; wait "$dbpid" 2>/dev/null; rm -rf "$dbdir"' EXIT
+  cleanup+='kill "$dbpid" 2>/dev/null; wait "$dbpid" 2>/dev/null; rm -rf "$dbdir";'
   for _ in $(seq 60); do ping_db && break; sleep 0.5; done
   ping_db || { cat "$dbdir/error.log" >&2; exit 1; }
 fi
 mariadb --no-defaults --protocol=tcp -h127.0.0.1 -P"$port" -uroot -e "CREATE DATABASE IF NOT EXISTS velmelor"
 export VELMELOR_ODBC="Driver={MariaDB Unicode};Server=127.0.0.1;Port=$port;Database=velmelor;Uid=root;Pwd=;"
+
+# The cart web API stand-in, which the tests start (tests/CartServerRun.vb) on VELMELOR_CART_PORT (8123
+# unless set): the host names that the program's code calls at a fixed address are mapped to a loopback
+# address of this port and answered there over https, with a certificate of this run that Mono trusts,
+# kept in the run's XDG_CONFIG_HOME (stubs/CartServer/https.sh).
+cartport="${VELMELOR_CART_PORT:-8123}"
+export VELMELOR_CART_HOSTS="api.suredone.com velmelor.myshopify.com api-3t.paypal.com api.ebay.com wvstore.worldsecuresystems.com"
+export XDG_CONFIG_HOME="$(mktemp -d "${TMPDIR:-/tmp}/velmelor-https.XXXXXX")"
+cleanup+='bash stubs/CartServer/https.sh --remove "$XDG_CONFIG_HOME"; rm -rf "$XDG_CONFIG_HOME";'
+bash stubs/CartServer/https.sh "$XDG_CONFIG_HOME" "127.0.$((cartport / 256 % 256)).$((cartport % 256))" 443 $VELMELOR_CART_HOSTS
 
 if [ -z "${DISPLAY:-}" ]; then run=(xvfb-run -a); else run=(); fi
 "${run[@]}" mono "$runner" tests/bin/Debug/net48/VelmeLor.Tests.dll -noshadow "$@"

@@ -86,10 +86,16 @@ Namespace CartServer
             Routes.Add(Tuple.Create(pMethod, New Regex(pPattern, RegexOptions.IgnoreCase), pHandler))
         End Sub
 
-        Public Sub Run(pHosts As List(Of String), pPort As Integer)
+        ''' <summary>
+        ''' Answers http on pPort for each host, and https on pHttpsPort (unless 0) for each named
+        ''' host: Mono's HttpListener takes the certificate of that port from
+        ''' ~/.config/.mono/httplistener/&lt;port&gt;.cer and .pvk (XDG_CONFIG_HOME when set).
+        ''' </summary>
+        Public Sub Run(pHosts As List(Of String), pPort As Integer, Optional pHttpsPort As Integer = 0)
             Dim Listener As New HttpListener
             For Each Host As String In pHosts
                 Listener.Prefixes.Add("http://" & Host & ":" & pPort & "/")
+                If pHttpsPort > 0 AndAlso Host <> "127.0.0.1" Then Listener.Prefixes.Add("https://" & Host & ":" & pHttpsPort & "/")
             Next
             Listener.Start()
             Console.WriteLine("CartServer listening on http://127.0.0.1:" & pPort & "/ data=" & Store.Folder)
