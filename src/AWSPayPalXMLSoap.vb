@@ -970,7 +970,7 @@ L2:
                 PPTagNdx += 1
                 IncreaseBY = IncreaseBY
 
-                Fnd = y + Len("<PaymentTransactions")
+                Fnd = Fnd + Len(IDX)
             End If
         End While
 

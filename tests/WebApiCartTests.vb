@@ -193,4 +193,28 @@ Public Class WebApiCartTests
         Assert.Equal(4, Report.Length)
         Assert.Contains(Report, Function(l) l.StartsWith("111-0000002-0000002") AndAlso l.Contains(vbTab & "AZ-BULB" & vbTab))
     End Sub
+
+    <Fact>
+    Public Sub PayPalDownloadsTheDetailsOfTwoPaymentsAndImportsThem()
+        InstallSupportFiles()
+        ServerRecords("orders", "PayPal", "[
+            {""TransactionID"": ""5PP00001"", ""Type"": ""Payment"", ""Timestamp"": ""2026-06-10T10:00:00Z"", ""Status"": ""Completed"", ""PayerDisplayName"": ""Kay Lim"", ""GrossAmount"": 15,
+             ""PaymentTransactionDetails"": {""PayerInfo"": {""Payer"": ""kay@example.com"", ""PayerName"": {""FirstName"": ""Kay"", ""LastName"": ""Lim""}},
+               ""PaymentInfo"": {""TransactionID"": ""5PP00001"", ""PaymentDate"": ""2026-06-10T10:00:00Z"", ""GrossAmount"": 15},
+               ""PaymentItemInfo"": {""PaymentItem"": [{""Name"": ""Pen"", ""Number"": ""PP-PEN"", ""Quantity"": 3, ""Amount"": 5}]}}},
+            {""TransactionID"": ""5PP00002"", ""Type"": ""Payment"", ""Timestamp"": ""2026-06-10T14:00:00Z"", ""Status"": ""Completed"", ""PayerDisplayName"": ""Lou Moe"", ""GrossAmount"": 9,
+             ""PaymentTransactionDetails"": {""PayerInfo"": {""Payer"": ""lou@example.com"", ""PayerName"": {""FirstName"": ""Lou"", ""LastName"": ""Moe""}},
+               ""PaymentInfo"": {""TransactionID"": ""5PP00002"", ""PaymentDate"": ""2026-06-10T14:00:00Z"", ""GrossAmount"": 9},
+               ""PaymentItemInfo"": {""PaymentItem"": [{""Name"": ""Pen"", ""Number"": ""PP-PEN"", ""Quantity"": 1, ""Amount"": 5}, {""Name"": ""Ink"", ""Number"": ""PP-INK"", ""Quantity"": 2, ""Amount"": 2}]}}}]")
+        PosItems("PP-PEN", "PP-INK")
+        UseStore("PayPal{XML}", "PPStore", "", pCartID:="seller@example.com", pCartPath:="api_user", pAuthCode:="SIGNATURE1", pPassword:="pppass")
+        DownloadAndImport(Sub()
+                              aaaBase.FormWebDownload.optDateRange(0).Checked = True
+                              aaaBase.FormWebDownload.dtpFrom(0).Value = #6/10/2026#
+                              aaaBase.FormWebDownload.dtpTo(0).Value = #6/10/2026#
+                          End Sub)
+        Dim Tdt = IO.File.ReadAllLines(ProdFile(Path.Combine("Data", "LorveTorDownloadPPStore.tdt")))
+        Assert.Equal(4, Tdt.Length)
+        Assert.Contains(Tdt, Function(l) l.Contains("5PP00002") AndAlso l.Contains(vbTab & "PP-INK" & vbTab))
+    End Sub
 End Class

@@ -34,6 +34,7 @@ Namespace CartServer
             ProStoresCart.Register(Srv)
             WeltaVioCart.Register(Srv)
             AmazonCart.Register(Srv)
+            PayPalCart.Register(Srv)
             RegistrationServer.Register(Srv)
 
             Srv.Run(Hosts, Port, HttpsPort)
