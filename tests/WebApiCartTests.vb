@@ -71,7 +71,9 @@ Public Class WebApiCartTests
     ''' Import in the download dialog it shows; waits until the main window's download has returned.
     ''' </summary>
     Private Shared Sub DownloadAndImport(Optional pChoose As Action = Nothing)
-        Dim NotReady = ProgramRun.OnUi(Function() If(aaaBase.FormMain.cmdDownload.Enabled AndAlso CommonM.MainComplete, "", "Download Orders is not enabled: " & aaaBase.FormMain.lblMsg.Text))
+        ' The file view (Show Files) hides the download buttons: the status view brings them back.
+        ProgramRun.OnUi(Sub() If aaaBase.FormMain.filXLS.Visible Then aaaBase.FormMain.cmdShowStatus.PerformClick())
+        Dim NotReady = ProgramRun.OnUi(Function() If(aaaBase.FormMain.cmdDownload.CanSelect AndAlso CommonM.MainComplete, "", "Download Orders is not enabled: " & aaaBase.FormMain.lblMsg.Text))
         Assert.True(NotReady = "", NotReady)
         Dim Done As New ManualResetEventSlim
         ProgramRun.OnUi(Sub() aaaBase.FormMain.BeginInvoke(Sub()
