@@ -1623,8 +1623,9 @@ DoErr1:
                  , "%pageSize%", XMLGenPageSize) _
                 , StatusKW, XMLGenStatus)
         Y = 1
-        ' Each "></" marks an empty element. The scan walks back to its "<" and forward to the
-        ' closing ">", and removes that whole span, attributes included.
+        ' Each "></" after an opening tag marks an empty element. The scan walks back to its "<"
+        ' and forward to the closing ">", and removes that whole span, attributes included; a
+        ' closing tag followed by another ("</a></b>") is no empty element and is passed over.
         While pRemoveBlankTags And (Y <> 0 And Y < Len(XMLGenReplaceKW))
             Y = InStr(Y, XMLGenReplaceKW, "></")
             If Y > 0 Then
@@ -1632,15 +1633,16 @@ DoErr1:
                 For L10 = L11 To 1 Step -1
                     If Mid(XMLGenReplaceKW, L10, 1) = "<" Then Exit For
                 Next
-                If L10 > 1 Then
+                If L10 > 1 AndAlso Mid(XMLGenReplaceKW, L10 + 1, 1) <> "/" Then
                     L12 = InStr(Y + 2, XMLGenReplaceKW, ">")
                     If L12 > 0 Then
                         TempTag = Mid(XMLGenReplaceKW, L10, L12 - L10 + 1)
                         XMLGenReplaceKW = Left(XMLGenReplaceKW, L10 - 1) & Mid(XMLGenReplaceKW, L12 + 1)
                     End If
-
+                    Y = 1
+                Else
+                    Y = Y + 1
                 End If
-                Y = 1
             End If
         End While
 

@@ -192,7 +192,8 @@ Err_Renamed:
     End Sub
     ''' <summary>
     ''' Double-clicking a store's auth code box starts a token request for that store, using the
-    ''' decoded password from the matching txtPW box.
+    ''' decoded password from the matching txtPW box. The box's text goes in as a value, so the
+    ''' token that the request puts in the box stays there.
     ''' </summary>
     Private Sub txtAuthCode_DoubleClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
         Dim PW As String
@@ -213,7 +214,7 @@ Err_Renamed:
         End With
         fnDebug("txt Auth Code Double Click " & TheIndex)
         With txtAuthCode(TheIndex)
-            DoAuthCodeObtain(.Text, PW)
+            DoAuthCodeObtain((.Text), PW)
         End With
     End Sub
     ''' <summary>

@@ -453,6 +453,14 @@ Partial Friend Class frmWebDownLoad  'frmWebDownLoad
             WebDownloadDoGo = True
             GoTo No_Data_Yes
         End If
+        If FormStores.cboCart(ThisStoreNdx).Text = "EBay{API}" Then
+            If Not EBayAPIGet(pOutReason) Then
+                pOutReason = "EBay API GET Failed - " & pOutReason
+                GoTo No_Data_Yes
+            End If
+            WebDownloadDoGo = True
+            GoTo No_Data_Yes
+        End If
         ' default is to use web download   GET   (streaming)
 
         S = frmMain.cboStoreCurrent.Text

@@ -129,7 +129,7 @@ Public Class WebApiCartTests
                                {""PartNumber"": ""NS-GADGET"", ""Name"": ""Gadget"", ""Qty"": 3, ""UnitPrice"": 2}]}]")
         PosItems("NS-WIDGET", "NS-GADGET")
         UseStore("nsCommerce{API}", "NSStore", "http://127.0.0.1:" & Port & "/ns/SoapService.asmx", pAuthCode:="NSTOKEN1")
-        DownloadAndImport()
+        DownloadAndImport(Sub() aaaBase.FormWebDownload.optNoParms(0).Checked = True)
         Dim Tdt = IO.File.ReadAllText(ProdFile("LorveTorDownloadNSStorensCommerce.tdt"))
         Assert.Contains("1002", Tdt)
     End Sub
@@ -145,7 +145,7 @@ Public Class WebApiCartTests
              ""BillToEmail"": ""di@example.com"", ""BillToCity"": ""Elko"", ""InvoiceDetail"": [{""Product"": ""PS-CUP"", ""Quantity"": 1, ""LineItemPrice"": 3}]}]")
         PosItems("PS-MUG", "PS-CUP")
         UseStore("ProStores", "PSStore", "http://127.0.0.1:" & Port & "/servlet/xte/rest/mystore/xml", pCartPath:="mystore", pAuthCode:="PSTOKEN1")
-        DownloadAndImport()
+        DownloadAndImport(Sub() aaaBase.FormWebDownload.optNoParms(0).Checked = True)
         Dim Tdt = IO.File.ReadAllText(ProdFile(Path.Combine("Data", "LorveTorDownloadPSStoreProStores.tdt")))
         Assert.Contains("2002", Tdt)
     End Sub
@@ -218,5 +218,21 @@ Public Class WebApiCartTests
         Dim Tdt = IO.File.ReadAllLines(ProdFile(Path.Combine("Data", "LorveTorDownloadPPStore.tdt")))
         Assert.Equal(4, Tdt.Length)
         Assert.Contains(Tdt, Function(l) l.Contains("5PP00002") AndAlso l.Contains(vbTab & "PP-INK" & vbTab))
+    End Sub
+
+    <Fact>
+    Public Sub EBayTokenIsFetchedByDoubleClickingTheAuthorizationCode()
+        UseStore("EBay{API}", "EBStore", "seller1")
+        ProgramRun.OnUi(Sub() GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(aaaBase.FormMain.txtAuthCode(0), {EventArgs.Empty}))
+        Dim Token = CartServerRun.Records("tokens", "EBay").Last()("eBayAuthToken").ToString
+        Assert.Equal(Token, ProgramRun.OnUi(Function() CommonM.GetAuthCode(aaaBase.FormMain.txtAuthCode(0).Text)))
+    End Sub
+
+    ''' <summary>The eBay order download is the maker's downloader program, which is not here: Download Orders reaches it and says so.</summary>
+    <Fact>
+    Public Sub EBayDownloadReachesTheMissingDownloader()
+        UseStore("EBay{API}", "EBStore", "seller1", pAuthCode:="AgAAAA**EBTOKEN")
+        DownloadAndImport(Sub() aaaBase.FormWebDownload.optDateRange(0).Checked = True)
+        Assert.Contains(ProgramRun.Messages, Function(m) m.Contains("EBayhaoo Services exe is missing"))
     End Sub
 End Class

@@ -35,6 +35,7 @@ Namespace CartServer
             WeltaVioCart.Register(Srv)
             AmazonCart.Register(Srv)
             PayPalCart.Register(Srv)
+            EBayCart.Register(Srv)
             RegistrationServer.Register(Srv)
 
             Srv.Run(Hosts, Port, HttpsPort)
