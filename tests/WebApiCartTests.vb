@@ -15,6 +15,7 @@ Public Class WebApiCartTests
     Public Sub New()
         ProgramRun.Start()
         CartServerRun.Start()
+        InstallSupportFiles()
     End Sub
 
     Private Shared Sub ServerRecords(pCollection As String, pCart As String, pRecords As String)
@@ -55,13 +56,14 @@ Public Class WebApiCartTests
                         End Sub)
     End Sub
 
-    ''' <summary>The items the orders sell, as QuickBooks POS holds them (added through the host's session).</summary>
+    ''' <summary>The items the orders sell, as QuickBooks POS holds them (added through the host's session): ALU or ALU=quantity.</summary>
     Private Shared Sub PosItems(ParamArray pALUs As String())
         ProgramRun.OnUi(Sub()
-                            For Each ALU In pALUs
+                            For Each Item In pALUs
+                                Dim ALU = Item.Split("="c)(0), Qty = If(Item.Contains("="), Item.Split("="c)(1), "0")
                                 QBPOSCommon.QBPOSSessionManager.DoRequestsFromXMLString("<QBPOSXML><QBPOSXMLMsgsRq><ItemInventoryAddRq><ItemInventoryAdd>" &
                                     "<ItemType t=""ENItemType"">itInventory</ItemType><ALU>" & ALU & "</ALU><Desc1>" & ALU & "</Desc1><Price1>1.00</Price1>" &
-                                    "</ItemInventoryAdd></ItemInventoryAddRq></QBPOSXMLMsgsRq></QBPOSXML>")
+                                    "<QuantityOnHand>" & Qty & "</QuantityOnHand></ItemInventoryAdd></ItemInventoryAddRq></QBPOSXMLMsgsRq></QBPOSXML>")
                             Next
                         End Sub)
     End Sub
@@ -117,8 +119,6 @@ Public Class WebApiCartTests
 
     <Fact>
     Public Sub NsCommerceDownloadsTwoOrdersAndImportsThem()
-        ProgramRun.Start()
-        InstallSupportFiles()
         ServerRecords("orders", "nsCommerce", "[
             {""OrderId"": 5001, ""OrderNumber"": 1001, ""CreateDate"": ""2026-01-05T10:00:00"", ""Status"": {""OrderStatusId"": 1, ""Name"": ""New""},
              ""Customer"": {""FirstName"": ""Ann"", ""LastName"": ""Lee"", ""EmailAddress"": ""ann@example.com""},
@@ -136,8 +136,6 @@ Public Class WebApiCartTests
 
     <Fact>
     Public Sub ProStoresDownloadsTwoInvoicesAndImportsThem()
-        ProgramRun.Start()
-        InstallSupportFiles()
         ServerRecords("orders", "ProStores", "[
             {""InvoiceNumber"": 2001, ""EnterDate"": ""2026-02-01T09:00:00"", ""Status"": ""Paid"", ""BillToFirstName"": ""Cy"", ""BillToLastName"": ""Dow"",
              ""BillToEmail"": ""cy@example.com"", ""BillToCity"": ""Reno"", ""InvoiceDetail"": [{""Product"": ""PS-MUG"", ""Quantity"": 2, ""LineItemPrice"": 7}]},
@@ -152,8 +150,6 @@ Public Class WebApiCartTests
 
     <Fact>
     Public Sub WeltaVioDownloadsTwoOrdersWithTheirContactsAndImportsThem()
-        ProgramRun.Start()
-        InstallSupportFiles()
         ServerRecords("orders", "weltaVio", "[
             {""orderId"": 3001, ""entityId"": 701, ""orderType"": 2, ""createDate"": ""2026-03-01T08:00:00"", ""lastUpdateDate"": ""2026-03-01T08:00:00"",
              ""products"": [{""productCode"": ""WV-HAT"", ""productName"": ""Hat"", ""units"": 1, ""unitPrice"": 12}]},
@@ -171,8 +167,6 @@ Public Class WebApiCartTests
 
     <Fact>
     Public Sub AmazonReportOfTwoOrdersIsDownloadedAndImported()
-        ProgramRun.Start()
-        InstallSupportFiles()
         ServerRecords("orders", "Amazon", "[
             {""order-id"": ""111-0000001-0000001"", ""purchase-date"": ""2026-04-02T10:00:00+00:00"", ""buyer-email"": ""gus@example.com"", ""buyer-name"": ""Gus Hale"",
              ""recipient-name"": ""Gus Hale"", ""ship-city"": ""Provo"", ""ship-state"": ""UT"", ""ship-postal-code"": ""84601"", ""ship-country"": ""US"",
@@ -198,7 +192,6 @@ Public Class WebApiCartTests
 
     <Fact>
     Public Sub PayPalDownloadsTheDetailsOfTwoPaymentsAndImportsThem()
-        InstallSupportFiles()
         ServerRecords("orders", "PayPal", "[
             {""TransactionID"": ""5PP00001"", ""Type"": ""Payment"", ""Timestamp"": ""2026-06-10T10:00:00Z"", ""Status"": ""Completed"", ""PayerDisplayName"": ""Kay Lim"", ""GrossAmount"": 15,
              ""PaymentTransactionDetails"": {""PayerInfo"": {""Payer"": ""kay@example.com"", ""PayerName"": {""FirstName"": ""Kay"", ""LastName"": ""Lim""}},
@@ -234,5 +227,45 @@ Public Class WebApiCartTests
         UseStore("EBay{API}", "EBStore", "seller1", pAuthCode:="AgAAAA**EBTOKEN")
         DownloadAndImport(Sub() aaaBase.FormWebDownload.optDateRange(0).Checked = True)
         Assert.Contains(ProgramRun.Messages, Function(m) m.Contains("EBayhaoo Services exe is missing"))
+    End Sub
+
+    ''' <summary>
+    ''' The upload form made ready as the main window's Upload button makes it, Interface 1 ticked for
+    ''' the upload of all items, then the upload its Upload All Checked button runs; returns the
+    ''' reason and the form's status line.
+    ''' </summary>
+    Private Shared Function Upload() As String
+        Return ProgramRun.OnUi(Function()
+                                   Dim U = aaaBase.FormWebUpload
+                                   U.Logical_Form_Load()
+                                   U.chkUpdateAutoActiveItems(0).Checked = True
+                                   U.optUpLoadAllItems.Checked = True
+                                   U.chkUploadAddItemsActive.Checked = False
+                                   Dim Reason = ""
+                                   U.DoUpload(False, 0, -3, -3, Reason)
+                                   Return Reason & " " & U.lblMsg.Text
+                               End Function)
+    End Function
+
+    <Fact>
+    Public Sub ProStoresUploadSetsTheProductsQuantity()
+        ServerRecords("items", "ProStores", "[{""ProductNumber"": ""16001"", ""SKU"": ""PS-TRAY"", ""Quantity"": 0}]")
+        PosItems("PS-TRAY=6")
+        UseStore("ProStores", "PSStore", "http://127.0.0.1:" & Port & "/servlet/xte/rest/mystore/xml", pCartPath:="mystore", pAuthCode:="PSTOKEN1")
+        Dim Msg = Upload()
+        Assert.True(CInt(CartServerRun.Records("items", "ProStores")(0)("Quantity")) = 6, Msg)
+    End Sub
+
+    <Fact>
+    Public Sub WeltaVioUploadSetsTheProductsStock()
+        ServerRecords("items", "weltaVio", "[{""productId"": 9101, ""productCode"": ""WV-BELT"", ""productName"": ""Belt"", ""inStock"": 0}]")
+        PosItems("WV-BELT=4")
+        UseStore("weltaVio", "wvstore", "https://wvstore.worldsecuresystems.com/CatalystWebService/CatalystCRMWebservice.asmx", pCartID:="wvuser", pCartPath:="4321", pPassword:="wvsecret")
+        ProgramRun.OnUi(Sub()
+                            aaaBase.FormCartDefaults.cboBusCatProductCode.Text = "ALU"
+                            aaaBase.FormCartDefaults.cboBusCatVariantCode.Text = "--None--"
+                        End Sub)
+        Dim Msg = Upload()
+        Assert.True(CInt(CartServerRun.Records("items", "weltaVio")(0)("inStock")) = 4, Msg)
     End Sub
 End Class
