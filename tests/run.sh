@@ -4,6 +4,10 @@
 # (VELMELOR_DB_PORT, default 43306), a server of this run's own is started in a temporary folder and
 # stopped at the end. The tests find it through VELMELOR_ODBC, an ODBC connection string.
 set -euo pipefail
+# Where it may, the run takes a mount namespace of its own, for its private /etc/hosts (see below).
+if [ -z "${VELMELOR_PRIVATE_HOSTS:-}" ] && unshare -m --propagation private true 2>/dev/null; then
+  VELMELOR_PRIVATE_HOSTS=1 exec unshare -m --propagation private bash "$0" "$@"
+fi
 cd "$(dirname "$0")/.."
 dotnet build tests/VelmeLor.Tests.vbproj -v q -nologo
 dotnet build stubs/CartServer/CartServer.vbproj -v q -nologo
@@ -36,7 +40,7 @@ export VELMELOR_ODBC="Driver={MariaDB Unicode};Server=127.0.0.1;Port=$port;Datab
 # address of this port and answered there over https, with a certificate of this run that Mono trusts,
 # kept in the run's XDG_CONFIG_HOME (stubs/CartServer/https.sh).
 cartport="${VELMELOR_CART_PORT:-8123}"
-export VELMELOR_CART_HOSTS="api.suredone.com velmelor.myshopify.com api-3t.paypal.com api.ebay.com wvstore.worldsecuresystems.com"
+export VELMELOR_CART_HOSTS="api.suredone.com velmelor.myshopify.com woo.velmelor.example api-3t.paypal.com api.ebay.com wvstore.worldsecuresystems.com"
 export XDG_CONFIG_HOME="$(mktemp -d "${TMPDIR:-/tmp}/velmelor-https.XXXXXX")"
 cleanup+='bash stubs/CartServer/https.sh --remove "$XDG_CONFIG_HOME"; rm -rf "$XDG_CONFIG_HOME";'
 bash stubs/CartServer/https.sh "$XDG_CONFIG_HOME" "127.0.$((cartport / 256 % 256)).$((cartport % 256))" 443 $VELMELOR_CART_HOSTS
