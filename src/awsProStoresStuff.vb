@@ -288,8 +288,8 @@ Module awsProStoresStuff
 
     ''' <summary>
     ''' Pushes one item's on-hand quantity to the store. It runs housekeeping in quantity mode,
-    ''' reuses the saved token, resolves the store product number from the SKU when TheDBProductID
-    ''' is blank, then posts an Update request. It returns True only when the update request
+    ''' reuses the saved token, resolves the store product number from the item's SKU (the number
+    ''' an earlier item left in TheDBProductID is dropped first), then posts an Update request. It returns True only when the update request
     ''' succeeds; every failure leaves its text in pOutReason.
     ''' </summary>
     Public Function ProStoresDoUpload1Item(ByRef pItem As String,
@@ -333,6 +333,7 @@ Module awsProStoresStuff
         MyURL = FormStores.txtBaseURL(ThisStoreNdx).Text
 
         Item = pItem
+        TheDBProductID = ""
 process:
         If MyTesting = True Then
         End If

@@ -2509,7 +2509,7 @@ L0:
                 n = n + Len(MT)
                 ss = Trim(Mid(s, n))
                 MT = "</Product_RetrieveResult>"
-                n = InStr(n, ss, MT)
+                n = InStr(ss, MT)
                 If n > 0 Then
                     ss = Left(ss, n - 1)
                 End If

@@ -190,7 +190,9 @@ Namespace Interop.qbposfc4
                     End If
                 Case "ItemInventory"
                     If rec.Element("ItemNumber") Is Nothing Then rec.Add(Field("ItemNumber", NextNumber(kind, "ItemNumber")))
-                    If rec.Element("QuantityOnHand") Is Nothing Then rec.Add(Field("QuantityOnHand", 0.0))
+                    For Each qty In {"QuantityOnHand", "QuantityOnOrder", "QuantityOnPendingOrder", "QuantityOnCustomerOrder"}
+                        If rec.Element(qty) Is Nothing Then rec.Add(Field(qty, 0.0))
+                    Next
                 Case "SalesReceipt", "SalesOrder", "PurchaseOrder"
                     If rec.Element(kind & "Number") Is Nothing Then rec.Add(Field(kind & "Number", NextNumber(kind, kind & "Number")))
                     If rec.Element("TxnDate") Is Nothing Then rec.Add(Field("TxnDate", Today))
