@@ -1292,6 +1292,9 @@ L9:
         On Error GoTo L2
 
         NetSolHouseKeeper()
+        ' The map's names of the product ID and item columns, read as NetSolGet reads the first.
+        GetOthMapNm(PgmNamesAR(CommonHeadingsM.pgmFDBProductID), PgmMapNmAR, CommonHeadingsM.othMapNmAR, ndx, NSProductIDOthName, False)
+        GetOthMapNm(PgmNamesAR(CommonHeadingsM.pgmFInvItem), PgmMapNmAR, CommonHeadingsM.othMapNmAR, ndx, NSInvItemOthName, False)
         'will first get auth using XMLHTTPK
         If NSProductIDOthName = "" Then
             pOutReason = "NS Product Id Other is blank - should have been in map file"

@@ -122,11 +122,11 @@ Public Class WebApiCartTests
         ServerRecords("orders", "nsCommerce", "[
             {""OrderId"": 5001, ""OrderNumber"": 1001, ""CreateDate"": ""2026-01-05T10:00:00"", ""Status"": {""OrderStatusId"": 1, ""Name"": ""New""},
              ""Customer"": {""FirstName"": ""Ann"", ""LastName"": ""Lee"", ""EmailAddress"": ""ann@example.com""},
-             ""LineItemList"": [{""PartNumber"": ""NS-WIDGET"", ""Name"": ""Widget"", ""Qty"": 2, ""UnitPrice"": 5.5}]},
+             ""LineItemList"": [{""ProductId"": 7001, ""PartNumber"": ""NS-WIDGET"", ""Name"": ""Widget"", ""Qty"": 2, ""UnitPrice"": 5.5}]},
             {""OrderId"": 5002, ""OrderNumber"": 1002, ""CreateDate"": ""2026-01-06T11:00:00"", ""Status"": {""OrderStatusId"": 1, ""Name"": ""New""},
              ""Customer"": {""FirstName"": ""Bob"", ""LastName"": ""Ray"", ""EmailAddress"": ""bob@example.com""},
-             ""LineItemList"": [{""PartNumber"": ""NS-WIDGET"", ""Name"": ""Widget"", ""Qty"": 1, ""UnitPrice"": 5.5},
-                               {""PartNumber"": ""NS-GADGET"", ""Name"": ""Gadget"", ""Qty"": 3, ""UnitPrice"": 2}]}]")
+             ""LineItemList"": [{""ProductId"": 7001, ""PartNumber"": ""NS-WIDGET"", ""Name"": ""Widget"", ""Qty"": 1, ""UnitPrice"": 5.5},
+                               {""ProductId"": 7002, ""PartNumber"": ""NS-GADGET"", ""Name"": ""Gadget"", ""Qty"": 3, ""UnitPrice"": 2}]}]")
         PosItems("NS-WIDGET", "NS-GADGET")
         UseStore("nsCommerce{API}", "NSStore", "http://127.0.0.1:" & Port & "/ns/SoapService.asmx", pAuthCode:="NSTOKEN1")
         DownloadAndImport(Sub() aaaBase.FormWebDownload.optNoParms(0).Checked = True)
