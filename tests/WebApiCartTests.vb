@@ -268,4 +268,23 @@ Public Class WebApiCartTests
         Dim Msg = Upload()
         Assert.True(CInt(CartServerRun.Records("items", "weltaVio")(0)("inStock")) = 4, Msg)
     End Sub
+
+    ''' <summary>A settlement report is listed by its dates and saved as a file of its own, named by its settlement ID.</summary>
+    <Fact>
+    Public Sub AmazonSettlementReportIsListedAndDownloaded()
+        ServerRecords("orders", "AmazonSettlement", "[
+            {""settlement-id"": ""5551"", ""posted-date"": ""2026-07-02"", ""order-id"": ""111-0000009-0000009"", ""transaction-type"": ""Order"", ""amount-type"": ""ItemPrice"", ""amount"": 30},
+            {""settlement-id"": ""5551"", ""posted-date"": ""2026-07-03"", ""order-id"": ""111-0000009-0000009"", ""transaction-type"": ""Order"", ""amount-type"": ""ItemFees"", ""amount"": -4.5},
+            {""settlement-id"": ""5552"", ""posted-date"": ""2026-09-01"", ""order-id"": ""111-0000010-0000010"", ""transaction-type"": ""Order"", ""amount-type"": ""ItemPrice"", ""amount"": 12}]")
+        UseStore("AmazonSettlement{API}", "AZSettle", "http://127.0.0.1:" & Port & "/", pAuthCode:="A1MERCHANT", pPassword:="ATVPDKIKX0DER")
+        DownloadAndImport(Sub()
+                              aaaBase.FormWebDownload.optDateRange(0).Checked = True
+                              aaaBase.FormWebDownload.dtpFrom(0).Value = #7/1/2026#
+                              aaaBase.FormWebDownload.dtpTo(0).Value = #7/31/2026#
+                          End Sub)
+        Dim Saved = Directory.GetFiles(ProdFile("Data"), "LorveTorDownloadAZSettle*_5551.tdt")
+        Assert.Single(Saved)
+        Assert.Equal(3, IO.File.ReadAllLines(Saved(0)).Length)
+        Assert.Empty(Directory.GetFiles(ProdFile("Data"), "LorveTorDownloadAZSettle*_5552.tdt"))
+    End Sub
 End Class
