@@ -53,6 +53,12 @@ Partial Friend Class frmStoresAdvanced
 		MakeCtlArray(_fraOTClasses1_0, fraOTClasses1, aaaBase.MaxNoOfStores, Me, False, False, True)
 		MakeCtlArray(_fraOTClasses2_0, fraOTClasses2, aaaBase.MaxNoOfStores, Me, False, False, True)
 		MakeCtlArray(_lstOptsStore_0, lstOptsStore, aaaBase.MaxNoOfStores, Me, False, False, True)
+		' The designers list the first twelve store options; the code reads them by position up to 33.
+		For Each lstOpts As CheckedListBox In lstOptsStore
+			If lstOpts.Items.Count = 12 Then lstOpts.Items.AddRange(New Object() {"Don't Flag Ignored Orders Done", "Don't Check Tax Calculated by QBPOS", "Don't Get Product Info", "Check SKU", "Copy Previous Row into Blank Columns", "Do Attributes", "Discount as Line Item",
+				"Option 19", "Option 20", "Option 21", "Option 22", "Option 23", "Option 24", "Option 25", "Option 26", "Option 27", "Option 28", "Option 29", "Option 30",
+				"Look Up Sales Receipt for Returns", "Don't Look Up Customer", "Run Event Specified by Name"})
+		Next
 		MakeCtlArray(_chkStoreTimeIsGMT_0, chkStoreTimeIsGMT, aaaBase.MaxNoOfStores, Me, False, False, True)
 		MakeCtlArray(_txtSizeNames_0, txtSizeNames, aaaBase.MaxNoOfStores, Me, False, False, True)
 		MakeCtlArray(_txtAttrNames_0, txtAttrNames, aaaBase.MaxNoOfStores, Me, False, False, True)
