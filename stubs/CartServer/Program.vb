@@ -33,6 +33,12 @@ Namespace CartServer
             MagentoCart.Register(Srv)
             ThreeDCartCart.Register(Srv)
             ChannelAdvisorCart.Register(Srv)
+            NsCommerceCart.Register(Srv)
+            ProStoresCart.Register(Srv)
+            WeltaVioCart.Register(Srv)
+            AmazonCart.Register(Srv)
+            PayPalCart.Register(Srv)
+            EBayCart.Register(Srv)
             RegistrationServer.Register(Srv)
 
             Srv.Run(Hosts, Port, HttpsPort)

@@ -1,0 +1,290 @@
+Imports System.Threading
+Imports System.Windows.Forms
+Imports Newtonsoft.Json.Linq
+Imports VelmeLor
+
+''' <summary>
+''' The download and upload jobs of the SOAP and other web API carts (nsCommerce, weltaVio, PayPal,
+''' ProStores, Amazon, eBay), each run from the program's own button against the cart stand-in
+''' server.
+''' </summary>
+<Collection("Program")>
+Public Class WebApiCartTests
+    Private Shared ReadOnly Port As Integer = CartServerRun.Port
+
+    Public Sub New()
+        ProgramRun.Start()
+        CartServerRun.Start()
+        InstallSupportFiles()
+    End Sub
+
+    Private Shared Sub ServerRecords(pCollection As String, pCart As String, pRecords As String)
+        CartServerRun.Write(pCollection, pCart, JArray.Parse(pRecords))
+    End Sub
+
+    ''' <summary>
+    ''' Sets interface 1 up as the user does on its tab: the cart chosen in its combo (the restart
+    ''' and defaults prompts answered No), customers by last and first name (so that the cart's
+    ''' first-time defaults are not laid over the settings), its name, base URL, cart ID, path,
+    ''' password and authorization code; then selects it as the current interface.
+    ''' </summary>
+    Private Shared Sub UseStore(pCart As String, pName As String, pBaseURL As String, Optional pCartID As String = "", Optional pCartPath As String = "", Optional pAuthCode As String = "", Optional pPassword As String = "")
+        SyncLock ProgramRun.Messages
+            For Each Rule In {"Initial Cart set, program must restart", "Restore defaults to change of carts"}
+                If Not ProgramRun.Answers.Any(Function(a) a.Key = Rule) Then ProgramRun.Answers.Add(New KeyValuePair(Of String, String)(Rule, "No"))
+            Next
+        End SyncLock
+        ProgramRun.OnUi(Sub()
+                            Dim F = aaaBase.FormMain
+                            aaaBase.FormSettings.cboTaxCategory.Text = "Tax"
+                            aaaBase.FormSettings.cboNonTaxItem.Text = "Non"
+                            F.chkAddCust.Checked = True
+                            F.chkAddItem.Checked = False
+                            aaaBase.ThisStoreNdx = 0
+                            F.txtStoreName(0).Text = pName
+                            F.cboCart(0).SelectedIndex = F.cboCart(0).Items.IndexOf(pCart)
+                            F.optCustLastAndFirst(0).Checked = True
+                            F.txtBaseURL(0).Text = pBaseURL
+                            F.txtCartID(0).Text = pCartID
+                            F.txtCartPath(0).Text = pCartPath
+                            F.txtAuthCode(0).Text = pAuthCode
+                            F.txtPW(0).Text = pPassword
+                            If pPassword <> "" Then aaaBase.DoTxtPW(0)
+                            aaaBase.DoAuthCodeValidate(0)
+                            F.FillStoreCurrent()
+                            F.cboStoreCurrent.SelectedIndex = 0
+                        End Sub)
+    End Sub
+
+    ''' <summary>The items the orders sell, as QuickBooks POS holds them (added through the host's session): ALU or ALU=quantity.</summary>
+    Private Shared Sub PosItems(ParamArray pALUs As String())
+        ProgramRun.OnUi(Sub()
+                            For Each Item In pALUs
+                                Dim ALU = Item.Split("="c)(0), Qty = If(Item.Contains("="), Item.Split("="c)(1), "0")
+                                QBPOSCommon.QBPOSSessionManager.DoRequestsFromXMLString("<QBPOSXML><QBPOSXMLMsgsRq><ItemInventoryAddRq><ItemInventoryAdd>" &
+                                    "<ItemType t=""ENItemType"">itInventory</ItemType><ALU>" & ALU & "</ALU><Desc1>" & ALU & "</Desc1><Price1>1.00</Price1>" &
+                                    "<QuantityOnHand>" & Qty & "</QuantityOnHand></ItemInventoryAdd></ItemInventoryAddRq></QBPOSXMLMsgsRq></QBPOSXML>")
+                            Next
+                        End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Download Orders on the main window, then (after pChoose, the user's choices in it) DownLoad and
+    ''' Import in the download dialog it shows; waits until the main window's download has returned.
+    ''' </summary>
+    Private Shared Sub DownloadAndImport(Optional pChoose As Action = Nothing)
+        ' The file view (Show Files) hides the download buttons: the status view brings them back.
+        ProgramRun.OnUi(Sub() If aaaBase.FormMain.filXLS.Visible Then aaaBase.FormMain.cmdShowStatus.PerformClick())
+        Dim NotReady = ProgramRun.OnUi(Function() If(aaaBase.FormMain.cmdDownload.CanSelect AndAlso CommonM.MainComplete, "", "Download Orders is not enabled: " & aaaBase.FormMain.lblMsg.Text))
+        Assert.True(NotReady = "", NotReady)
+        Dim Done As New ManualResetEventSlim
+        ProgramRun.OnUi(Sub() aaaBase.FormMain.BeginInvoke(Sub()
+                                                                 Try
+                                                                     aaaBase.FormMain.cmdDownload.PerformClick()
+                                                                 Finally
+                                                                     Done.Set()
+                                                                 End Try
+                                                             End Sub))
+        Dim Limit = Date.Now.AddMinutes(3)
+        While Not ProgramRun.OnUi(Function() aaaBase.FormWebDownload.Visible) AndAlso Not Done.IsSet AndAlso Date.Now < Limit
+            Thread.Sleep(200)
+        End While
+        If Not Done.IsSet Then
+            If pChoose IsNot Nothing Then ProgramRun.OnUi(pChoose)
+            ProgramRun.OnUi(Sub() aaaBase.FormWebDownload.cmdGoAndImport.PerformClick())
+            ' A failed download leaves the dialog open: Close but do not Import.
+            ProgramRun.OnUi(Sub() If aaaBase.FormWebDownload.Visible Then aaaBase.FormWebDownload.cmdCloseNoImport.PerformClick())
+        End If
+        Assert.True(Done.Wait(TimeSpan.FromMinutes(5)), "the download did not return")
+    End Sub
+
+    ''' <summary>What the installer puts in the working folder: the files of src/MAPs, src/SQL and src/XMLs in its folders of those names.</summary>
+    Private Shared Sub InstallSupportFiles()
+        Dim Root = Path.GetDirectoryName(GetType(WebApiCartTests).Assembly.Location)
+        While Not Directory.Exists(Path.Combine(Root, "src", "MAPs"))
+            Root = Path.GetDirectoryName(Root)
+        End While
+        For Each Folder In {"MAPs", "SQL", "XMLs"}
+            If Not Directory.Exists(Path.Combine(Root, "src", Folder)) Then Continue For
+            Directory.CreateDirectory(ProdFile(Folder))
+            For Each FFn In Directory.GetFiles(Path.Combine(Root, "src", Folder))
+                IO.File.Copy(FFn, ProdFile(Path.Combine(Folder, Path.GetFileName(FFn))), True)
+            Next
+        Next
+    End Sub
+
+    Private Shared Function ProdFile(pName As String) As String
+        Return Path.Combine(ProgramRun.DataDir, "Documents", "LorveTor", "VelmeLor", pName)
+    End Function
+
+    <Fact>
+    Public Sub NsCommerceDownloadsTwoOrdersAndImportsThem()
+        ServerRecords("orders", "nsCommerce", "[
+            {""OrderId"": 5001, ""OrderNumber"": 1001, ""CreateDate"": ""2026-01-05T10:00:00"", ""Status"": {""OrderStatusId"": 1, ""Name"": ""New""},
+             ""Customer"": {""FirstName"": ""Ann"", ""LastName"": ""Lee"", ""EmailAddress"": ""ann@example.com""},
+             ""LineItemList"": [{""ProductId"": 7001, ""PartNumber"": ""NS-WIDGET"", ""Name"": ""Widget"", ""Qty"": 2, ""UnitPrice"": 5.5}]},
+            {""OrderId"": 5002, ""OrderNumber"": 1002, ""CreateDate"": ""2026-01-06T11:00:00"", ""Status"": {""OrderStatusId"": 1, ""Name"": ""New""},
+             ""Customer"": {""FirstName"": ""Bob"", ""LastName"": ""Ray"", ""EmailAddress"": ""bob@example.com""},
+             ""LineItemList"": [{""ProductId"": 7001, ""PartNumber"": ""NS-WIDGET"", ""Name"": ""Widget"", ""Qty"": 1, ""UnitPrice"": 5.5},
+                               {""ProductId"": 7002, ""PartNumber"": ""NS-GADGET"", ""Name"": ""Gadget"", ""Qty"": 3, ""UnitPrice"": 2}]}]")
+        PosItems("NS-WIDGET", "NS-GADGET")
+        UseStore("nsCommerce{API}", "NSStore", "http://127.0.0.1:" & Port & "/ns/SoapService.asmx", pAuthCode:="NSTOKEN1")
+        DownloadAndImport(Sub() aaaBase.FormWebDownload.optNoParms(0).Checked = True)
+        Dim Tdt = IO.File.ReadAllText(ProdFile("LorveTorDownloadNSStorensCommerce.tdt"))
+        Assert.Contains("1002", Tdt)
+    End Sub
+
+    <Fact>
+    Public Sub ProStoresDownloadsTwoInvoicesAndImportsThem()
+        ServerRecords("orders", "ProStores", "[
+            {""InvoiceNumber"": 2001, ""EnterDate"": ""2026-02-01T09:00:00"", ""Status"": ""Paid"", ""BillToFirstName"": ""Cy"", ""BillToLastName"": ""Dow"",
+             ""BillToEmail"": ""cy@example.com"", ""BillToCity"": ""Reno"", ""InvoiceDetail"": [{""Product"": ""PS-MUG"", ""Quantity"": 2, ""LineItemPrice"": 7}]},
+            {""InvoiceNumber"": 2002, ""EnterDate"": ""2026-02-02T09:00:00"", ""Status"": ""Paid"", ""BillToFirstName"": ""Di"", ""BillToLastName"": ""Eve"",
+             ""BillToEmail"": ""di@example.com"", ""BillToCity"": ""Elko"", ""InvoiceDetail"": [{""Product"": ""PS-CUP"", ""Quantity"": 1, ""LineItemPrice"": 3}]}]")
+        PosItems("PS-MUG", "PS-CUP")
+        UseStore("ProStores", "PSStore", "http://127.0.0.1:" & Port & "/servlet/xte/rest/mystore/xml", pCartPath:="mystore", pAuthCode:="PSTOKEN1")
+        DownloadAndImport(Sub() aaaBase.FormWebDownload.optNoParms(0).Checked = True)
+        Dim Tdt = IO.File.ReadAllText(ProdFile(Path.Combine("Data", "LorveTorDownloadPSStoreProStores.tdt")))
+        Assert.Contains("2002", Tdt)
+    End Sub
+
+    <Fact>
+    Public Sub WeltaVioDownloadsTwoOrdersWithTheirContactsAndImportsThem()
+        ServerRecords("orders", "weltaVio", "[
+            {""orderId"": 3001, ""entityId"": 701, ""orderType"": 2, ""createDate"": ""2026-03-01T08:00:00"", ""lastUpdateDate"": ""2026-03-01T08:00:00"",
+             ""products"": [{""productCode"": ""WV-HAT"", ""productName"": ""Hat"", ""units"": 1, ""unitPrice"": 12}]},
+            {""orderId"": 3002, ""entityId"": 702, ""orderType"": 2, ""createDate"": ""2026-03-02T08:00:00"", ""lastUpdateDate"": ""2026-03-02T08:00:00"",
+             ""products"": [{""productCode"": ""WV-HAT"", ""productName"": ""Hat"", ""units"": 2, ""unitPrice"": 12},
+                            {""productCode"": ""WV-SCARF"", ""productName"": ""Scarf"", ""units"": 1, ""unitPrice"": 9}]}]")
+        ServerRecords("contacts", "weltaVio", "[{""entityId"": 701, ""firstName"": ""Eli"", ""lastName"": ""Fox"", ""username"": ""eli@example.com""},
+            {""entityId"": 702, ""firstName"": ""Flo"", ""lastName"": ""Gee"", ""username"": ""flo@example.com""}]")
+        PosItems("WV-HAT", "WV-SCARF")
+        UseStore("weltaVio", "wvstore", "https://wvstore.worldsecuresystems.com/CatalystWebService/CatalystCRMWebservice.asmx", pCartID:="wvuser", pCartPath:="4321", pPassword:="wvsecret")
+        DownloadAndImport(Sub() aaaBase.FormWebDownload.optNoParms(0).Checked = True)
+        Dim Tdt = IO.File.ReadAllText(Directory.GetFiles(ProdFile("Data"), "LorveTorDownloadwvstore*.tdt").Max())
+        Assert.Contains("3002" & vbTab & "2" & vbTab & "2026-03-02T08:00:00" & vbTab & "Flo" & vbTab & "Gee", Tdt)
+    End Sub
+
+    <Fact>
+    Public Sub AmazonReportOfTwoOrdersIsDownloadedAndImported()
+        ServerRecords("orders", "Amazon", "[
+            {""order-id"": ""111-0000001-0000001"", ""purchase-date"": ""2026-04-02T10:00:00+00:00"", ""buyer-email"": ""gus@example.com"", ""buyer-name"": ""Gus Hale"",
+             ""recipient-name"": ""Gus Hale"", ""ship-city"": ""Provo"", ""ship-state"": ""UT"", ""ship-postal-code"": ""84601"", ""ship-country"": ""US"",
+             ""items"": [{""order-item-id"": ""1"", ""sku"": ""AZ-LAMP"", ""product-name"": ""Lamp"", ""quantity-purchased"": 1, ""item-price"": 20}]},
+            {""order-id"": ""111-0000002-0000002"", ""purchase-date"": ""2026-04-03T10:00:00+00:00"", ""buyer-email"": ""ida@example.com"", ""buyer-name"": ""Ida Jones"",
+             ""recipient-name"": ""Ida Jones"", ""ship-city"": ""Ogden"", ""ship-state"": ""UT"", ""ship-postal-code"": ""84401"", ""ship-country"": ""US"",
+             ""items"": [{""order-item-id"": ""2"", ""sku"": ""AZ-LAMP"", ""product-name"": ""Lamp"", ""quantity-purchased"": 2, ""item-price"": 40},
+                         {""order-item-id"": ""3"", ""sku"": ""AZ-BULB"", ""product-name"": ""Bulb"", ""quantity-purchased"": 4, ""item-price"": 8}]},
+            {""order-id"": ""111-0000003-0000003"", ""purchase-date"": ""2026-05-09T10:00:00+00:00"", ""buyer-email"": ""jo@example.com"", ""buyer-name"": ""Jo Kim"",
+             ""items"": [{""order-item-id"": ""4"", ""sku"": ""AZ-BULB"", ""product-name"": ""Bulb"", ""quantity-purchased"": 1, ""item-price"": 2}]}]")
+        PosItems("AZ-LAMP", "AZ-BULB")
+        UseStore("Amazon{API}", "AZStore", "http://127.0.0.1:" & Port & "/", pAuthCode:="A1MERCHANT", pPassword:="ATVPDKIKX0DER")
+        ProgramRun.OnUi(Sub() aaaBase.FormMain.optCustNameOnly(0).Checked = True)
+        DownloadAndImport(Sub()
+                              aaaBase.FormWebDownload.optDateRange(0).Checked = True
+                              aaaBase.FormWebDownload.dtpFrom(0).Value = #4/1/2026#
+                              aaaBase.FormWebDownload.dtpTo(0).Value = #4/30/2026#
+                          End Sub)
+        Dim Report = IO.File.ReadAllLines(Directory.GetFiles(ProdFile("Data"), "LorveTorDownloadAZStore*.tdt").Max())
+        Assert.Equal(4, Report.Length)
+        Assert.Contains(Report, Function(l) l.StartsWith("111-0000002-0000002") AndAlso l.Contains(vbTab & "AZ-BULB" & vbTab))
+    End Sub
+
+    <Fact>
+    Public Sub PayPalDownloadsTheDetailsOfTwoPaymentsAndImportsThem()
+        ServerRecords("orders", "PayPal", "[
+            {""TransactionID"": ""5PP00001"", ""Type"": ""Payment"", ""Timestamp"": ""2026-06-10T10:00:00Z"", ""Status"": ""Completed"", ""PayerDisplayName"": ""Kay Lim"", ""GrossAmount"": 15,
+             ""PaymentTransactionDetails"": {""PayerInfo"": {""Payer"": ""kay@example.com"", ""PayerName"": {""FirstName"": ""Kay"", ""LastName"": ""Lim""}},
+               ""PaymentInfo"": {""TransactionID"": ""5PP00001"", ""PaymentDate"": ""2026-06-10T10:00:00Z"", ""GrossAmount"": 15},
+               ""PaymentItemInfo"": {""PaymentItem"": [{""Name"": ""Pen"", ""Number"": ""PP-PEN"", ""Quantity"": 3, ""Amount"": 5}]}}},
+            {""TransactionID"": ""5PP00002"", ""Type"": ""Payment"", ""Timestamp"": ""2026-06-10T14:00:00Z"", ""Status"": ""Completed"", ""PayerDisplayName"": ""Lou Moe"", ""GrossAmount"": 9,
+             ""PaymentTransactionDetails"": {""PayerInfo"": {""Payer"": ""lou@example.com"", ""PayerName"": {""FirstName"": ""Lou"", ""LastName"": ""Moe""}},
+               ""PaymentInfo"": {""TransactionID"": ""5PP00002"", ""PaymentDate"": ""2026-06-10T14:00:00Z"", ""GrossAmount"": 9},
+               ""PaymentItemInfo"": {""PaymentItem"": [{""Name"": ""Pen"", ""Number"": ""PP-PEN"", ""Quantity"": 1, ""Amount"": 5}, {""Name"": ""Ink"", ""Number"": ""PP-INK"", ""Quantity"": 2, ""Amount"": 2}]}}}]")
+        PosItems("PP-PEN", "PP-INK")
+        UseStore("PayPal{XML}", "PPStore", "", pCartID:="seller@example.com", pCartPath:="api_user", pAuthCode:="SIGNATURE1", pPassword:="pppass")
+        DownloadAndImport(Sub()
+                              aaaBase.FormWebDownload.optDateRange(0).Checked = True
+                              aaaBase.FormWebDownload.dtpFrom(0).Value = #6/10/2026#
+                              aaaBase.FormWebDownload.dtpTo(0).Value = #6/10/2026#
+                          End Sub)
+        Dim Tdt = IO.File.ReadAllLines(ProdFile(Path.Combine("Data", "LorveTorDownloadPPStore.tdt")))
+        Assert.Equal(4, Tdt.Length)
+        Assert.Contains(Tdt, Function(l) l.Contains("5PP00002") AndAlso l.Contains(vbTab & "PP-INK" & vbTab))
+    End Sub
+
+    <Fact>
+    Public Sub EBayTokenIsFetchedByDoubleClickingTheAuthorizationCode()
+        UseStore("EBay{API}", "EBStore", "seller1")
+        ProgramRun.OnUi(Sub() GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(aaaBase.FormMain.txtAuthCode(0), {EventArgs.Empty}))
+        Dim Token = CartServerRun.Records("tokens", "EBay").Last()("eBayAuthToken").ToString
+        Assert.Equal(Token, ProgramRun.OnUi(Function() CommonM.GetAuthCode(aaaBase.FormMain.txtAuthCode(0).Text)))
+    End Sub
+
+    ''' <summary>The eBay order download is the maker's downloader program, which is not here: Download Orders reaches it and says so.</summary>
+    <Fact>
+    Public Sub EBayDownloadReachesTheMissingDownloader()
+        UseStore("EBay{API}", "EBStore", "seller1", pAuthCode:="AgAAAA**EBTOKEN")
+        DownloadAndImport(Sub() aaaBase.FormWebDownload.optDateRange(0).Checked = True)
+        Assert.Contains(ProgramRun.Messages, Function(m) m.Contains("EBayhaoo Services exe is missing"))
+    End Sub
+
+    ''' <summary>
+    ''' The upload form made ready as the main window's Upload button makes it, Interface 1 ticked for
+    ''' the upload of all items, then the upload its Upload All Checked button runs; returns the
+    ''' reason and the form's status line.
+    ''' </summary>
+    Private Shared Function Upload() As String
+        Return ProgramRun.OnUi(Function()
+                                   Dim U = aaaBase.FormWebUpload
+                                   U.Logical_Form_Load()
+                                   U.chkUpdateAutoActiveItems(0).Checked = True
+                                   U.optUpLoadAllItems.Checked = True
+                                   U.chkUploadAddItemsActive.Checked = False
+                                   Dim Reason = ""
+                                   U.DoUpload(False, 0, -3, -3, Reason)
+                                   Return Reason & " " & U.lblMsg.Text
+                               End Function)
+    End Function
+
+    <Fact>
+    Public Sub ProStoresUploadSetsTheProductsQuantity()
+        ServerRecords("items", "ProStores", "[{""ProductNumber"": ""16001"", ""SKU"": ""PS-TRAY"", ""Quantity"": 0}]")
+        PosItems("PS-TRAY=6")
+        UseStore("ProStores", "PSStore", "http://127.0.0.1:" & Port & "/servlet/xte/rest/mystore/xml", pCartPath:="mystore", pAuthCode:="PSTOKEN1")
+        Dim Msg = Upload()
+        Assert.True(CInt(CartServerRun.Records("items", "ProStores")(0)("Quantity")) = 6, Msg)
+    End Sub
+
+    <Fact>
+    Public Sub WeltaVioUploadSetsTheProductsStock()
+        ServerRecords("items", "weltaVio", "[{""productId"": 9101, ""productCode"": ""WV-BELT"", ""productName"": ""Belt"", ""inStock"": 0}]")
+        PosItems("WV-BELT=4")
+        UseStore("weltaVio", "wvstore", "https://wvstore.worldsecuresystems.com/CatalystWebService/CatalystCRMWebservice.asmx", pCartID:="wvuser", pCartPath:="4321", pPassword:="wvsecret")
+        ProgramRun.OnUi(Sub()
+                            aaaBase.FormCartDefaults.cboBusCatProductCode.Text = "ALU"
+                            aaaBase.FormCartDefaults.cboBusCatVariantCode.Text = "--None--"
+                        End Sub)
+        Dim Msg = Upload()
+        Assert.True(CInt(CartServerRun.Records("items", "weltaVio")(0)("inStock")) = 4, Msg)
+    End Sub
+
+    ''' <summary>A settlement report is listed by its dates and saved as a file of its own, named by its settlement ID.</summary>
+    <Fact>
+    Public Sub AmazonSettlementReportIsListedAndDownloaded()
+        ServerRecords("orders", "AmazonSettlement", "[
+            {""settlement-id"": ""5551"", ""posted-date"": ""2026-07-02"", ""order-id"": ""111-0000009-0000009"", ""transaction-type"": ""Order"", ""amount-type"": ""ItemPrice"", ""amount"": 30},
+            {""settlement-id"": ""5551"", ""posted-date"": ""2026-07-03"", ""order-id"": ""111-0000009-0000009"", ""transaction-type"": ""Order"", ""amount-type"": ""ItemFees"", ""amount"": -4.5},
+            {""settlement-id"": ""5552"", ""posted-date"": ""2026-09-01"", ""order-id"": ""111-0000010-0000010"", ""transaction-type"": ""Order"", ""amount-type"": ""ItemPrice"", ""amount"": 12}]")
+        UseStore("AmazonSettlement{API}", "AZSettle", "http://127.0.0.1:" & Port & "/", pAuthCode:="A1MERCHANT", pPassword:="ATVPDKIKX0DER")
+        DownloadAndImport(Sub()
+                              aaaBase.FormWebDownload.optDateRange(0).Checked = True
+                              aaaBase.FormWebDownload.dtpFrom(0).Value = #7/1/2026#
+                              aaaBase.FormWebDownload.dtpTo(0).Value = #7/31/2026#
+                          End Sub)
+        Dim Saved = Directory.GetFiles(ProdFile("Data"), "LorveTorDownloadAZSettle*_5551.tdt")
+        Assert.Single(Saved)
+        Assert.Equal(3, IO.File.ReadAllLines(Saved(0)).Length)
+        Assert.Empty(Directory.GetFiles(ProdFile("Data"), "LorveTorDownloadAZSettle*_5552.tdt"))
+    End Sub
+End Class
