@@ -45,5 +45,15 @@ export XDG_CONFIG_HOME="$(mktemp -d "${TMPDIR:-/tmp}/velmelor-https.XXXXXX")"
 cleanup+='bash stubs/CartServer/https.sh --remove "$XDG_CONFIG_HOME"; rm -rf "$XDG_CONFIG_HOME";'
 bash stubs/CartServer/https.sh "$XDG_CONFIG_HOME" "127.0.$((cartport / 256 % 256)).$((cartport % 256))" 443 $VELMELOR_CART_HOSTS
 
+# Each test class runs in a process of its own (a program of its own, started from its Sub Main), so that
+# one job's windows and settings are not the next one's; arguments given are passed to a single run.
 if [ -z "${DISPLAY:-}" ]; then run=(xvfb-run -a); else run=(); fi
-"${run[@]}" mono "$runner" tests/bin/Debug/net48/VelmeLor.Tests.dll -noshadow "$@"
+if [ $# -gt 0 ]; then
+  "${run[@]}" mono "$runner" tests/bin/Debug/net48/VelmeLor.Tests.dll -noshadow "$@"
+  exit
+fi
+failed=""
+for class in $(sed -n 's/^Public Class \([A-Za-z]*Tests\)\b.*/\1/p' tests/*.vb); do
+  "${run[@]}" mono "$runner" tests/bin/Debug/net48/VelmeLor.Tests.dll -noshadow -class "VelmeLor.Tests.$class" || failed+=" $class"
+done
+[ -z "$failed" ] || { echo "Failed:$failed" >&2; exit 1; }
