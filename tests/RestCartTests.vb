@@ -228,6 +228,48 @@ Public Class RestCartTests
         Assert.True(CInt(CartServerRun.Records("items", "SureDone")(0)("stock")) = 9, msg)
     End Sub
 
+    <Fact>
+    Public Sub ShopifyDownloadsOrdersIntoAFileThatImports()
+        CartServerRun.Write("orders", "Shopify", JArray.Parse("[
+            {""id"": 9101, ""order_number"": 1101, ""created_at"": ""2026-12-15T10:00:00-05:00"", ""closed_at"": null, ""financial_status"": ""paid"", ""fulfillment_status"": ""fulfilled"", ""email"": ""jo@example.com"",
+             ""total_price"": ""11.00"", ""total_tax"": ""0.00"", ""total_discounts"": ""0.00"",
+             ""billing_address"": {""first_name"": ""Jo"", ""last_name"": ""Marsh"", ""address1"": ""9 Bell St"", ""city"": ""Flint"", ""province_code"": ""MI"", ""zip"": ""48502"", ""country_code"": ""US"", ""phone"": ""5550501""},
+             ""shipping_lines"": [{""title"": ""Standard"", ""price"": ""1.00""}],
+             ""line_items"": [{""sku"": ""SH-BAG"", ""title"": ""Bag"", ""quantity"": 2, ""price"": ""5.00""}]},
+            {""id"": 9102, ""order_number"": 1102, ""created_at"": ""2026-12-16T11:00:00-05:00"", ""closed_at"": null, ""financial_status"": ""paid"", ""fulfillment_status"": ""fulfilled"", ""email"": ""kit@example.com"",
+             ""total_price"": ""8.00"", ""total_tax"": ""0.00"", ""total_discounts"": ""0.00"",
+             ""billing_address"": {""first_name"": ""Kit"", ""last_name"": ""Nash"", ""address1"": ""10 Mill Rd"", ""city"": ""Lima"", ""province_code"": ""OH"", ""zip"": ""45801"", ""country_code"": ""US"", ""phone"": ""5550502""},
+             ""shipping_lines"": [],
+             ""line_items"": [{""sku"": ""SH-BELT"", ""title"": ""Belt"", ""quantity"": 1, ""price"": ""8.00""}]}]"))
+        AddItems("SH-BAG=0", "SH-BELT=0")
+        SetUpInterface("Shopify{API}", "Shop", ShopifyStore, "", "shtoken")
+        Dim file = DownloadAndImport()
+        Assert.Equal(3, IO.File.ReadAllLines(file).Length)
+        Assert.Equal({"SH-BAG 2"}, ReceiptLines("Marsh"))
+        Assert.Equal({"SH-BELT 1"}, ReceiptLines("Nash"))
+    End Sub
+
+    ''' <summary>The order range asks for each order id in it (WHERE_Column=o.OrderID), one saved answer each, which the converter joins.</summary>
+    <Fact>
+    Public Sub VolusionDownloadsOrdersIntoAFileThatImports()
+        CartServerRun.Write("orders", "Volusion", JArray.Parse("[
+            {""OrderID"": 8301, ""OrderDate"": ""12/15/2026 10:00:00 AM"", ""OrderStatus"": ""New"", ""EmailAddress"": ""lu@example.com"", ""BillingFirstName"": ""Lu"", ""BillingLastName"": ""Ortiz"",
+             ""BillingAddress1"": ""11 Lake Dr"", ""BillingCity"": ""Gary"", ""BillingState"": ""IN"", ""BillingPostalCode"": ""46402"", ""BillingCountry"": ""United States"", ""BillingPhoneNumber"": ""5550601"",
+             ""TotalShippingCost"": ""0.00"", ""SalesTax1"": ""0.00"", ""PaymentAmount"": ""12.00"",
+             ""OrderDetails"": [{""ProductCode"": ""VO-FAN"", ""ProductName"": ""Fan"", ""Quantity"": 3, ""ProductPrice"": ""4.00""}]},
+            {""OrderID"": 8302, ""OrderDate"": ""12/16/2026 11:00:00 AM"", ""OrderStatus"": ""New"", ""EmailAddress"": ""mo@example.com"", ""BillingFirstName"": ""Mo"", ""BillingLastName"": ""Pratt"",
+             ""BillingAddress1"": ""12 Hill Rd"", ""BillingCity"": ""Muncie"", ""BillingState"": ""IN"", ""BillingPostalCode"": ""47305"", ""BillingCountry"": ""United States"", ""BillingPhoneNumber"": ""5550602"",
+             ""TotalShippingCost"": ""0.00"", ""SalesTax1"": ""0.00"", ""PaymentAmount"": ""7.00"",
+             ""OrderDetails"": [{""ProductCode"": ""VO-RUG"", ""ProductName"": ""Rug"", ""Quantity"": 1, ""ProductPrice"": ""7.00""}]}]"))
+        AddItems("VO-FAN=0", "VO-RUG=0")
+        SetUpInterface("Volusion{API}", "Volu", CartServerRun.BaseUrl & "net/WebService.aspx", "vouser",
+                       cartPath:="?Login=%user%&EncryptedPassword=%pswd%&API_Name=Generic\Orders&SELECT_Columns=*,o.OrderID")
+        Dim file = DownloadAndImport("8301-8302")
+        Assert.Equal(3, IO.File.ReadAllLines(file).Length)
+        Assert.Equal({"VO-FAN 3"}, ReceiptLines("Ortiz"))
+        Assert.Equal({"VO-RUG 1"}, ReceiptLines("Pratt"))
+    End Sub
+
     ''' <summary>
     ''' Reset Database Flags with an order id range reopens the closed orders of the range (the download
     ''' takes open orders only), after the two prompts, answered Yes (reopen) and Yes (confirm).
