@@ -10,22 +10,16 @@ Module awsWooCommerceProductAddNew
     ''' The shop, its consumer key and secret: the interface's base URL (without its scheme and final
     ''' slash), Cart ID and password, as awsWooCommerceAPI.WooCommerceAPISend reads them.
     ''' </summary>
-    ReadOnly Property WCUrl As String
-        Get
-            Return Regex.Replace(Trim(FormStores.txtBaseURL(ThisStoreNdx).Text), "^https?://|/+$", "")
-        End Get
-    End Property
+    Function WCUrl() As String
+        Return Regex.Replace(Trim(FormStores.txtBaseURL(ThisStoreNdx).Text), "^https?://|/+$", "")
+    End Function
     Const WCEndpoint As String = "/wp-json/wc/v3/"
-    ReadOnly Property WCKey As String
-        Get
-            Return FormStores.txtCartID(ThisStoreNdx).Text
-        End Get
-    End Property
-    ReadOnly Property WCSecret As String
-        Get
-            Return DecodePSWD(FormStores.txtPW(ThisStoreNdx).Text)
-        End Get
-    End Property
+    Function WCKey() As String
+        Return FormStores.txtCartID(ThisStoreNdx).Text
+    End Function
+    Function WCSecret() As String
+        Return DecodePSWD(FormStores.txtPW(ThisStoreNdx).Text)
+    End Function
     ''' <summary>
     ''' Cache of attribute terms, keyed by uppercased option text, filled by CreateAttributeTerm. As
     ''' a module field it lives for the whole run and is shared by every product uploaded.
