@@ -353,7 +353,7 @@ ERR_Renamed:
 	''' <summary>
 	''' Any click on lbl2 re-enables filXLS.
 	''' </summary>
-	Private Sub lbl2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub lbl2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _lbl2_1.Click
 		Dim Index As Short = GetCTLIndex(eventSender)
 		filXLS.Enabled = True
 	End Sub
