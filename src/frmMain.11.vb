@@ -219,6 +219,7 @@ L3:
         ' A file name passed in bypasses the list box entirely.
         If Len(pFFn) > 0 Then
             TheFileName = pFFn
+            ProcessTheFile(TheFileName, "")
             GoTo SkipFileDialoger
         End If
 

@@ -554,7 +554,7 @@ CheckDesignerStudBegin:
             j = InStr(MyCommand, "/")
 
             If j = 0 Then
-                DoTheFile("", "")
+                DoTheFile(MyCommand, "")
             Else
                 S1 = UCase(Trim(Mid(MyCommand, j + 1)))
                 CommonM.sAR = Split(S1, "=")

@@ -66,6 +66,18 @@ Public Class ImportTests
         Assert.True(ProgramRun.OnUi(Function() aaaBase.FormMain.cmdGo.Enabled))
     End Sub
 
+    ''' <summary>A file named on the command line: the start-up hands its name to DoTheFile, which imports it.</summary>
+    <Fact>
+    Public Sub FileNamedOnTheCommandLineIsImported()
+        Ready()
+        IO.File.WriteAllText(Path.Combine(DataFolder, "imp5401.csv"), Heading & vbCrLf & "5401,12/03/2026,Cal,Byname,cal@example.com,555-0541,4 Arg St,Rome,NY,13440,IMP-CUP,Cup,1,6.00,0.00,,0.00,0.00,6.00,Visa," & vbCrLf)
+        ProgramRun.OnUi(Sub()
+                            aaaBase.FormMain.optSalesReceipt.Checked = True
+                            aaaBase.FormMain.DoTheFile(aaaBase.FormMain.filXLS.Path & "\imp5401.csv", "")
+                        End Sub)
+        Assert.Single(ReceiptsOf("Byname"))
+    End Sub
+
     ''' <summary>Writes the file into the Data folder, selects it in filXLS, picks Sales Receipt and clicks Import File.</summary>
     Private Shared Function Import(pFile As String, pContent As String) As String
         Ready()
