@@ -1,5 +1,6 @@
 Imports System.Threading
 Imports System.Windows.Forms
+Imports System.Xml.Linq
 Imports Newtonsoft.Json.Linq
 Imports VelmeLor
 
@@ -191,6 +192,30 @@ Public Class WebApiCartTests
     End Sub
 
     <Fact>
+    Public Sub AmazonFBAShipmentsReportOfTwoOrdersIsDownloadedAndImported()
+        ServerRecords("orders", "AmazonFBA", "[
+            {""amazon-order-id"": ""112-0000001-0000001"", ""purchase-date"": ""2026-08-04T10:00:00+00:00"", ""buyer-email"": ""kit@example.com"", ""buyer-name"": ""Kit Lowe"",
+             ""recipient-name"": ""Kit Lowe"", ""ship-city"": ""Boise"", ""ship-state"": ""ID"", ""ship-postal-code"": ""83702"", ""ship-country"": ""US"",
+             ""items"": [{""shipment-item-id"": ""S1"", ""sku"": ""FBA-KETTLE"", ""product-name"": ""Kettle"", ""quantity-shipped"": 1, ""item-price"": 25}]},
+            {""amazon-order-id"": ""112-0000002-0000002"", ""purchase-date"": ""2026-08-05T10:00:00+00:00"", ""buyer-email"": ""max@example.com"", ""buyer-name"": ""Max Neil"",
+             ""recipient-name"": ""Max Neil"", ""ship-city"": ""Nampa"", ""ship-state"": ""ID"", ""ship-postal-code"": ""83651"", ""ship-country"": ""US"",
+             ""items"": [{""shipment-item-id"": ""S2"", ""sku"": ""FBA-KETTLE"", ""product-name"": ""Kettle"", ""quantity-shipped"": 2, ""item-price"": 50},
+                         {""shipment-item-id"": ""S3"", ""sku"": ""FBA-FILTER"", ""product-name"": ""Filter"", ""quantity-shipped"": 3, ""item-price"": 9}]}]")
+        PosItems("FBA-KETTLE", "FBA-FILTER")
+        UseStore("AmazonFBA{API}", "FBAStore", "http://127.0.0.1:" & Port & "/", pAuthCode:="A1MERCHANT", pPassword:="ATVPDKIKX0DER")
+        ProgramRun.OnUi(Sub() aaaBase.FormMain.optCustNameOnly(0).Checked = True)
+        DownloadAndImport(Sub()
+                              aaaBase.FormWebDownload.optDateRange(0).Checked = True
+                              aaaBase.FormWebDownload.dtpFrom(0).Value = #8/1/2026#
+                              aaaBase.FormWebDownload.dtpTo(0).Value = #8/31/2026#
+                          End Sub)
+        Dim Report = IO.File.ReadAllLines(Directory.GetFiles(ProdFile("Data"), "LorveTorDownloadFBAStore*.tdt").Max())
+        Assert.Equal(4, Report.Length)
+        Dim Order = XElement.Load(Directory.GetFiles(ProgramRun.DataDir, "QBPOS-*.xml").Single()).Elements("SalesOrderRet").Single(Function(o) o.Element("SalesOrderNumber")?.Value = "112-0000002-0000002")
+        Assert.Equal({"FBA-KETTLE 2", "FBA-FILTER 3"}, Order.Elements("SalesOrderItemRet").Select(Function(l) l.Element("ALU").Value & " " & l.Element("Qty").Value).ToArray())
+    End Sub
+
+    <Fact>
     Public Sub PayPalDownloadsTheDetailsOfTwoPaymentsAndImportsThem()
         ServerRecords("orders", "PayPal", "[
             {""TransactionID"": ""5PP00001"", ""Type"": ""Payment"", ""Timestamp"": ""2026-06-10T10:00:00Z"", ""Status"": ""Completed"", ""PayerDisplayName"": ""Kay Lim"", ""GrossAmount"": 15,
@@ -254,6 +279,23 @@ Public Class WebApiCartTests
         UseStore("ProStores", "PSStore", "http://127.0.0.1:" & Port & "/servlet/xte/rest/mystore/xml", pCartPath:="mystore", pAuthCode:="PSTOKEN1")
         Dim Msg = Upload()
         Assert.True(CInt(CartServerRun.Records("items", "ProStores")(0)("Quantity")) = 6, Msg)
+    End Sub
+
+    ''' <summary>
+    ''' The upload finds the cart's product ID of an item in the program's item list, where the
+    ''' import of a downloaded order put it (the map's DBProductID column).
+    ''' </summary>
+    <Fact>
+    Public Sub NsCommerceUploadSetsTheStockOfAProductItsOrdersSold()
+        ServerRecords("orders", "nsCommerce", "[{""OrderId"": 5101, ""OrderNumber"": 1101, ""CreateDate"": ""2026-01-07T10:00:00"", ""Status"": {""OrderStatusId"": 1, ""Name"": ""New""},
+            ""Customer"": {""FirstName"": ""Cal"", ""LastName"": ""Orr"", ""EmailAddress"": ""cal@example.com""},
+            ""LineItemList"": [{""ProductId"": 7101, ""PartNumber"": ""NS-TRAY"", ""Name"": ""Tray"", ""Qty"": 1, ""UnitPrice"": 4}]}]")
+        ServerRecords("items", "nsCommerce", "[{""ProductId"": 7101, ""Name"": ""Tray"", ""QtyInStock"": 0}]")
+        PosItems("NS-TRAY=5")
+        UseStore("nsCommerce{API}", "NSStore", "http://127.0.0.1:" & Port & "/ns/SoapService.asmx", pAuthCode:="NSTOKEN1")
+        DownloadAndImport(Sub() aaaBase.FormWebDownload.optNoParms(0).Checked = True)
+        Dim Msg = Upload()
+        Assert.True(CInt(CartServerRun.Records("items", "nsCommerce")(0)("QtyInStock")) = 5, Msg)
     End Sub
 
     <Fact>
