@@ -246,12 +246,31 @@ Public Class WebApiCartTests
         Assert.Equal(Token, ProgramRun.OnUi(Function() CommonM.GetAuthCode(aaaBase.FormMain.txtAuthCode(0).Text)))
     End Sub
 
-    ''' <summary>The eBay order download is the maker's downloader program, which is not here: Download Orders reaches it and says so.</summary>
+    ''' <summary>Download Orders runs the order downloader beside the program, which asks the API for the orders of the dates with the user's token.</summary>
     <Fact>
-    Public Sub EBayDownloadReachesTheMissingDownloader()
+    Public Sub EBayDownloadsTwoOrdersAndImportsThem()
+        ServerRecords("tokens", "EBay", "[{""eBayAuthToken"": ""AgAAAA**EBTOKEN""}]")
+        ServerRecords("orders", "EBay", "[
+            {""OrderID"": ""110-1001"", ""OrderStatus"": ""Completed"", ""CreatedTime"": ""2026-10-05T10:00:00.000Z"", ""Total"": 12,
+             ""ShippingAddress"": {""Name"": ""Nia Otto"", ""Street1"": ""1 Elm St"", ""CityName"": ""Mesa"", ""StateOrProvince"": ""AZ"", ""PostalCode"": ""85201"", ""Country"": ""US""},
+             ""TransactionArray"": {""Transaction"": [{""Buyer"": {""Email"": ""nia@example.com""}, ""Item"": {""ItemID"": ""3301"", ""SKU"": ""EB-COIN"", ""Title"": ""Coin""}, ""QuantityPurchased"": 2, ""TransactionPrice"": 6}]}},
+            {""OrderID"": ""110-1002"", ""OrderStatus"": ""Completed"", ""CreatedTime"": ""2026-10-06T10:00:00.000Z"", ""Total"": 21,
+             ""ShippingAddress"": {""Name"": ""Pat Quinn"", ""Street1"": ""2 Oak St"", ""CityName"": ""Yuma"", ""StateOrProvince"": ""AZ"", ""PostalCode"": ""85364"", ""Country"": ""US""},
+             ""TransactionArray"": {""Transaction"": [{""Buyer"": {""Email"": ""pat@example.com""}, ""Item"": {""ItemID"": ""3301"", ""SKU"": ""EB-COIN"", ""Title"": ""Coin""}, ""QuantityPurchased"": 1, ""TransactionPrice"": 6},
+                                                     {""Buyer"": {""Email"": ""pat@example.com""}, ""Item"": {""ItemID"": ""3302"", ""SKU"": ""EB-STAMP"", ""Title"": ""Stamp""}, ""QuantityPurchased"": 3, ""TransactionPrice"": 5}]}},
+            {""OrderID"": ""110-1003"", ""OrderStatus"": ""Completed"", ""CreatedTime"": ""2026-11-20T10:00:00.000Z"", ""Total"": 6,
+             ""TransactionArray"": {""Transaction"": [{""Item"": {""ItemID"": ""3301"", ""SKU"": ""EB-COIN"", ""Title"": ""Coin""}, ""QuantityPurchased"": 1, ""TransactionPrice"": 6}]}}]")
+        PosItems("EB-COIN", "EB-STAMP")
         UseStore("EBay{API}", "EBStore", "seller1", pAuthCode:="AgAAAA**EBTOKEN")
-        DownloadAndImport(Sub() aaaBase.FormWebDownload.optDateRange(0).Checked = True)
-        Assert.Contains(ProgramRun.Messages, Function(m) m.Contains("EBayhaoo Services exe is missing"))
+        ProgramRun.OnUi(Sub() aaaBase.FormMain.optCustNameOnly(0).Checked = True)
+        DownloadAndImport(Sub()
+                              aaaBase.FormWebDownload.optDateRange(0).Checked = True
+                              aaaBase.FormWebDownload.dtpFrom(0).Value = #10/1/2026#
+                              aaaBase.FormWebDownload.dtpTo(0).Value = #10/31/2026#
+                          End Sub)
+        Dim Order = XElement.Load(Directory.GetFiles(ProgramRun.DataDir, "QBPOS-*.xml").Single()).Elements("SalesOrderRet").Single(Function(o) o.Element("SalesOrderNumber")?.Value = "110-1002")
+        Assert.Equal({"EB-COIN 1", "EB-STAMP 3"}, Order.Elements("SalesOrderItemRet").Select(Function(l) l.Element("ALU").Value & " " & l.Element("Qty").Value).ToArray())
+        Assert.DoesNotContain("110-1003", IO.File.ReadAllText(Directory.GetFiles(ProdFile("Data"), "LorveTorDownloadEBay*.tdt").Single()))
     End Sub
 
     ''' <summary>

@@ -1,17 +1,22 @@
 ' Stand-in for the eBay Trading API's sign-in calls as awsEBayAPIMod.vb makes them for the EBay{API}
-' authorization token: GetSessionID and FetchToken.
+' authorization token (GetSessionID and FetchToken), and its GetOrders as the order downloader's
+' stand-in (stubs/EBayServices) calls it.
 Namespace CartServer
     ''' <summary>
     ''' The program posts to https://api.ebay.com/ws/api.dll, a fixed host that the run maps to this
     ''' machine, naming the call in X-EBAY-API-CALL-NAME beside the developer, application and
     ''' certificate names. GetSessionID gives a new session for the RuName; FetchToken gives that
     ''' session a user token (the stand-in of eBay's sign-in takes the user's consent as given) and
-    ''' keeps it in tokens.json "EBay" (SessionID, eBayAuthToken, HardExpirationTime).
+    ''' keeps it in tokens.json "EBay" (SessionID, eBayAuthToken, HardExpirationTime). GetOrders, for
+    ''' a token kept there, gives the orders of orders.json "EBay" in the API's fields (OrderID,
+    ''' OrderStatus, CreatedTime, ShippingAddress, TransactionArray.Transaction, ...) created between
+    ''' CreateTimeFrom and CreateTimeTo, of the OrderStatus asked for unless All, a page at a time.
     ''' </summary>
     Module EBayCart
         Private Const Cart As String = "EBay"
         Private ReadOnly Ns As XNamespace = "urn:ebay:apis:eBLBaseComponents"
         Private ReadOnly Sessions As New HashSet(Of String)
+        Private ReadOnly Style As New XmlStyle With {.RepeatLists = True}
 
         Sub Register(pServer As Server)
             Dim Store As DataStore = pServer.Store
@@ -49,6 +54,23 @@ Namespace CartServer
                     pStore.Records("tokens", Cart).Add(Token)
                     pStore.Save("tokens")
                     Return Answer(CallName, "Success", New XElement(Ns + "eBayAuthToken", Text(Token("eBayAuthToken"))), New XElement(Ns + "HardExpirationTime", Text(Token("HardExpirationTime"))))
+                Case "GetOrders"
+                    Dim Token As String = If(Req.Descendants.FirstOrDefault(Function(e) e.Name.LocalName = "eBayAuthToken")?.Value, "")
+                    If Find(pStore.Records("tokens", Cart), "eBayAuthToken", Token) Is Nothing Then Return Failure(CallName, "931", "Auth token is invalid.")
+                    Dim P As Func(Of String, String) = Function(n) If(Req.Descendants.FirstOrDefault(Function(e) e.Name.LocalName = n)?.Value, "").Trim
+                    Dim Found As List(Of JObject) = pStore.Records("orders", Cart).OfType(Of JObject).Where(Function(o) InRange(Text(o("CreatedTime")), V("CreateTimeFrom"), V("CreateTimeTo")) AndAlso
+                        (V("OrderStatus") = "" OrElse V("OrderStatus") = "All" OrElse Text(o("OrderStatus")) = V("OrderStatus"))).ToList
+                    Dim Size As Integer = Num(P("EntriesPerPage"), 100), PageNo As Integer = Math.Max(Num(P("PageNumber"), 1), 1)
+                    Dim Orders As New XElement("OrderArray")
+                    For Each O As JObject In PageOf(Found, PageNo, Size)
+                        AddXml(Orders, "Order", O, Style)
+                    Next
+                    For Each E As XElement In Orders.DescendantsAndSelf
+                        E.Name = Ns + E.Name.LocalName
+                    Next
+                    Return Answer(CallName, "Success", New XElement(Ns + "PaginationResult", New XElement(Ns + "TotalNumberOfPages", Math.Ceiling(Found.Count / Size)),
+                        New XElement(Ns + "TotalNumberOfEntries", Found.Count)), New XElement(Ns + "HasMoreOrders", If(PageNo * Size < Found.Count, "true", "false")), Orders,
+                        New XElement(Ns + "PageNumber", PageNo))
             End Select
             Return Failure(CallName, "2", "Unsupported API call " & CallName)
         End Function
