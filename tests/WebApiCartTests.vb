@@ -118,6 +118,12 @@ Public Class WebApiCartTests
         Return Path.Combine(ProgramRun.DataDir, "Documents", "LorveTor", "VelmeLor", pName)
     End Function
 
+    ''' <summary>The lines (item and quantity) of the sales order of that number in QuickBooks POS.</summary>
+    Private Shared Function OrderLines(pNumber As String) As String()
+        Dim Order = XElement.Load(Directory.GetFiles(ProgramRun.DataDir, "QBPOS-*.xml").Single()).Elements("SalesOrderRet").Single(Function(o) o.Element("SalesOrderNumber")?.Value = pNumber)
+        Return Order.Elements("SalesOrderItemRet").Select(Function(l) l.Element("ALU").Value & " " & l.Element("Qty").Value).ToArray()
+    End Function
+
     <Fact>
     Public Sub NsCommerceDownloadsTwoOrdersAndImportsThem()
         ServerRecords("orders", "nsCommerce", "[
@@ -131,8 +137,7 @@ Public Class WebApiCartTests
         PosItems("NS-WIDGET", "NS-GADGET")
         UseStore("nsCommerce{API}", "NSStore", "http://127.0.0.1:" & Port & "/ns/SoapService.asmx", pAuthCode:="NSTOKEN1")
         DownloadAndImport(Sub() aaaBase.FormWebDownload.optNoParms(0).Checked = True)
-        Dim Tdt = IO.File.ReadAllText(ProdFile("LorveTorDownloadNSStorensCommerce.tdt"))
-        Assert.Contains("1002", Tdt)
+        Assert.Equal({"NS-WIDGET 1", "NS-GADGET 3"}, OrderLines("1002"))
     End Sub
 
     <Fact>
@@ -145,8 +150,7 @@ Public Class WebApiCartTests
         PosItems("PS-MUG", "PS-CUP")
         UseStore("ProStores", "PSStore", "http://127.0.0.1:" & Port & "/servlet/xte/rest/mystore/xml", pCartPath:="mystore", pAuthCode:="PSTOKEN1")
         DownloadAndImport(Sub() aaaBase.FormWebDownload.optNoParms(0).Checked = True)
-        Dim Tdt = IO.File.ReadAllText(ProdFile(Path.Combine("Data", "LorveTorDownloadPSStoreProStores.tdt")))
-        Assert.Contains("2002", Tdt)
+        Assert.Equal({"PS-CUP 1"}, OrderLines("2002"))
     End Sub
 
     <Fact>
@@ -164,6 +168,7 @@ Public Class WebApiCartTests
         DownloadAndImport(Sub() aaaBase.FormWebDownload.optNoParms(0).Checked = True)
         Dim Tdt = IO.File.ReadAllText(Directory.GetFiles(ProdFile("Data"), "LorveTorDownloadwvstore*.tdt").Max())
         Assert.Contains("3002" & vbTab & "2" & vbTab & "2026-03-02T08:00:00" & vbTab & "Flo" & vbTab & "Gee", Tdt)
+        Assert.Equal({"WV-HAT 2", "WV-SCARF 1"}, OrderLines("3002"))
     End Sub
 
     <Fact>
@@ -188,7 +193,7 @@ Public Class WebApiCartTests
                           End Sub)
         Dim Report = IO.File.ReadAllLines(Directory.GetFiles(ProdFile("Data"), "LorveTorDownloadAZStore*.tdt").Max())
         Assert.Equal(4, Report.Length)
-        Assert.Contains(Report, Function(l) l.StartsWith("111-0000002-0000002") AndAlso l.Contains(vbTab & "AZ-BULB" & vbTab))
+        Assert.Equal({"AZ-LAMP 2", "AZ-BULB 4"}, OrderLines("111-0000002-0000002"))
     End Sub
 
     <Fact>
@@ -211,8 +216,7 @@ Public Class WebApiCartTests
                           End Sub)
         Dim Report = IO.File.ReadAllLines(Directory.GetFiles(ProdFile("Data"), "LorveTorDownloadFBAStore*.tdt").Max())
         Assert.Equal(4, Report.Length)
-        Dim Order = XElement.Load(Directory.GetFiles(ProgramRun.DataDir, "QBPOS-*.xml").Single()).Elements("SalesOrderRet").Single(Function(o) o.Element("SalesOrderNumber")?.Value = "112-0000002-0000002")
-        Assert.Equal({"FBA-KETTLE 2", "FBA-FILTER 3"}, Order.Elements("SalesOrderItemRet").Select(Function(l) l.Element("ALU").Value & " " & l.Element("Qty").Value).ToArray())
+        Assert.Equal({"FBA-KETTLE 2", "FBA-FILTER 3"}, OrderLines("112-0000002-0000002"))
     End Sub
 
     <Fact>
@@ -235,7 +239,7 @@ Public Class WebApiCartTests
                           End Sub)
         Dim Tdt = IO.File.ReadAllLines(ProdFile(Path.Combine("Data", "LorveTorDownloadPPStore.tdt")))
         Assert.Equal(4, Tdt.Length)
-        Assert.Contains(Tdt, Function(l) l.Contains("5PP00002") AndAlso l.Contains(vbTab & "PP-INK" & vbTab))
+        Assert.Equal({"PP-PEN 1", "PP-INK 2"}, OrderLines("5PP00002"))
     End Sub
 
     <Fact>
@@ -268,8 +272,7 @@ Public Class WebApiCartTests
                               aaaBase.FormWebDownload.dtpFrom(0).Value = #10/1/2026#
                               aaaBase.FormWebDownload.dtpTo(0).Value = #10/31/2026#
                           End Sub)
-        Dim Order = XElement.Load(Directory.GetFiles(ProgramRun.DataDir, "QBPOS-*.xml").Single()).Elements("SalesOrderRet").Single(Function(o) o.Element("SalesOrderNumber")?.Value = "110-1002")
-        Assert.Equal({"EB-COIN 1", "EB-STAMP 3"}, Order.Elements("SalesOrderItemRet").Select(Function(l) l.Element("ALU").Value & " " & l.Element("Qty").Value).ToArray())
+        Assert.Equal({"EB-COIN 1", "EB-STAMP 3"}, OrderLines("110-1002"))
         Assert.DoesNotContain("110-1003", IO.File.ReadAllText(Directory.GetFiles(ProdFile("Data"), "LorveTorDownloadEBay*.tdt").Single()))
     End Sub
 
