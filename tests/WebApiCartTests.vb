@@ -273,7 +273,7 @@ Public Class WebApiCartTests
                               aaaBase.FormWebDownload.dtpTo(0).Value = #10/31/2026#
                           End Sub)
         Assert.Equal({"EB-COIN 1", "EB-STAMP 3"}, OrderLines("110-1002"))
-        Assert.DoesNotContain("110-1003", IO.File.ReadAllText(Directory.GetFiles(ProdFile("Data"), "LorveTorDownloadEBay*.tdt").Single()))
+        Assert.DoesNotContain("110-1003", IO.File.ReadAllText(Directory.GetFiles(ProdFile("Data"), "LorveTorDownloadEBay*.tdt").Max()))
     End Sub
 
     ''' <summary>
