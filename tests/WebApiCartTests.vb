@@ -1,5 +1,6 @@
 Imports System.Threading
 Imports System.Windows.Forms
+Imports System.Xml.Linq
 Imports Newtonsoft.Json.Linq
 Imports VelmeLor
 
@@ -117,6 +118,12 @@ Public Class WebApiCartTests
         Return Path.Combine(ProgramRun.DataDir, "Documents", "LorveTor", "VelmeLor", pName)
     End Function
 
+    ''' <summary>The lines (item and quantity) of the sales order of that number in QuickBooks POS.</summary>
+    Private Shared Function OrderLines(pNumber As String) As String()
+        Dim Order = XElement.Load(Directory.GetFiles(ProgramRun.DataDir, "QBPOS-*.xml").Single()).Elements("SalesOrderRet").Single(Function(o) o.Element("SalesOrderNumber")?.Value = pNumber)
+        Return Order.Elements("SalesOrderItemRet").Select(Function(l) l.Element("ALU").Value & " " & l.Element("Qty").Value).ToArray()
+    End Function
+
     <Fact>
     Public Sub NsCommerceDownloadsTwoOrdersAndImportsThem()
         ServerRecords("orders", "nsCommerce", "[
@@ -130,8 +137,7 @@ Public Class WebApiCartTests
         PosItems("NS-WIDGET", "NS-GADGET")
         UseStore("nsCommerce{API}", "NSStore", "http://127.0.0.1:" & Port & "/ns/SoapService.asmx", pAuthCode:="NSTOKEN1")
         DownloadAndImport(Sub() aaaBase.FormWebDownload.optNoParms(0).Checked = True)
-        Dim Tdt = IO.File.ReadAllText(ProdFile("LorveTorDownloadNSStorensCommerce.tdt"))
-        Assert.Contains("1002", Tdt)
+        Assert.Equal({"NS-WIDGET 1", "NS-GADGET 3"}, OrderLines("1002"))
     End Sub
 
     <Fact>
@@ -144,8 +150,7 @@ Public Class WebApiCartTests
         PosItems("PS-MUG", "PS-CUP")
         UseStore("ProStores", "PSStore", "http://127.0.0.1:" & Port & "/servlet/xte/rest/mystore/xml", pCartPath:="mystore", pAuthCode:="PSTOKEN1")
         DownloadAndImport(Sub() aaaBase.FormWebDownload.optNoParms(0).Checked = True)
-        Dim Tdt = IO.File.ReadAllText(ProdFile(Path.Combine("Data", "LorveTorDownloadPSStoreProStores.tdt")))
-        Assert.Contains("2002", Tdt)
+        Assert.Equal({"PS-CUP 1"}, OrderLines("2002"))
     End Sub
 
     <Fact>
@@ -163,6 +168,7 @@ Public Class WebApiCartTests
         DownloadAndImport(Sub() aaaBase.FormWebDownload.optNoParms(0).Checked = True)
         Dim Tdt = IO.File.ReadAllText(Directory.GetFiles(ProdFile("Data"), "LorveTorDownloadwvstore*.tdt").Max())
         Assert.Contains("3002" & vbTab & "2" & vbTab & "2026-03-02T08:00:00" & vbTab & "Flo" & vbTab & "Gee", Tdt)
+        Assert.Equal({"WV-HAT 2", "WV-SCARF 1"}, OrderLines("3002"))
     End Sub
 
     <Fact>
@@ -187,7 +193,30 @@ Public Class WebApiCartTests
                           End Sub)
         Dim Report = IO.File.ReadAllLines(Directory.GetFiles(ProdFile("Data"), "LorveTorDownloadAZStore*.tdt").Max())
         Assert.Equal(4, Report.Length)
-        Assert.Contains(Report, Function(l) l.StartsWith("111-0000002-0000002") AndAlso l.Contains(vbTab & "AZ-BULB" & vbTab))
+        Assert.Equal({"AZ-LAMP 2", "AZ-BULB 4"}, OrderLines("111-0000002-0000002"))
+    End Sub
+
+    <Fact>
+    Public Sub AmazonFBAShipmentsReportOfTwoOrdersIsDownloadedAndImported()
+        ServerRecords("orders", "AmazonFBA", "[
+            {""amazon-order-id"": ""112-0000001-0000001"", ""purchase-date"": ""2026-08-04T10:00:00+00:00"", ""buyer-email"": ""kit@example.com"", ""buyer-name"": ""Kit Lowe"",
+             ""recipient-name"": ""Kit Lowe"", ""ship-city"": ""Boise"", ""ship-state"": ""ID"", ""ship-postal-code"": ""83702"", ""ship-country"": ""US"",
+             ""items"": [{""shipment-item-id"": ""S1"", ""sku"": ""FBA-KETTLE"", ""product-name"": ""Kettle"", ""quantity-shipped"": 1, ""item-price"": 25}]},
+            {""amazon-order-id"": ""112-0000002-0000002"", ""purchase-date"": ""2026-08-05T10:00:00+00:00"", ""buyer-email"": ""max@example.com"", ""buyer-name"": ""Max Neil"",
+             ""recipient-name"": ""Max Neil"", ""ship-city"": ""Nampa"", ""ship-state"": ""ID"", ""ship-postal-code"": ""83651"", ""ship-country"": ""US"",
+             ""items"": [{""shipment-item-id"": ""S2"", ""sku"": ""FBA-KETTLE"", ""product-name"": ""Kettle"", ""quantity-shipped"": 2, ""item-price"": 50},
+                         {""shipment-item-id"": ""S3"", ""sku"": ""FBA-FILTER"", ""product-name"": ""Filter"", ""quantity-shipped"": 3, ""item-price"": 9}]}]")
+        PosItems("FBA-KETTLE", "FBA-FILTER")
+        UseStore("AmazonFBA{API}", "FBAStore", "http://127.0.0.1:" & Port & "/", pAuthCode:="A1MERCHANT", pPassword:="ATVPDKIKX0DER")
+        ProgramRun.OnUi(Sub() aaaBase.FormMain.optCustNameOnly(0).Checked = True)
+        DownloadAndImport(Sub()
+                              aaaBase.FormWebDownload.optDateRange(0).Checked = True
+                              aaaBase.FormWebDownload.dtpFrom(0).Value = #8/1/2026#
+                              aaaBase.FormWebDownload.dtpTo(0).Value = #8/31/2026#
+                          End Sub)
+        Dim Report = IO.File.ReadAllLines(Directory.GetFiles(ProdFile("Data"), "LorveTorDownloadFBAStore*.tdt").Max())
+        Assert.Equal(4, Report.Length)
+        Assert.Equal({"FBA-KETTLE 2", "FBA-FILTER 3"}, OrderLines("112-0000002-0000002"))
     End Sub
 
     <Fact>
@@ -210,7 +239,7 @@ Public Class WebApiCartTests
                           End Sub)
         Dim Tdt = IO.File.ReadAllLines(ProdFile(Path.Combine("Data", "LorveTorDownloadPPStore.tdt")))
         Assert.Equal(4, Tdt.Length)
-        Assert.Contains(Tdt, Function(l) l.Contains("5PP00002") AndAlso l.Contains(vbTab & "PP-INK" & vbTab))
+        Assert.Equal({"PP-PEN 1", "PP-INK 2"}, OrderLines("5PP00002"))
     End Sub
 
     <Fact>
@@ -221,12 +250,30 @@ Public Class WebApiCartTests
         Assert.Equal(Token, ProgramRun.OnUi(Function() CommonM.GetAuthCode(aaaBase.FormMain.txtAuthCode(0).Text)))
     End Sub
 
-    ''' <summary>The eBay order download is the maker's downloader program, which is not here: Download Orders reaches it and says so.</summary>
+    ''' <summary>Download Orders runs the order downloader beside the program, which asks the API for the orders of the dates with the user's token.</summary>
     <Fact>
-    Public Sub EBayDownloadReachesTheMissingDownloader()
+    Public Sub EBayDownloadsTwoOrdersAndImportsThem()
+        ServerRecords("tokens", "EBay", "[{""eBayAuthToken"": ""AgAAAA**EBTOKEN""}]")
+        ServerRecords("orders", "EBay", "[
+            {""OrderID"": ""110-1001"", ""OrderStatus"": ""Completed"", ""CreatedTime"": ""2026-10-05T10:00:00.000Z"", ""Total"": 12,
+             ""ShippingAddress"": {""Name"": ""Nia Otto"", ""Street1"": ""1 Elm St"", ""CityName"": ""Mesa"", ""StateOrProvince"": ""AZ"", ""PostalCode"": ""85201"", ""Country"": ""US""},
+             ""TransactionArray"": {""Transaction"": [{""Buyer"": {""Email"": ""nia@example.com""}, ""Item"": {""ItemID"": ""3301"", ""SKU"": ""EB-COIN"", ""Title"": ""Coin""}, ""QuantityPurchased"": 2, ""TransactionPrice"": 6}]}},
+            {""OrderID"": ""110-1002"", ""OrderStatus"": ""Completed"", ""CreatedTime"": ""2026-10-06T10:00:00.000Z"", ""Total"": 21,
+             ""ShippingAddress"": {""Name"": ""Pat Quinn"", ""Street1"": ""2 Oak St"", ""CityName"": ""Yuma"", ""StateOrProvince"": ""AZ"", ""PostalCode"": ""85364"", ""Country"": ""US""},
+             ""TransactionArray"": {""Transaction"": [{""Buyer"": {""Email"": ""pat@example.com""}, ""Item"": {""ItemID"": ""3301"", ""SKU"": ""EB-COIN"", ""Title"": ""Coin""}, ""QuantityPurchased"": 1, ""TransactionPrice"": 6},
+                                                     {""Buyer"": {""Email"": ""pat@example.com""}, ""Item"": {""ItemID"": ""3302"", ""SKU"": ""EB-STAMP"", ""Title"": ""Stamp""}, ""QuantityPurchased"": 3, ""TransactionPrice"": 5}]}},
+            {""OrderID"": ""110-1003"", ""OrderStatus"": ""Completed"", ""CreatedTime"": ""2026-11-20T10:00:00.000Z"", ""Total"": 6,
+             ""TransactionArray"": {""Transaction"": [{""Item"": {""ItemID"": ""3301"", ""SKU"": ""EB-COIN"", ""Title"": ""Coin""}, ""QuantityPurchased"": 1, ""TransactionPrice"": 6}]}}]")
+        PosItems("EB-COIN", "EB-STAMP")
         UseStore("EBay{API}", "EBStore", "seller1", pAuthCode:="AgAAAA**EBTOKEN")
-        DownloadAndImport(Sub() aaaBase.FormWebDownload.optDateRange(0).Checked = True)
-        Assert.Contains(ProgramRun.Messages, Function(m) m.Contains("EBayhaoo Services exe is missing"))
+        ProgramRun.OnUi(Sub() aaaBase.FormMain.optCustNameOnly(0).Checked = True)
+        DownloadAndImport(Sub()
+                              aaaBase.FormWebDownload.optDateRange(0).Checked = True
+                              aaaBase.FormWebDownload.dtpFrom(0).Value = #10/1/2026#
+                              aaaBase.FormWebDownload.dtpTo(0).Value = #10/31/2026#
+                          End Sub)
+        Assert.Equal({"EB-COIN 1", "EB-STAMP 3"}, OrderLines("110-1002"))
+        Assert.DoesNotContain("110-1003", IO.File.ReadAllText(Directory.GetFiles(ProdFile("Data"), "LorveTorDownloadEBay*.tdt").Max()))
     End Sub
 
     ''' <summary>
@@ -254,6 +301,23 @@ Public Class WebApiCartTests
         UseStore("ProStores", "PSStore", "http://127.0.0.1:" & Port & "/servlet/xte/rest/mystore/xml", pCartPath:="mystore", pAuthCode:="PSTOKEN1")
         Dim Msg = Upload()
         Assert.True(CInt(CartServerRun.Records("items", "ProStores")(0)("Quantity")) = 6, Msg)
+    End Sub
+
+    ''' <summary>
+    ''' The upload finds the cart's product ID of an item in the program's item list, where the
+    ''' import of a downloaded order put it (the map's DBProductID column).
+    ''' </summary>
+    <Fact>
+    Public Sub NsCommerceUploadSetsTheStockOfAProductItsOrdersSold()
+        ServerRecords("orders", "nsCommerce", "[{""OrderId"": 5101, ""OrderNumber"": 1101, ""CreateDate"": ""2026-01-07T10:00:00"", ""Status"": {""OrderStatusId"": 1, ""Name"": ""New""},
+            ""Customer"": {""FirstName"": ""Cal"", ""LastName"": ""Orr"", ""EmailAddress"": ""cal@example.com""},
+            ""LineItemList"": [{""ProductId"": 7101, ""PartNumber"": ""NS-TRAY"", ""Name"": ""Tray"", ""Qty"": 1, ""UnitPrice"": 4}]}]")
+        ServerRecords("items", "nsCommerce", "[{""ProductId"": 7101, ""Name"": ""Tray"", ""QtyInStock"": 0}]")
+        PosItems("NS-TRAY=5")
+        UseStore("nsCommerce{API}", "NSStore", "http://127.0.0.1:" & Port & "/ns/SoapService.asmx", pAuthCode:="NSTOKEN1")
+        DownloadAndImport(Sub() aaaBase.FormWebDownload.optNoParms(0).Checked = True)
+        Dim Msg = Upload()
+        Assert.True(CInt(CartServerRun.Records("items", "nsCommerce")(0)("QtyInStock")) = 5, Msg)
     End Sub
 
     <Fact>
