@@ -11,7 +11,8 @@ Imports VelmeLor
 ''' </summary>
 <Collection("Program")>
 Public Class OtherJobsTests
-    Private Const CartPort As Integer = 8116
+    ''' <summary>A cart server of these tests' own, beside the run's (CartServerRun.Port).</summary>
+    Private Shared ReadOnly CartPort As Integer = CartServerRun.Port + 1000
 
     ''' <summary>A click as the control gets it from the user (also for buttons on a tab not shown).</summary>
     Private Shared Sub Click(c As Object)
