@@ -337,10 +337,10 @@ EndSubRoutine:
                 FileParms1 = FileParms1 & ProdPath
                 Dim IsDateStamped As Boolean
                 IsDateStamped = frmSettings.chkPutDateTimeInFileName.Checked
-                ' Conversion uses the combined file under DataPath and returns the import file
-                ' name in FileToImportN0. A failure resets the form controls and exits with
+                ' Conversion uses the combined file under DataPath with the settings that name
+                ' the template, and returns the import file name in FileToImportN0. A failure resets the form controls and exits with
                 ' RetBool still False.
-                If Not XMLSoap2tdtSub(sFile, -33, "", "XMLSoap2tdt", "", IsDateStamped, FileToImportN0, "") Then
+                If Not XMLSoap2tdtSub(sFile, -33, FileParms1, "XMLSoap2tdt", "", IsDateStamped, FileToImportN0, "") Then
                     frmWebDownLoad.SetCtls(True)
                     If retB = 2 Then GoTo DoneNow
                     GoTo DoneNow

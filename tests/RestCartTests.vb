@@ -313,7 +313,7 @@ Public Class RestCartTests
     End Function
 
     ''' <summary>The lines (item and quantity) of the sales receipts of the customer in QuickBooks POS.</summary>
-    Private Shared Function ReceiptLines(lastName As String) As String()
+    Friend Shared Function ReceiptLines(lastName As String) As String()
         Dim data = XElement.Load(Directory.GetFiles(ProgramRun.DataDir, "QBPOS-*.xml").Single())
         Dim ids = data.Elements("CustomerRet").Where(Function(c) c.Element("LastName")?.Value = lastName).Select(Function(c) c.Element("ListID").Value).ToList()
         Return data.Elements("SalesReceiptRet").Where(Function(r) ids.Contains(r.Element("CustomerListID")?.Value)).

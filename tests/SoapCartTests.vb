@@ -51,6 +51,10 @@ Public Class SoapCartTests
         ProgramRun.OnUi(Sub()
                             Dim F = aaaBase.FormMain
                             aaaBase.FormSettings.chkTaxNone.Checked = True
+                            F.chkAddCust.Checked = True
+                            F.chkAddItem.Checked = False
+                            F.optSalesReceipt.Checked = True
+                            F.optCustLastAndFirst(0).Checked = True
                             aaaBase.ThisStoreNdx = 0
                             F.cboCart(0).SelectedIndex = F.cboCart(0).Items.IndexOf(pCart)
                             F.txtStoreName(0).Text = pName
@@ -120,42 +124,40 @@ Public Class SoapCartTests
                         End Sub)
     End Sub
 
-    ''' <summary>The page files a download listed in its file names list, as one text.</summary>
-    Private Shared Function ListedPages(pNamesFile As String) As String
-        Dim Names = IO.File.ReadAllLines(ProdFile(Path.Combine("Data", pNamesFile)))
-        Return String.Join(vbLf, Names.Where(Function(n) n.Trim <> "").Select(Function(n) IO.File.ReadAllText(n.Trim.Replace("\", "/"))))
-    End Function
-
     Private Shared Sub Use3DCart()
         ServerRecords("orders", "3DCart", "[
             {""OrderID"": 71, ""InvoiceNumber"": ""3001"", ""OrderDate"": """ & Today.AddDays(-3).ToString("MM/dd/yyyy") & """, ""OrderStatus"": ""New"",
              ""BillingFirstName"": ""Ann"", ""BillingLastName"": ""Lee"", ""BillingEmail"": ""ann@example.com"",
-             ""OrderItems"": [{""ItemID"": ""3D-WIDGET"", ""ItemDescription"": ""Widget"", ""Quantity"": 2, ""UnitPrice"": 5.5}]},
+             ""OrderItems"": [{""ItemID"": ""3D-MUG"", ""ItemDescription"": ""Mug"", ""Quantity"": 2, ""UnitPrice"": 5.5}]},
             {""OrderID"": 72, ""InvoiceNumber"": ""3002"", ""OrderDate"": """ & Today.AddDays(-2).ToString("MM/dd/yyyy") & """, ""OrderStatus"": ""New"",
              ""BillingFirstName"": ""Bob"", ""BillingLastName"": ""Ray"", ""BillingEmail"": ""bob@example.com"",
-             ""OrderItems"": [{""ItemID"": ""3D-WIDGET"", ""ItemDescription"": ""Widget"", ""Quantity"": 1, ""UnitPrice"": 5.5},
-                            {""ItemID"": ""3D-GADGET"", ""ItemDescription"": ""Gadget"", ""Quantity"": 3, ""UnitPrice"": 2}]}]")
+             ""OrderItems"": [{""ItemID"": ""3D-MUG"", ""ItemDescription"": ""Mug"", ""Quantity"": 1, ""UnitPrice"": 5.5},
+                            {""ItemID"": ""3D-PEN"", ""ItemDescription"": ""Pen"", ""Quantity"": 3, ""UnitPrice"": 2}]}]")
         ServerRecords("items", "3DCart", "[{""ProductID"": ""3D-WIDGET"", ""Stock"": 1}]")
         UseStore("3DCart{API}", "Store3D", "http://store3d.example/", pAuthCode:="3DKEY1")
     End Sub
 
-    ''' <summary>The download, as WebDownloadDoGo runs it past its module check: the getOrder call and the page it saves.</summary>
+    ''' <summary>
+    ''' Download and Import of the orders since a date: the getOrder call, its page converted by
+    ''' XMLSoap2tdtNP into the file the import reads, and a sales receipt an order in QuickBooks POS.
+    ''' </summary>
     <Fact>
-    Public Sub ThreeDCartDownloadGetsTheOrdersOfTheDatesIntoItsPage()
+    Public Sub ThreeDCartDownloadAndImportPutsTheOrdersOfTheDatesIntoQBPOS()
         Use3DCart()
+        AddQBPOSItem("3D-MUG", 0)
+        AddQBPOSItem("3D-PEN", 0)
         Dim Before = CartServerRun.Log().Length
         InDownloadDialog(Sub(W)
                              W.optLastOrderDate(0).Checked = True
                              W.dtpFromLast(0).Value = Today.AddDays(-10)
                              W.chkLastDateIsGMT(0).Checked = True
-                             aws3DCartSupport.a3DCartSOAPProcessing()
+                             Click(W.cmdGoAndImport)
                          End Sub)
         Dim Calls = CartServerRun.Log().Substring(Before)
         Assert.Contains("<dateFrom>" & Today.AddDays(-10).ToString("MM/dd/yyyy") & "</dateFrom>", Calls)
         Assert.Contains("<userKey>3DKEY1</userKey>", Calls)
-        Dim Pages = ListedPages("LorveTorStore3DFileNames.DAT")
-        Assert.Contains("<InvoiceNumber>3001</InvoiceNumber>", Pages)
-        Assert.Contains("<InvoiceNumber>3002</InvoiceNumber>", Pages)
+        Assert.Equal({"3D-MUG 2"}, RestCartTests.ReceiptLines("Lee"))
+        Assert.Equal({"3D-MUG 1", "3D-PEN 3"}, RestCartTests.ReceiptLines("Ray"))
     End Sub
 
     ''' <summary>
@@ -201,15 +203,32 @@ Public Class SoapCartTests
         UseStore("Magento{API}", "MageShop", "magento.velmelor.example", "apiuser", "apikey123")
     End Sub
 
-    ''' <summary>The download runs in the maker's separate helper program, which is not here: the run stops there.</summary>
+    ''' <summary>
+    ''' Download and Import of the orders since a date: the download helper the program shells logs in,
+    ''' lists the orders created since the date (not the older one) and reads each; the file it writes
+    ''' imports, a sales receipt an order in QuickBooks POS.
+    ''' </summary>
     <Fact>
-    Public Sub MagentoDownloadReachesItsHelperProgram()
+    Public Sub MagentoDownloadAndImportPutsTheOrdersSinceTheDateIntoQBPOS()
+        Dim Order = "{""increment_id"": ""1000%id%"", ""order_id"": %id%, ""created_at"": ""%date% 10:00:00"", ""customer_firstname"": ""Di"",
+            ""customer_lastname"": ""Shopper%id%"", ""customer_email"": ""di%id%@example.com"", ""items"": [%items%]}"
+        Dim Line = "{""item_id"": %n%, ""sku"": ""%sku%"", ""name"": ""%sku%"", ""qty_ordered"": %qty%, ""price"": ""4.5000""}"
+        ServerRecords("orders", "Magento", "[" &
+            Order.Replace("%id%", "601").Replace("%date%", Today.AddDays(-30).ToString("yyyy-MM-dd")).Replace("%items%", Line.Replace("%n%", "1").Replace("%sku%", "MG-MUG").Replace("%qty%", "5")) & "," &
+            Order.Replace("%id%", "602").Replace("%date%", Today.AddDays(-3).ToString("yyyy-MM-dd")).Replace("%items%", Line.Replace("%n%", "2").Replace("%sku%", "MG-MUG").Replace("%qty%", "2")) & "," &
+            Order.Replace("%id%", "603").Replace("%date%", Today.AddDays(-2).ToString("yyyy-MM-dd")).Replace("%items%", Line.Replace("%n%", "3").Replace("%sku%", "MG-MUG").Replace("%qty%", "1") & "," &
+                                                                                                                      Line.Replace("%n%", "4").Replace("%sku%", "MG-PEN").Replace("%qty%", "3")) & "]")
         UseMagento()
+        AddQBPOSItem("MG-MUG", 0)
+        AddQBPOSItem("MG-PEN", 0)
         InDownloadDialog(Sub(W)
                              W.optLastOrderDate(0).Checked = True
+                             W.dtpFromLast(0).Value = Today.AddDays(-10)
                              Click(W.cmdGoAndImport)
                          End Sub)
-        Assert.Contains(ProgramRun.Messages, Function(m) m.Contains("Magento Support file not found") AndAlso m.Contains("LorveTorMagentoAPIServiceSOLE.exe"))
+        Assert.Empty(RestCartTests.ReceiptLines("Shopper601"))
+        Assert.Equal({"MG-MUG 2"}, RestCartTests.ReceiptLines("Shopper602"))
+        Assert.Equal({"MG-MUG 1", "MG-PEN 3"}, RestCartTests.ReceiptLines("Shopper603"))
     End Sub
 
     ''' <summary>Login, the product's ID by its SKU, the stock update, and the session ended after the store's pass.</summary>
@@ -229,8 +248,9 @@ Public Class SoapCartTests
         Dim Order = "{""OrderID"": %id%, ""ClientOrderIdentifier"": ""%id%"", ""OrderTimeGMT"": """ & Today.AddDays(-2).ToString("yyyy-MM-dd") & "T10:00:00"",
             ""LastUpdateDate"": """ & Today.AddDays(-2).ToString("yyyy-MM-dd") & "T10:00:00"", ""OrderState"": ""Active"", ""ExportState"": ""NotExported"",
             ""OrderStatus"": {""PaymentStatus"": ""Cleared"", ""CheckoutStatus"": ""Completed"", ""ShippingStatus"": ""Shipped""},
-            ""BuyerEmailAddress"": ""buyer%id%@example.com"", ""ShoppingCart"": {""LineItemSKUList"": {""OrderLineItemItem"": [{""SKU"": ""CA-WIDGET"", ""Title"": ""Widget"", ""Quantity"": 2, ""UnitPrice"": 5.5}]}}}"
-        ServerRecords("orders", "ChannelAdvisor", "[" & Order.Replace("%id%", "4501") & "," & Order.Replace("%id%", "4502") & "]")
+            ""BuyerEmailAddress"": ""buyer%id%@example.com"", ""BillingInfo"": {""FirstName"": ""Cy"", ""LastName"": ""Buyer%id%""},
+            ""ShoppingCart"": {""LineItemSKUList"": {""OrderLineItemItem"": [{""SKU"": ""CA-CUP"", ""Title"": ""Cup"", ""Quantity"": %qty%, ""UnitPrice"": 5.5}]}}}"
+        ServerRecords("orders", "ChannelAdvisor", "[" & Order.Replace("%id%", "4501").Replace("%qty%", "2") & "," & Order.Replace("%id%", "4502").Replace("%qty%", "1") & "]")
         ServerRecords("items", "ChannelAdvisor", "[{""Sku"": ""CA-WIDGET"", ""Quantity"": 1}]")
         ServerRecords("accounts", "ChannelAdvisor", "[{""AccountID"": ""acct-ca-1"", ""LocalID"": ""12345"", ""AccountName"": ""CAShop"", ""AccountType"": ""merchant"", ""ResourceName"": ""/CAShop"", ""Status"": ""Enabled""}]")
         UseStore("ChannelAdvisors", "CAShop", "", "CAShop", "12345", "acct-ca-1")
@@ -241,22 +261,26 @@ Public Class SoapCartTests
                         End Sub)
     End Sub
 
-    ''' <summary>The download, as WebDownloadDoGo runs it past its module check: GetOrderList and the pages it saves.</summary>
+    ''' <summary>
+    ''' Download and Import of the orders since a date: GetOrderList of the not exported orders, its
+    ''' pages converted by XMLSoap2tdt.exe with the download's template into the file the import reads,
+    ''' and a sales receipt an order in QuickBooks POS.
+    ''' </summary>
     <Fact>
-    Public Sub ChannelAdvisorDownloadGetsTheNotExportedOrdersIntoItsPages()
+    Public Sub ChannelAdvisorDownloadAndImportPutsTheNotExportedOrdersIntoQBPOS()
         UseChannelAdvisor()
+        AddQBPOSItem("CA-CUP", 0)
         Dim Before = CartServerRun.Log().Length
         InDownloadDialog(Sub(W)
                              W.optLastOrderDate(0).Checked = True
                              W.dtpFromLast(0).Value = Today.AddDays(-10)
-                             awsChannelAdvisorsStuff.ChannelAdvisorsSOAPProcessing("")
+                             Click(W.cmdGoAndImport)
                          End Sub)
         Dim Calls = CartServerRun.Log().Substring(Before)
         Assert.Contains("<ord:ExportState>NotExported</ord:ExportState>", Calls)
         Assert.Contains("<ord:OrderCreationFilterBeginTimeGMT>" & Today.AddDays(-10).ToString("yyyy-MM-dd"), Calls)
-        Dim Pages = ListedPages("LorveTorCAShopFileNames.dat")
-        Assert.Contains("4501</OrderID>", Pages)
-        Assert.Contains("4502</OrderID>", Pages)
+        Assert.Equal({"CA-CUP 2"}, RestCartTests.ReceiptLines("Buyer4501"))
+        Assert.Equal({"CA-CUP 1"}, RestCartTests.ReceiptLines("Buyer4502"))
     End Sub
 
     ''' <summary>Reset Database Flags on an order range, answered "not to import": each order is marked exported.</summary>

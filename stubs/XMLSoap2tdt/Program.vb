@@ -8,9 +8,10 @@ Namespace XMLSoap2tdt
     ''' input path without extension; when the names file is given (the form with the leading empty
     ''' field) it lists the XML files to read, one a line, else &lt;base&gt;.XML is read. Of the
     ''' comma-separated settings, the second names the line element (e.g. LineItemList) and the
-    ''' thirteenth the order element (e.g. OrderList); the template named among them is the maker's
-    ''' own file and is not read: the columns are named by the element paths, as the program's own
-    ''' XML2File names them. Writes &lt;base&gt;.tdt, one row a line of an order (an order without
+    ''' thirteenth the order element (e.g. OrderList); when they name no order element, the template
+    ''' named tenth (as given, else in the XMLs folder beside the status log) names them: its root
+    ''' element the order and its innermost element the line. The columns are named by the element
+    ''' paths, as the program's own XML2File names them. Writes &lt;base&gt;.tdt, one row a line of an order (an order without
     ''' lines gives one row), its fields then its line's fields, each followed by a tab, under a
     ''' heading row; then the status log &lt;folder&gt;&lt;its own name&gt;&lt;name&gt;.log, "0,..." on
     ''' success or "1,reason", in the base's folder, or its parent when that folder is Data. The
@@ -32,9 +33,15 @@ Namespace XMLSoap2tdt
             Dim LogFFn As String = LogFolder & Path.GetFileNameWithoutExtension(Environment.GetCommandLineArgs(0)) & Base.Substring(Cut + 1) & ".log"
             Try
                 Dim Files As List(Of String) = If(Names <> "" AndAlso File.Exists(Names), File.ReadAllLines(Names).Where(Function(l) l.Trim <> "").ToList, New List(Of String) From {Base & ".XML"})
+                Dim OrderTag As String = Setting(12), LineTag As String = Setting(1)
+                If OrderTag = "" AndAlso Setting(9) <> "" Then
+                    Dim Template As XElement = XElement.Load(If(File.Exists(Setting(9)), Setting(9), LogFolder & "XMLs\" & Setting(9)))
+                    OrderTag = Template.Name.LocalName
+                    LineTag = Template.DescendantsAndSelf.OrderBy(Function(e) e.Ancestors.Count).Last.Name.LocalName
+                End If
                 Dim Rows As New List(Of Dictionary(Of String, String))
                 For Each FFn As String In Files
-                    Convert(XElement.Parse(File.ReadAllText(FFn.Trim)), Setting(12), Setting(1), Rows)
+                    Convert(XElement.Parse(File.ReadAllText(FFn.Trim)), OrderTag, LineTag, Rows)
                 Next
                 Dim Columns As List(Of String) = Rows.SelectMany(Function(r) r.Keys).Distinct.ToList
                 Dim Temp As String = Folder & "~" & Base.Substring(Cut + 1) & ".tdt"

@@ -1,12 +1,14 @@
 ' Stand-in for the Magento SOAP API (v2, urn:Magento) as MagentoAPIm.vb calls it: the session
-' (login, endSession), the stock list of products and the stock update of one product.
+' (login, endSession), the stock list of products and the stock update of one product; and the
+' order list and order info that the order download helper (stubs/MagentoAPIService) reads.
 Namespace CartServer
     ''' <summary>
     ''' The program posts to https://&lt;base URL setting&gt;/index.php/api/v2_soap/index/ (it puts
     ''' https:// in front and the API path behind). items.json "Magento": products with product_id,
     ''' sku, qty and is_in_stock beside their other fields; a quantity attribute that
-    ''' catalogProductUpdate sets is kept under its own name. The order download runs in the maker's
-    ''' separate helper program (LorveTorMagentoAPIService*.exe), not against this server.
+    ''' catalogProductUpdate sets is kept under its own name. orders.json "Magento": sales orders in
+    ''' Magento's fields (increment_id, order_id, created_at, customer_firstname, ...) with their
+    ''' "items" (sku, name, qty_ordered, price, ...).
     ''' </summary>
     Module MagentoCart
         Private Const Cart As String = "Magento"
@@ -15,10 +17,11 @@ Namespace CartServer
         Private ReadOnly Xsi As XNamespace = "http://www.w3.org/2001/XMLSchema-instance"
         ''' <summary>The sessions login gave and endSession has not ended.</summary>
         Private ReadOnly Sessions As New HashSet(Of String)
+        Private ReadOnly Style As New XmlStyle
 
         Sub Register(pServer As Server)
             Dim Store As DataStore = pServer.Store
-            ' MagentoLogin, MagentoLogoff, MagentoItemQuery, MagentoUpload1Item
+            ' MagentoLogin, MagentoLogoff, MagentoItemQuery, MagentoUpload1Item; the order download helper
             pServer.AddRoute("POST", "/api/v2_soap(/index)?/?$", Function(r) Operation(Store, r))
         End Sub
 
@@ -77,8 +80,38 @@ Namespace CartServer
                     Next
                     pStore.Save("items")
                     Return Answer(Name, If(Name = "catalogProductUpdate", Typed("result", "xsd:boolean", "true"), Typed("result", "xsd:int", "1")))
+                Case "salesOrderList"
+                    ' The orders that pass the filters, each without its items.
+                    Dim Result As New XElement("result")
+                    For Each O As JObject In pStore.Records("orders", Cart).OfType(Of JObject).Where(Function(r) Passes(r, Call1.Element("filters")))
+                        Dim Entry As XElement = ToXml("item", O, Style)
+                        Entry.Element("items")?.Remove()
+                        Result.Add(Entry)
+                    Next
+                    Return Answer(Name, Result)
+                Case "salesOrderInfo"
+                    Dim O As JObject = Find(pStore.Records("orders", Cart), "increment_id", V("orderIncrementId"))
+                    If O Is Nothing Then Return Fault("100", "Requested order not exists.")
+                    Return Answer(Name, ToXml("result", O, Style))
             End Select
             Return Fault("3", "Invalid api path.")
+        End Function
+
+        ''' <summary>
+        ''' Each complex_filter entry: the field (key) compared with its value by from or gteq (at
+        ''' least), to or lteq (at most), else equal.
+        ''' </summary>
+        Private Function Passes(pOrder As JObject, pFilters As XElement) As Boolean
+            For Each F As XElement In If(pFilters?.Descendants("complexObjectArray"), Enumerable.Empty(Of XElement))
+                Dim Value As String = Text(pOrder(F.Element("key").Value.Trim))
+                Dim Wanted As String = F.Element("value").Element("value").Value.Trim
+                Select Case F.Element("value").Element("key").Value.Trim
+                    Case "from", "gteq" : If Not InRange(Value, Wanted, "") Then Return False
+                    Case "to", "lteq" : If Not InRange(Value, "", Wanted) Then Return False
+                    Case Else : If Not String.Equals(Value, Wanted, StringComparison.OrdinalIgnoreCase) Then Return False
+                End Select
+            Next
+            Return True
         End Function
 
         Private Function FindProduct(pItems As JArray, pKey As String) As JObject
