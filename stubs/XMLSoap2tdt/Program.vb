@@ -1,5 +1,6 @@
-' Stand-in for the maker's converter XMLSoap2tdtNP.exe, which XMLSoapM.XMLSoap2tdtSub shells to turn
-' the SOAP replies a cart download saved into the tab-delimited .tdt file the import reads.
+' Stand-in for the maker's converter XMLSoap2tdtNP.exe (and XMLSoap2tdt.exe, the ChannelAdvisors
+' download's), which XMLSoapM.XMLSoap2tdtSub shells to turn the SOAP replies a cart download saved
+' into the tab-delimited .tdt file the import reads.
 Imports System.IO
 
 Namespace XMLSoap2tdt
@@ -15,8 +16,8 @@ Namespace XMLSoap2tdt
     ''' lines gives one row), its fields then its line's fields, each followed by a tab, under a
     ''' heading row; then the status log &lt;folder&gt;&lt;its own name&gt;&lt;name&gt;.log, "0,..." on
     ''' success or "1,reason", in the base's folder, or its parent when that folder is Data. The
-    ''' program names it XMLSoap2tdtNP and XMLSoap2TdtNP: the build puts it beside the program
-    ''' under both names.
+    ''' program names it XMLSoap2tdtNP, XMLSoap2TdtNP and XMLSoap2tdt: the build puts it beside the
+    ''' program under each name.
     ''' </summary>
     Module Program
         Function Main() As Integer
