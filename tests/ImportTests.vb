@@ -105,12 +105,8 @@ Public Class ImportTests
         If SetUp Then Return
         SetUp = True
         ProgramRun.Answers.Add(New KeyValuePair(Of String, String)("program must restart", "No"))
+        ProgramRun.AddItems("IMP-MUG", "IMP-CUP")
         ProgramRun.OnUi(Sub()
-                            For Each alu In {"IMP-MUG", "IMP-CUP"}
-                                QBPOSCommon.QBPOSSessionManager.DoRequestsFromXMLString("<QBPOSXML><QBPOSXMLMsgsRq><ItemInventoryAddRq><ItemInventoryAdd>" &
-                                    "<ItemType t=""ENItemType"">itInventory</ItemType><ALU>" & alu & "</ALU><Desc1>" & alu & "</Desc1><Price1>1.00</Price1>" &
-                                    "</ItemInventoryAdd></ItemInventoryAddRq></QBPOSXMLMsgsRq></QBPOSXML>")
-                            Next
                             Dim f = aaaBase.FormMain
                             f.cboCart(0).Text = "CustomCart{File}"
                             f.txtStoreName(0).Text = "TestShop"

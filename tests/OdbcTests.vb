@@ -63,7 +63,7 @@ Public Class OdbcTests
     ''' first name, and the flag-back SQL file when one is named.
     ''' </summary>
     Private Shared Sub SetUpInterface(Optional cart As String = "osCommerce{ODBC}", Optional flagSql As String = "")
-        If Not ItemsAdded Then AddItem("ODBCA-1", 0) : AddItem("ODBCA-2", 0)
+        If Not ItemsAdded Then ProgramRun.AddItems("ODBCA-1=0", "ODBCA-2=0")
         ItemsAdded = True
         ProgramRun.OnUi(Sub()
                             Dim f = aaaBase.FormMain
@@ -83,12 +83,6 @@ Public Class OdbcTests
                             f.FillStoreCurrent()
                             f.cboStoreCurrent.SelectedIndex = 0
                         End Sub)
-    End Sub
-
-    Private Shared Sub AddItem(alu As String, qty As Integer)
-        ProgramRun.OnUi(Sub() QBPOSCommon.QBPOSSessionManager.DoRequestsFromXMLString("<QBPOSXML><QBPOSXMLMsgsRq><ItemInventoryAddRq><ItemInventoryAdd>" &
-                                    "<ItemType t=""ENItemType"">itInventory</ItemType><ALU>" & alu & "</ALU><Desc1>" & alu & "</Desc1><Price1>1.00</Price1>" &
-                                    "<QuantityOnHand>" & qty & "</QuantityOnHand></ItemInventoryAdd></ItemInventoryAddRq></QBPOSXMLMsgsRq></QBPOSXML>"))
     End Sub
 
     ''' <summary>
@@ -214,7 +208,7 @@ Public Class OdbcTests
         MakeCart("Odbcupa", "Odbcupb")
         Sql("INSERT INTO products VALUES (?, ?, ?)", 509, "ODBCA-9", 40)
         SetUpInterface()
-        AddItem("ODBCA-9", 7)
+        ProgramRun.AddItems("ODBCA-9=7")
         Dim seen = ProgramRun.Messages.Count
         ProgramRun.OnUi(Sub()
                             Dim u = aaaBase.FormWebUpload

@@ -87,6 +87,24 @@ Public NotInheritable Class ProgramRun
         Return CType(aaaBase.FormMain.Invoke(f), T)
     End Function
 
+    ''' <summary>
+    ''' Items put into QuickBooks POS through the host's session, as a user adds them there: "ALU", "ALU=quantity
+    ''' on hand", or "ALU=quantity;description;size;color" for the items of one product in several sizes or
+    ''' colors (department APP).
+    ''' </summary>
+    Public Shared Sub AddItems(ParamArray items As String())
+        OnUi(Sub()
+                 For Each item In items
+                     Dim f = (If(item.Contains("="), item, item & "=0") & ";;;").Split("="c, ";"c)
+                     QBPOSCommon.QBPOSSessionManager.DoRequestsFromXMLString("<QBPOSXML><QBPOSXMLMsgsRq><ItemInventoryAddRq><ItemInventoryAdd>" &
+                         "<ItemType t=""ENItemType"">itInventory</ItemType><ALU>" & f(0) & "</ALU><Desc1>" & If(f(2) = "", f(0), f(2)) & "</Desc1><Price1>1.00</Price1>" &
+                         "<QuantityOnHand>" & f(1) & "</QuantityOnHand><Size>" & f(3) & "</Size><Attribute>" & f(4) & "</Attribute>" &
+                         If(f(3) = "", "", "<DepartmentCode>APP</DepartmentCode>") &
+                         "</ItemInventoryAdd></ItemInventoryAddRq></QBPOSXMLMsgsRq></QBPOSXML>")
+                 Next
+             End Sub)
+    End Sub
+
     Public Shared Sub OnUi(a As Action)
         aaaBase.FormMain.Invoke(a)
     End Sub

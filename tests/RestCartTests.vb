@@ -27,23 +27,6 @@ Public Class RestCartTests
         CartServerRun.Start()
     End Sub
 
-    ''' <summary>
-    ''' Items the store sells, in QuickBooks POS: "ALU=quantity on hand", or "ALU=quantity;description;size;color"
-    ''' for the items of one product in several sizes or colors (department APP).
-    ''' </summary>
-    Private Shared Sub AddItems(ParamArray items As String())
-        ProgramRun.OnUi(Sub()
-                            For Each item In items
-                                Dim f = (item & ";;;").Split("="c, ";"c)
-                                QBPOSCommon.QBPOSSessionManager.DoRequestsFromXMLString("<QBPOSXML><QBPOSXMLMsgsRq><ItemInventoryAddRq><ItemInventoryAdd>" &
-                                    "<ItemType t=""ENItemType"">itInventory</ItemType><ALU>" & f(0) & "</ALU><Desc1>" & If(f(2) = "", f(0), f(2)) & "</Desc1><Price1>1.00</Price1>" &
-                                    "<QuantityOnHand>" & f(1) & "</QuantityOnHand><Size>" & f(3) & "</Size><Attribute>" & f(4) & "</Attribute>" &
-                                    If(f(3) = "", "", "<DepartmentCode>APP</DepartmentCode>") &
-                                    "</ItemInventoryAdd></ItemInventoryAddRq></QBPOSXMLMsgsRq></QBPOSXML>")
-                            Next
-                        End Sub)
-    End Sub
-
     ''' <summary>Interface 1 set to the cart, as picked in its combo and typed into its boxes.</summary>
     Private Shared Sub SetUpInterface(cart As String, name As String, baseUrl As String, Optional user As String = "", Optional authCode As String = "", Optional cartPath As String = "")
         ProgramRun.OnUi(Sub()
@@ -100,7 +83,7 @@ Public Class RestCartTests
              ""products"": [{""id"": 2, ""order_id"": 5102, ""sku"": ""BC-CAP"", ""name"": ""Cap"", ""quantity"": 1, ""price_inc_tax"": ""15.0000""}],
              ""shipping_addresses"": [{""id"": 2, ""first_name"": ""Bob"", ""last_name"": ""Ray"", ""street_1"": ""2 Oak Ave"", ""city"": ""Dayton"", ""state"": ""OH"", ""zip"": ""45402"", ""country"": ""United States"", ""shipping_method"": ""Ground""}],
              ""coupons"": []}]"))
-        AddItems("BC-MUG=0", "BC-CAP=0")
+        ProgramRun.AddItems("BC-MUG=0", "BC-CAP=0")
         SetUpInterface("BigCommerce{API}", "BigC", CartServerRun.BaseUrl & "api/v2/", "bcuser", "bctoken")
         Dim seen = ProgramRun.Messages.Count
         Dim file = DownloadAndImport()
@@ -114,7 +97,7 @@ Public Class RestCartTests
     Public Sub BigCommerceUploadSendsTheItemsQuantity()
         CartServerRun.Write("items", "BigCommerce", JArray.Parse("[{""id"": 301, ""sku"": ""BC-LAMP"", ""name"": ""Lamp"", ""inventory_level"": 0,
             ""variants"": [{""id"": 3011, ""product_id"": 301, ""sku"": ""BC-LAMP""}]}]"))
-        AddItems("BC-LAMP=7")
+        ProgramRun.AddItems("BC-LAMP=7")
         SetUpInterface("BigCommerce{API}", "BigC", CartServerRun.BaseUrl & "api/v2/", "bcuser", "bctoken")
         Dim msg = Upload()
         Assert.True(CInt(CartServerRun.Records("items", "BigCommerce")(0)("inventory_level")) = 7, msg)
@@ -132,7 +115,7 @@ Public Class RestCartTests
              ""CustomerId"": 12, ""CustomerEmail"": ""di@example.com"", ""BillFirstName"": ""Di"", ""BillLastName"": ""Quinn"", ""BillAddress1"": ""4 Ash Rd"", ""BillCity"": ""Boise"", ""BillState"": ""ID"",
              ""BillZip"": ""83702"", ""BillCountry"": ""US"", ""BillPhone"": ""5550202"", ""ShipMethod"": ""UPS"", ""ShipFee"": ""0.00"", ""Tax"": ""0.00"", ""Discount"": ""0.00"", ""Total"": ""9.00"",
              ""Items"": [{""ItemCode"": ""PC-INK"", ""ItemName"": ""Ink"", ""Qty"": 1, ""Price"": ""9.00""}]}]"))
-        AddItems("PC-PEN=0", "PC-INK=0")
+        ProgramRun.AddItems("PC-PEN=0", "PC-INK=0")
         SetUpInterface("ProductCart{API}", "PCart", CartServerRun.BaseUrl & "pc/gateway.asp", "pcuser")
         FlagOrdersBack()
         Dim file = DownloadAndImport()
@@ -145,7 +128,7 @@ Public Class RestCartTests
     <Fact>
     Public Sub ProductCartUploadSendsTheItemsQuantity()
         CartServerRun.Write("items", "ProductCart", JArray.Parse("[{""ItemId"": 401, ""ItemCode"": ""PC-PAD"", ""QtyOH"": 0}]"))
-        AddItems("PC-PAD=5")
+        ProgramRun.AddItems("PC-PAD=5")
         SetUpInterface("ProductCart{API}", "PCart", CartServerRun.BaseUrl & "pc/gateway.asp", "pcuser")
         Dim msg = Upload()
         Assert.True(CInt(CartServerRun.Records("items", "ProductCart")(0)("QtyOH")) = 5, msg)
@@ -167,7 +150,7 @@ Public Class RestCartTests
              ""shipping"": {""first_name"": ""Fay"", ""last_name"": ""Trent"", ""address_1"": ""6 Oak Ln"", ""city"": ""Toledo"", ""state"": ""OH"", ""postcode"": ""43604"", ""country"": ""US""},
              ""shipping_lines"": [],
              ""line_items"": [{""id"": 2, ""product_id"": 91, ""variation_id"": 0, ""sku"": ""WC-MAT"", ""name"": ""Mat"", ""quantity"": 1, ""price"": 7, ""subtotal"": ""7.00"", ""total"": ""7.00"", ""total_tax"": ""0.00""}]}]"))
-        AddItems("WC-TEE=0", "WC-MAT=0")
+        ProgramRun.AddItems("WC-TEE=0", "WC-MAT=0")
         SetUpInterface("WooCommerce{API}", "Woo", WooStore, "ck_test")
         FlagOrdersBack()
         Dim file = DownloadAndImport()
@@ -185,7 +168,7 @@ Public Class RestCartTests
     <Fact>
     Public Sub WooCommerceUploadAddsNewItemsWithTheirVariations()
         CartServerRun.Write("attributes", "WooCommerce", JArray.Parse("[{""id"": 1, ""name"": ""Color"", ""slug"": ""pa_color""}, {""id"": 2, ""name"": ""Size"", ""slug"": ""pa_size""}]"))
-        AddItems("WC-HOOD-S=4;Hoodie;S;Red", "WC-HOOD-M=6;Hoodie;M;Red")
+        ProgramRun.AddItems("WC-HOOD-S=4;Hoodie;S;Red", "WC-HOOD-M=6;Hoodie;M;Red")
         ' Their department, then File > Open QuickBooks, which reads the departments again.
         ProgramRun.OnUi(Sub()
                             QBPOSCommon.QBPOSSessionManager.DoRequestsFromXMLString("<QBPOSXML><QBPOSXMLMsgsRq><DepartmentAddRq><DepartmentAdd>" &
@@ -210,7 +193,7 @@ Public Class RestCartTests
             {""oid"": 8102, ""order"": ""SD-8102"", ""date"": ""2026-12-16 12:00:00"", ""shipdate"": ""0000-00-00"", ""email"": ""ida@example.com"", ""total"": ""6.00"", ""shippingtotal"": ""0.00"",
              ""billingfirstname"": ""Ida"", ""billinglastname"": ""Knox"", ""billingaddress1"": ""8 Elm Ct"", ""billingcity"": ""Utica"", ""billingstate"": ""NY"", ""billingzip"": ""13501"", ""billingcountry"": ""US"", ""billingphone"": ""5550402"",
              ""item"": [{""sku"": ""SD-BOWL"", ""guid"": ""SD-BOWL"", ""title"": ""Bowl"", ""order_qty"": 1, ""order_price"": ""6.00""}]}]"))
-        AddItems("SD-CUP=0", "SD-BOWL=0")
+        ProgramRun.AddItems("SD-CUP=0", "SD-BOWL=0")
         SetUpInterface("SureDone{API}", "SDone", SureDoneOrders, "sduser", "sdtoken")
         Dim file = DownloadAndImport()
         Assert.Equal(3, IO.File.ReadAllLines(file).Length)
@@ -222,7 +205,7 @@ Public Class RestCartTests
     <Fact>
     Public Sub SureDoneUploadSendsTheItemsQuantity()
         CartServerRun.Write("items", "SureDone", JArray.Parse("[{""guid"": ""SD-JUG"", ""title"": ""Jug"", ""stock"": 0}]"))
-        AddItems("SD-JUG=9")
+        ProgramRun.AddItems("SD-JUG=9")
         SetUpInterface("SureDone{API}", "SDone", SureDoneOrders, "sduser", "sdtoken")
         Dim msg = Upload()
         Assert.True(CInt(CartServerRun.Records("items", "SureDone")(0)("stock")) = 9, msg)
@@ -241,7 +224,7 @@ Public Class RestCartTests
              ""billing_address"": {""first_name"": ""Kit"", ""last_name"": ""Nash"", ""address1"": ""10 Mill Rd"", ""city"": ""Lima"", ""province_code"": ""OH"", ""zip"": ""45801"", ""country_code"": ""US"", ""phone"": ""5550502""},
              ""shipping_lines"": [],
              ""line_items"": [{""sku"": ""SH-BELT"", ""title"": ""Belt"", ""quantity"": 1, ""price"": ""8.00""}]}]"))
-        AddItems("SH-BAG=0", "SH-BELT=0")
+        ProgramRun.AddItems("SH-BAG=0", "SH-BELT=0")
         SetUpInterface("Shopify{API}", "Shop", ShopifyStore, "", "shtoken")
         Dim file = DownloadAndImport()
         Assert.Equal(3, IO.File.ReadAllLines(file).Length)
@@ -261,7 +244,7 @@ Public Class RestCartTests
              ""BillingAddress1"": ""12 Hill Rd"", ""BillingCity"": ""Muncie"", ""BillingState"": ""IN"", ""BillingPostalCode"": ""47305"", ""BillingCountry"": ""United States"", ""BillingPhoneNumber"": ""5550602"",
              ""TotalShippingCost"": ""0.00"", ""SalesTax1"": ""0.00"", ""PaymentAmount"": ""7.00"",
              ""OrderDetails"": [{""ProductCode"": ""VO-RUG"", ""ProductName"": ""Rug"", ""Quantity"": 1, ""ProductPrice"": ""7.00""}]}]"))
-        AddItems("VO-FAN=0", "VO-RUG=0")
+        ProgramRun.AddItems("VO-FAN=0", "VO-RUG=0")
         SetUpInterface("Volusion{API}", "Volu", CartServerRun.BaseUrl & "net/WebService.aspx", "vouser",
                        cartPath:="?Login=%user%&EncryptedPassword=%pswd%&API_Name=Generic\Orders&SELECT_Columns=*,o.OrderID")
         Dim file = DownloadAndImport("8301-8302")

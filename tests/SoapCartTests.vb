@@ -101,15 +101,6 @@ Public Class SoapCartTests
         pItem.GetType().GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {GetType(EventArgs)}, Nothing).Invoke(pItem, {EventArgs.Empty})
     End Sub
 
-    ''' <summary>An inventory item put into QuickBooks POS, as the user adds it there.</summary>
-    Private Shared Sub AddQBPOSItem(pALU As String, pQty As Integer)
-        ProgramRun.OnUi(Sub() QBPOSCommon.QBPOSSessionManager.DoRequestsFromXMLString(
-            "<?xml version=""1.0""?><?qbposxml version=""3.0""?><QBPOSXML><QBPOSXMLMsgsRq onError=""stopOnError""><ItemInventoryAddRq><ItemInventoryAdd>" &
-            "<ItemType t=""ENItemType"">itInventory</ItemType><ALU>" & pALU & "</ALU><Desc1>" & pALU & "</Desc1><Price1>5.50</Price1><QuantityOnHand>" & pQty &
-            "</QuantityOnHand><QuantityOnOrder>0</QuantityOnOrder><QuantityOnPendingOrder>0</QuantityOnPendingOrder><QuantityOnCustomerOrder>0</QuantityOnCustomerOrder>" &
-            "</ItemInventoryAdd></ItemInventoryAddRq></QBPOSXMLMsgsRq></QBPOSXML>"))
-    End Sub
-
     ''' <summary>
     ''' Upload All Checked on the upload form, for the current interface, with all items and without
     ''' adding new ones to the cart.
@@ -144,8 +135,8 @@ Public Class SoapCartTests
     <Fact>
     Public Sub ThreeDCartDownloadAndImportPutsTheOrdersOfTheDatesIntoQBPOS()
         Use3DCart()
-        AddQBPOSItem("3D-MUG", 0)
-        AddQBPOSItem("3D-PEN", 0)
+        ProgramRun.AddItems("3D-MUG=0")
+        ProgramRun.AddItems("3D-PEN=0")
         Dim Before = CartServerRun.Log().Length
         InDownloadDialog(Sub(W)
                              W.optLastOrderDate(0).Checked = True
@@ -193,7 +184,7 @@ Public Class SoapCartTests
     <Fact>
     Public Sub ThreeDCartUploadSetsTheProductsStock()
         Use3DCart()
-        AddQBPOSItem("3D-WIDGET", 7)
+        ProgramRun.AddItems("3D-WIDGET=7")
         UploadAll()
         Assert.Equal("7", ServerRecord("items", "3DCart", "ProductID", "3D-WIDGET")("Stock").ToString)
     End Sub
@@ -219,8 +210,8 @@ Public Class SoapCartTests
             Order.Replace("%id%", "603").Replace("%date%", Today.AddDays(-2).ToString("yyyy-MM-dd")).Replace("%items%", Line.Replace("%n%", "3").Replace("%sku%", "MG-MUG").Replace("%qty%", "1") & "," &
                                                                                                                       Line.Replace("%n%", "4").Replace("%sku%", "MG-PEN").Replace("%qty%", "3")) & "]")
         UseMagento()
-        AddQBPOSItem("MG-MUG", 0)
-        AddQBPOSItem("MG-PEN", 0)
+        ProgramRun.AddItems("MG-MUG=0")
+        ProgramRun.AddItems("MG-PEN=0")
         InDownloadDialog(Sub(W)
                              W.optLastOrderDate(0).Checked = True
                              W.dtpFromLast(0).Value = Today.AddDays(-10)
@@ -235,7 +226,7 @@ Public Class SoapCartTests
     <Fact>
     Public Sub MagentoUploadSetsTheProductsStock()
         UseMagento()
-        AddQBPOSItem("MG-WIDGET", 4)
+        ProgramRun.AddItems("MG-WIDGET=4")
         Dim Before = CartServerRun.Log().Length
         UploadAll()
         Dim Product = ServerRecord("items", "Magento", "sku", "MG-WIDGET")
@@ -269,7 +260,7 @@ Public Class SoapCartTests
     <Fact>
     Public Sub ChannelAdvisorDownloadAndImportPutsTheNotExportedOrdersIntoQBPOS()
         UseChannelAdvisor()
-        AddQBPOSItem("CA-CUP", 0)
+        ProgramRun.AddItems("CA-CUP=0")
         Dim Before = CartServerRun.Log().Length
         InDownloadDialog(Sub(W)
                              W.optLastOrderDate(0).Checked = True
@@ -301,7 +292,7 @@ Public Class SoapCartTests
     <Fact>
     Public Sub ChannelAdvisorUploadSetsTheItemsQuantity()
         UseChannelAdvisor()
-        AddQBPOSItem("CA-WIDGET", 9)
+        ProgramRun.AddItems("CA-WIDGET=9")
         UploadAll()
         Assert.Equal("9", ServerRecord("items", "ChannelAdvisor", "Sku", "CA-WIDGET")("Quantity").ToString)
     End Sub

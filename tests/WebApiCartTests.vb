@@ -57,18 +57,6 @@ Public Class WebApiCartTests
                         End Sub)
     End Sub
 
-    ''' <summary>The items the orders sell, as QuickBooks POS holds them (added through the host's session): ALU or ALU=quantity.</summary>
-    Private Shared Sub PosItems(ParamArray pALUs As String())
-        ProgramRun.OnUi(Sub()
-                            For Each Item In pALUs
-                                Dim ALU = Item.Split("="c)(0), Qty = If(Item.Contains("="), Item.Split("="c)(1), "0")
-                                QBPOSCommon.QBPOSSessionManager.DoRequestsFromXMLString("<QBPOSXML><QBPOSXMLMsgsRq><ItemInventoryAddRq><ItemInventoryAdd>" &
-                                    "<ItemType t=""ENItemType"">itInventory</ItemType><ALU>" & ALU & "</ALU><Desc1>" & ALU & "</Desc1><Price1>1.00</Price1>" &
-                                    "<QuantityOnHand>" & Qty & "</QuantityOnHand></ItemInventoryAdd></ItemInventoryAddRq></QBPOSXMLMsgsRq></QBPOSXML>")
-                            Next
-                        End Sub)
-    End Sub
-
     ''' <summary>
     ''' Download Orders on the main window, then (after pChoose, the user's choices in it) DownLoad and
     ''' Import in the download dialog it shows; waits until the main window's download has returned.
@@ -134,7 +122,7 @@ Public Class WebApiCartTests
              ""Customer"": {""FirstName"": ""Bob"", ""LastName"": ""Ray"", ""EmailAddress"": ""bob@example.com""},
              ""LineItemList"": [{""ProductId"": 7001, ""PartNumber"": ""NS-WIDGET"", ""Name"": ""Widget"", ""Qty"": 1, ""UnitPrice"": 5.5},
                                {""ProductId"": 7002, ""PartNumber"": ""NS-GADGET"", ""Name"": ""Gadget"", ""Qty"": 3, ""UnitPrice"": 2}]}]")
-        PosItems("NS-WIDGET", "NS-GADGET")
+        ProgramRun.AddItems("NS-WIDGET", "NS-GADGET")
         UseStore("nsCommerce{API}", "NSStore", "http://127.0.0.1:" & Port & "/ns/SoapService.asmx", pAuthCode:="NSTOKEN1")
         DownloadAndImport(Sub() aaaBase.FormWebDownload.optNoParms(0).Checked = True)
         Assert.Equal({"NS-WIDGET 1", "NS-GADGET 3"}, OrderLines("1002"))
@@ -147,7 +135,7 @@ Public Class WebApiCartTests
              ""BillToEmail"": ""cy@example.com"", ""BillToCity"": ""Reno"", ""InvoiceDetail"": [{""Product"": ""PS-MUG"", ""Quantity"": 2, ""LineItemPrice"": 7}]},
             {""InvoiceNumber"": 2002, ""EnterDate"": ""2026-02-02T09:00:00"", ""Status"": ""Paid"", ""BillToFirstName"": ""Di"", ""BillToLastName"": ""Eve"",
              ""BillToEmail"": ""di@example.com"", ""BillToCity"": ""Elko"", ""InvoiceDetail"": [{""Product"": ""PS-CUP"", ""Quantity"": 1, ""LineItemPrice"": 3}]}]")
-        PosItems("PS-MUG", "PS-CUP")
+        ProgramRun.AddItems("PS-MUG", "PS-CUP")
         UseStore("ProStores", "PSStore", "http://127.0.0.1:" & Port & "/servlet/xte/rest/mystore/xml", pCartPath:="mystore", pAuthCode:="PSTOKEN1")
         DownloadAndImport(Sub() aaaBase.FormWebDownload.optNoParms(0).Checked = True)
         Assert.Equal({"PS-CUP 1"}, OrderLines("2002"))
@@ -163,7 +151,7 @@ Public Class WebApiCartTests
                             {""productCode"": ""WV-SCARF"", ""productName"": ""Scarf"", ""units"": 1, ""unitPrice"": 9}]}]")
         ServerRecords("contacts", "weltaVio", "[{""entityId"": 701, ""firstName"": ""Eli"", ""lastName"": ""Fox"", ""username"": ""eli@example.com""},
             {""entityId"": 702, ""firstName"": ""Flo"", ""lastName"": ""Gee"", ""username"": ""flo@example.com""}]")
-        PosItems("WV-HAT", "WV-SCARF")
+        ProgramRun.AddItems("WV-HAT", "WV-SCARF")
         UseStore("weltaVio", "wvstore", "https://wvstore.worldsecuresystems.com/CatalystWebService/CatalystCRMWebservice.asmx", pCartID:="wvuser", pCartPath:="4321", pPassword:="wvsecret")
         DownloadAndImport(Sub() aaaBase.FormWebDownload.optNoParms(0).Checked = True)
         Dim Tdt = IO.File.ReadAllText(Directory.GetFiles(ProdFile("Data"), "LorveTorDownloadwvstore*.tdt").Max())
@@ -183,7 +171,7 @@ Public Class WebApiCartTests
                          {""order-item-id"": ""3"", ""sku"": ""AZ-BULB"", ""product-name"": ""Bulb"", ""quantity-purchased"": 4, ""item-price"": 8}]},
             {""order-id"": ""111-0000003-0000003"", ""purchase-date"": ""2026-05-09T10:00:00+00:00"", ""buyer-email"": ""jo@example.com"", ""buyer-name"": ""Jo Kim"",
              ""items"": [{""order-item-id"": ""4"", ""sku"": ""AZ-BULB"", ""product-name"": ""Bulb"", ""quantity-purchased"": 1, ""item-price"": 2}]}]")
-        PosItems("AZ-LAMP", "AZ-BULB")
+        ProgramRun.AddItems("AZ-LAMP", "AZ-BULB")
         UseStore("Amazon{API}", "AZStore", "http://127.0.0.1:" & Port & "/", pAuthCode:="A1MERCHANT", pPassword:="ATVPDKIKX0DER")
         ProgramRun.OnUi(Sub() aaaBase.FormMain.optCustNameOnly(0).Checked = True)
         DownloadAndImport(Sub()
@@ -206,7 +194,7 @@ Public Class WebApiCartTests
              ""recipient-name"": ""Max Neil"", ""ship-city"": ""Nampa"", ""ship-state"": ""ID"", ""ship-postal-code"": ""83651"", ""ship-country"": ""US"",
              ""items"": [{""shipment-item-id"": ""S2"", ""sku"": ""FBA-KETTLE"", ""product-name"": ""Kettle"", ""quantity-shipped"": 2, ""item-price"": 50},
                          {""shipment-item-id"": ""S3"", ""sku"": ""FBA-FILTER"", ""product-name"": ""Filter"", ""quantity-shipped"": 3, ""item-price"": 9}]}]")
-        PosItems("FBA-KETTLE", "FBA-FILTER")
+        ProgramRun.AddItems("FBA-KETTLE", "FBA-FILTER")
         UseStore("AmazonFBA{API}", "FBAStore", "http://127.0.0.1:" & Port & "/", pAuthCode:="A1MERCHANT", pPassword:="ATVPDKIKX0DER")
         ProgramRun.OnUi(Sub() aaaBase.FormMain.optCustNameOnly(0).Checked = True)
         DownloadAndImport(Sub()
@@ -230,7 +218,7 @@ Public Class WebApiCartTests
              ""PaymentTransactionDetails"": {""PayerInfo"": {""Payer"": ""lou@example.com"", ""PayerName"": {""FirstName"": ""Lou"", ""LastName"": ""Moe""}},
                ""PaymentInfo"": {""TransactionID"": ""5PP00002"", ""PaymentDate"": ""2026-06-10T14:00:00Z"", ""GrossAmount"": 9},
                ""PaymentItemInfo"": {""PaymentItem"": [{""Name"": ""Pen"", ""Number"": ""PP-PEN"", ""Quantity"": 1, ""Amount"": 5}, {""Name"": ""Ink"", ""Number"": ""PP-INK"", ""Quantity"": 2, ""Amount"": 2}]}}}]")
-        PosItems("PP-PEN", "PP-INK")
+        ProgramRun.AddItems("PP-PEN", "PP-INK")
         UseStore("PayPal{XML}", "PPStore", "", pCartID:="seller@example.com", pCartPath:="api_user", pAuthCode:="SIGNATURE1", pPassword:="pppass")
         DownloadAndImport(Sub()
                               aaaBase.FormWebDownload.optDateRange(0).Checked = True
@@ -264,7 +252,7 @@ Public Class WebApiCartTests
                                                      {""Buyer"": {""Email"": ""pat@example.com""}, ""Item"": {""ItemID"": ""3302"", ""SKU"": ""EB-STAMP"", ""Title"": ""Stamp""}, ""QuantityPurchased"": 3, ""TransactionPrice"": 5}]}},
             {""OrderID"": ""110-1003"", ""OrderStatus"": ""Completed"", ""CreatedTime"": ""2026-11-20T10:00:00.000Z"", ""Total"": 6,
              ""TransactionArray"": {""Transaction"": [{""Item"": {""ItemID"": ""3301"", ""SKU"": ""EB-COIN"", ""Title"": ""Coin""}, ""QuantityPurchased"": 1, ""TransactionPrice"": 6}]}}]")
-        PosItems("EB-COIN", "EB-STAMP")
+        ProgramRun.AddItems("EB-COIN", "EB-STAMP")
         UseStore("EBay{API}", "EBStore", "seller1", pAuthCode:="AgAAAA**EBTOKEN")
         ProgramRun.OnUi(Sub() aaaBase.FormMain.optCustNameOnly(0).Checked = True)
         DownloadAndImport(Sub()
@@ -297,7 +285,7 @@ Public Class WebApiCartTests
     <Fact>
     Public Sub ProStoresUploadSetsTheProductsQuantity()
         ServerRecords("items", "ProStores", "[{""ProductNumber"": ""16001"", ""SKU"": ""PS-TRAY"", ""Quantity"": 0}]")
-        PosItems("PS-TRAY=6")
+        ProgramRun.AddItems("PS-TRAY=6")
         UseStore("ProStores", "PSStore", "http://127.0.0.1:" & Port & "/servlet/xte/rest/mystore/xml", pCartPath:="mystore", pAuthCode:="PSTOKEN1")
         Dim Msg = Upload()
         Assert.True(CInt(CartServerRun.Records("items", "ProStores")(0)("Quantity")) = 6, Msg)
@@ -313,7 +301,7 @@ Public Class WebApiCartTests
             ""Customer"": {""FirstName"": ""Cal"", ""LastName"": ""Orr"", ""EmailAddress"": ""cal@example.com""},
             ""LineItemList"": [{""ProductId"": 7101, ""PartNumber"": ""NS-TRAY"", ""Name"": ""Tray"", ""Qty"": 1, ""UnitPrice"": 4}]}]")
         ServerRecords("items", "nsCommerce", "[{""ProductId"": 7101, ""Name"": ""Tray"", ""QtyInStock"": 0}]")
-        PosItems("NS-TRAY=5")
+        ProgramRun.AddItems("NS-TRAY=5")
         UseStore("nsCommerce{API}", "NSStore", "http://127.0.0.1:" & Port & "/ns/SoapService.asmx", pAuthCode:="NSTOKEN1")
         DownloadAndImport(Sub() aaaBase.FormWebDownload.optNoParms(0).Checked = True)
         Dim Msg = Upload()
@@ -323,7 +311,7 @@ Public Class WebApiCartTests
     <Fact>
     Public Sub WeltaVioUploadSetsTheProductsStock()
         ServerRecords("items", "weltaVio", "[{""productId"": 9101, ""productCode"": ""WV-BELT"", ""productName"": ""Belt"", ""inStock"": 0}]")
-        PosItems("WV-BELT=4")
+        ProgramRun.AddItems("WV-BELT=4")
         UseStore("weltaVio", "wvstore", "https://wvstore.worldsecuresystems.com/CatalystWebService/CatalystCRMWebservice.asmx", pCartID:="wvuser", pCartPath:="4321", pPassword:="wvsecret")
         ProgramRun.OnUi(Sub()
                             aaaBase.FormCartDefaults.cboBusCatProductCode.Text = "ALU"
