@@ -54,7 +54,7 @@ Partial Friend Class frmWebDownLoad
             End If
         End If
 
-        If Not MarkDoneINactiveBol AndAlso (Not (CartProfile <> "FillZ" AndAlso CartProfile <> "FreshBooks") OrElse frmStoresAdvanced.lstOptsStore(ThisStoreNdx).GetSelected(9)) Then
+        If Not MarkDoneINactiveBol AndAlso (Not (CartProfile <> "FillZ" AndAlso CartProfile <> "FreshBooks") OrElse frmStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(9)) Then
 
             If DoneResetFromWebDownload("") Then
             Else

@@ -134,6 +134,28 @@ Public Class RestCartTests
         Assert.True(CInt(CartServerRun.Records("items", "ProductCart")(0)("QtyOH")) = 5, msg)
     End Sub
 
+    ''' <summary>
+    ''' Reset Database Flags follows the tick of "Use Done Control" (option 9), not its row's highlight: ticked it
+    ''' is the done control's prompt (cancelled here), unticked (its row highlighted, as a click that unticks leaves
+    ''' it) ProductCart's own reset.
+    ''' </summary>
+    <Fact>
+    Public Sub ProductCartResetFollowsTheDoneControlTick()
+        SetUpInterface("ProductCart{API}", "PCart", CartServerRun.BaseUrl & "pc/gateway.asp", "pcuser")
+        SyncLock ProgramRun.Messages
+            ProgramRun.Answers.Insert(0, New KeyValuePair(Of String, String)("SET TO IMPORT", "Cancel"))
+        End SyncLock
+        For Each ticked In {True, False}
+            ProgramRun.OnUi(Sub()
+                                aaaBase.FormStoresAdvanced.lstOptsStore(0).SetItemChecked(9, ticked)
+                                aaaBase.FormStoresAdvanced.lstOptsStore(0).SetSelected(9, Not ticked)
+                            End Sub)
+            Dim seen = ProgramRun.Messages.Count
+            InDownloadDialog(Sub(d) d.cmdDataBaseReset.PerformClick())
+            Assert.StartsWith(If(ticked, "Is this to SET TO IMPORT", "Not yet implemented"), String.Join(" | ", ProgramRun.Messages.Skip(seen)))
+        Next
+    End Sub
+
     ''' <summary>The import flags each order back with the store's Status Done (PUT orders/id), so the next download skips it.</summary>
     <Fact>
     Public Sub WooCommerceDownloadsOrdersIntoAFileThatImportsAndFlagsThemCompleted()
