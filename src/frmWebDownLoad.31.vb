@@ -100,16 +100,16 @@ Partial Friend Class frmWebDownLoad
     End Sub
 
     ''' <summary>
-    ''' The last and from order numbers are trimmed and the store's range checked by
-    ''' CommonValidate; a rejected range keeps the focus in the box.
+    ''' The last and from order numbers are trimmed; the store's range is checked by CommonValidate
+    ''' when Go runs (or the form is clicked), so the To box can still be typed after the From box.
     ''' </summary>
     Private Sub txtLastOrder_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
         If WDIgnoreEvents Then Exit Sub
-        e.Cancel = CommonValidate()
+        sender.Text = Trim(sender.Text)
     End Sub
     Private Sub txtFromOrder_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
         If WDIgnoreEvents Then Exit Sub
-        e.Cancel = CommonValidate()
+        sender.Text = Trim(sender.Text)
     End Sub
 
     Private Sub txtLimitRecords_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)

@@ -156,6 +156,23 @@ Public Class RestCartTests
         Next
     End Sub
 
+    ''' <summary>A From order above the old To leaves its box trimmed, with no message, for the To to be typed.</summary>
+    <Fact>
+    Public Sub OrderRangeFromAboveToLetsTheToBeTyped()
+        SetUpInterface("ProductCart{API}", "PCart", CartServerRun.BaseUrl & "pc/gateway.asp", "pcuser")
+        Dim seen = ProgramRun.Messages.Count, result = ""
+        InDownloadDialog(Sub(d)
+                             d.optOrderRange(0).Checked = True
+                             d.txtToOrder(0).Text = "5"
+                             d.txtFromOrder(0).Select()
+                             d.txtFromOrder(0).Text = " 6101 "
+                             d.txtToOrder(0).Select()
+                             result = d.txtFromOrder(0).Text & " " & (d.ActiveControl Is d.txtToOrder(0))
+                         End Sub)
+        Assert.Equal("6101 True", result)
+        Assert.Empty(ProgramRun.Messages.Skip(seen))
+    End Sub
+
     ''' <summary>The import flags each order back with the store's Status Done (PUT orders/id), so the next download skips it.</summary>
     <Fact>
     Public Sub WooCommerceDownloadsOrdersIntoAFileThatImportsAndFlagsThemCompleted()
