@@ -8,7 +8,7 @@ Imports VelmeLor
 ''' The download and upload jobs of the cart-database interfaces (issue 16), through the program's own code
 ''' against the MariaDB that tests/run.sh starts (VELMELOR_ODBC): an osCommerce{ODBC} interface whose base
 ''' URL is the connection string, with the shipped SQL\osCommerce.SQL, SQL\osCommerceItemUpdate.SQL and
-''' MAPs\osCommerce{ODBC}.Map, and the cart tables and rows each test makes.
+''' MAPs\osCommerce.Map, and the cart tables and rows each test makes.
 ''' </summary>
 <Collection("Program")>
 Public Class OdbcTests
@@ -165,6 +165,17 @@ Public Class OdbcTests
         DownloadAndImport()
         Assert.Equal(2L, CLng(Sql("SELECT COUNT(*) FROM orders WHERE lorvetor_qb_imported = ?", 1)))
         Assert.Empty(DownloadOnly())
+    End Sub
+
+    ''' <summary>ZenCart{ODBC}, which the program folds into osCommerce, on the same shipped SQL and map.</summary>
+    <Fact>
+    Public Sub ZenCartDownloadsImportsAndFlagsOnTheOsCommerceFiles()
+        MakeCart("Odbczena", "Odbczenb")
+        IO.File.WriteAllText(Path.Combine(ProdFolder, "SQL", "ZenShopFlag.SQL"), "UPDATE orders SET lorvetor_qb_imported = 1 WHERE orders_id = %OrderID%;" & vbLf)
+        SetUpInterface("ZenCart{ODBC}", "ZenShopFlag.SQL")
+        DownloadAndImport()
+        Assert.Equal("ODBCA-1 2 12.50 = 25", Receipt("Odbczena"))
+        Assert.Equal(2L, CLng(Sql("SELECT COUNT(*) FROM orders WHERE lorvetor_qb_imported = ?", 1)))
     End Sub
 
     <Fact>
