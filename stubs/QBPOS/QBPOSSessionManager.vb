@@ -13,6 +13,8 @@ Namespace Interop.qbposfc4
     Public Class QBPOSSessionManager
         ' Error numbers the program's handlers look for: no server/company to connect to, and no session open.
         Private Const CannotConnect As Integer = -2147199480, NotOpen As Integer = -2147220457
+        ' The host's version, which its server list gives with each company (the program's own default is 11).
+        Private Const HostVersion As String = "11"
         Private mFile As String
         Private mData As XElement
         Private ReadOnly mIterators As New Dictionary(Of String, List(Of XElement))
@@ -56,7 +58,7 @@ Namespace Interop.qbposfc4
             Else
                 mData = New XElement("QBPOSData", New XAttribute("Company", company), New XAttribute("LastID", 0),
                     New XAttribute("Server", If(parts.ContainsKey("Computer Name"), parts("Computer Name"), Environment.MachineName)),
-                    New XAttribute("Version", If(parts.ContainsKey("Version"), parts("Version"), "")),
+                    New XAttribute("Version", If(parts.ContainsKey("Version"), parts("Version"), HostVersion)),
                     New XElement("CompanyRet", New XElement("CompanyName", company), Field("IsSampleCompany", False),
                         Field("StoreNumber", 1), New XElement("StoreCode", "1"),
                         New XElement("Store", Field("StoreNumber", 1), New XElement("StoreCode", "1"), New XElement("StoreName", company))))
@@ -74,7 +76,7 @@ Namespace Interop.qbposfc4
             Dim servers As New XElement("POSServers")
             If Directory.GetFiles(DataDir(), "QBPOS-*.xml").Length = 0 Then
                 servers.Add(New XElement("POSServer", New XElement("ServerName", Environment.MachineName),
-                    New XElement("CompanyName", DefaultCompany()), New XElement("Version", "")))
+                    New XElement("CompanyName", DefaultCompany()), New XElement("Version", HostVersion)))
             End If
             For Each f In Directory.GetFiles(DataDir(), "QBPOS-*.xml")
                 Dim d = XElement.Load(f)
@@ -190,8 +192,9 @@ Namespace Interop.qbposfc4
                     End If
                 Case "ItemInventory"
                     If rec.Element("ItemNumber") Is Nothing Then rec.Add(Field("ItemNumber", NextNumber(kind, "ItemNumber")))
-                    For Each qty In {"QuantityOnHand", "QuantityOnOrder", "QuantityOnPendingOrder", "QuantityOnCustomerOrder"}
-                        If rec.Element(qty) Is Nothing Then rec.Add(Field(qty, 0.0))
+                    ' The numbers the host keeps for every item, 0 until they are set.
+                    For Each num In {"QuantityOnHand", "QuantityOnOrder", "QuantityOnPendingOrder", "QuantityOnCustomerOrder", "Price1", "OrderCost"}
+                        If rec.Element(num) Is Nothing Then rec.Add(Field(num, 0.0))
                     Next
                 Case "SalesReceipt", "SalesOrder", "PurchaseOrder"
                     If rec.Element(kind & "Number") Is Nothing Then rec.Add(Field(kind & "Number", NextNumber(kind, kind & "Number")))
