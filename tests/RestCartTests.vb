@@ -134,6 +134,16 @@ Public Class RestCartTests
         Assert.True(CInt(CartServerRun.Records("items", "ProductCart")(0)("QtyOH")) = 5, msg)
     End Sub
 
+    ''' <summary>Upload by "Dates (modified or created)" from this morning sends the item changed since then.</summary>
+    <Fact>
+    Public Sub ProductCartUploadByDatesSendsTheItemsChangedSince()
+        CartServerRun.Write("items", "ProductCart", JArray.Parse("[{""ItemId"": 402, ""ItemCode"": ""PC-MAP"", ""QtyOH"": 0}]"))
+        ProgramRun.AddItems("PC-MAP=6")
+        SetUpInterface("ProductCart{API}", "PCart", CartServerRun.BaseUrl & "pc/gateway.asp", "pcuser")
+        Dim msg = Upload(since:=Today)
+        Assert.True(CInt(CartServerRun.Records("items", "ProductCart")(0)("QtyOH")) = 6, msg)
+    End Sub
+
     ''' <summary>The import flags each order back with the store's Status Done (PUT orders/id), so the next download skips it.</summary>
     <Fact>
     Public Sub WooCommerceDownloadsOrdersIntoAFileThatImportsAndFlagsThemCompleted()
@@ -321,15 +331,16 @@ Public Class RestCartTests
 
     ''' <summary>
     ''' The upload form made ready as the main window's Upload button makes it, Interface 1 ticked for
-    ''' the upload of all items (or of new items), then the upload its Upload All Checked button runs.
-    ''' Returns the reason and the form's status line.
+    ''' the upload of all items (or of new items, or of the items changed since a date), then the upload
+    ''' its Upload All Checked button runs. Returns the reason and the form's status line.
     ''' </summary>
-    Private Shared Function Upload(Optional newItems As Boolean = False) As String
+    Private Shared Function Upload(Optional newItems As Boolean = False, Optional since As Date = Nothing) As String
         Return ProgramRun.OnUi(Function()
                                    Dim u = aaaBase.FormWebUpload
                                    u.Logical_Form_Load()
                                    u.chkUpdateAutoActiveItems(0).Checked = True
                                    u.optUpLoadAllItems.Checked = True
+                                   If since <> Nothing Then u.optUpLoadByDates.Checked = True : u.dtpFromUpdateItems.Value = since
                                    u.chkUploadAddItemsActive.Checked = newItems
                                    Dim reason = ""
                                    u.DoUpload(False, 0, -3, -3, reason)

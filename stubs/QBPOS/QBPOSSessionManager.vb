@@ -299,9 +299,10 @@ Namespace Interop.qbposfc4
             Return String.Compare(CStr(a), CStr(b), True)
         End Function
 
+        ' A time's zone as the program writes it after the seconds: "+2:00", "-5:00", and "0:00" (no sign) at UTC.
         Private Shared Function IsTime(v As Object, ByRef d As Date) As Boolean
             If TypeOf v Is Date Then d = CDate(v) : Return True
-            Return TypeOf v Is String AndAlso Date.TryParse(CStr(v), Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, d)
+            Return TypeOf v Is String AndAlso Date.TryParse(Regex.Replace(CStr(v), "(:\d\d)(\d{1,2}:\d\d)$", "$1+$2"), Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, d)
         End Function
 
         ' Custom fields: a DataExtRet kept inside the record (or the line) whose ListID/TxnID (and TxnLineID) is given.
