@@ -33,6 +33,10 @@ Public NotInheritable Class ProgramRun
             Environment.SetEnvironmentVariable("APPDATA", Path.Combine(DataDir, "AppData"))
             Environment.SetEnvironmentVariable("USERPROFILE", Path.Combine(DataDir, "User"))
             Environment.SetEnvironmentVariable("MONO_REGISTRY_PATH", Path.Combine(DataDir, "registry"))
+            ' The program files folder, where the Amazon support module's installer puts it (as start.sh does).
+            Environment.SetEnvironmentVariable("ProgramFiles", Path.Combine(DataDir, "Program Files"))
+            Dim amz = Directory.CreateDirectory(Path.Combine(DataDir, "Program Files", "LorveTor", "LorveTor Amazon Support")).FullName
+            IO.File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "LorveTorAmazonSupportClass.dll"), Path.Combine(amz, "LorveTorAmazonSupportClass.dll"), True)
             ' What start.sh gives a run: the framework version where Windows keeps it, and a settings file
             ' that skips the update check (it waits two minutes for a page that no browser engine loads).
             Dim key = Path.Combine(DataDir, "registry", "LocalMachine", "software", "microsoft", "net framework setup", "ndp", "v4", "full")

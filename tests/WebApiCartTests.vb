@@ -172,7 +172,7 @@ Public Class WebApiCartTests
             {""order-id"": ""111-0000003-0000003"", ""purchase-date"": ""2026-05-09T10:00:00+00:00"", ""buyer-email"": ""jo@example.com"", ""buyer-name"": ""Jo Kim"",
              ""items"": [{""order-item-id"": ""4"", ""sku"": ""AZ-BULB"", ""product-name"": ""Bulb"", ""quantity-purchased"": 1, ""item-price"": 2}]}]")
         ProgramRun.AddItems("AZ-LAMP", "AZ-BULB")
-        UseStore("Amazon{API}", "AZStore", "http://127.0.0.1:" & Port & "/", pAuthCode:="A1MERCHANT", pPassword:="ATVPDKIKX0DER")
+        UseStore("Amazon{API}", "AZStore", "", pAuthCode:="A1MERCHANT", pPassword:="ATVPDKIKX0DER")
         ProgramRun.OnUi(Sub() aaaBase.FormMain.optCustNameOnly(0).Checked = True)
         DownloadAndImport(Sub()
                               aaaBase.FormWebDownload.optDateRange(0).Checked = True
@@ -182,6 +182,7 @@ Public Class WebApiCartTests
         Dim Report = IO.File.ReadAllLines(Directory.GetFiles(ProdFile("Data"), "LorveTorDownloadAZStore*.tdt").Max())
         Assert.Equal(4, Report.Length)
         Assert.Equal({"AZ-LAMP 2", "AZ-BULB 4"}, OrderLines("111-0000002-0000002"))
+        Assert.DoesNotContain(ProgramRun.Messages, Function(m) m.Contains("Amazon Module") OrElse m.Contains("Amazon Mixed levels"))
     End Sub
 
     <Fact>
@@ -195,7 +196,7 @@ Public Class WebApiCartTests
              ""items"": [{""shipment-item-id"": ""S2"", ""sku"": ""FBA-KETTLE"", ""product-name"": ""Kettle"", ""quantity-shipped"": 2, ""item-price"": 50},
                          {""shipment-item-id"": ""S3"", ""sku"": ""FBA-FILTER"", ""product-name"": ""Filter"", ""quantity-shipped"": 3, ""item-price"": 9}]}]")
         ProgramRun.AddItems("FBA-KETTLE", "FBA-FILTER")
-        UseStore("AmazonFBA{API}", "FBAStore", "http://127.0.0.1:" & Port & "/", pAuthCode:="A1MERCHANT", pPassword:="ATVPDKIKX0DER")
+        UseStore("AmazonFBA{API}", "FBAStore", "", pAuthCode:="A1MERCHANT", pPassword:="ATVPDKIKX0DER")
         ProgramRun.OnUi(Sub() aaaBase.FormMain.optCustNameOnly(0).Checked = True)
         DownloadAndImport(Sub()
                               aaaBase.FormWebDownload.optDateRange(0).Checked = True
@@ -328,7 +329,7 @@ Public Class WebApiCartTests
             {""settlement-id"": ""5551"", ""posted-date"": ""2026-07-02"", ""order-id"": ""111-0000009-0000009"", ""transaction-type"": ""Order"", ""amount-type"": ""ItemPrice"", ""amount"": 30},
             {""settlement-id"": ""5551"", ""posted-date"": ""2026-07-03"", ""order-id"": ""111-0000009-0000009"", ""transaction-type"": ""Order"", ""amount-type"": ""ItemFees"", ""amount"": -4.5},
             {""settlement-id"": ""5552"", ""posted-date"": ""2026-09-01"", ""order-id"": ""111-0000010-0000010"", ""transaction-type"": ""Order"", ""amount-type"": ""ItemPrice"", ""amount"": 12}]")
-        UseStore("AmazonSettlement{API}", "AZSettle", "http://127.0.0.1:" & Port & "/", pAuthCode:="A1MERCHANT", pPassword:="ATVPDKIKX0DER")
+        UseStore("AmazonSettlement{API}", "AZSettle", "", pAuthCode:="A1MERCHANT", pPassword:="ATVPDKIKX0DER")
         DownloadAndImport(Sub()
                               aaaBase.FormWebDownload.optDateRange(0).Checked = True
                               aaaBase.FormWebDownload.dtpFrom(0).Value = #7/1/2026#

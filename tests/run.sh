@@ -40,7 +40,7 @@ export VELMELOR_ODBC="Driver={MariaDB Unicode};Server=127.0.0.1;Port=$port;Datab
 # address of this port and answered there over https, with a certificate of this run that Mono trusts,
 # kept in the run's XDG_CONFIG_HOME (stubs/CartServer/https.sh).
 cartport="${VELMELOR_CART_PORT:-8123}"
-export VELMELOR_CART_HOSTS="api.suredone.com velmelor.myshopify.com woo.velmelor.example api.channeladvisor.com api.3dcart.com magento.velmelor.example api-3t.paypal.com api.ebay.com wvstore.worldsecuresystems.com"
+export VELMELOR_CART_HOSTS="api.suredone.com velmelor.myshopify.com woo.velmelor.example api.channeladvisor.com api.3dcart.com magento.velmelor.example api-3t.paypal.com api.ebay.com wvstore.worldsecuresystems.com mws.amazonservices.com"
 export XDG_CONFIG_HOME="$(mktemp -d "${TMPDIR:-/tmp}/velmelor-https.XXXXXX")"
 cleanup+='bash stubs/CartServer/https.sh --remove "$XDG_CONFIG_HOME"; rm -rf "$XDG_CONFIG_HOME";'
 bash stubs/CartServer/https.sh "$XDG_CONFIG_HOME" "127.0.$((cartport / 256 % 256)).$((cartport % 256))" 443 $VELMELOR_CART_HOSTS

@@ -1,12 +1,12 @@
-' Stand-in for the Amazon MWS Reports API as the program's AmazonClass (src/LorveTorAmazonSupportClass.vb)
+' Stand-in for the Amazon MWS Reports API as the maker's AmazonClass (stubs/AmazonSupport)
 ' calls it for the Amazon{API}, AmazonFBA{API} and AmazonSettlement{API} downloads: RequestReport,
 ' GetReportRequestList, GetReportList and GetReport.
 Imports System.Text
 
 Namespace CartServer
     ''' <summary>
-    ''' The store's base URL setting is http://127.0.0.1:&lt;port&gt;/; each call posts its form
-    ''' (Action=..., Merchant, AWSAccessKeyId, the signature and the call's parameters) there.
+    ''' Each call posts its form (Action=..., Merchant, AWSAccessKeyId, the signature and the call's
+    ''' parameters) to https://mws.amazonservices.com/, a host the run maps to this server.
     ''' orders.json "Amazon" (the orders report) and "AmazonFBA" (the fulfilled shipments report):
     ''' orders in the report's columns (order-id, purchase-date, buyer-name, ...) with their lines in
     ''' the list items (sku, quantity-purchased, item-price, ...); a report is tab-delimited, a

@@ -1,3 +1,6 @@
+' Stand-in for the maker's Amazon support module LorveTorAmazonSupportClass.dll, whose AmazonClass
+' awsAmazonModule.AmazonAPIGet calls for the Amazon{API}, AmazonFBA{API} and AmazonSettlement{API}
+' downloads; built beside the program at the version its housekeeper (AmazonAPIHouseKeeper) compares.
 Imports System.Net
 Imports System.Security.Cryptography
 Imports System.Text
@@ -5,11 +8,10 @@ Imports System.Text.RegularExpressions
 
 Namespace LorveTorAmazonSupportClass
     ''' <summary>
-    ''' The maker's Amazon support class (shipped apart as LorveTorAmazonSupportClass.dll), written
-    ''' from its one caller, awsAmazonModule.AmazonAPIGet. AmazonDoFunction runs the download that
-    ''' AmazonArgStr asks for through the Amazon MWS Reports API: requests signed with Signature
-    ''' Version 2 (HmacSHA256) and posted to the store's base URL, or to Amazon's endpoint for the
-    ''' country when that is blank. The reports are saved as the files the arguments name.
+    ''' The maker's Amazon support class, written from its one caller, awsAmazonModule.AmazonAPIGet.
+    ''' AmazonDoFunction runs the download that AmazonArgStr asks for through the Amazon MWS Reports
+    ''' API: requests signed with Signature Version 2 (HmacSHA256) and posted to Amazon's endpoint
+    ''' for the country. The reports are saved as the files the arguments name.
     ''' </summary>
     Public Class AmazonClass
         ''' <summary>
@@ -57,8 +59,7 @@ Namespace LorveTorAmazonSupportClass
             AmazonResultsReason = ""
             Try
                 lCmd = ParseArgs()
-                mEndPoint = Trim(aaaBase.FormStores.txtBaseURL(aaaBase.ThisStoreNdx).Text)
-                If mEndPoint = "" Then mEndPoint = CountryEndPoint(Arg("country"))
+                mEndPoint = CountryEndPoint(Arg("country"))
                 Log(lCmd & " from " & mEndPoint & " merchant=" & AmazonMerchantId)
                 Select Case lCmd.ToLower
                     Case "download"
@@ -154,10 +155,7 @@ Namespace LorveTorAmazonSupportClass
                     Case "_CANCELLED_"
                         Throw New Exception("Amazon cancelled report " & pReportType)
                 End Select
-                For lSec As Integer = 1 To PollSecs
-                    Threading.Thread.Sleep(1000)
-                    awsAmazonModule.AmazonDownloadTimerCallBack()
-                Next
+                Threading.Thread.Sleep(PollSecs * 1000)
             Next
             Throw New Exception("Report " & pReportType & " not ready, status=" & lStatus)
         End Sub
@@ -261,7 +259,7 @@ Namespace LorveTorAmazonSupportClass
         Private Sub Log(ByVal pText As String)
             If Arg("LogPath") = "" Then Exit Sub
             Try
-                IO.File.AppendAllText(SlashAdd(Arg("LogPath"), "\") & "LorveTorAmazon.log", Now.ToString("yyyy-MM-dd HH:mm:ss") & vbTab & pText & vbCrLf)
+                IO.File.AppendAllText(Arg("LogPath") & If(Arg("LogPath").EndsWith("\"), "", "\") & "LorveTorAmazon.log", Now.ToString("yyyy-MM-dd HH:mm:ss") & vbTab & pText & vbCrLf)
             Catch ex As Exception
             End Try
         End Sub
