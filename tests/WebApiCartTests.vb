@@ -322,22 +322,28 @@ Public Class WebApiCartTests
         Assert.True(CInt(CartServerRun.Records("items", "weltaVio")(0)("inStock")) = 4, Msg)
     End Sub
 
-    ''' <summary>A settlement report is listed by its dates and saved as a file of its own, named by its settlement ID.</summary>
+    ''' <summary>A settlement report is listed by its dates, saved as a file of its own named by its settlement ID, and its orders imported as sales receipts (it names no buyer).</summary>
     <Fact>
-    Public Sub AmazonSettlementReportIsListedAndDownloaded()
+    Public Sub AmazonSettlementReportIsDownloadedAndImported()
         ServerRecords("orders", "AmazonSettlement", "[
-            {""settlement-id"": ""5551"", ""posted-date"": ""2026-07-02"", ""order-id"": ""111-0000009-0000009"", ""transaction-type"": ""Order"", ""amount-type"": ""ItemPrice"", ""amount"": 30},
-            {""settlement-id"": ""5551"", ""posted-date"": ""2026-07-03"", ""order-id"": ""111-0000009-0000009"", ""transaction-type"": ""Order"", ""amount-type"": ""ItemFees"", ""amount"": -4.5},
-            {""settlement-id"": ""5552"", ""posted-date"": ""2026-09-01"", ""order-id"": ""111-0000010-0000010"", ""transaction-type"": ""Order"", ""amount-type"": ""ItemPrice"", ""amount"": 12}]")
+            {""settlement-id"": ""5551"", ""order-id"": ""113-1"", ""posted-date"": ""2026-07-02"", ""amount-type"": ""ItemPrice"", ""amount-description"": ""Principal"", ""amount"": 30, ""sku"": ""AZ-MUG"", ""quantity-purchased"": 2},
+            {""settlement-id"": ""5551"", ""order-id"": ""113-1"", ""posted-date"": ""2026-07-02"", ""amount-type"": ""ItemFees"", ""amount-description"": ""Commission"", ""amount"": -4.5, ""sku"": ""AZ-MUG""},
+            {""settlement-id"": ""5551"", ""order-id"": ""113-2"", ""posted-date"": ""2026-07-03"", ""amount-type"": ""ItemPrice"", ""amount-description"": ""Principal"", ""amount"": 12, ""sku"": ""AZ-TEA"", ""quantity-purchased"": 3},
+            {""settlement-id"": ""5552"", ""order-id"": ""113-3"", ""posted-date"": ""2026-09-01"", ""amount-type"": ""ItemPrice"", ""amount-description"": ""Principal"", ""amount"": 8, ""sku"": ""AZ-TEA"", ""quantity-purchased"": 1}]")
+        ProgramRun.AddItems("AZ-MUG", "AZ-TEA")
         UseStore("AmazonSettlement{API}", "AZSettle", "", pAuthCode:="A1MERCHANT", pPassword:="ATVPDKIKX0DER")
-        DownloadAndImport(Sub()
-                              aaaBase.FormWebDownload.optDateRange(0).Checked = True
-                              aaaBase.FormWebDownload.dtpFrom(0).Value = #7/1/2026#
-                              aaaBase.FormWebDownload.dtpTo(0).Value = #7/31/2026#
-                          End Sub)
-        Dim Saved = Directory.GetFiles(ProdFile("Data"), "LorveTorDownloadAZSettle*_5551.tdt")
-        Assert.Single(Saved)
-        Assert.Equal(3, IO.File.ReadAllLines(Saved(0)).Length)
-        Assert.Empty(Directory.GetFiles(ProdFile("Data"), "LorveTorDownloadAZSettle*_5552.tdt"))
+        ProgramRun.OnUi(Sub() aaaBase.FormMain.optSalesReceipt.Checked = True)
+        Try
+            DownloadAndImport(Sub()
+                                  aaaBase.FormWebDownload.optDateRange(0).Checked = True
+                                  aaaBase.FormWebDownload.dtpFrom(0).Value = #7/1/2026#
+                                  aaaBase.FormWebDownload.dtpTo(0).Value = #7/31/2026#
+                              End Sub)
+        Finally
+            ProgramRun.OnUi(Sub() aaaBase.FormMain.optSalesOrder.Checked = True)
+        End Try
+        Assert.Single(Directory.GetFiles(ProdFile("Data"), "LorveTorDownloadAZSettle*_5551.tdt"))
+        Dim Receipts = XElement.Load(Directory.GetFiles(ProgramRun.DataDir, "QBPOS-*.xml").Single()).Elements("SalesReceiptRet").Where(Function(r) r.Element("TxnDate").Value Like "0[79]/*/2026")
+        Assert.Equal({"AZ-MUG 2 30.00, AZ-MUG  -4.50", "AZ-TEA 3 12.00"}, Receipts.Select(Function(r) String.Join(", ", r.Elements("SalesReceiptItemRet").Select(Function(l) l.Element("ALU").Value & " " & l.Element("Qty")?.Value & " " & l.Element("ExtendedPrice").Value))))
     End Sub
 End Class
