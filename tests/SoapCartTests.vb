@@ -322,6 +322,18 @@ Public Class SoapCartTests
         Assert.Contains("problem (2) Account Name was not retured", Text)
     End Sub
 
+    ''' <summary>A double-click of the blank authorization code requests access for the profile ID (the password).</summary>
+    <Fact>
+    Public Sub ChannelAdvisorAuthCodeDoubleClickRequestsAccess()
+        UseChannelAdvisor()
+        Dim First = ProgramRun.Messages.Count
+        ProgramRun.OnUi(Sub()
+                            aaaBase.FormMain.txtAuthCode(0).Text = ""
+                            GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(aaaBase.FormMain.txtAuthCode(0), {EventArgs.Empty})
+                        End Sub)
+        Assert.StartsWith("Access has been requested", ProgramRun.Messages(First))
+    End Sub
+
     ''' <summary>
     ''' The Channel Advisor linker, past its edition check (Platinum): Download Items of the other
     ''' checked interface (AceFlex{ODBC} on the test database) hands each item to Channel Advisor in

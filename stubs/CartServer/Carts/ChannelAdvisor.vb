@@ -1,7 +1,7 @@
 ' Stand-in for the ChannelAdvisor SOAP API (OrderService, InventoryService and AdminService .asmx)
 ' as awsChannelAdvisorsStuff*.vb and bellatiaChannelAdvisorItemMod.vb call it: Ping, GetOrderList,
-' SetOrdersExportStatus, DoesSkuExistList, the item quantity updates, SynchInventoryItemList and
-' GetAuthorizationList.
+' SetOrdersExportStatus, DoesSkuExistList, the item quantity updates, SynchInventoryItemList,
+' GetAuthorizationList and RequestAccess.
 Namespace CartServer
     ''' <summary>
     ''' The program posts to https://api.channeladvisor.com/ChannelAdvisorAPI/&lt;version&gt;/&lt;service&gt;.asmx,
@@ -23,12 +23,12 @@ Namespace CartServer
         Private ReadOnly Services As New Dictionary(Of String, String())(StringComparer.OrdinalIgnoreCase) From {
             {"OrderService", {"Ping", "GetOrderList", "SetOrdersExportStatus"}},
             {"InventoryService", {"Ping", "DoesSkuExistList", "UpdateInventoryItemQuantityAndPrice", "UpdateInventoryItemQuantityAndPriceList", "SynchInventoryItemList"}},
-            {"AdminService", {"Ping", "GetAuthorizationList"}}}
+            {"AdminService", {"Ping", "GetAuthorizationList", "RequestAccess"}}}
 
         Sub Register(pServer As Server)
             Dim Store As DataStore = pServer.Store
             ' XMLSoapDoRequest, from ChannelAdvisorsSOAPProcessing, CASetExportState, the pings,
-            ' ChannelAdvisorGetAuthList(ByProfileID), ChannelAdvisorDoUpload1Item and ChannelAdvisorSyncInventorySub
+            ' ChannelAdvisorGetAuthList(ByProfileID), ChannelAdvisorRequestAccess, ChannelAdvisorDoUpload1Item and ChannelAdvisorSyncInventorySub
             pServer.AddRoute("POST", "/ChannelAdvisorAPI/[^/]*/(?<service>\w+)\.asmx$", Function(r) Operation(Store, r))
         End Sub
 
@@ -100,6 +100,9 @@ Namespace CartServer
                     Next
                     pStore.Save("items")
                     Return Answer(Action, Results)
+                Case "RequestAccess" ' granted for an account of the local ID
+                    Dim Account As JObject = Find(pStore.Records("accounts", Cart), "LocalID", V("localID"))
+                    Return Answer(Action, If(Account Is Nothing, "false", "true"), If(Account Is Nothing, "No account has the local ID " & V("localID"), ""))
                 Case Else ' GetAuthorizationList: the accounts of the local ID, all when it is blank or 0
                     Dim Results As New List(Of XElement)
                     For Each A As JObject In pStore.Records("accounts", Cart).OfType(Of JObject)
