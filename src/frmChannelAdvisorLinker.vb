@@ -26,6 +26,10 @@ Partial Friend Class frmChannelAdvisorLinker
     ''' Items added to the request that has not been sent yet.
     ''' </summary>
     Private BatchCnt As Integer
+    ''' <summary>
+    ''' Set when an item of the interface being linked was not sent.
+    ''' </summary>
+    Private LoadFailed As Boolean
     Private Const RowsMax As Short = 20
     Private Const RowHeight As Integer = 26
 
@@ -143,10 +147,13 @@ Partial Friend Class frmChannelAdvisorLinker
 
     ''' <summary>
     ''' Runs Download Items for one interface with the linker active, then sends what is still
-    ''' queued in the open request.
+    ''' queued in the open request. Returns False when Download Items left no file to import or an
+    ''' item was not sent.
     ''' </summary>
     Private Function DoCmdUpload(ByVal pNdx As Short) As Boolean
         BatchCnt = 0
+        LoadFailed = False
+        FileToImport = ""
         frmMain.cboStoreCurrent.SelectedIndex = pNdx
         Call frmMain.CartSetup(frmMain.cboCart(pNdx).Text, False, "")
         lblMsg.Text = "Linking the items of " & frmMain.cboStoreCurrent.Text & " to Channel Advisor"
@@ -154,9 +161,9 @@ Partial Friend Class frmChannelAdvisorLinker
         ThisChannelOtherNdx = pNdx
         frmMain.cmdDownloadItems_Click(frmMain.cmdDownloadItems, EventArgs.Empty)
         ThisChannelOtherNdx = -3
-        DoCmdUpload = True
+        DoCmdUpload = FileToImport <> "" AndAlso Not LoadFailed
         If BatchCnt > 0 Then
-            DoCmdUpload = ChannelAdvisorSyncInventorySub("", Flds, True, ThisChannelAdvisorNdx, True, False, True)
+            DoCmdUpload = ChannelAdvisorSyncInventorySub("", Flds, True, ThisChannelAdvisorNdx, True, False, True) AndAlso DoCmdUpload
             BatchCnt = 0
         End If
     End Function
@@ -176,6 +183,8 @@ Partial Friend Class frmChannelAdvisorLinker
         If CALinkerLoadItem Then
             CALinkerLoadCnt += 1
             CALinkerLoaded = True
+        Else
+            LoadFailed = True
         End If
         CALinkerLoadLast = lblMsg.Text
     End Function

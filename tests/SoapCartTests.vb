@@ -337,7 +337,8 @@ Public Class SoapCartTests
     ''' <summary>
     ''' The Channel Advisor linker, past its edition check (Platinum): Download Items of the other
     ''' checked interface (AceFlex{ODBC} on the test database) hands each item to Channel Advisor in
-    ''' SynchInventoryItemList (its SKU, UPC and prices), which adds it to the cart's items.
+    ''' SynchInventoryItemList (its SKU, UPC and prices), which adds it to the cart's items. A block
+    ''' the server fails, or Download Items without its SQL file, fails the link and keeps its date.
     ''' </summary>
     <Fact>
     Public Sub ChannelAdvisorLinkerSendsTheItemsOfTheOtherInterface()
@@ -363,13 +364,21 @@ Public Class SoapCartTests
                             F.txtCartPath(1).Text = "FILE:AceFlex.SQL"
                             aaaBase.ThisStoreNdx = 0
                             F.FillStoreCurrent()
-                            Dim L = aaaBase.FormChannelAdvisorLinker
-                            L.Logical_Form_Load()
-                            L.chkTargetActive(1).Checked = True
-                            L.DoAllCmdUploads()
+                            aaaBase.FormSettings.txtCAItemsPerBlock.Text = "1"
+                            aaaBase.FormChannelAdvisorLinker.Logical_Form_Load()
+                            aaaBase.FormChannelAdvisorLinker.chkTargetActive(1).Checked = True
                         End Sub)
+        Dim Link = Function() ProgramRun.OnUi(Function() aaaBase.FormChannelAdvisorLinker.DoAllCmdUploads())
+        Assert.True(Link())
         Dim Item = Function(pSku As String) ServerRecord("items", "ChannelAdvisor", "Sku", pSku)
         Assert.Equal("012345678929", Item("LINK-1")("UPC").ToString)
         Assert.Equal("19.7500", Item("LINK-2")("PriceInfo")("RetailPrice").ToString)
+        Dim Linked = ProgramRun.OnUi(Function() aaaBase.FormChannelAdvisorLinker.dtpTargetFrom(1).Value)
+        IO.File.WriteAllText(Path.Combine(CartServerRun.DataDir, "items.json"), "{""ChannelAdvisor"": {}}")
+        Assert.False(Link())
+        ServerRecords("items", "ChannelAdvisor", "[]")
+        IO.File.Delete(ProdFile(Path.Combine("SQL", "AceFlexItems.SQL")))
+        Assert.False(Link())
+        Assert.Equal(Linked, ProgramRun.OnUi(Function() aaaBase.FormChannelAdvisorLinker.dtpTargetFrom(1).Value))
     End Sub
 End Class
