@@ -21,9 +21,8 @@ Module awsWooCommerceAPI
     Private Const WCOrderFieldsCon As String = "id,number,status,currency,date_created,date_modified,date_paid,customer_id,customer_note,payment_method,payment_method_title,transaction_id,discount_total,shipping_total,total_tax,total"
     Private Const WCAddressFieldsCon As String = "first_name,last_name,company,address_1,address_2,city,state,postcode,country,email,phone"
     Private Const WCLineFieldsCon As String = "id,product_id,variation_id,sku,name,quantity,price,subtotal,total,total_tax"
-    ''' <summary>Used when the store's Status Done / Status Not Done boxes are blank.</summary>
+    ''' <summary>Used when the store's Status Done box is blank.</summary>
     Private Const WCStatusDoneCon As String = "completed"
-    Private Const WCStatusNotDoneCon As String = "processing"
     ''' <summary>The REST API sends at most 100 records a page.</summary>
     Private Const WCMaxPerPageCon As Integer = 100
 
@@ -246,20 +245,13 @@ Module awsWooCommerceAPI
     End Function
 
     ''' <summary>
-    ''' Sets the order's status (PUT orders/{id}) to the store's Status Done text, or with pUnFlag to
-    ''' its Status Not Done text, with "completed" and "processing" when those are blank. The reply
-    ''' comes back in pOutJSON.
+    ''' Sets the order's status (PUT orders/{id}) to the store's Status Done text, "completed" when it
+    ''' is blank. The reply comes back in pOutJSON; pUnFlag (False from the one caller) is not used.
     ''' </summary>
     Public Function WooCommerceAPIFlagOrder(ByVal pOrderID As String, Optional ByVal pUnFlag As Boolean = False,
                                             Optional ByRef pOutJSON As String = "", Optional ByRef pOutReason As String = "") As Boolean
-        Dim Status As String
-        If pUnFlag Then
-            Status = Trim(frmStoresAdvanced.txtStatusNotDone(ThisStoreNdx).Text)
-            If Status = "" Then Status = WCStatusNotDoneCon
-        Else
-            Status = Trim(frmStoresAdvanced.txtStatusDone(ThisStoreNdx).Text)
-            If Status = "" Then Status = WCStatusDoneCon
-        End If
+        Dim Status As String = Trim(frmStoresAdvanced.txtStatusDone(ThisStoreNdx).Text)
+        If Status = "" Then Status = WCStatusDoneCon
         WooCommerceAPIFlagOrder = WooCommerceAPISend("orders/" & Trim(pOrderID).Replace("#", ""), "PUT", "{""status"":" & JsonConvert.ToString(Status) & "}", pOutJSON, True, pOutReason)
         fnDebug("WooCommerce API Flag Order Exit " & WooCommerceAPIFlagOrder & " order=" & pOrderID & " status=" & Status & " Reason=" & pOutReason, 5, False, True, True)
     End Function
