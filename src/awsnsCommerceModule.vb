@@ -1314,6 +1314,9 @@ L9:
         Dim ThisURL As String = aaaBase.FormStores.txtBaseURL(ThisStoreNdx).Text
 
         QBPOSCommon.Item = pItem
+        TheDBProductID = ""
+        nsProductID = ""
+        QBPOSCommon.ThisItemNdx = QBPOSCommon.GetThisItemNdx(pItem)
 
         If TheDBProductID = "" Then
             If QBPOSCommon.ThisItemNdx > -1 Then

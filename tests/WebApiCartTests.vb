@@ -292,20 +292,24 @@ Public Class WebApiCartTests
     End Sub
 
     ''' <summary>
-    ''' The upload finds the cart's product ID of an item in the program's item list, where the
-    ''' import of a downloaded order put it (the map's DBProductID column).
+    ''' The upload finds the cart's product ID of each item in the program's item list, where the
+    ''' import of a downloaded order put it (the map's DBProductID column); an item added later, of
+    ''' no order, is not sent.
     ''' </summary>
     <Fact>
-    Public Sub NsCommerceUploadSetsTheStockOfAProductItsOrdersSold()
+    Public Sub NsCommerceUploadSetsTheStockOfEachProductItsOrdersSold()
         ServerRecords("orders", "nsCommerce", "[{""OrderId"": 5101, ""OrderNumber"": 1101, ""CreateDate"": ""2026-01-07T10:00:00"", ""Status"": {""OrderStatusId"": 1, ""Name"": ""New""},
             ""Customer"": {""FirstName"": ""Cal"", ""LastName"": ""Orr"", ""EmailAddress"": ""cal@example.com""},
-            ""LineItemList"": [{""ProductId"": 7101, ""PartNumber"": ""NS-TRAY"", ""Name"": ""Tray"", ""Qty"": 1, ""UnitPrice"": 4}]}]")
-        ServerRecords("items", "nsCommerce", "[{""ProductId"": 7101, ""Name"": ""Tray"", ""QtyInStock"": 0}]")
-        ProgramRun.AddItems("NS-TRAY=5")
+            ""LineItemList"": [{""ProductId"": 7101, ""PartNumber"": ""NS-TRAY"", ""Name"": ""Tray"", ""Qty"": 1, ""UnitPrice"": 4},
+                               {""ProductId"": 7102, ""PartNumber"": ""NS-JUG"", ""Name"": ""Jug"", ""Qty"": 1, ""UnitPrice"": 4}]}]")
+        ServerRecords("items", "nsCommerce", "[{""ProductId"": 7101, ""Name"": ""Tray"", ""QtyInStock"": 0}, {""ProductId"": 7102, ""Name"": ""Jug"", ""QtyInStock"": 0}]")
+        ProgramRun.AddItems("NS-TRAY=5", "NS-JUG=7")
         UseStore("nsCommerce{API}", "NSStore", "http://127.0.0.1:" & Port & "/ns/SoapService.asmx", pAuthCode:="NSTOKEN1")
         DownloadAndImport(Sub() aaaBase.FormWebDownload.optNoParms(0).Checked = True)
         Dim Msg = Upload()
-        Assert.True(CInt(CartServerRun.Records("items", "nsCommerce")(0)("QtyInStock")) = 5, Msg)
+        ProgramRun.AddItems("NS-CAP=9")
+        Msg &= Upload()
+        Assert.True(CartServerRun.Records("items", "nsCommerce").Select(Function(i) CInt(i("QtyInStock"))).SequenceEqual({5, 7}), Msg)
     End Sub
 
     <Fact>
