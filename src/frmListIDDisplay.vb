@@ -139,9 +139,10 @@ Exit_Sub:
             Exit Sub
         End If
 
-        ' The box is cleared before the query, so a failed lookup does not leave the earlier typed
-        ' ID looking like this search's result.
+        ' The box and ListID, which is written back to it below, are cleared before the query, so
+        ' a failed lookup does not leave an earlier ID looking like this search's result.
         txtListID.Text = ""
+        ListID = ""
 
         Select Case cboType.Text
             Case Is = "Customer"
@@ -153,7 +154,8 @@ Exit_Sub:
                     Exit Sub
                 End If
 
-                If Not QBPOSCustomerQuerySub(Name, Fullname, "", False, Nothing, "", "", "", True, 300, Nothing, False, "", False, "", "", "", "", True, "ListID,TimeCreated,TimeModified,EditSequence,Name,FullName,IsActive,ParentRef,Sublevel,IsAcceptingChecks,IsUsingCharngeAccount,IsUsingQithQB,CustomerDiscType,CustomerDiscPercent,CompanyName,Salutation,FirstName,MiddleName,LastName,Suffix,BillAddress,BillAddressBlock,PrintAs,Phone,Phone2,Phone3,Phone4,Fax,Email,Contact,AltContact,CustomerType,PriceLevelNumber,StoreExchangeStatus,TaxCategory,SalesRepRef,Balance,TotalBalance,SalesTaxCodeRef,ItemSalesTaxRef,SalesTaxCountry,ResaleNumber,AccountBalance,AccountNumber,AccountLimit,PreferredPaymentMethodRef,CreditCardInfo,JobStatus,JobStartDate,JobProjectedEndDate,JobEndDate,JobDesc,JobTypeRef,Notes,IsStatementWithParent,DeliveryMethod,PriceLevelRef,DataExtRet", "", "", Nothing, "", "", False, ErrDesc) Then
+                ' pUseKeys False: the name is the query's last-name filter.
+                If Not QBPOSCustomerQuerySub(Name, Fullname, "", False, Nothing, "", "", "", True, 300, Nothing, False, "", False, "", "", "", "", False, "ListID,TimeCreated,TimeModified,EditSequence,Name,FullName,IsActive,ParentRef,Sublevel,IsAcceptingChecks,IsUsingCharngeAccount,IsUsingQithQB,CustomerDiscType,CustomerDiscPercent,CompanyName,Salutation,FirstName,MiddleName,LastName,Suffix,BillAddress,BillAddressBlock,PrintAs,Phone,Phone2,Phone3,Phone4,Fax,Email,Contact,AltContact,CustomerType,PriceLevelNumber,StoreExchangeStatus,TaxCategory,SalesRepRef,Balance,TotalBalance,SalesTaxCodeRef,ItemSalesTaxRef,SalesTaxCountry,ResaleNumber,AccountBalance,AccountNumber,AccountLimit,PreferredPaymentMethodRef,CreditCardInfo,JobStatus,JobStartDate,JobProjectedEndDate,JobEndDate,JobDesc,JobTypeRef,Notes,IsStatementWithParent,DeliveryMethod,PriceLevelRef,DataExtRet", "", "", Nothing, "", "", False, ErrDesc) Then
                     lblMsg.Text = "Not Found " & Name
                 Else
                     ListID = CustomerRet.ListID.GetValue

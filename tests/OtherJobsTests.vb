@@ -230,6 +230,7 @@ Public Class OtherJobsTests
         ProgramRun.Start()
         Dim id = Function(xml As String) XElement.Parse(xml).Descendants("ListID").First().Value
         Dim cust = id(QBPOSRequest("<CustomerAddRq><CustomerAdd><FirstName>Lu</FirstName><LastName>Lookup</LastName></CustomerAdd></CustomerAddRq>"))
+        QBPOSRequest("<CustomerAddRq><CustomerAdd><FirstName>Al</FirstName><LastName>Other</LastName></CustomerAdd></CustomerAddRq>")
         Dim item = id(QBPOSRequest("<ItemInventoryAddRq><ItemInventoryAdd><ItemType t=""ENItemType"">itInventory</ItemType><Desc1>Lookup Lamp</Desc1><ALU>LK-1</ALU></ItemInventoryAdd></ItemInventoryAddRq>"))
         Dim vend = id(QBPOSRequest("<VendorAddRq><VendorAdd><CompanyName>Lookup Supply</CompanyName><Name>Lookup Supply</Name></VendorAdd></VendorAddRq>"))
         ProgramRun.OnUi(Sub()
@@ -246,7 +247,8 @@ Public Class OtherJobsTests
                                              Return f.txtListID.Text
                                          End Function
                             Assert.Equal({"Lu Lookup", "Lookup Lamp", "Lookup Supply"}, {byId("Customer", cust), byId("Item", item), byId("Vendor", vend)})
-                            Assert.Equal({cust, item, vend}, {byName("Customer", "Lu Lookup", ""), byName("Item", "", "LK-1"), byName("Vendor", "Lookup Supply", "")})
+                            ' A customer by last name, not the last customer; a name not found shows no earlier ListID.
+                            Assert.Equal({cust, item, vend, ""}, {byName("Customer", "Lookup", ""), byName("Item", "", "LK-1"), byName("Vendor", "Lookup Supply", ""), byName("Customer", "Nobody", "")})
                             f.Hide()
                         End Sub)
     End Sub
