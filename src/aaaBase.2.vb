@@ -255,14 +255,19 @@ crash:
         ' Replaces the "US" default set earlier with whatever DoCountries returns.
         Country = DoCountries()
         fnDebug("main - windows country=" & Country, 5, False, True, True, False, False, 100000, 10000000)
+        ' This workstation's IP#: the first IPv4 address of an interface that is up and is not the
+        ' loopback.
+        ThisWorkStationsIPNo = (From NI In Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces() Where NI.OperationalStatus = Net.NetworkInformation.OperationalStatus.Up AndAlso NI.NetworkInterfaceType <> Net.NetworkInformation.NetworkInterfaceType.Loopback
+                                From UA In NI.GetIPProperties().UnicastAddresses Where UA.Address.AddressFamily = Net.Sockets.AddressFamily.InterNetwork Select IP = UA.Address.ToString()).FirstOrDefault() & ""
         If MyTesting Then
 
         End If
-        ' ShowDialog blocks until the main window closes, and is skipped when AppFrameWorkOn is
-        ' set. Everything after it runs as shutdown work.
+        ' Run blocks until the main window closes (hiding it to the tray does not end it, as a
+        ' dialog would end), and is skipped when AppFrameWorkOn is set. Everything after it runs
+        ' as shutdown work.
         RemoveHandler Application.Idle, AddressOf ModalWatch
         AddHandler Application.Idle, AddressOf ModalWatch
-        If Not AppFrameWorkOn Then frmMain.ShowDialog()
+        If Not AppFrameWorkOn Then Application.Run(frmMain)
         Dim MCMsg As String
         ' The result of MCHouseKeeper and its message are not acted on.
         If MCHouseKeeper(False, MCMsg) = False Then ctr = ctr

@@ -253,6 +253,29 @@ Public Class OtherJobsTests
                         End Sub)
     End Sub
 
+    ''' <summary>
+    ''' Tools > Get IP# shows this machine's IPv4 address. File > Minimize to SysTray hides the main window and
+    ''' the program goes on: the tray menu's Open shows the window again.
+    ''' </summary>
+    <Fact>
+    Public Sub GetIPShowsTheAddressAndTheTrayHidesAndOpensTheWindow()
+        ProgramRun.Start()
+        Dim f = aaaBase.FormMain
+        ProgramRun.OnUi(Sub()
+                            Click(f.GetIPToolStripMenuItem)
+                            Assert.Matches("^Your IP# is (?!127\.)\d+\.\d+\.\d+\.\d+\r\n", f.lblMsg.Text)
+                            Click(f.MinimizeToSysTrayToolStripMenuItem)
+                            Assert.False(f.Visible)
+                        End Sub)
+        ' The window stays hidden a while, as in the tray, before the tray menu's Open.
+        Thread.Sleep(3000)
+        Assert.True(f.BeginInvoke(Sub() Click(f.NotifyIcon1.ContextMenuStrip.Items(0))).AsyncWaitHandle.WaitOne(30000))
+        ProgramRun.OnUi(Sub()
+                            Assert.True(f.Visible)
+                            f.chkSysTray.Checked = False
+                        End Sub)
+    End Sub
+
     ''' <summary>Each row of POS Stores to Sites is captioned from the company's store list; rows with no store are hidden.</summary>
     <Fact>
     Public Sub PosStoresToSitesCaptionsTheCompanysStores()
