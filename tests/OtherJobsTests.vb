@@ -230,6 +230,7 @@ Public Class OtherJobsTests
         ProgramRun.Start()
         Dim id = Function(xml As String) XElement.Parse(xml).Descendants("ListID").First().Value
         Dim cust = id(QBPOSRequest("<CustomerAddRq><CustomerAdd><FirstName>Lu</FirstName><LastName>Lookup</LastName></CustomerAdd></CustomerAddRq>"))
+        QBPOSRequest("<CustomerAddRq><CustomerAdd><FirstName>Al</FirstName><LastName>Other</LastName></CustomerAdd></CustomerAddRq>")
         Dim item = id(QBPOSRequest("<ItemInventoryAddRq><ItemInventoryAdd><ItemType t=""ENItemType"">itInventory</ItemType><Desc1>Lookup Lamp</Desc1><ALU>LK-1</ALU></ItemInventoryAdd></ItemInventoryAddRq>"))
         Dim vend = id(QBPOSRequest("<VendorAddRq><VendorAdd><CompanyName>Lookup Supply</CompanyName><Name>Lookup Supply</Name></VendorAdd></VendorAddRq>"))
         ProgramRun.OnUi(Sub()
@@ -246,8 +247,32 @@ Public Class OtherJobsTests
                                              Return f.txtListID.Text
                                          End Function
                             Assert.Equal({"Lu Lookup", "Lookup Lamp", "Lookup Supply"}, {byId("Customer", cust), byId("Item", item), byId("Vendor", vend)})
-                            Assert.Equal({cust, item, vend}, {byName("Customer", "Lu Lookup", ""), byName("Item", "", "LK-1"), byName("Vendor", "Lookup Supply", "")})
+                            ' A customer by last name, not the last customer; a name not found shows no earlier ListID.
+                            Assert.Equal({cust, item, vend, ""}, {byName("Customer", "Lookup", ""), byName("Item", "", "LK-1"), byName("Vendor", "Lookup Supply", ""), byName("Customer", "Nobody", "")})
                             f.Hide()
+                        End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Tools > Get IP# shows this machine's IPv4 address. File > Minimize to SysTray hides the main window and
+    ''' the program goes on: the tray menu's Open shows the window again.
+    ''' </summary>
+    <Fact>
+    Public Sub GetIPShowsTheAddressAndTheTrayHidesAndOpensTheWindow()
+        ProgramRun.Start()
+        Dim f = aaaBase.FormMain
+        ProgramRun.OnUi(Sub()
+                            Click(f.GetIPToolStripMenuItem)
+                            Assert.Matches("^Your IP# is (?!127\.)\d+\.\d+\.\d+\.\d+\r\n", f.lblMsg.Text)
+                            Click(f.MinimizeToSysTrayToolStripMenuItem)
+                            Assert.False(f.Visible)
+                        End Sub)
+        ' The window stays hidden a while, as in the tray, before the tray menu's Open.
+        Thread.Sleep(3000)
+        Assert.True(f.BeginInvoke(Sub() Click(f.NotifyIcon1.ContextMenuStrip.Items(0))).AsyncWaitHandle.WaitOne(30000))
+        ProgramRun.OnUi(Sub()
+                            Assert.True(f.Visible)
+                            f.chkSysTray.Checked = False
                         End Sub)
     End Sub
 
