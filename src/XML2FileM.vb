@@ -315,7 +315,7 @@ L2:
     ''' writes its text at (iCol, iRow) and its path at row 0, then moves right. Any other element
     ''' recurses one level deeper.
     ''' </summary>
-    Private Function XMLMakeFromNode(ByRef pNode As MSXML2.IXMLDOMNode, ByRef pAR As Object, _
+    Private Function XMLMakeFromNode(ByRef pNode As MSXML2.IXMLDOMNode, ByRef pAR(,) As String, _
                                      Optional ByRef pRedimIncr As Object = 10) As Boolean
         ' Recursive
 
@@ -592,8 +592,9 @@ L1:
         fnDebug(pXML, 7, True, True, True, False, False, 100000, 10000000L)
 
         iXNdx = iXNdx + 1
-        ' Row 0 is reserved for headers, so data starts at row 1.
+        ' Row 0 is reserved for headers, so data starts at row 1, and a new file at column 0.
         iRow = 1
+        iCol = 0
 
         sh = New MSXML2.DOMDocument40Class
         ' External DTDs and entities are not fetched while parsing.

@@ -78,7 +78,28 @@ Public Class ImportTests
         Assert.Single(ReceiptsOf("Byname"))
     End Sub
 
-    ''' <summary>Writes the file into the Data folder, selects it in filXLS, picks Sales Receipt and clicks Import File.</summary>
+    ''' <summary>
+    ''' Two .xml order files one after the other, the first of 15 fields and two orders, through the interface's own
+    ''' map of their element paths (MAPs\TestShop.Map, found before the cart's map).
+    ''' </summary>
+    <Fact>
+    Public Sub XmlOrderFilesOneAfterAnotherAreImported()
+        Ready()
+        Dim map = Path.Combine(ProgramRun.DataDir, "Documents", "LorveTor", "VelmeLor", "MAPs", "TestShop.Map")
+        IO.File.WriteAllText(map, "HdrRow=1" & String.Concat(From f In {"DocNum No", "TrnsDate Date", "Fname First", "Lname Last", "EMAIL Email", "PHONE Phone", "BADDR1 Address", "BCITY City", "BSTATE State", "BPOSTALCODE Zip", "InvItem Item", "Desc Description", "LineQty Qty", "LinePrice Price", "Amt Total"} Select vbCrLf & f.Replace(" ", vbTab & "Orders:Order:")))
+        Dim order = Function(no As Integer, last As String) "<Order><No>" & no & "</No><Date>12/03/2026</Date><First>Xi</First><Last>" & last & "</Last><Email>xi@example.com</Email><Phone>555-0551</Phone><Address>5 Xml Rd</Address><City>Ithaca</City><State>NY</State><Zip>14850</Zip><Item>IMP-MUG</Item><Description>Mug</Description><Qty>3</Qty><Price>8.00</Price><Total>24.00</Total></Order>"
+        Try
+            Assert.Contains("Orders=2,", Import("imp5501.xml", "<?xml version=""1.0""?><Orders>" & order(5501, "Xmlone") & order(5502, "Xmltwo") & "</Orders>"))
+            Assert.Contains("Orders=1,", Import("imp5601.xml", "<Orders>" & order(5601, "Xmlthree") & "</Orders>"))
+        Finally
+            IO.File.Delete(map)
+        End Try
+        For Each name In {"Xmlone", "Xmltwo", "Xmlthree"}
+            Assert.Equal("IMP-MUG 3 8.00", ReceiptsOf(name).Single().Elements("SalesReceiptItemRet").Select(Function(l) l.Element("ALU").Value & " " & l.Element("Qty").Value & " " & l.Element("Price").Value).Single())
+        Next
+    End Sub
+
+    ''' <summary>Writes the file into the Data folder, lists its kind, selects it in filXLS, picks Sales Receipt and clicks Import File.</summary>
     Private Shared Function Import(pFile As String, pContent As String) As String
         Ready()
         IO.File.WriteAllText(Path.Combine(DataFolder, pFile), pContent)
@@ -86,7 +107,7 @@ Public Class ImportTests
                                    Dim f = aaaBase.FormMain
                                    f.SSTab1.SelectedIndex = 0
                                    If Not f.filXLS.Visible Then f.cmdShowStatus.PerformClick()
-                                   f.txtPattern.Text = "*.csv"
+                                   f.txtPattern.Text = "*" & Path.GetExtension(pFile)
                                    f.cmdRefresh.PerformClick()
                                    f.filXLS.ClearSelected()
                                    f.filXLS.SetSelected(f.filXLS.Items.IndexOf(pFile), True)
