@@ -469,12 +469,11 @@ ERR_Renamed:
 	End Sub
 
 	''' <summary>
-	''' Logical_Form_Load must succeed before the results form is shown modally. cmdDetails shows
-	''' the same form modeless instead, bringing it to the front if it is already visible.
+	''' Shows the results form as cmdDetails does: modeless, brought to the front if it is already
+	''' visible, so the main window stays usable.
 	''' </summary>
 	Public Sub mnuSeeResults_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuSeeResults.Click
-		If Not frmImportResults.Logical_Form_Load() Then Exit Sub
-		frmImportResults.ShowDialog()
+		cmdDetails_Click(eventSender, eventArgs)
 	End Sub
 
 	''' <summary>

@@ -99,6 +99,29 @@ Public Class ImportTests
         Next
     End Sub
 
+    ''' <summary>
+    ''' Help > See Results while See Import Details shows the results window, and again once the user has closed it:
+    ''' shown each time, not modal, with the main window usable (the click is posted, so a modal window can't hang the test).
+    ''' </summary>
+    <Fact>
+    Public Sub SeeResultsShowsTheResultsAndGivesTheMainWindowBack()
+        Ready()
+        Try
+            For Each closeFirst In {False, True}
+                ProgramRun.OnUi(Sub()
+                                    aaaBase.FormMain.SSTab1.SelectedIndex = 0
+                                    aaaBase.FormMain.cmdDetails.PerformClick()
+                                    If closeFirst Then VelmeLor.My.MyProject.Forms.frmImportResults.Close()
+                                End Sub)
+                aaaBase.FormMain.BeginInvoke(Sub() aaaBase.FormMain.mnuSeeResults.PerformClick())
+                Assert.True(ProgramRun.OnUi(Function() VelmeLor.My.MyProject.Forms.frmImportResults.Visible AndAlso Not VelmeLor.My.MyProject.Forms.frmImportResults.Modal AndAlso aaaBase.FormMain.Enabled))
+            Next
+        Finally
+            ProgramRun.OnUi(Sub() VelmeLor.My.MyProject.Forms.frmImportResults.Hide())
+        End Try
+        Assert.DoesNotContain(ProgramRun.Messages, Function(m) m.StartsWith("Unhandled"))
+    End Sub
+
     ''' <summary>Writes the file into the Data folder, lists its kind, selects it in filXLS, picks Sales Receipt and clicks Import File.</summary>
     Private Shared Function Import(pFile As String, pContent As String) As String
         Ready()
