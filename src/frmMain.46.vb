@@ -499,6 +499,7 @@ ErrorHandler:
                                 cboStoreCurrent.Items.Clear()
                                 Me.Text = Me.Text & " Trial Expired "
                                 thisPV = 0
+                                bTrialExpired = True
                                 Exit Function
                             End If
                             FoundC = True

@@ -19,10 +19,12 @@ Public NotInheritable Class ProgramRun
     Public Shared ReadOnly Messages As New List(Of String)
     ''' <summary>The main window's status line when the start-up has completed (later jobs change it).</summary>
     Public Shared StartMessage As String
+    ''' <summary>When the start-up counts as completed: MainComplete, unless a class whose start-up stops short sets another.</summary>
+    Public Shared Started As Func(Of Boolean) = Function() CommonM.MainComplete
     Private Shared UiThread As Thread
     Private Shared ReadOnly Gate As New Object
 
-    ''' <summary>Starts the program once and waits until its start-up has completed (MainComplete).</summary>
+    ''' <summary>Starts the program once and waits until its start-up has completed (Started).</summary>
     Public Shared Sub Start()
         SyncLock Gate
             If UiThread IsNot Nothing Then Return
@@ -75,7 +77,7 @@ Public NotInheritable Class ProgramRun
                 Thread.Sleep(1)
             End While
             aaaBase.MyCommand = ""
-            While Not CommonM.MainComplete AndAlso Date.Now < limit
+            While Not Started() AndAlso Date.Now < limit
                 Thread.Sleep(100)
             End While
             StartMessage = OnUi(Function() aaaBase.FormMain.lblMsg.Text)
