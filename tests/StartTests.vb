@@ -11,5 +11,6 @@ Public Class StartTests
         Assert.Equal("Ready, Select Interface from dropdown, then either one of the Download Buttons or select file and Import File",
                      ProgramRun.StartMessage)
         Assert.True(IO.File.Exists(Path.Combine(ProgramRun.DataDir, "QBPOS-My Store.xml")))
+        Assert.Equal("Copyright 2008-2010 LorveTor Corp. Sample City, USA. All Rights Reserved", ProgramRun.OnUi(Function() aaaBase.FormMain.lblCopyRight.Text))
     End Sub
 End Class
