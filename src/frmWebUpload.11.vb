@@ -105,6 +105,8 @@ Partial Public Class frmWebUpload
                         ' The item is unknown by lookup value and by name, size and attribute, so
                         ' it is appended to the item arrays and to ItemInventoryUpdateCol. On
                         ' failure the function leaves with False before anything is recorded.
+                        ' An item of QBPOS has no cart product ID, whatever an import left in it.
+                        TheDBProductID = ""
                         If Not FormMain.AddItemToARandCollection(ThisXFN, pItemInventoryRet, ENItemType.itInventory, -4, pUpdateItemNdx,
                                                                  ItemInventoryUpdateCol, "No", pOutReason) Then
                             GoTo GetOut

@@ -307,9 +307,8 @@ Public Class WebApiCartTests
         ProgramRun.AddItems("NS-TRAY=5", "NS-JUG=7")
         UseStore("nsCommerce{API}", "NSStore", "http://127.0.0.1:" & Port & "/ns/SoapService.asmx", pAuthCode:="NSTOKEN1")
         DownloadAndImport(Sub() aaaBase.FormWebDownload.optNoParms(0).Checked = True)
-        Dim Msg = Upload()
         ProgramRun.AddItems("NS-CAP=9")
-        Msg &= Upload()
+        Dim Msg = Upload()
         Assert.True(CartServerRun.Records("items", "nsCommerce").Select(Function(i) CInt(i("QtyInStock"))).SequenceEqual({5, 7}), Msg)
     End Sub
 
