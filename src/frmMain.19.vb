@@ -1509,9 +1509,9 @@ Skip3Rec:
                         CommonM.B = ClearAllFldsAfterBreak()
                         DidTheBreak = True
                         If Not BreakOk AndAlso CommonM.retB = 2 Then GoTo Done
+                        If BreakOk Then aaaBase.FormSettings.PickTicketsAdd2ItemX()
                         BreakRtnAfterNoPicks()
                         If Not BreakOk Then Return BreakRtnFailed()
-                        aaaBase.FormSettings.PickTicketsAdd2ItemX()
                     End If
                     ' After a break the code goes straight to Again, skipping the end-of-file
                     ' checks under NextRec for this pass.
@@ -1530,9 +1530,9 @@ Skip3Rec:
                     Else
                         BreakOk = DoTheBreak("")
                         DidTheBreak = True
+                        If BreakOk Then aaaBase.FormSettings.PickTicketsAdd2ItemX()
                         BreakRtnAfterNoPicks()
                         If Not BreakOk Then Return BreakRtnFailed()
-                        aaaBase.FormSettings.PickTicketsAdd2ItemX()
                     End If
                 ElseIf Not (nFirNm = tFirNm AndAlso nLstNm = tLstNm AndAlso nName = tName AndAlso nUseName = tUseName AndAlso aaaBase.nxtUseCustNm = aaaBase.useCustNm) OrElse tTrnDateRaw <> nTrnDateRaw Then
                     If aaaBase.useCustNm = aaaBase.SkipName AndAlso aaaBase.SkipName <> "" Then
@@ -1541,9 +1541,9 @@ Skip3Rec:
                     Else
                         BreakOk = DoTheBreak("")
                         DidTheBreak = True
+                        If BreakOk Then aaaBase.FormSettings.PickTicketsAdd2ItemX()
                         BreakRtnAfterNoPicks()
                         If Not BreakOk Then Return BreakRtnFailed()
-                        aaaBase.FormSettings.PickTicketsAdd2ItemX()
                     End If
                 End If
                 SaveCust = "A"

@@ -67,6 +67,19 @@ Public Class OtherJobsTests
         Return ProgramRun.OnUi(Function() QBPOSCommon.QBPOSSessionManager.DoRequestsFromXMLString("<QBPOSXML><QBPOSXMLMsgsRq onError=""stopOnError"">" & xml & "</QBPOSXMLMsgsRq></QBPOSXML>").ToXMLString())
     End Function
 
+    ''' <summary>Import File on a file of the Data folder, picked in the main window's file list.</summary>
+    Private Shared Sub ImportFile(name As String)
+        ProgramRun.OnUi(Sub()
+                            With aaaBase.FormMain
+                                .filXLS.Path = CommonM.Pth
+                                .filXLS.Pattern = name
+                                .filXLS.Refresh()
+                                .filXLS.SetSelected(0, True)
+                                Click(.cmdGo)
+                            End With
+                        End Sub)
+    End Sub
+
     <Fact>
     Public Sub DownloadAllChannelsDownloadsEachActiveInterface()
         ProgramRun.Start()
@@ -145,15 +158,7 @@ Public Class OtherJobsTests
         IO.File.WriteAllText(ProgramRun.OnUi(Function() CommonM.MapPath).Replace("\", "/") & "Merge Shop.Map", String.Join(vbCrLf, {"DocNum" & T & "Order No", "InvItem" & T & "SKU", "LineQty" & T & "Qty", "LinePrice" & T & "Price", "Desc" & T & "Desc", "Name" & T & "Name", "Amt" & T & "Total", "EMAIL" & T & "Email", "TrnsDate" & T & "Date"}))
         IO.File.WriteAllText(dir & "M2ORD.txt", String.Join("|", {"Order No" & T & "Name" & T & "Total" & T & "Email" & T & "Date", "2001" & T & "Ann" & T & "10.00" & T & "a@x.example" & T & "12/01/2026", "2002" & T & "Bob" & T & "4.00" & T & "b@x.example" & T & "12/02/2026"}))
         IO.File.WriteAllText(dir & "M2ORDB.txt", String.Join("|", {"Order No" & T & "SKU" & T & "Qty" & T & "Price" & T & "Desc", "2001" & T & "A1" & T & "1" & T & "6.00" & T & "a", "2001" & T & "A2" & T & "2" & T & "2.00" & T & "b", "2002" & T & "A1" & T & "1" & T & "4.00" & T & "c"}))
-        ProgramRun.OnUi(Sub()
-                            With aaaBase.FormMain
-                                .filXLS.Path = CommonM.Pth
-                                .filXLS.Pattern = "M2ORD.txt"
-                                .filXLS.Refresh()
-                                .filXLS.SetSelected(0, True)
-                                Click(.cmdGo)
-                            End With
-                        End Sub)
+        ImportFile("M2ORD.txt")
         Assert.Equal({"Order No" & T & "SKU" & T & "Qty" & T & "Price" & T & "Desc" & T & "Order No" & T & "Name" & T & "Total" & T & "Email" & T & "Date",
                       "2001" & T & "A1" & T & "1" & T & "6.00" & T & "a" & T & "2001" & T & "Ann" & T & "10.00" & T & "a@x.example" & T & "12/01/2026",
                       "2001" & T & "A2" & T & "2" & T & "2.00" & T & "b" & T & "2001" & T & "Ann" & T & "10.00" & T & "a@x.example" & T & "12/01/2026",
@@ -161,12 +166,16 @@ Public Class OtherJobsTests
                      IO.File.ReadAllLines(OSCommon.ProdPath.Replace("\", "/") & "M2ORD.tdt"))
     End Sub
 
-    ''' <summary>The picks of two imported orders for the same item are written as one line of their total.</summary>
+    ''' <summary>Import File of two orders for one item, then File > Write Pick Tickets File: one line of their total.</summary>
     <Fact>
     Public Sub WritePickTicketsFileWritesTheImportedPicks()
         ProgramRun.Start()
+        ProgramRun.AddItems("PL-1")
+        Interfaces("Pick Shop|CustomCart{File}|")
         Dim folder = Path.Combine(ProgramRun.DataDir, "picks") & "/"
         Directory.CreateDirectory(folder)
+        IO.File.WriteAllText(ProgramRun.OnUi(Function() CommonM.MapPath).Replace("\", "/") & "Pick Shop.Map", "DocNum" & vbTab & "Order" & vbCrLf & "Fname" & vbTab & "First" & vbCrLf & "Lname" & vbTab & "Last" & vbCrLf & "InvItem" & vbTab & "Item" & vbCrLf & "LineQty" & vbTab & "Qty" & vbCrLf & "LinePrice" & vbTab & "Price")
+        IO.File.WriteAllText(ProgramRun.OnUi(Function() CommonM.Pth).Replace("\", "/") & "picks.csv", "Order,First,Last,Item,Qty,Price" & vbCrLf & "3001,Al,Pick,PL-1,2,4.00" & vbCrLf & "3002,Bo,Pick,PL-1,3,4.00" & vbCrLf)
         ProgramRun.OnUi(Sub()
                             With aaaBase.FormSettings
                                 .optPickNever.Checked = False
@@ -176,24 +185,12 @@ Public Class OtherJobsTests
                                 .txtPickFn.Text = "Picks.tsv"
                                 .txtPickFldOrder(0).Text = "1" : .txtPickFldOrder(1).Text = "2" : .txtPickFldOrder(2).Text = "" : .txtPickFldOrder(3).Text = "3"
                             End With
-                            QBPOSCommon.CheckItemXBounds(False, 1000, 1000, -99, False)
-                            Dim x = QBPOSCommon.ItemXndx
-                            QBPOSCommon.ItemXDesc1AR(x) = "Pick Lamp" : QBPOSCommon.ItemXFNAR(x) = "PL-1" : QBPOSCommon.ItemXVendorAR(x) = ""
-                            QBPOSCommon.ItemXQtyOnCustomerOrderAR(x) = 0
-                            aaaBase.PicksNdx = 0
-                            ReDim aaaBase.PicksQtyThisOrderLngAR(100), aaaBase.PicksPtrToItemXAR(100), aaaBase.PicksItemThisOrderAR(100), aaaBase.PicksVendorOrderAR(100)
-                            ReDim aaaBase.PicksQtyThisOrderLngTempAR(100), aaaBase.PicksPtrToItemXTempAR(100), aaaBase.PicksItemThisOrderTempAR(100), aaaBase.PicksVendorOrderTempAR(100)
-                            For Each qty In {2, 3}
-                                aaaBase.PicksTempNdx = 1
-                                aaaBase.PicksItemThisOrderTempAR(0) = "PL-1" : aaaBase.PicksPtrToItemXTempAR(0) = x
-                                aaaBase.PicksQtyThisOrderLngTempAR(0) = qty : aaaBase.PicksVendorOrderTempAR(0) = ""
-                                aaaBase.FormSettings.PickTicketsAdd2ItemX()
-                            Next
-                            Click(aaaBase.FormMain.mnuPickTicketsWrite)
                         End Sub)
+        ImportFile("picks.csv")
+        ProgramRun.OnUi(Sub() Click(aaaBase.FormMain.mnuPickTicketsWrite))
         Dim lines = IO.File.ReadAllLines(folder & "Picks.tsv")
         Assert.StartsWith("Qty" & vbTab & "Desc" & vbTab & "ItemFullName" & vbTab, lines(1))
-        Assert.Equal("5" & vbTab & """Pick Lamp""" & vbTab & "PL-1" & vbTab, lines(2))
+        Assert.Equal("5" & vbTab & """PL-1""" & vbTab & "PL-1" & vbTab, lines(2))
     End Sub
 
     ''' <summary>The interface's "U" button on the upload form sends each POS item's quantity to its cart.</summary>
