@@ -46,8 +46,7 @@ Partial Friend Class frmMain
         ' each channel.
         X = cboStoreCurrent.SelectedIndex
         ' ThisStoreNdx is not declared here, so it is the shared store index that other methods,
-        ' such as CommonValidate, also index by. The loop therefore leaves it at the last channel
-        ' it visited.
+        ' such as CommonValidate, also index by. It is given back the saved index at the end.
         For ThisStoreNdx = 0 To cboStoreCurrent.Items.Count - 1
             ErrorLogHandling.WriteErr("INFO" & vbTab & "Processing Channel " & ThisStoreNdx, True)
 
@@ -97,6 +96,7 @@ DoCmdAllDownloadsOK:
         cmdAllDownloads.Enabled = True
         ' Restores the selection saved in X, which moves the dependent screens back to the channel
         ' the user had chosen.
+        ThisStoreNdx = X
         cboStoreCurrent.SelectedIndex = X 'back to the real store
         fnDebug("Do cmd All Downloads Exit " & bOK, 5, False, True, True, False, False, 100000, 10000000)
 

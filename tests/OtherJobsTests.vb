@@ -91,14 +91,14 @@ Public Class OtherJobsTests
                        "All C|ProductCart{API}|http://127.0.0.1:" & CartPort & "/c/gateway.asp")
             ProgramRun.OnUi(Sub()
                                 VelmeLor.My.MyProject.Forms.frmWebDownLoad.chkStoreInActive(2).Checked = True
-                                aaaBase.FormMain.cboStoreCurrent.SelectedIndex = 1
+                                aaaBase.FormMain.cboStoreCurrent.SelectedIndex = 2
                                 Click(aaaBase.FormMain.cmdAllDownloads)
                             End Sub)
             Dim log = Requests(data)
             Assert.Contains("/a/gateway.asp", log)
             Assert.Contains("/b/gateway.asp", log)
             Assert.DoesNotContain("/c/gateway.asp", log)
-            Assert.Equal(1, ProgramRun.OnUi(Function() aaaBase.FormMain.cboStoreCurrent.SelectedIndex))
+            Assert.Equal({2, 2}, ProgramRun.OnUi(Function() {aaaBase.FormMain.cboStoreCurrent.SelectedIndex, aaaBase.ThisStoreNdx}))
             Assert.True(ProgramRun.OnUi(Function() aaaBase.FormMain.cmdAllDownloads.Enabled))
         Finally
             ProgramRun.OnUi(Sub() VelmeLor.My.MyProject.Forms.frmWebDownLoad.chkStoreInActive(2).Checked = False)
