@@ -44,15 +44,13 @@ Friend Class frmWebRemote
 					lblMsg.Text = "Polling has already been started"
 					MyMsgBox(lblMsg.Text, Nothing, "", Nothing, Nothing, Nothing)
 				Else
-					' Menus stay as Start on and Stop off unless the user answers Yes, which swaps
-					' them and polls at once with the current date and time.
+					' Menus stay as Start on and Stop off unless the user answers Yes, which starts
+					' polling as File > Start Polling does: the first poll comes at Timer1's next tick.
 					.mnuPollingStart.Enabled = True
 					.mnuPollingStop.Enabled = False
 					retB = MyMsgBox("Start Polling now?", MsgBoxStyle.YesNo, "", Nothing, Nothing, Nothing)
 					If retB = MsgBoxResult.Yes Then
-						.mnuPollingStart.Enabled = False
-						.mnuPollingStop.Enabled = True
-						frmMain.PollItNow(Today & " " & TimeOfDay, "")
+						.mnuPollingStart.PerformClick()
 					End If
 				End If
 			Else

@@ -106,6 +106,7 @@ Public Class OtherJobsTests
         End Try
     End Sub
 
+    ''' <summary>Edit > Polling Controls' Enabled box starts polling as File > Start Polling does.</summary>
     <Fact>
     Public Sub StartPollingDownloadsOnTimer1UntilStopped()
         ProgramRun.Start()
@@ -113,7 +114,10 @@ Public Class OtherJobsTests
         Dim carts = StartCarts(data)
         Try
             Interfaces("Poll Shop|ProductCart{API}|http://127.0.0.1:" & CartPort & "/poll/gateway.asp")
-            ProgramRun.OnUi(Sub() Click(aaaBase.FormMain.mnuPollingStart))
+            ProgramRun.OnUi(Sub()
+                                Assert.True(VelmeLor.My.MyProject.Forms.frmWebRemote.Logical_Form_Load())
+                                Click(VelmeLor.My.MyProject.Forms.frmWebRemote.chkPollEnabled)
+                            End Sub)
             Assert.True(Wait(Function() Requests(data).Contains("/poll/gateway.asp"), 60))
             Assert.True(Wait(Function() Not aaaBase.DoingPollNowBol, 30))
             Assert.True(ProgramRun.OnUi(Function() aaaBase.PollingIsOn AndAlso aaaBase.FormMain.Timer1.Enabled AndAlso aaaBase.NextPollTime > aaaBase.LastPollTime))
