@@ -410,7 +410,7 @@ Module YahooMergeM
                 shipzmd = shipzmd & War(1, 3) & ","
                 tr = tr + 1
             End If
-M3:         tr2 = CntAR(2) + 1 + CntAR(3) + CntAR(4) - 1
+M3:         tr2 = CntAR(2) + 1 + CntAR(3) - 2 + CntAR(4)
             ' The order is matched on the first column of both files, and order columns 2 onward
             ' are copied because column 1 is the shared key.
             For C As Int16 = ordPtr To ordNdx - 1
@@ -426,7 +426,7 @@ M3:         tr2 = CntAR(2) + 1 + CntAR(3) + CntAR(4) - 1
             ' writing a partial line.
             Call MyMsgBox("order " & War(1, 1) & " & not found in order file")
             Call CloseEnd()
-M1:         tr2 = CntAR(2) + 1 + CntAR(3) - 2 + CntAR(0) - 1
+M1:         tr2 = CntAR(2) + 1 + CntAR(3) - 2 + CntAR(4) + CntAR(0) - 1
             WhereAT = "YMHK, doing rows  Cust"
             ' Custom fields are also matched on column 1 with the order, and their columns 2
             ' onward are copied. A missing custom-field row is not an error.

@@ -430,6 +430,7 @@ Partial Friend Class frmMain
                 ' captions.
                 If Me.cboCart(ThisStoreNdx).Text = "Yahoo" Then
                     Me.cmdMergeDownloadedFiles.Visible = True
+                    Me.cmdMergeDownloadedFiles.Enabled = True
                     ' In this chain, a pattern is replaced only when it is "*.*" or empty, so
                     ' a custom pattern the user typed survives. In this branch, though, the
                     ' pattern is always set to "*.tar" at the end.

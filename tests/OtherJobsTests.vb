@@ -129,27 +129,32 @@ Public Class OtherJobsTests
     End Sub
 
     ''' <summary>
-    ''' The Yahoo export's five files are joined on the order ID (orders, custom fields), on the order
-    ''' and line IDs (options) and on the product ID (products), one line for each item row.
+    ''' The Merge Downloaded Files button joins the Yahoo export's five files on the order ID (orders,
+    ''' custom fields), on the order and line IDs (options) and on the product ID (products), one line for
+    ''' each item row, and imports the merged file through the shipped Yahoo map.
     ''' </summary>
     <Fact>
     Public Sub MergeDownloadedFilesJoinsTheYahooFilesPerItem()
         ProgramRun.Start()
+        ProgramRun.AddItems("SKU-A", "SKU-B")
         Interfaces("Yahoo Shop|Yahoo|")
         Dim dir = ProgramRun.OnUi(Function() CommonM.Pth).Replace("\", "/")
-        IO.File.WriteAllText(dir & "orders.txt", "Order ID,Date,Ship Name" & vbCrLf & "Y-1001,12/01/2026,Jane Doe" & vbCrLf)
-        IO.File.WriteAllText(dir & "items.txt", "Order ID,Line ID,Product ID,Quantity" & vbCrLf & "Y-1001,1,SKU-A,2" & vbCrLf & "Y-1001,2,SKU-B,1" & vbCrLf)
+        IO.File.Delete(ProgramRun.OnUi(Function() CommonM.MapPath).Replace("\", "/") & "Yahoo Shop.Map")
+        IO.File.WriteAllText(dir & "orders.txt", "Order ID,Date,Bill First Name,Bill Last Name,Ship State" & vbCrLf & "Y-1001,12/01/2026,Jane,Doe,OR" & vbCrLf)
+        IO.File.WriteAllText(dir & "items.txt", "Order ID,Line ID,Product ID,Quantity,Unit Price" & vbCrLf & "Y-1001,1,SKU-A,2,5.00" & vbCrLf & "Y-1001,2,SKU-B,1,7.00" & vbCrLf)
         IO.File.WriteAllText(dir & "options.txt", "Order ID,Line ID,Option Name,Option Value" & vbCrLf & "Y-1001,2,Color,Red" & vbCrLf)
         IO.File.WriteAllText(dir & "CustomFields.txt", "Order ID,Gift Message" & vbCrLf & "Y-1001,Hello" & vbCrLf)
         IO.File.WriteAllText(dir & "Products.txt", "Product ID,Name" & vbCrLf & "SKU-A,Widget" & vbCrLf & "SKU-B,Gadget" & vbCrLf)
         ProgramRun.OnUi(Sub()
                             aaaBase.FormMain.txtPattern.Text = "orders.txt"
-                            aaaBase.FormMain.DoMergeDownloadedFiles("", "", "", "")
+                            Assert.True(aaaBase.FormMain.cmdMergeDownloadedFiles.Enabled)
+                            Click(aaaBase.FormMain.cmdMergeDownloadedFiles)
                         End Sub)
-        Dim merged = Directory.GetFiles(dir, "YahooCombined_*.txt").OrderBy(Function(f) f).Last()
-        Dim lines = IO.File.ReadAllLines(merged).Select(Function(l) l.Split(vbTab(0)).Where(Function(c) c <> "").ToArray()).ToArray()
-        Assert.Equal({"Y-1001", "1", "SKU-A", "2", "SKU-A", "Widget", "Hello", "12/01/2026", "Jane Doe"}, lines(1))
-        Assert.Equal({"Y-1001", "2", "SKU-B", "1", "Color", "Red", "SKU-B", "Gadget", "Hello", "12/01/2026", "Jane Doe"}, lines(2))
+        Dim lines = IO.File.ReadAllLines(Directory.GetFiles(dir, "YahooCombined_*.txt").OrderBy(Function(f) f).Last())
+        Assert.StartsWith(String.Join(vbTab, {"Y-1001", "1", "SKU-A", "2", "5.00", "", "", "SKU-A", "Widget", "12/01/2026", "Jane", "Doe", "OR", "Hello", ""}), lines(1))
+        Assert.StartsWith(String.Join(vbTab, {"Y-1001", "2", "SKU-B", "1", "7.00", "Color", "Red", "SKU-B", "Gadget", "12/01/2026", "Jane", "Doe", "OR", "Hello", ""}), lines(2))
+        Dim pos = XElement.Load(Path.Combine(ProgramRun.DataDir, "QBPOS-My Store.xml"))
+        Assert.Contains(pos.Elements("SalesOrderRet"), Function(o) String.Join(" ", o.Elements("SalesOrderItemRet").Select(Function(l) l.Element("ALU").Value & " " & l.Element("Qty").Value)) = "SKU-A 2 SKU-B 1")
     End Sub
 
     ''' <summary>CustomCart{File2Merge}: Import File on the order file joins each item row of its "B" file with its order.</summary>
