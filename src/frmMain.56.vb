@@ -189,9 +189,9 @@ chkReplaceCashierErr:
             ' An empty answer, which includes pressing Cancel on the InputBox, ends the handler.
             sCurrentValue = InputBox("Enter the Interface Name or number ", , cboStoreCurrent.Text) : If sCurrentValue = "" Then Exit Sub
             i = Val(sCurrentValue)          'If stinrg then will be zero
-            ' A number is taken as a one-based position. With 4 items, typing 2 passes 2 < 3 and
+            ' A number is taken as a one-based position, 1 to the item count. With 4 items, typing 2
             ' gives ThisStoreNdx = 1.
-            If IsNumeric(sCurrentValue) AndAlso i < (cboStoreCurrent.Items.Count - 1) Then
+            If IsNumeric(sCurrentValue) AndAlso i <= cboStoreCurrent.Items.Count Then
                 'Ok
                 sCurrentValue = cboStoreCurrent.Text
                 ThisStoreNdx = i - 1S

@@ -202,6 +202,16 @@ Public Class OtherJobsTests
         Assert.Equal("5" & vbTab & """PL-1""" & vbTab & "PL-1" & vbTab, lines(2))
     End Sub
 
+    ''' <summary>Edit > Map File takes the interface's number, 1 to the number of interfaces.</summary>
+    <Fact>
+    Public Sub MapFileTakesTheInterfaceNumber()
+        ProgramRun.Start()
+        Interfaces("Map A|ProductCart{API}|", "Map B|BigCommerce{API}|")
+        ProgramRun.Answers.Add(New KeyValuePair(Of String, String)("Enter the Interface Name or number", "=2"))
+        ProgramRun.OnUi(Sub() Click(aaaBase.FormMain.MapFileToolStripMenuItem))
+        Assert.Equal(1, ProgramRun.OnUi(Function() aaaBase.FormMain.cboStoreCurrent.SelectedIndex))
+    End Sub
+
     ''' <summary>The interface's "U" button on the upload form sends each POS item's quantity to its cart.</summary>
     <Fact>
     Public Sub UploadFormUpdateSendsTheQuantitiesToTheCart()

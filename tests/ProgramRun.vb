@@ -12,7 +12,7 @@ Imports VelmeLor
 ''' </summary>
 Public NotInheritable Class ProgramRun
     Public Shared ReadOnly DataDir As String = Path.Combine(Path.GetTempPath(), "velmelor-tests-" & Process.GetCurrentProcess().Id)
-    ''' <summary>Message text (part) to the button to press, e.g. ("different edition", "No").</summary>
+    ''' <summary>Message text (part) to the button to press, e.g. ("different edition", "No"), or "=text" to type into an input box.</summary>
     Public Shared ReadOnly Answers As New List(Of KeyValuePair(Of String, String)) From {
         New KeyValuePair(Of String, String)("run as a different edition", "No")}
     ''' <summary>Every message the program showed, in order.</summary>
@@ -133,6 +133,7 @@ Public NotInheritable Class ProgramRun
         SyncLock Messages
             Messages.Add(text)
             For Each rule In Answers
+                If text.Contains(rule.Key) AndAlso rule.Value.StartsWith("=") Then box.Controls.OfType(Of TextBox)().First().Text = rule.Value.Substring(1) : Exit For
                 If text.Contains(rule.Key) Then pick = buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = rule.Value) : Exit For
             Next
         End SyncLock
