@@ -67,6 +67,19 @@ Public Class OtherJobsTests
         Return ProgramRun.OnUi(Function() QBPOSCommon.QBPOSSessionManager.DoRequestsFromXMLString("<QBPOSXML><QBPOSXMLMsgsRq onError=""stopOnError"">" & xml & "</QBPOSXMLMsgsRq></QBPOSXML>").ToXMLString())
     End Function
 
+    ''' <summary>Import File on a file of the Data folder, picked in the main window's file list.</summary>
+    Private Shared Sub ImportFile(name As String)
+        ProgramRun.OnUi(Sub()
+                            With aaaBase.FormMain
+                                .filXLS.Path = CommonM.Pth
+                                .filXLS.Pattern = name
+                                .filXLS.Refresh()
+                                .filXLS.SetSelected(0, True)
+                                Click(.cmdGo)
+                            End With
+                        End Sub)
+    End Sub
+
     <Fact>
     Public Sub DownloadAllChannelsDownloadsEachActiveInterface()
         ProgramRun.Start()
@@ -78,14 +91,14 @@ Public Class OtherJobsTests
                        "All C|ProductCart{API}|http://127.0.0.1:" & CartPort & "/c/gateway.asp")
             ProgramRun.OnUi(Sub()
                                 VelmeLor.My.MyProject.Forms.frmWebDownLoad.chkStoreInActive(2).Checked = True
-                                aaaBase.FormMain.cboStoreCurrent.SelectedIndex = 1
+                                aaaBase.FormMain.cboStoreCurrent.SelectedIndex = 2
                                 Click(aaaBase.FormMain.cmdAllDownloads)
                             End Sub)
             Dim log = Requests(data)
             Assert.Contains("/a/gateway.asp", log)
             Assert.Contains("/b/gateway.asp", log)
             Assert.DoesNotContain("/c/gateway.asp", log)
-            Assert.Equal(1, ProgramRun.OnUi(Function() aaaBase.FormMain.cboStoreCurrent.SelectedIndex))
+            Assert.Equal({2, 2}, ProgramRun.OnUi(Function() {aaaBase.FormMain.cboStoreCurrent.SelectedIndex, aaaBase.ThisStoreNdx}))
             Assert.True(ProgramRun.OnUi(Function() aaaBase.FormMain.cmdAllDownloads.Enabled))
         Finally
             ProgramRun.OnUi(Sub() VelmeLor.My.MyProject.Forms.frmWebDownLoad.chkStoreInActive(2).Checked = False)
@@ -93,6 +106,7 @@ Public Class OtherJobsTests
         End Try
     End Sub
 
+    ''' <summary>Edit > Polling Controls' Enabled box starts polling as File > Start Polling does.</summary>
     <Fact>
     Public Sub StartPollingDownloadsOnTimer1UntilStopped()
         ProgramRun.Start()
@@ -100,7 +114,10 @@ Public Class OtherJobsTests
         Dim carts = StartCarts(data)
         Try
             Interfaces("Poll Shop|ProductCart{API}|http://127.0.0.1:" & CartPort & "/poll/gateway.asp")
-            ProgramRun.OnUi(Sub() Click(aaaBase.FormMain.mnuPollingStart))
+            ProgramRun.OnUi(Sub()
+                                Assert.True(VelmeLor.My.MyProject.Forms.frmWebRemote.Logical_Form_Load())
+                                Click(VelmeLor.My.MyProject.Forms.frmWebRemote.chkPollEnabled)
+                            End Sub)
             Assert.True(Wait(Function() Requests(data).Contains("/poll/gateway.asp"), 60))
             Assert.True(Wait(Function() Not aaaBase.DoingPollNowBol, 30))
             Assert.True(ProgramRun.OnUi(Function() aaaBase.PollingIsOn AndAlso aaaBase.FormMain.Timer1.Enabled AndAlso aaaBase.NextPollTime > aaaBase.LastPollTime))
@@ -112,27 +129,32 @@ Public Class OtherJobsTests
     End Sub
 
     ''' <summary>
-    ''' The Yahoo export's five files are joined on the order ID (orders, custom fields), on the order
-    ''' and line IDs (options) and on the product ID (products), one line for each item row.
+    ''' The Merge Downloaded Files button joins the Yahoo export's five files on the order ID (orders,
+    ''' custom fields), on the order and line IDs (options) and on the product ID (products), one line for
+    ''' each item row, and imports the merged file through the shipped Yahoo map.
     ''' </summary>
     <Fact>
     Public Sub MergeDownloadedFilesJoinsTheYahooFilesPerItem()
         ProgramRun.Start()
+        ProgramRun.AddItems("SKU-A", "SKU-B")
         Interfaces("Yahoo Shop|Yahoo|")
         Dim dir = ProgramRun.OnUi(Function() CommonM.Pth).Replace("\", "/")
-        IO.File.WriteAllText(dir & "orders.txt", "Order ID,Date,Ship Name" & vbCrLf & "Y-1001,12/01/2026,Jane Doe" & vbCrLf)
-        IO.File.WriteAllText(dir & "items.txt", "Order ID,Line ID,Product ID,Quantity" & vbCrLf & "Y-1001,1,SKU-A,2" & vbCrLf & "Y-1001,2,SKU-B,1" & vbCrLf)
+        IO.File.Delete(ProgramRun.OnUi(Function() CommonM.MapPath).Replace("\", "/") & "Yahoo Shop.Map")
+        IO.File.WriteAllText(dir & "orders.txt", "Order ID,Date,Bill First Name,Bill Last Name,Ship State" & vbCrLf & "Y-1001,12/01/2026,Jane,Doe,OR" & vbCrLf)
+        IO.File.WriteAllText(dir & "items.txt", "Order ID,Line ID,Product ID,Quantity,Unit Price" & vbCrLf & "Y-1001,1,SKU-A,2,5.00" & vbCrLf & "Y-1001,2,SKU-B,1,7.00" & vbCrLf)
         IO.File.WriteAllText(dir & "options.txt", "Order ID,Line ID,Option Name,Option Value" & vbCrLf & "Y-1001,2,Color,Red" & vbCrLf)
         IO.File.WriteAllText(dir & "CustomFields.txt", "Order ID,Gift Message" & vbCrLf & "Y-1001,Hello" & vbCrLf)
         IO.File.WriteAllText(dir & "Products.txt", "Product ID,Name" & vbCrLf & "SKU-A,Widget" & vbCrLf & "SKU-B,Gadget" & vbCrLf)
         ProgramRun.OnUi(Sub()
                             aaaBase.FormMain.txtPattern.Text = "orders.txt"
-                            aaaBase.FormMain.DoMergeDownloadedFiles("", "", "", "")
+                            Assert.True(aaaBase.FormMain.cmdMergeDownloadedFiles.Enabled)
+                            Click(aaaBase.FormMain.cmdMergeDownloadedFiles)
                         End Sub)
-        Dim merged = Directory.GetFiles(dir, "YahooCombined_*.txt").OrderBy(Function(f) f).Last()
-        Dim lines = IO.File.ReadAllLines(merged).Select(Function(l) l.Split(vbTab(0)).Where(Function(c) c <> "").ToArray()).ToArray()
-        Assert.Equal({"Y-1001", "1", "SKU-A", "2", "SKU-A", "Widget", "Hello", "12/01/2026", "Jane Doe"}, lines(1))
-        Assert.Equal({"Y-1001", "2", "SKU-B", "1", "Color", "Red", "SKU-B", "Gadget", "Hello", "12/01/2026", "Jane Doe"}, lines(2))
+        Dim lines = IO.File.ReadAllLines(Directory.GetFiles(dir, "YahooCombined_*.txt").OrderBy(Function(f) f).Last())
+        Assert.StartsWith(String.Join(vbTab, {"Y-1001", "1", "SKU-A", "2", "5.00", "", "", "SKU-A", "Widget", "12/01/2026", "Jane", "Doe", "OR", "Hello", ""}), lines(1))
+        Assert.StartsWith(String.Join(vbTab, {"Y-1001", "2", "SKU-B", "1", "7.00", "Color", "Red", "SKU-B", "Gadget", "12/01/2026", "Jane", "Doe", "OR", "Hello", ""}), lines(2))
+        Dim pos = XElement.Load(Path.Combine(ProgramRun.DataDir, "QBPOS-My Store.xml"))
+        Assert.Contains(pos.Elements("SalesOrderRet"), Function(o) String.Join(" ", o.Elements("SalesOrderItemRet").Select(Function(l) l.Element("ALU").Value & " " & l.Element("Qty").Value)) = "SKU-A 2 SKU-B 1")
     End Sub
 
     ''' <summary>CustomCart{File2Merge}: Import File on the order file joins each item row of its "B" file with its order.</summary>
@@ -145,15 +167,7 @@ Public Class OtherJobsTests
         IO.File.WriteAllText(ProgramRun.OnUi(Function() CommonM.MapPath).Replace("\", "/") & "Merge Shop.Map", String.Join(vbCrLf, {"DocNum" & T & "Order No", "InvItem" & T & "SKU", "LineQty" & T & "Qty", "LinePrice" & T & "Price", "Desc" & T & "Desc", "Name" & T & "Name", "Amt" & T & "Total", "EMAIL" & T & "Email", "TrnsDate" & T & "Date"}))
         IO.File.WriteAllText(dir & "M2ORD.txt", String.Join("|", {"Order No" & T & "Name" & T & "Total" & T & "Email" & T & "Date", "2001" & T & "Ann" & T & "10.00" & T & "a@x.example" & T & "12/01/2026", "2002" & T & "Bob" & T & "4.00" & T & "b@x.example" & T & "12/02/2026"}))
         IO.File.WriteAllText(dir & "M2ORDB.txt", String.Join("|", {"Order No" & T & "SKU" & T & "Qty" & T & "Price" & T & "Desc", "2001" & T & "A1" & T & "1" & T & "6.00" & T & "a", "2001" & T & "A2" & T & "2" & T & "2.00" & T & "b", "2002" & T & "A1" & T & "1" & T & "4.00" & T & "c"}))
-        ProgramRun.OnUi(Sub()
-                            With aaaBase.FormMain
-                                .filXLS.Path = CommonM.Pth
-                                .filXLS.Pattern = "M2ORD.txt"
-                                .filXLS.Refresh()
-                                .filXLS.SetSelected(0, True)
-                                Click(.cmdGo)
-                            End With
-                        End Sub)
+        ImportFile("M2ORD.txt")
         Assert.Equal({"Order No" & T & "SKU" & T & "Qty" & T & "Price" & T & "Desc" & T & "Order No" & T & "Name" & T & "Total" & T & "Email" & T & "Date",
                       "2001" & T & "A1" & T & "1" & T & "6.00" & T & "a" & T & "2001" & T & "Ann" & T & "10.00" & T & "a@x.example" & T & "12/01/2026",
                       "2001" & T & "A2" & T & "2" & T & "2.00" & T & "b" & T & "2001" & T & "Ann" & T & "10.00" & T & "a@x.example" & T & "12/01/2026",
@@ -161,12 +175,16 @@ Public Class OtherJobsTests
                      IO.File.ReadAllLines(OSCommon.ProdPath.Replace("\", "/") & "M2ORD.tdt"))
     End Sub
 
-    ''' <summary>The picks of two imported orders for the same item are written as one line of their total.</summary>
+    ''' <summary>Import File of two orders for one item, then File > Write Pick Tickets File: one line of their total.</summary>
     <Fact>
     Public Sub WritePickTicketsFileWritesTheImportedPicks()
         ProgramRun.Start()
+        ProgramRun.AddItems("PL-1")
+        Interfaces("Pick Shop|CustomCart{File}|")
         Dim folder = Path.Combine(ProgramRun.DataDir, "picks") & "/"
         Directory.CreateDirectory(folder)
+        IO.File.WriteAllText(ProgramRun.OnUi(Function() CommonM.MapPath).Replace("\", "/") & "Pick Shop.Map", "DocNum" & vbTab & "Order" & vbCrLf & "Fname" & vbTab & "First" & vbCrLf & "Lname" & vbTab & "Last" & vbCrLf & "InvItem" & vbTab & "Item" & vbCrLf & "LineQty" & vbTab & "Qty" & vbCrLf & "LinePrice" & vbTab & "Price")
+        IO.File.WriteAllText(ProgramRun.OnUi(Function() CommonM.Pth).Replace("\", "/") & "picks.csv", "Order,First,Last,Item,Qty,Price" & vbCrLf & "3001,Al,Pick,PL-1,2,4.00" & vbCrLf & "3002,Bo,Pick,PL-1,3,4.00" & vbCrLf)
         ProgramRun.OnUi(Sub()
                             With aaaBase.FormSettings
                                 .optPickNever.Checked = False
@@ -176,24 +194,22 @@ Public Class OtherJobsTests
                                 .txtPickFn.Text = "Picks.tsv"
                                 .txtPickFldOrder(0).Text = "1" : .txtPickFldOrder(1).Text = "2" : .txtPickFldOrder(2).Text = "" : .txtPickFldOrder(3).Text = "3"
                             End With
-                            QBPOSCommon.CheckItemXBounds(False, 1000, 1000, -99, False)
-                            Dim x = QBPOSCommon.ItemXndx
-                            QBPOSCommon.ItemXDesc1AR(x) = "Pick Lamp" : QBPOSCommon.ItemXFNAR(x) = "PL-1" : QBPOSCommon.ItemXVendorAR(x) = ""
-                            QBPOSCommon.ItemXQtyOnCustomerOrderAR(x) = 0
-                            aaaBase.PicksNdx = 0
-                            ReDim aaaBase.PicksQtyThisOrderLngAR(100), aaaBase.PicksPtrToItemXAR(100), aaaBase.PicksItemThisOrderAR(100), aaaBase.PicksVendorOrderAR(100)
-                            ReDim aaaBase.PicksQtyThisOrderLngTempAR(100), aaaBase.PicksPtrToItemXTempAR(100), aaaBase.PicksItemThisOrderTempAR(100), aaaBase.PicksVendorOrderTempAR(100)
-                            For Each qty In {2, 3}
-                                aaaBase.PicksTempNdx = 1
-                                aaaBase.PicksItemThisOrderTempAR(0) = "PL-1" : aaaBase.PicksPtrToItemXTempAR(0) = x
-                                aaaBase.PicksQtyThisOrderLngTempAR(0) = qty : aaaBase.PicksVendorOrderTempAR(0) = ""
-                                aaaBase.FormSettings.PickTicketsAdd2ItemX()
-                            Next
-                            Click(aaaBase.FormMain.mnuPickTicketsWrite)
                         End Sub)
+        ImportFile("picks.csv")
+        ProgramRun.OnUi(Sub() Click(aaaBase.FormMain.mnuPickTicketsWrite))
         Dim lines = IO.File.ReadAllLines(folder & "Picks.tsv")
         Assert.StartsWith("Qty" & vbTab & "Desc" & vbTab & "ItemFullName" & vbTab, lines(1))
-        Assert.Equal("5" & vbTab & """Pick Lamp""" & vbTab & "PL-1" & vbTab, lines(2))
+        Assert.Equal("5" & vbTab & """PL-1""" & vbTab & "PL-1" & vbTab, lines(2))
+    End Sub
+
+    ''' <summary>Edit > Map File takes the interface's number, 1 to the number of interfaces.</summary>
+    <Fact>
+    Public Sub MapFileTakesTheInterfaceNumber()
+        ProgramRun.Start()
+        Interfaces("Map A|ProductCart{API}|", "Map B|BigCommerce{API}|")
+        ProgramRun.Answers.Add(New KeyValuePair(Of String, String)("Enter the Interface Name or number", "=2"))
+        ProgramRun.OnUi(Sub() Click(aaaBase.FormMain.MapFileToolStripMenuItem))
+        Assert.Equal(1, ProgramRun.OnUi(Function() aaaBase.FormMain.cboStoreCurrent.SelectedIndex))
     End Sub
 
     ''' <summary>The interface's "U" button on the upload form sends each POS item's quantity to its cart.</summary>
