@@ -125,15 +125,6 @@ Public Class RestCartTests
         Assert.All(CartServerRun.Records("orders", "ProductCart"), Sub(o) Assert.True(CBool(o("Exported"))))
     End Sub
 
-    <Fact>
-    Public Sub ProductCartUploadSendsTheItemsQuantity()
-        CartServerRun.Write("items", "ProductCart", JArray.Parse("[{""ItemId"": 401, ""ItemCode"": ""PC-PAD"", ""QtyOH"": 0}]"))
-        ProgramRun.AddItems("PC-PAD=5")
-        SetUpInterface("ProductCart{API}", "PCart", CartServerRun.BaseUrl & "pc/gateway.asp", "pcuser")
-        Dim msg = Upload()
-        Assert.True(CInt(CartServerRun.Records("items", "ProductCart")(0)("QtyOH")) = 5, msg)
-    End Sub
-
     ''' <summary>
     ''' Reset Database Flags follows the tick of "Use Done Control" (option 9), not its row's highlight: ticked it
     ''' is the done control's prompt (cancelled here), unticked (its row highlighted, as a click that unticks leaves
@@ -173,7 +164,7 @@ Public Class RestCartTests
         Assert.Empty(ProgramRun.Messages.Skip(seen))
     End Sub
 
-    ''' <summary>Upload by "Dates (modified or created)" from this morning sends the item changed since then.</summary>
+    ''' <summary>Upload by "Dates (modified or created)" from this morning sends the quantity of the item changed since then.</summary>
     <Fact>
     Public Sub ProductCartUploadByDatesSendsTheItemsChangedSince()
         CartServerRun.Write("items", "ProductCart", JArray.Parse("[{""ItemId"": 402, ""ItemCode"": ""PC-MAP"", ""QtyOH"": 0}]"))
