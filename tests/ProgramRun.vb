@@ -139,8 +139,13 @@ Public NotInheritable Class ProgramRun
         SyncLock Messages
             Messages.Add(text)
             For Each rule In Answers
-                If text.Contains(rule.Key) AndAlso rule.Value.StartsWith("=") Then box.Controls.OfType(Of TextBox)().First().Text = rule.Value.Substring(1) : Exit For
-                If text.Contains(rule.Key) Then pick = buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = rule.Value) : Exit For
+                If Not text.Contains(rule.Key) Then Continue For
+                If rule.Value.StartsWith("=") Then
+                    box.Controls.OfType(Of TextBox)().First().Text = rule.Value.Substring(1)
+                Else
+                    pick = buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = rule.Value)
+                End If
+                Exit For
             Next
         End SyncLock
         If pick Is Nothing Then pick = If(TryCast(box.AcceptButton, Button), buttons.FirstOrDefault())
