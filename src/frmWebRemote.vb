@@ -54,10 +54,7 @@ Friend Class frmWebRemote
 					End If
 				End If
 			Else
-				'UPGRADE_WARNING: Timer property Timer1.Enabled has a new behavior. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="2EED02CB-5C0E-4DC1-AE94-4FAA3A30F51A"'
-				frmMain.Timer1.Enabled = False
-				.mnuPollingStart.Enabled = True
-				.mnuPollingStop.Enabled = True
+				.PollingStop()
 				lblMsg.Text = "Polling Disabled"
 			End If
 			' On a declined start lblMsg is not set here, so whatever message it already held is

@@ -106,7 +106,7 @@ Public Class OtherJobsTests
         End Try
     End Sub
 
-    ''' <summary>Edit > Polling Controls' Enabled box starts polling as File > Start Polling does.</summary>
+    ''' <summary>Edit > Polling Controls' Enabled box starts polling as File > Start Polling does, and un-ticked stops it as File > Stop Polling does.</summary>
     <Fact>
     Public Sub StartPollingDownloadsOnTimer1UntilStopped()
         ProgramRun.Start()
@@ -122,10 +122,10 @@ Public Class OtherJobsTests
             Assert.True(Wait(Function() Not aaaBase.DoingPollNowBol, 30))
             Assert.True(ProgramRun.OnUi(Function() aaaBase.PollingIsOn AndAlso aaaBase.FormMain.Timer1.Enabled AndAlso aaaBase.NextPollTime > aaaBase.LastPollTime))
         Finally
-            ProgramRun.OnUi(Sub() Click(aaaBase.FormMain.mnuPollingStop))
+            ProgramRun.OnUi(Sub() Click(VelmeLor.My.MyProject.Forms.frmWebRemote.chkPollEnabled))
             carts.Kill()
         End Try
-        Assert.False(ProgramRun.OnUi(Function() aaaBase.PollingIsOn OrElse aaaBase.FormMain.Timer1.Enabled))
+        Assert.Equal({False, False, True, False}, ProgramRun.OnUi(Function() {aaaBase.PollingIsOn, aaaBase.FormMain.Timer1.Enabled, aaaBase.FormMain.mnuPollingStart.Enabled, aaaBase.FormMain.mnuPollingStop.Enabled}))
     End Sub
 
     ''' <summary>
