@@ -100,7 +100,7 @@ GoAhead:
 
         'JUNE 21 2010 FINALLY MAKE THE PROGRAM SMART ENOUGH TO DEFAULT IT
         For ic As Integer = 0 To cboCart(ThisStoreNdx).Items.Count - 1
-            If UCase(cboCart(ThisStoreNdx).Items.Item(ic).ToString) = UCase(DefaultCart) Then cboCart(ThisStoreNdx).SelectedIndex = ic : Exit For
+            If Len(cboCart(ThisStoreNdx).Text) = 0 AndAlso UCase(cboCart(ThisStoreNdx).Items.Item(ic).ToString) = UCase(DefaultCart) Then cboCart(ThisStoreNdx).SelectedIndex = ic : Exit For
         Next
 
         ' CartProfile is derived only when it is still empty, by taking the cart text before

@@ -344,18 +344,21 @@ Public Class OtherJobsTests
                         End Sub)
     End Sub
 
-    ''' <summary>Open QuickBooks opens the company again after it was closed; picking another server in the list opens that company.</summary>
+    ''' <summary>Open QuickBooks opens the company again after it was closed, leaving the current interface's cart as it is; picking another server in the list opens that company.</summary>
     <Fact>
     Public Sub OpenQuickBooksAndChangeServer()
         ProgramRun.Start()
+        Interfaces("QB A|ProductCart{API}|", "QB B|BigCommerce{API}|")
         Dim other As New Interop.qbposfc4.QBPOSSessionManager
         other.BeginSession("Computer Name=Branch PC;Company Data=Branch Shop;Version=18")
         other.EndSession()
         ProgramRun.OnUi(Sub()
                             Dim f = aaaBase.FormMain
+                            f.SSTab1.SelectedTab = f.TabStore2
                             QBPOSCommon.QBPOSClose("")
                             Click(f.mnuOpenQB)
                             Assert.True(QBPOSCommon.QBPOSOpened)
+                            Assert.Equal("BigCommerce{API}", f.cboCart(1).Text)
                             QBPOSCommon.GetNewServers("")
                             Try
                                 f.cboServers.SelectedItem = "Branch PC - Branch Shop - 18"
