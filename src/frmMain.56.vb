@@ -181,13 +181,14 @@ chkReplaceCashierErr:
         'Open a CONS UPC/ID BY store MAP file
         '11-08-09
         'Output:  Fn = full path filename of the current mnap ElseIf did not user cancel and was opened
-        Dim i As Integer = 0, sCurrentValue As String = "", Fn As String = "", sPath As String = ""
-        ' -99 marks that no interface was chosen. If it is still -99 at the check below, nothing
-        ' is opened, for example when the combo is empty or the typed name matches no item.
+        Dim i As Integer = 0, sCurrentValue As String = "", Fn As String = "", sPath As String = "", OldStoreNdx As Short = ThisStoreNdx
+        ' -99 marks that no interface was chosen. If ThisStoreNdx is below 0 at the check below (a
+        ' typed 0 or negative number also leaves it there), nothing is opened and it gets back its
+        ' value from before, for example when the combo is empty or the typed name matches no item.
         ThisStoreNdx = -99
         If cboStoreCurrent.Items.Count > 1 Then
-            ' An empty answer, which includes pressing Cancel on the InputBox, ends the handler.
-            sCurrentValue = InputBox("Enter the Interface Name or number ", , cboStoreCurrent.Text) : If sCurrentValue = "" Then Exit Sub
+            ' An empty answer, which includes pressing Cancel on the InputBox, ends the handler (ThisStoreNdx as before).
+            sCurrentValue = InputBox("Enter the Interface Name or number ", , cboStoreCurrent.Text) : If sCurrentValue = "" Then ThisStoreNdx = OldStoreNdx : Exit Sub
             i = Val(sCurrentValue)          'If stinrg then will be zero
             ' A number is taken as a one-based position, 1 to the item count. With 4 items, typing 2
             ' gives ThisStoreNdx = 1.
@@ -224,6 +225,8 @@ chkReplaceCashierErr:
                 retB = Shell(sCurrentValue, AppWinStyle.NormalFocus)
                 lblMsg.Text = "Map best viewed with a spreadsheet program like Excel since it is a tab delimited file but notepad used here "
             End If
+        Else
+            ThisStoreNdx = OldStoreNdx
         End If
     End Sub
 

@@ -202,7 +202,7 @@ Public Class OtherJobsTests
         Assert.Equal("5" & vbTab & """PL-1""" & vbTab & "PL-1" & vbTab, lines(2))
     End Sub
 
-    ''' <summary>Edit > Map File takes the interface's number, 1 to the number of interfaces.</summary>
+    ''' <summary>Edit > Map File takes the interface's number, 1 to the number of interfaces; an entry that names none (or none at all) leaves the current one.</summary>
     <Fact>
     Public Sub MapFileTakesTheInterfaceNumber()
         ProgramRun.Start()
@@ -210,6 +210,11 @@ Public Class OtherJobsTests
         ProgramRun.Answers.Add(New KeyValuePair(Of String, String)("Enter the Interface Name or number", "=2"))
         ProgramRun.OnUi(Sub() Click(aaaBase.FormMain.MapFileToolStripMenuItem))
         Assert.Equal(1, ProgramRun.OnUi(Function() aaaBase.FormMain.cboStoreCurrent.SelectedIndex))
+        For Each entry In {"3", "0", ""}
+            ProgramRun.Answers.Insert(0, New KeyValuePair(Of String, String)("Enter the Interface Name or number", "=" & entry))
+            ProgramRun.OnUi(Sub() Click(aaaBase.FormMain.MapFileToolStripMenuItem))
+            Assert.Equal(1S, aaaBase.ThisStoreNdx)
+        Next
     End Sub
 
     ''' <summary>The interface's "U" button on the upload form sends each POS item's quantity to its cart.</summary>
