@@ -1320,11 +1320,7 @@ L9:
 
         If TheDBProductID = "" Then
             If QBPOSCommon.ThisItemNdx > -1 Then
-                If QBPOSCommon.ItemXFNAR(QBPOSCommon.ThisItemNdx) = pItem _
-                Or _
-                    QBPOSCommon.ItemXNameAR(QBPOSCommon.ThisItemNdx) = pItem Then
-                    TheDBProductID = QBPOSCommon.ItemXDBProdIDAR(QBPOSCommon.ThisItemNdx)
-                End If
+                TheDBProductID = QBPOSCommon.ItemXDBProdIDAR(QBPOSCommon.ThisItemNdx)
             End If
             If TheDBProductID = "" Then
 

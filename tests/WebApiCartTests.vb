@@ -293,9 +293,9 @@ Public Class WebApiCartTests
     End Sub
 
     ''' <summary>
-    ''' The upload finds the cart's product ID of each item in the program's item list, where the
-    ''' import of a downloaded order put it (the map's DBProductID column); an item added later, of
-    ''' no order, is not sent.
+    ''' The upload finds the cart's product ID of each item (named apart from its ALU) in the
+    ''' program's item list, where the import of a downloaded order put it (the map's DBProductID
+    ''' column); an item added later, of no order, is not sent.
     ''' </summary>
     <Fact>
     Public Sub NsCommerceUploadSetsTheStockOfEachProductItsOrdersSold()
@@ -304,7 +304,7 @@ Public Class WebApiCartTests
             ""LineItemList"": [{""ProductId"": 7101, ""PartNumber"": ""NS-TRAY"", ""Name"": ""Tray"", ""Qty"": 1, ""UnitPrice"": 4},
                                {""ProductId"": 7102, ""PartNumber"": ""NS-JUG"", ""Name"": ""Jug"", ""Qty"": 1, ""UnitPrice"": 4}]}]")
         ServerRecords("items", "nsCommerce", "[{""ProductId"": 7101, ""Name"": ""Tray"", ""QtyInStock"": 0}, {""ProductId"": 7102, ""Name"": ""Jug"", ""QtyInStock"": 0}]")
-        ProgramRun.AddItems("NS-TRAY=5", "NS-JUG=7")
+        ProgramRun.AddItems("NS-TRAY=5;Tray", "NS-JUG=7;Jug")
         UseStore("nsCommerce{API}", "NSStore", "http://127.0.0.1:" & Port & "/ns/SoapService.asmx", pAuthCode:="NSTOKEN1")
         DownloadAndImport(Sub() aaaBase.FormWebDownload.optNoParms(0).Checked = True)
         ProgramRun.AddItems("NS-CAP=9")
