@@ -103,10 +103,15 @@ Public Class RestCartTests
         Assert.True(CInt(CartServerRun.Records("items", "BigCommerce")(0)("inventory_level")) = 7, msg)
     End Sub
 
-    ''' <summary>The import flags each order back at the gateway (MarkOrderExported), so the next download skips it.</summary>
+    ''' <summary>
+    ''' The import flags each order back at the gateway (MarkOrderExported), so the next download skips it: so too the
+    ''' order the accepted status (PAID) rejects, by the unticked "Use Done Control", not its row's highlight.
+    ''' </summary>
     <Fact>
     Public Sub ProductCartDownloadsOrdersIntoAFileThatImportsAndFlagsThemExported()
         CartServerRun.Write("orders", "ProductCart", JArray.Parse("[
+            {""OrderID"": 6100, ""RefNumber"": ""A-6100"", ""OrderDate"": ""12/14/2026 09:30:00 AM"", ""PayStatus"": ""HOLD"", ""Exported"": false, ""BillFirstName"": ""Ed"", ""BillLastName"": ""Roe"",
+             ""Items"": [{""ItemCode"": ""PC-INK"", ""ItemName"": ""Ink"", ""Qty"": 1, ""Price"": ""9.00""}]},
             {""OrderID"": 6101, ""RefNumber"": ""A-6101"", ""OrderDate"": ""12/15/2026 10:00:00 AM"", ""PayStatus"": ""PAID"", ""ShipStatus"": ""PENDING"", ""Exported"": false,
              ""CustomerId"": 11, ""CustomerEmail"": ""cy@example.com"", ""BillFirstName"": ""Cy"", ""BillLastName"": ""Pace"", ""BillAddress1"": ""3 Elm St"", ""BillCity"": ""Reno"", ""BillState"": ""NV"",
              ""BillZip"": ""89501"", ""BillCountry"": ""US"", ""BillPhone"": ""5550201"", ""ShipMethod"": ""UPS"", ""ShipFee"": ""4.00"", ""Tax"": ""0.00"", ""Discount"": ""0.00"", ""Total"": ""16.00"",
@@ -118,8 +123,18 @@ Public Class RestCartTests
         ProgramRun.AddItems("PC-PEN=0", "PC-INK=0")
         SetUpInterface("ProductCart{API}", "PCart", CartServerRun.BaseUrl & "pc/gateway.asp", "pcuser")
         FlagOrdersBack()
-        Dim file = DownloadAndImport()
-        Assert.Equal(3, IO.File.ReadAllLines(file).Length)
+        Dim accept = ProgramRun.OnUi(Function() aaaBase.FormMain.txtOrderStatusCodesAccept(0).Text), file = ""
+        ProgramRun.OnUi(Sub() aaaBase.FormMain.txtOrderStatusCodesAccept(0).Text = "PAID")
+        ' To ProductCart's own check PAID is no PAYMENT=... code: the user goes on. (Its message leaves the first order's lines skipped, so the HOLD order is first.)
+        SyncLock ProgramRun.Messages
+            ProgramRun.Answers.Insert(0, New KeyValuePair(Of String, String)("Invalid number of equal signs PAID", "Yes"))
+        End SyncLock
+        Try
+            file = DownloadAndImport()
+        Finally
+            ProgramRun.OnUi(Sub() aaaBase.FormMain.txtOrderStatusCodesAccept(0).Text = accept)
+        End Try
+        Assert.Equal(4, IO.File.ReadAllLines(file).Length)
         Assert.Equal({"PC-PEN 3"}, ReceiptLines("Pace"))
         Assert.Equal({"PC-INK 1"}, ReceiptLines("Quinn"))
         Assert.All(CartServerRun.Records("orders", "ProductCart"), Sub(o) Assert.True(CBool(o("Exported"))))
@@ -351,10 +366,11 @@ Public Class RestCartTests
         Assert.True(done.Wait(TimeSpan.FromMinutes(3)), "the download dialog did not close")
     End Sub
 
-    ''' <summary>Order flagging as a user sets it: the flag SQL after each order, no done-control file.</summary>
+    ''' <summary>Order flagging as a user sets it: the flag SQL after each order, no done-control file ("Use Done Control" unticked by a click, which leaves its row highlighted).</summary>
     Private Shared Sub FlagOrdersBack()
         ProgramRun.OnUi(Sub()
                             aaaBase.FormStoresAdvanced.lstOptsStore(0).SetItemChecked(9, False)
+                            aaaBase.FormStoresAdvanced.lstOptsStore(0).SetSelected(9, True)
                             aaaBase.FormWebDownload.chkSQLTransOK(0).Checked = True
                         End Sub)
     End Sub
