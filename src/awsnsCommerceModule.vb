@@ -1325,8 +1325,9 @@ L9:
             If TheDBProductID = "" Then
 
 
+                ' Reads the product whose field named by the map's InvItem column (LineItemList:PartNumber) is the item's key
                 awsChannelAdvisorsStuff.XMLRequest = Replace( _
-                        DoNSRep(NSHeaderCon & nsReadProductCon), "%prodfld%", NSInvItemOthName)
+                        DoNSRep(NSHeaderCon & Replace(Replace(nsReadProductCon, ">ProductID<", ">%prodfld%<"), "%productid%", pItem)), "%prodfld%", Mid(NSInvItemOthName, InStrRev(NSInvItemOthName, ":") + 1))
 
                 WhereAT = "NSIU, Get Product from NS"
                 If NetSolSendRequest(10, awsChannelAdvisorsStuff.XMLRequest, ResponseStr, Replace(ValueHold, "%co%", SKUStr), _

@@ -295,7 +295,7 @@ Public Class WebApiCartTests
     ''' <summary>
     ''' The upload finds the cart's product ID of each item (named apart from its ALU) in the
     ''' program's item list, where the import of a downloaded order put it (the map's DBProductID
-    ''' column); an item added later, of no order, is not sent.
+    ''' column); an item added later, of no order, is read from the cart by its part number.
     ''' </summary>
     <Fact>
     Public Sub NsCommerceUploadSetsTheStockOfEachProductItsOrdersSold()
@@ -303,13 +303,14 @@ Public Class WebApiCartTests
             ""Customer"": {""FirstName"": ""Cal"", ""LastName"": ""Orr"", ""EmailAddress"": ""cal@example.com""},
             ""LineItemList"": [{""ProductId"": 7101, ""PartNumber"": ""NS-TRAY"", ""Name"": ""Tray"", ""Qty"": 1, ""UnitPrice"": 4},
                                {""ProductId"": 7102, ""PartNumber"": ""NS-JUG"", ""Name"": ""Jug"", ""Qty"": 1, ""UnitPrice"": 4}]}]")
-        ServerRecords("items", "nsCommerce", "[{""ProductId"": 7101, ""Name"": ""Tray"", ""QtyInStock"": 0}, {""ProductId"": 7102, ""Name"": ""Jug"", ""QtyInStock"": 0}]")
+        ServerRecords("items", "nsCommerce", "[{""ProductId"": 7101, ""Name"": ""Tray"", ""QtyInStock"": 0}, {""ProductId"": 7102, ""Name"": ""Jug"", ""QtyInStock"": 0},
+            {""ProductId"": 7103, ""PartNumber"": ""NS-CAP"", ""Name"": ""Cap"", ""QtyInStock"": 0}]")
         ProgramRun.AddItems("NS-TRAY=5;Tray", "NS-JUG=7;Jug")
         UseStore("nsCommerce{API}", "NSStore", "http://127.0.0.1:" & Port & "/ns/SoapService.asmx", pAuthCode:="NSTOKEN1")
         DownloadAndImport(Sub() aaaBase.FormWebDownload.optNoParms(0).Checked = True)
-        ProgramRun.AddItems("NS-CAP=9")
+        ProgramRun.AddItems("NS-CAP=9;Cap")
         Dim Msg = Upload()
-        Assert.True(CartServerRun.Records("items", "nsCommerce").Select(Function(i) CInt(i("QtyInStock"))).SequenceEqual({5, 7}), Msg)
+        Assert.True(CartServerRun.Records("items", "nsCommerce").Select(Function(i) CInt(i("QtyInStock"))).SequenceEqual({5, 7, 9}), Msg)
     End Sub
 
     <Fact>

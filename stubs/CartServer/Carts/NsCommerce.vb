@@ -7,7 +7,7 @@ Namespace CartServer
     ''' call posts one SOAP envelope there (urn:networksolutions:apis) and the answer's elements carry
     ''' no prefix. orders.json "nsCommerce": orders in the API's fields (OrderId, OrderNumber,
     ''' CreateDate, Status.OrderStatusId, ...), their lines in the list LineItemList; each order is
-    ''' written as an OrderList element. items.json "nsCommerce": products with ProductId, Name,
+    ''' written as an OrderList element. items.json "nsCommerce": products with ProductId, PartNumber, Name,
     ''' QtyInStock and Manufacturer (ManufacturerId, Name).
     ''' </summary>
     Module NsCommerceCart
