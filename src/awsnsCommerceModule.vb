@@ -1326,8 +1326,8 @@ L9:
 
 
                 ' Reads the product whose field named by the map's InvItem column (LineItemList:PartNumber) is the item's key
-                awsChannelAdvisorsStuff.XMLRequest = Replace( _
-                        DoNSRep(NSHeaderCon & Replace(Replace(nsReadProductCon, ">ProductID<", ">%prodfld%<"), "%productid%", pItem)), "%prodfld%", Mid(NSInvItemOthName, InStrRev(NSInvItemOthName, ":") + 1))
+                awsChannelAdvisorsStuff.XMLRequest = DoNSRep(NSHeaderCon & Replace(Replace(nsReadProductCon, _
+                        ">ProductID<", ">" & Mid(NSInvItemOthName, InStrRev(NSInvItemOthName, ":") + 1) & "<"), "%productid%", pItem))
 
                 WhereAT = "NSIU, Get Product from NS"
                 If NetSolSendRequest(10, awsChannelAdvisorsStuff.XMLRequest, ResponseStr, Replace(ValueHold, "%co%", SKUStr), _
