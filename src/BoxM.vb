@@ -38,8 +38,8 @@ Module BoxM
 
     Declare Function SetWindowPos Lib "user32" (ByVal hwnd As Integer, ByVal hWndInsertAfter As Integer, ByVal x As Integer, ByVal y As Integer, ByVal cx As Integer, ByVal cy As Integer, ByVal wFlags_ As Integer) As Integer
     ''' <summary>
-    ''' Only the branch where frmBox loads assigns the result, taken from retB; the MyMsgBox
-    ''' fallback leaves it unassigned.
+    ''' When frmBox loads the result is taken from retB; the fallback returns the choice from
+    ''' MyMsgBox.
     ''' </summary>
     Function MyBox(ByRef pLab As Object, ByRef pBtns As Object, ByRef pTtle As Object, ByRef pTop As Object, ByRef pLeft As Object, ByRef gBoxAR As Object, Optional ByRef pDontAskAgain As Object = False, Optional ByRef pModal As Object = 1) As MsgBoxResult
         
@@ -52,7 +52,7 @@ Module BoxM
         ' The label text is set before Logical_Form_Load runs, so loading sees the message.
         frmBox.lbl(0).Text = pLab
         If Not frmBox.Logical_Form_Load() Then
-            MyMsgBox(pLab, pBtns, pTtle, Nothing, Nothing, Nothing)
+            MyBox = MyMsgBox(pLab, pBtns, pTtle, Nothing, Nothing, Nothing)
         Else
             ' Nothing or any value other than FormShowConstants.Modal (1, the default) shows the
             ' box modeless.
