@@ -94,8 +94,8 @@ L0:
         xS = Replace(xS, Chr(190), " 3/4 ")
         xS = Replace(xS, Chr(193), "A")
         xS = Replace(xS, Chr(209), "N")
-        xS = Replace(xS, Chr(211), "o")
-        xS = Replace(xS, Chr(223), " ")
+        xS = Replace(xS, Chr(211), "O")
+        xS = Replace(xS, Chr(223), "ss")
         xS = Replace(xS, Chr(228), "a")
         xS = Replace(xS, Chr(229), "a")
         xS = Replace(xS, Chr(232), "e")
@@ -346,6 +346,8 @@ L0:
                     Else
                         n += 1
                     End If
+                Else
+                    n = 0
                 End If
             End If
         Loop
@@ -374,7 +376,9 @@ L0:
             ' Mode 1 opens the file for reading, and format 0 reads it as ASCII in the system code
             ' page, not as Unicode.
             xFS = SysFileObj.GetFile(TheFFN).OpenAsTextStream(1, 0)
-            xS = Replace(xFS.ReadAll(), vbCrLf, ",")
+            xS = xFS.ReadAll()
+            If Right(xS, 2) = vbCrLf Then xS = Left(xS, Len(xS) - 2)
+            xS = Replace(xS, vbCrLf, ",")
             xFS.Close()
             xFS = Nothing
         Else 'substitution values - char to replace, replacement
@@ -436,6 +440,7 @@ L0:
         xT = Chr(148)
         xU = Chr(147)
         i = UBound(ReplaceCharsAR)
+        If i = 0 Then i = -1
         ReDim Preserve ReplaceCharsAR(i + 4)
         ReplaceCharsAR(i + 1) = xT
         ReplaceCharsAR(i + 2) = """"
@@ -474,7 +479,9 @@ L0:
         If My.Computer.FileSystem.FileExists(TheFFN) Then
             fnDebug("Pre Do It - have C Replace Char Table", 5, False, True, True, False, False, 100000, 10000000)
             xFS = SysFileObj.GetFile(TheFFN).OpenAsTextStream(1, 0)
-            xS = Replace(xFS.ReadAll(), vbCrLf, ",")
+            xS = xFS.ReadAll()
+            If Right(xS, 2) = vbCrLf Then xS = Left(xS, Len(xS) - 2)
+            xS = Replace(xS, vbCrLf, ",")
             xFS.Close()
             xFS = Nothing
         Else 'substitution values - char to replace, replacement
@@ -514,7 +521,9 @@ L0:
         If My.Computer.FileSystem.FileExists(TheFFN) Then
             fnDebug("Pre Do It - have HTML Replace Char Table", 5, False, True, True, False, False, 100000, 10000000)
             xFS = SysFileObj.GetFile(TheFFN).OpenAsTextStream(1, 0)
-            xS = Replace(xFS.ReadAll(), vbCrLf, ",")
+            xS = xFS.ReadAll()
+            If Right(xS, 2) = vbCrLf Then xS = Left(xS, Len(xS) - 2)
+            xS = Replace(xS, vbCrLf, ",")
             xFS.Close()
             xFS = Nothing
         Else 'substitution values - char to replace, replacement
@@ -552,7 +561,7 @@ L0:
     ''' same escape translation and odd-count check as LoadHtmlReplaceChars and splits the result
     ''' into pAR.
     ''' </summary>
-    Public Function LoadGenReplaceChars(pCon As String, pAR() As String, pFFn As String) As Boolean
+    Public Function LoadGenReplaceChars(pCon As String, ByRef pAR() As String, pFFn As String) As Boolean
         Dim x, i, y As Integer
         Dim xS As String = ""
         Dim xU As String
@@ -563,7 +572,9 @@ L0:
         If My.Computer.FileSystem.FileExists(TheFFN) Then
             fnDebug("Pre Do It - have Gen Replace Char Table", 5, False, True, True, False, False, 100000, 10000000)
             xFS = SysFileObj.GetFile(TheFFN).OpenAsTextStream(1, 0)
-            xS = Replace(xFS.ReadAll(), vbCrLf, ",")
+            xS = xFS.ReadAll()
+            If Right(xS, 2) = vbCrLf Then xS = Left(xS, Len(xS) - 2)
+            xS = Replace(xS, vbCrLf, ",")
             xFS.Close()
             xFS = Nothing
         Else 'substitution values - char to replace, replacement
