@@ -367,7 +367,7 @@ Module CommonFields
     Public Const KWPrice As String = "%price%"
     Public Const KWCost As String = "%cost%"
     Public Const KWTax1Code As String = "%tax1code%"
-    Public Const KWTax1PC As String = "%tax1pc"
+    Public Const KWTax1PC As String = "%tax1pc%"
     Public Const KWTax2Code As String = "%tax2code%"
     Public Const KWTax2PC As String = "%tax2pc%"
     ' created 29 oct 2006
