@@ -222,9 +222,10 @@ RetestLit:
                     If pOthMapNmAR(k) = "" Then
 
                     ElseIf pOthMapNmAR(k).StartsWith("#") Then
-                        ' the name is not used, set it back to the default -1000 so that if another column points to the same name, the field index array will complain
-                        TheNdxAR = VB6.CopyArray(FileTabNdxARCopy) ' re-intialize field name index array if the .map no longer points to the default -1000
-                        ii = 100
+                        ' a column number from the map: its slot gets back the column the map load gave it, the other assignments stay
+                        For i6 As Short = 0 To PgmNamesNMax - 1
+                            If UCase(PgmNamesAR(i6)) = UCase(PgmMapNmAR(k)) AndAlso TheNdxAR(i6) < 0 AndAlso FileTabNdxARCopy(i6) > -1 Then TheNdxAR(i6) = FileTabNdxARCopy(i6) : ii += 1
+                        Next
                     Else
                         Dim tOName() As String
                         tOName = Split(oName, "|")
@@ -252,9 +253,9 @@ RetestLit:
                                     If TheNdxAR(i6) < 0 Then ' index is untouched by a previous map heading name assignment, 
                                         TheNdxAR(i6) = i
                                         If UCase([Declare]) = UCase(sMapOrderNoName) And Len(sMapOrderNoName) > 0 _
-                                                    And iMapOrderNoNameCol > -1 Then iMapOrderNoNameCol = i
+                                                    And iMapOrderNoNameCol < 0 Then iMapOrderNoNameCol = i
                                         If UCase([Declare]) = UCase(sMapORderDateName) And Len(sMapORderDateName) > 0 _
-                                                            And iMapOrderDateNameCol > -1 Then iMapOrderDateNameCol = i
+                                                            And iMapOrderDateNameCol < 0 Then iMapOrderDateNameCol = i
                                         ' ii counts the slots assigned, and the check after the
                                         ' loop uses this count.
                                         ii += 1
