@@ -173,7 +173,7 @@ fnd:
 
             iFlds = UBound(AR)
             For s = 0 To iFlds
-                If VB.Left(AR(s), 1) = """" AndAlso VB.Right(AR(s), 1) = """" Then
+                If Len(AR(s)) > 1 AndAlso VB.Left(AR(s), 1) = """" AndAlso VB.Right(AR(s), 1) = """" Then
                     AR(s) = Replace(Mid(AR(s), 2, Len(AR(s)) - 2), """""", """")
                 End If
             Next
@@ -320,6 +320,7 @@ fnd:
                                 ' searched from 0 and "AB" from 1. An unmatched name is recorded
                                 ' as a bad line and left uncounted.
                                 idx = Len(cmnt) - 1
+                                If idx < 0 Then idx = UBound(ColNames) + 1
                                 For n = idx To UBound(ColNames)
                                     If cmnt = ColNames(n) Then
                                         TheNdxAR(p) = n
