@@ -548,7 +548,7 @@ Partial Module CommonHeadingsM
         pgmFSAddrNote = GenIndex
         GenIndex = GenIndex + 1
         PgmNamesAR(GenIndex) = "SCOUNTY"
-        pgmFBCounty = GenIndex
+        pgmFSCounty = GenIndex
         GenIndex = GenIndex + 1
 
         PgmNamesAR(GenIndex) = "SCITY"
@@ -1276,7 +1276,7 @@ Partial Module CommonHeadingsM
         pgmFLineDiscountAmt19 = GenIndex
         GenIndex = GenIndex + 1
         PgmNamesAR(GenIndex) = "LineDiscountAmt20"
-        pgmFLineDiscountAmt10 = GenIndex
+        pgmFLineDiscountAmt20 = GenIndex
         GenIndex = GenIndex + 1
         ' Twenty per-line discount code slots follow the per-line amounts.
         PgmNamesAR(GenIndex) = "LineDiscountCode"
