@@ -95,10 +95,9 @@ Partial Module CommonHeadingsM
                                     icnt = icnt
                                 End If
                                 For nofcnt = 0 To pHowMany - 1
-                                    ' When FldsEndCol is positive, a column past it leaves the
-                                    ' function at once, skipping L1, so the result is False even
-                                    ' if earlier columns were already appended.
-                                    If FldsEndCol > 0 AndAlso pOffset + pNdxAR(pNdx + nofcnt) > FldsEndCol Then Exit Function
+                                    ' When FldsEndCol is positive, a column past it ends the
+                                    ' loop, keeping any columns already appended.
+                                    If FldsEndCol > 0 AndAlso pOffset + pNdxAR(pNdx + nofcnt) > FldsEndCol Then Exit For
 
 
                                     If pNdxAR(pNdx + nofcnt) >= 0 Then
@@ -203,9 +202,8 @@ L2:
             If pNdxAR(pNdx) < 0 Then Exit Function
             pOutIsDefined = True
             On Error Resume Next
-            ' This tests the module's Flds, not pFlds, so an empty Flds returns False even when
-            ' pFlds holds data.
-            If Flds Is Nothing OrElse Flds.Length < 1 Then Exit Function
+            ' This tests the passed pFlds, so an empty pFlds returns False.
+            If pFlds Is Nothing OrElse pFlds.Length < 1 Then Exit Function
             If UBound(pFlds) = 1 Then
                 icnt = icnt
             End If
@@ -414,7 +412,7 @@ L1:
                             ' An unknown name stops the loop and returns False, while fields
                             ' written for earlier names keep their new values.
                             If ndx < 0 Then
-                                pOutReason = "Field " & adatafld & " in not in the map"
+                                pOutReason = "Field " & xOpts(i) & " in not in the map"
                                 If pReportErr Then ErrorLogHandling.DoErrorsNoReturn(pOutReason, "ERROR" & vbTab & CStr(incntWorkingOn) & vbTab & vbTab & vbTab & pOutReason, "Click YES to continue, NO to terminate", MsgBoxStyle.YesNo, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
 
                                 Exit Function
