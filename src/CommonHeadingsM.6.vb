@@ -49,6 +49,7 @@ Partial Module CommonHeadingsM
             If (GetOthMapNm(PgmNamesAR(pgmFOrderTableName), PgmMapNmAR, othMapNmAR, i, DBTabNameOrders, False) = False) Then
                 i = i
             End If
+            DBTabNameOrders = Replace(DBTabNameOrders, "~", " ")
         End If
         i = Len(DBTabNameOrders)
         If DBTabNameOrders = "" Then
@@ -247,10 +248,11 @@ Err_Handler:
             Pos = 1
             Do Until Pos = 0 Or Pos >= Len(X)
                 n = 0
-                ' Both arrays start with upper bound 0, so this check ends the loop once one table
-                ' name has been stored.
+                ' Both arrays start with upper bound 0, so they are grown by one slot before each
+                ' further table name is stored.
                 If DBAliasNdx > UBound(DBsAliasAR) Then
-                    Exit Do
+                    ReDim Preserve DBsNamesAR(DBAliasNdx)
+                    ReDim Preserve DBsAliasAR(DBAliasNdx)
                 End If
                 ' UCase(X) has the same length as X, so a position found in the upper-cased text
                 ' indexes X directly. In "SELECT * FROM orders AS qbo JOIN x", Pos is 21, the
