@@ -90,7 +90,7 @@ Partial Module CommonM
             'Format Format by invoking format function w/ pDt as arg
             FromStr = Replace(FromStr, """", "")
             If IsDate(pDt) Then
-                ConvertToStoreDateTime = Format(pDt, FromStr)
+                ConvertToStoreDateTime = Format(CDate(pDt), FromStr)
             Else
                 ConvertToStoreDateTime = pDt
             End If
@@ -330,7 +330,7 @@ PROC_ERR:
             Rest1 = Replace(Replace(Rest1, "&quot;", "'"), "&nbsp;", " ")
             Rest1 = Replace(Replace(Rest1, "&copy;", " "), "&reg;", " ")
             Rest1 = Replace(Rest1, "&bull;", " ")
-            Rest1 = Replace(Replace(Replace(Rest1, "&rdquo;", "'"), "&ldquo;", "'"), "&rsquot;", "'")
+            Rest1 = Replace(Replace(Replace(Rest1, "&rdquo;", "'"), "&ldquo;", "'"), "&rsquo;", "'")
             ' &frac13; becomes a plain space, unlike the other fractions, which map to the Char
             ' fields.
             Rest1 = Replace(Replace(Replace(Replace(Replace(Rest1, "&frac34;", Char34), "&frac14;", Char14), "&frac12;", Char12), "&frac13;", " "), "&frac23;", Char23)
@@ -438,9 +438,8 @@ PROC_ERR:
                             i = i + 1
                         End If
                     Else
-                        ' The ";" is too far away, so the scan jumps to it instead of stepping
-                        ' through the span.
-                        i = i1
+                        ' The ";" is too far away, so the scan steps one character past the &.
+                        i = i + 1
                     End If
                 Else
                     i = i + 1
