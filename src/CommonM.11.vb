@@ -48,8 +48,8 @@ Partial Module CommonM
             s = Replace(s, Chr(190), " 3/4 ")
             s = Replace(s, Chr(193), "A")
             s = Replace(s, Chr(209), "N")
-            s = Replace(s, Chr(211), "o")
-            s = Replace(s, Chr(223), " ")
+            s = Replace(s, Chr(211), "O")
+            s = Replace(s, Chr(223), "ss")
             s = Replace(s, Chr(228), "a")
             s = Replace(s, Chr(229), "a")
             s = Replace(s, Chr(232), "e")
@@ -215,8 +215,8 @@ ErrorHandler:
 
     ''' <summary>
     ''' Decodes numeric character references such as "&amp;#39;" (decimal) and "&amp;#x4b;" (hex)
-    ''' into single characters. Each pass finds the first "&amp;#" and the first ";", splices in the
-    ''' decoded character, and restarts from the beginning of the string.
+    ''' into single characters. Each pass finds the next "&amp;#" after the previous one and the ";"
+    ''' after it, and splices in the decoded character.
     ''' </summary>
     Public Function ReplaceHexCtls(ByVal pS As Object) As String
 
@@ -260,6 +260,7 @@ ErrorHandler:
         LastLen = 4
         Dim TooLong As Boolean
         Dim icnt As Integer
+        Dim SrchFrom As Integer = 1
         ' The loop ends when no "&#" remains or after six passes, so at most six references are
         ' decoded per call.
         While Not (Ptr1 = 0 Or icnt > 5)
@@ -269,12 +270,13 @@ ErrorHandler:
             HexDigitConv = 0
             TooLong = False
 
-            Ptr1 = InStr(pOut, "&#")
+            Ptr1 = InStr(SrchFrom, pOut, "&#")
 
             If Ptr1 > 0 Then
+                SrchFrom = Ptr1 + 1
 
                 Ptr1 = Ptr1 + Len("&#")
-                Ptr2 = InStr(pOut, ";")
+                Ptr2 = InStr(Ptr1, pOut, ";")
 
                 ' Without a semicolon nothing is replaced, and the pass counter alone ends the
                 ' loop.
@@ -296,8 +298,8 @@ ErrorHandler:
 
                 End If
 
-                ' A reference with too many digits is left in place. Because the search restarts
-                ' at the start, it is found again on every remaining pass.
+                ' A reference with too many digits is left in place. The next pass searches on
+                ' from just after its "&", so it is not found again.
                 If Len1 < LastLen Then
                     Ptr2 = Ptr2 + 1
 
@@ -322,9 +324,9 @@ ErrorHandler:
                             End If
 
                         Next 'Find x number within 0-255
-                        ' A value above 256 stops the whole loop, so this reference and any later
+                        ' A value above 255 stops the whole loop, so this reference and any later
                         ' ones stay unconverted.
-                        If SumNdx > 256 Then
+                        If SumNdx > 255 Then
                             Exit While
                         End If
                         ctlStr = Chr(SumNdx)
@@ -366,7 +368,7 @@ ErrorHandler:
         Exit Function
     End Function
     Public Function IsNull(pV As Object) As Boolean
-        Return pV = VariantType.Null
+        Return pV Is Nothing OrElse TypeOf pV Is System.DBNull
 
     End Function
     ''' <summary>
@@ -426,8 +428,10 @@ ErrorHandler:
 
         On Error GoTo ErrorHandler
         CtlI = pCtl
+        If CtlI IsNot Nothing Then NameI = CtlI.Name
         Do While Not (CtlI Is Nothing Or TypeOf CtlI Is System.Windows.Forms.Form Or NameI = pStopAtName)
             CtlI = CtlI.Parent
+            If CtlI IsNot Nothing Then NameI = CtlI.Name
         Loop
 
         Return CtlI
@@ -532,7 +536,7 @@ ErrorHandler:
         End If
 
         tOpts = Mid(pOpt, Len(ParseSimpleCon) + 1)
-        If Left(tOpts, 1) <> "(" And Right(tOpts, 1) <> ")" Then
+        If Left(tOpts, 1) <> "(" Or Right(tOpts, 1) <> ")" Then
             pOutReason = "Parse Simple error - missing parens " & pOpt
             Exit Function
         End If
@@ -542,8 +546,9 @@ ErrorHandler:
         sAR = Split(tOpts, ",")
         sarCnt = UBound(sAR)
         ' The options must split into exactly two parts, so a comma cannot serve as the delimiter.
-        ' This failure is only logged and leaves pOutReason empty.
+        ' This failure is logged and also recorded in pOutReason.
         If sarCnt <> 1 Then
+            pOutReason = "Parse Simple error - invalid opts " & pOpt
             fnDebug("Parse Simple error - invalid opts " & pOpt, 5, False, True, True, False, False, 100000, 10000000L)
             Exit Function
         End If
