@@ -58,6 +58,7 @@ Partial Module CommonM
         ' The input must have ":" as its second character. For "a:2:{i:0;...}", k is 4, howMany is
         ' 2, and j4 becomes 6, the first character after "{".
         If Mid(p, j4 + 1, 1) <> ":" Then
+            nestingSw = -3
             Return False
         End If
         k = InStr(j4 + 2, p, ":")
@@ -114,28 +115,41 @@ Partial Module CommonM
                         j4 = endPos + 2
                         k = k
 
-                    ' Handles s:len:"text". The value is taken up to the next ";" and surrounding
-                    ' quotes are removed, so s:5:"19367"; yields 19367. The declared length is
-                    ' read into col.
+                    ' Handles s:len:"text". The value is taken using the declared length, read
+                    ' into col, and surrounding quotes are removed, so s:5:"19367"; yields 19367.
                     Case "s"
                         j4 = j4 + 2
                         k = InStr(j4, p, ":")
                         If k = 0 Then
+                            nestingSw = -3
                             Return False
                         End If
                         j2 = Mid(p, j4, k - j4)
                         col = Val(j2)
                         j4 = k + 1
-                        k = InStr(j4, p, ";")
+                        k = j4 + col + 2
+                        ' The declared length counts bytes; where it does not end at the closing
+                        ' quote and ";" (multi-byte characters), the value runs to the next quote
+                        ' and ";".
+                        If Mid(p, k - 1, 2) <> """;" Then
+                            k = InStr(j4 + 1, p, """;")
+                            If k = 0 Then
+                                nestingSw = -3
+                                Return False
+                            End If
+                            k = k + 1
+                        End If
                         x = Mid(p, j4, k - j4)
                         If (Right$(x, 1) = """") And (Left$(x, 1) = """") Then  ' strip off these double quotes
                             x = Mid(x, 2, Len(x) - 2)
                         End If
                         j4 = k + 1
+                        If colNdx > UBound(pOutPHPComplexAR, 2) Then ReDim Preserve pOutPHPComplexAR(UBound(pOutPHPComplexAR, 1), colNdx + 20)
                         pOutPHPComplexAR(rowBase + n, colNdx) = x
+                        If imgBaseNdx > UBound(pOutSimpleAR) Then ReDim Preserve pOutSimpleAR(imgBaseNdx + 20)
                         pOutSimpleAR(imgBaseNdx) = x
                         imgBaseNdx = imgBaseNdx + 1
-                        colNdx = 1
+                        colNdx = colNdx + 1
 
                     ' Integer and double tokens such as i:25; are stored as their text, "25"; a
                     ' missing ";" fails the parse.
@@ -143,17 +157,20 @@ Partial Module CommonM
                         j4 = j4 + 2
                         k = InStr(j4, p, ";")
                         If k = 0 Then
+                            nestingSw = -3
                             Return False
                         End If
                         x = Mid(p, j4, k - j4)
+                        If colNdx > UBound(pOutPHPComplexAR, 2) Then ReDim Preserve pOutPHPComplexAR(UBound(pOutPHPComplexAR, 1), colNdx + 20)
                         pOutPHPComplexAR(rowBase + n, colNdx) = x
+                        If imgBaseNdx > UBound(pOutSimpleAR) Then ReDim Preserve pOutSimpleAR(imgBaseNdx + 20)
                         pOutSimpleAR(imgBaseNdx) = x
                         imgBaseNdx = imgBaseNdx + 1
                         j4 = k + 1
-                        colNdx = 1
+                        colNdx = colNdx + 1
 
                     Case Else
-                        k = k
+                        j4 = j4 + 1
                 End Select
             Loop
         Next
@@ -175,6 +192,7 @@ ErrorR:
             Resume
         End If
         DoErrorsNoReturn(Msg, "ERROR" & vbTab & vbTab & vbTab & Msg, MsgYesNo, MsgBoxStyle.YesNo, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
+        nestingSw = -3
         Return False   ' no success
     End Function
 
@@ -413,7 +431,7 @@ ErrorR:
         If k < 3 Then Exit Function
         lcBrk = workOnAR(0)
         nthResolved = Val(workOnAR(1))
-        If nthResolved > k Then Exit Function
+        If nthResolved < 1 Then Exit Function
         nthResolved = nthResolved - 1
         justSearchString = workOnAR(2) & "," & workOnAR(3)
         inPR = pS
@@ -493,7 +511,7 @@ ErrorR:
         End If
 
         xx = Mid(pOpt, Len(ParseWdCon) + 1)
-        If Left(xx, 1) <> "(" And Right(xx, 1) <> ")" Then
+        If Left(xx, 1) <> "(" Or Right(xx, 1) <> ")" Then
             fnDebug("Parse Wd error - missing parens " & pOpt, 5, False, True, True, False, False, 100000, 10000000)
             Return ""
         End If
@@ -554,7 +572,7 @@ ErrorR:
                     ' With label "Count" and sep ":~", the value 5 becomes "Count: 5". Without a
                     ' label, the matched field name is used; without a sep, "=" is used.
                     If isTrue Then   ' if this is true then use the frstparam = to what they want, else return value
-                        If ar(3) <> "" Then
+                        If UBound(ar) >= 3 AndAlso ar(3) <> "" Then
                             If UBound(ar) >= 4 Then     ' number of parse identifiers (a`=b>) if > 3 then it has other than =
                                 out = out & ar(3) & Replace(ar(4), "~", " ") & y  ' Yyy`aa`bbb
                             Else
