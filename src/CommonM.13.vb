@@ -52,7 +52,7 @@ Partial Module CommonM
         End If
 
         ss = Mid(pOpt, Len(ParseWithinCon) + 1)
-        If Left(ss, 1) <> "(" And Right(ss, 1) <> ")" Then
+        If Left(ss, 1) <> "(" Or Right(ss, 1) <> ")" Then
             pOutReason = "Parse Within error - missing parens " & pOpt
             GoTo 0
         End If
@@ -92,14 +92,15 @@ Partial Module CommonM
         For z = 1 To Len(pS)
             zC = zC + 1
 
-            ' Each pass finds the next left delimiter at or after z; content starts one character
+            ' Each pass finds the next left delimiter at or after z; content starts just
             ' past it and runs up to the next right delimiter.
             sI = InStr(z, pS, lDlm, CompareMethod.Binary)
             If sI = 0 Then
+                If isN = 0 AndAlso zC > 1 Then Exit For
                 pOutReason = "Start DLM not found "
                 GoTo 0
             End If
-            sI = sI + 1
+            sI = sI + Len(lDlm)
             eI = InStr(sI, pS, rDlm, CompareMethod.Binary)
             If eI = 0 Or sI > eI Then
                 pOutReason = "End DLM not found or out of place "
@@ -207,10 +208,11 @@ L0:     '========================================
         '======================
         If UCase(pOpt).StartsWith(ParseInMiddleCon.ToUpper) = False Then
             pOutReason = "Parse Within error - not parseWithin " & pOpt
+            GoTo 0
         End If
 
         ss = Mid(pOpt, Len(ParseInMiddleCon) + 1)
-        If Left(ss, 1) <> "(" And Right(ss, 1) <> ")" Then
+        If Left(ss, 1) <> "(" Or Right(ss, 1) <> ")" Then
             pOutReason = "Parse Within error - missing parens " & pOpt
             GoTo 0
         End If
@@ -251,7 +253,7 @@ L0:     '========================================
             X9(0) = ""
             ReDim Preserve X9(X9.Length - 2)
             x = Join(X9, aa)
-            If Left(x, 1) = aa Then x = Mid(x, 2)
+            If Left(x, Len(aa)) = aa Then x = Mid(x, Len(aa) + 1)
 
             If sT <> "" Then
                 x = Replace(x, sT, rT)
@@ -339,10 +341,11 @@ L0:     '========================================
         '======================
         If UCase(pOpt).StartsWith(ParseInMiddleCon.ToUpper) = False Then
             pOutReason = "Parse Within error - not parseWithin " & pOpt
+            GoTo 0
         End If
 
         ss = Mid(pOpt, Len(ParseInMiddleCon) + 1)
-        If Left(ss, 1) <> "(" And Right(ss, 1) <> ")" Then
+        If Left(ss, 1) <> "(" Or Right(ss, 1) <> ")" Then
             pOutReason = "Parse Within error - missing parens " & pOpt
             GoTo 0
         End If
@@ -375,7 +378,7 @@ L0:     '========================================
             X9(0) = ""
             ReDim Preserve X9(X9.Length - 2)
             x = Join(X9, aa)
-            If Left(x, 1) = aa Then x = Mid(x, 2)
+            If Left(x, Len(aa)) = aa Then x = Mid(x, Len(aa) + 1)
 
             If sT <> "" Then
                 x = Replace(x, sT, rT)
@@ -435,7 +438,7 @@ L0:     '========================================
         ' joiner, offset, suffix separator; "~" stands for a space in the last two and in the
         ' joiner.
         ss = Mid(pOpt, Len(ParseWdCon) + 1)
-        If Left(ss, 1) <> "(" And Right(ss, 1) <> ")" Then
+        If Left(ss, 1) <> "(" Or Right(ss, 1) <> ")" Then
             fnDebug("Parse Wd error - missing parens " & pOpt, 5, False, True, True, False, False, 100000, 10000000L)
             Exit Function
         End If
@@ -512,7 +515,7 @@ L0:     '========================================
                     '=============
 
                     If TF = True Then
-                        If AR9(3) <> "" Then
+                        If UBound(AR9) >= 3 AndAlso AR9(3) <> "" Then
 
                             If UBound(AR9) >= 4 Then
                                 ParseWd = ParseWd & AR9(3) & Replace(AR9(4), "~", " ") & rC
@@ -577,8 +580,11 @@ L0:    '========================================
 
         '=======================
         FileOpen(1, "z:\php.txt", OpenMode.Input, OpenAccess.Read, OpenShare.Shared)
-        s = LineInput(1)
-        FileClose(1)
+        Try
+            s = LineInput(1)
+        Finally
+            FileClose(1)
+        End Try
         s1 = "PARSEPHPARSIMPLE(Color,2)"
 
 
