@@ -150,10 +150,8 @@ Partial Module CommonM
                                 OrElse (templateDate >= CDate(pTemplateMinDateStr)) _
                                 OrElse (pTemplateMinDateStr = "") _
                             ) _
-                            AndAlso
-                            (CDate(pTemplateMinDateStr) <= templateDate)
                         ) _
-                        OrElse (strVersion < templateVer) Then
+                        OrElse (templateVer < strVersion) Then
                         ' this template is legacy
                         Msg = aaaBase.FormStores.cboCart(aaaBase.ThisStoreNdx).Text _
                          & " Template for Interface " & aaaBase.FormStores.cboStoreCurrent.Text _
@@ -364,7 +362,7 @@ L0:
             ' rule whose number part is not numeric is ignored.
             OptStr = CommonHeadingsM.GetOptIfThere(pNdx)
             If OptStr <> "" Then
-                OptStr = Replace(OptStr, """", """")
+                OptStr = Replace(OptStr, """", "")
                 WF = Trim(Mid(OptStr, 2))
                 Op = Left(OptStr, 1)
                 If IsNumeric(WF) Then
