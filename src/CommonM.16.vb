@@ -170,8 +170,8 @@ CatchErr:
     End Function
 
     ''' <summary>
-    ''' The index checks below use pWhich as passed; a negative pWhich is replaced by pgmFPHONE only
-    ''' after TheNdxAR(pWhich) has been checked. GetFldIfThere is not given pFlds, so only the
+    ''' A negative pWhich is replaced by pgmFPHONE before the index checks below. GetFldIfThere
+    ''' is not given pFlds, so only the
     ''' fallback scan reads pFlds.
     ''' </summary>
     Public Function GetPhoneNo(Optional pWhich As Integer = -3,
@@ -184,6 +184,7 @@ CatchErr:
         ' If no array is supplied, the shared Flds is used. If that is also Nothing, or the index
         ' is negative or past the end, nothing is looked up and "" is returned after the exit log.
         If pFlds Is Nothing Then pFlds = Flds
+        If pWhich < 0 Then pWhich = pgmFPHONE
         If pFlds Is Nothing OrElse TheNdxAR(pWhich) < 0 Then
         ElseIf TheNdxAR(pWhich) <= UBound(pFlds) Then
             Select Case pWhich
