@@ -196,7 +196,7 @@ Err_:
 
             Else
                 lNo = ""
-                lWithT = pSep & lName.ToLower & pSep
+                lWithT = pSep & lName.ToLower & pSep & "*"
                 For Each CTL In pControl.Controls
                     If CTL.Name.ToLower Like lWithT Then
                         pListOf.add(CTL)
@@ -302,6 +302,8 @@ Err_:
             AddHandler client.DownloadProgressChanged, AddressOf client_DownloadProgressChanged
             AddHandler client.DownloadFileCompleted, AddressOf client_DownloadFileCompleted
             client.DownloadFileAsync(New Uri(pURL), pFFn)
+            GetWebFile = True
+            GoTo lExit
         Else
             lCurr = lTempFFn & lFn
             If lTempFFn <> lFld Then 'using temp folder (program files==adminmode?)
@@ -336,6 +338,7 @@ Err_:
         End If
 
 lExit:
+        If client IsNot Nothing AndAlso Not (pAsync AndAlso GetWebFile) Then client.Dispose()
         Call fnDebug("Get Web File Exit " & GetWebFile & " " & pOutReason)
 
 
@@ -377,6 +380,7 @@ err_:
         End If
 
 lExit:
+        If TypeOf eventSender Is WebClient Then CType(eventSender, WebClient).Dispose()
         Exit Sub
 Err_:
         Ern = Err.Number
@@ -471,8 +475,8 @@ Err_:
 
                 For j = 0 To lLast
                     CBO.Items.Add(pCBOListOf(0).Items(j).ToString)
-                    If pDoLeft Then CBO.Left = pCBOListOf(0).Left
                 Next
+                If pDoLeft Then CBO.Left = pCBOListOf(0).Left
             End If
             If pTextIsFirst AndAlso CBO.Items.Count > 0 Then CBO.SelectedIndex = 0
         Next
