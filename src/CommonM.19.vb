@@ -308,6 +308,7 @@ L1:             If t > 0 Then Sleep(t)
                     frmMain.lblMsg.Refresh()
                 End If
                 Timerstop = DateAndTime.Timer : TimerDiff = Timerstop - TimerStart
+                If TimerDiff < 0 Then TimerDiff = TimerDiff + 86400
                 fnDebug("Web Comm- Navigate loop status =" & .ReadyState, 5, False, True, True, False, False, 100000, 10000000L)
                 ' The timeout is compared in seconds against frmSettings.txtWebDelay, a different
                 ' setting from the per-pass pause read from FormSettings.
