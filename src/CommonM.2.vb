@@ -63,6 +63,28 @@ Partial Module CommonM
         ' as it stands at this point.
         OSCommon.iniFFnInUserData = OSCommon.UserLorveTorProdPath & "VelmeLor.ini"
         iniFFnInPgmfiles = INIFFn
+        ' When MyComputer is False, the drive part of LorveTorPath is replaced with the drive the
+        ' program runs from. For example, "D:\Sys\" with the program on "C:" keeps Mid from
+        ' position 3, "\Sys\", giving "C:\Sys\".
+        If MyComputer = False Then
+            DatafoldK = SysFileObj.GetDriveName(OSCommon.LorveTorPath)
+            Dim myDrive As String = SysFileObj.GetDriveName(My.Application.Info.DirectoryPath) ' is Intuit/POSeI/ check create module for debug
+            If DatafoldK <> myDrive Then
+                OSCommon.LorveTorPath = myDrive & Mid(OSCommon.LorveTorPath, Len(myDrive) + 1)
+            End If
+        End If
+
+        If Right(OSCommon.LorveTorPath, 1) <> "\" Then
+            OSCommon.LorveTorPath = OSCommon.LorveTorPath & "\"
+        End If
+        ' An empty ProdPath defaults to a VelmeLor folder under LorveTorPath. Both paths are
+        ' forced to end with a backslash, because file names are appended to them directly.
+        If OSCommon.ProdPath = "" Then
+            OSCommon.ProdPath = OSCommon.LorveTorPath & "VelmeLor\"
+        End If
+        If Right(OSCommon.ProdPath, 1) <> "\" Then
+            OSCommon.ProdPath = OSCommon.ProdPath & "\"
+        End If
         DataPath = OSCommon.ProdPath & "Data\"
         If My.Computer.FileSystem.DirectoryExists(DataPath) = False Then
             MkDir(DataPath)
@@ -206,28 +228,6 @@ Partial Module CommonM
         DoingForIntuitBol = False
 
         DoingForIntuitBol = False
-        ' When MyComputer is False, the drive part of LorveTorPath is replaced with the drive the
-        ' program runs from. For example, "D:\Sys\" with the program on "C:" keeps Mid from
-        ' position 3, "\Sys\", giving "C:\Sys\".
-        If MyComputer = False Then
-            DatafoldK = SysFileObj.GetDriveName(OSCommon.LorveTorPath)
-            Dim myDrive As String = SysFileObj.GetDriveName(My.Application.Info.DirectoryPath) ' is Intuit/POSeI/ check create module for debug
-            If DatafoldK <> myDrive Then
-                OSCommon.LorveTorPath = myDrive & Mid(OSCommon.LorveTorPath, Len(myDrive) + 1)
-            End If
-        End If
-
-        If Right(OSCommon.LorveTorPath, 1) <> "\" Then
-            OSCommon.LorveTorPath = OSCommon.LorveTorPath & "\"
-        End If
-        ' An empty ProdPath defaults to a VelmeLor folder under LorveTorPath. Both paths are
-        ' forced to end with a backslash, because file names are appended to them directly.
-        If OSCommon.ProdPath = "" Then
-            OSCommon.ProdPath = OSCommon.LorveTorPath & "VelmeLor\"
-        End If
-        If Right(OSCommon.ProdPath, 1) <> "\" Then
-            OSCommon.ProdPath = OSCommon.ProdPath & "\"
-        End If
         ewsFile = "Main ProdPath =" & OSCommon.ProdPath
 
         Call fnDebug(ewsFile, 5)
