@@ -257,7 +257,7 @@ chkIniRead:
                         lcTag = "" : lcTag2 = lcTag
                     Else
                         lcKeyVal = Mid(lcForm2, 2, Len(lcForm2) - 2)
-                        lcTag = Mid(lcSysSaveSetting, 2, Len(lcForm2) - 2)
+                        lcTag = Mid(lcS1, 2, Len(lcForm2) - 2)
                         lcTag2 = lcTag
                     End If
                 Else
@@ -413,6 +413,7 @@ chkIniRead:
                             GoTo fineachini
                         Else
                             ValErrCnt = ValErrCnt - 1
+                            GoTo fineachini
                         End If
 
                     End If
@@ -536,7 +537,7 @@ chkctlsloop:
                                 If KeyVal = "" Or Val(KeyVal) > 1 Then
                                     ctlCount = ctlCount + 1
                                     If ctlCount < 20 Then
-                                        ValErr = ValErr & KeyVal & ", " & "[" & ConName & "] #" & LineNo2 & " " & Mid(CBO.Text, 4) & lcSysSaveSetting & NL
+                                        ValErr = ValErr & KeyVal & ", " & "[" & ConName & "] #" & LineNo2 & " " & Mid(CHK.Text, 4) & lcSysSaveSetting & NL
                                     End If
                                     GoTo fineachini
                                 End If
@@ -633,6 +634,14 @@ chkctlsloop:
                                             GoTo fineachini
                                         End If
                                     End If
+                                    If Len(KeyVal) = 0 Then
+                                        For e = 0 To CBO.Items.Count - 1
+                                            If CBO.Items(e).ToString = lcValue Then
+                                                CBO.SelectedIndex = e
+                                                GoTo fineachini
+                                            End If
+                                        Next
+                                    End If
                                     If CBO.DropDownStyle = ComboBoxStyle.DropDown Then
                                         CBO.Items.Add(lcValue)
                                     Else
@@ -651,7 +660,7 @@ chkctlsloop:
                                 If My.Computer.FileSystem.DirectoryExists(KeyVal) Then
                                     DIR.Path = KeyVal
                                 Else
-                                    InvalidIni = InvalidIni & lcLine & NL
+                                    InvalidIni = InvalidIni & lcSysSaveSetting & NL
                                 End If
                                 GoTo fineachini
 
@@ -729,10 +738,20 @@ chkctlsloop:
                                                     GoTo fineachini
                                                 End If
                                             Next
+                                        Else
+                                            GoTo fineachini
                                         End If
                                     Else
                                         e = Val(lcKeySub)
+                                        On Error Resume Next
                                         LST.SetSelected(e, True)
+                                        Ern = Err.Number
+                                        Erd = Err.Description
+                                        On Error GoTo ctlerr
+                                        If Ern Then
+                                            fnDebug("Readini Error " & CurForm.Name & " Err=" & Ern & " " & Erd & " " & ctlname & " " & lcSysSaveSetting, 5, False, True, True, False, False, 100000, 10000000L)
+                                        End If
+                                        GoTo fineachini
                                     End If
 
                                     ' An item name that was not found is added. The search loop
@@ -764,7 +783,7 @@ chkctlsloop:
                                     If e > 0 And i > 0 Then
 
                                         e = InStr(KeyVal, " ")
-                                        KeyVal = Trim(Left(KeyVal, e - 1))
+                                        KeyVal = Trim(Mid(KeyVal, e + 1))
 
                                     ElseIf e > 0 And i = 0 Then
                                         On Error Resume Next
@@ -894,7 +913,7 @@ ReportErrs:
             If ValErr <> "" AndAlso pReportIniValErr Then
                 Msg = "The following ini Values were not found in QBPOS but where in the config file. Usaully occurs when something in QBPOS changes and do not settings in this program YOU SHOULD CHECK YOUR SETTINGS. Continue?" & vbCrLf & ValErr
                 ' ctlCount at 20 or more means that entries were left out of the lists shown.
-                If ctlCount >= 20 Then Msg = Msg & vbCrLf & "Only the first " & ctlCount & " were shown"
+                If ctlCount >= 20 Then Msg = Msg & vbCrLf & "Only the first 19 of " & ctlCount & " were shown"
                 DoErrorsNoReturn(Msg, "WARNING" + vbTab + vbTab + vbTab + vbTab + Msg, MsgYesNo, MsgBoxStyle.YesNo, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
 
             End If
