@@ -24,7 +24,7 @@ Partial Module CommonM
             ParseIt = ParseItPrev(pS, pFlds, pDLM, pStartNo, pOkToRedim, pOutIFlds)
         Else
             'standard
-            ParseIt = ParseCSV(pS, pFlds, pDLM, pOkToRedim, 90, True, pStartNo, pOutIFlds)
+            ParseIt = ParseCSV(pS, pFlds, pDLM, pOkToRedim, 90, pTrim, pStartNo, pOutIFlds)
         End If
 
         ' Writes a debug line only when the chosen parser returns False or pOutReason has text; a
@@ -52,7 +52,7 @@ ErrorHandler:
         On Error GoTo ErrorHandler
 
         WhereAT = "TestFld"
-        ' This line exists only to test pFlds; if it is not an array, the handler catches error 13
+        ' This line exists only to test pFlds; if it is not an array, the handler catches the error
         ' (because WhereAT is "TestFld"), allocates slots 0 to 100, and carries on from the next
         ' statement.
         X = UBound(pFlds)
@@ -123,7 +123,7 @@ ErrorHandler:
 200:    Ern = Err.Number
         Erd = Err.Description
         Msg = "Parse it err=" & Ern & " " & Erd
-        If WhereAT = "TestFld" And Ern = 13 Then 'not an array
+        If WhereAT = "TestFld" Then 'not an array
             ReDim pFlds(100)
             Resume Next
         End If
