@@ -299,7 +299,7 @@ ErrHand:
             Do While success <> 0
                 Dim filTest As String = StripNulls(WFD.cFileName)
                 If filTest <> "." And filTest <> ".." And (GetFileAttributes(path & filTest) And FILE_ATTRIBUTE_DIRECTORY) <> FILE_ATTRIBUTE_DIRECTORY Then
-                    MySize = MySize + (WFD.nFileSizeHigh * -1) + WFD.nFileSizeLow
+                    MySize = MySize + (WFD.nFileSizeHigh * 4294967296.0#) + (WFD.nFileSizeLow And &HFFFFFFFFL)
                     pOutFileCount += 1
                     FileTimeToLocalFileTime(WFD.ftCreationTime, testDFT)
                     FileTimeToSystemTime(testDFT, SysDFT)
@@ -400,9 +400,9 @@ ErrHand:
         ' pUseTextWrite, so such text goes through the TextStream writer and other text goes
         ' through FileOpen and PrintLine.
         B = InStr(pS, "UTF-16") > 0
-        ' pUTF16 is True unless CartProfile is "weltaVio", and pSkipReplace is True, so this path
-        ' never converts special characters.
-        XMLWriteToFile(pS, pNL, pEnding, Fn, B, CartProfile <> "weltaVio", True, True)
+        ' pUTF16 is True only when B is True and CartProfile is not "weltaVio", and pSkipReplace is
+        ' True, so this path never converts special characters.
+        XMLWriteToFile(pS, pNL, pEnding, Fn, B, B And CartProfile <> "weltaVio", True, True)
 
         Return True
     End Function
