@@ -74,12 +74,12 @@ Partial Module CommonM
         ' "yyyymmdd" becomes "yyyy-mm-dd".
         outStr = Left(dtStr, 4) & "-" & Mid(dtStr, 5, 2) & "-" & Mid(dtStr, 7, 2)
         sepPos = InStr(dtStr, "_")
-        ' An underscore in dtStr means a time part is present, and timeStr is then parsed to
-        ' replace the time passed in.
+        ' dtStr always ends in "_hhmmss" and timeStr holds that time, which replaces the time
+        ' passed in. It is appended only when pDate has a time of day or pTime is given.
         If sepPos > 0 Then
             timeVal = CDate(timeStr)
         End If
-        If Not IsNothing(timeVal) Then
+        If pTime <> Nothing OrElse pDate.TimeOfDay <> TimeSpan.Zero Then
             hr = Hour(timeVal)
             mn = Minute(timeVal)
             sc = Second(timeVal)
@@ -141,21 +141,33 @@ L6:
         Else
             mins = mins + D
         End If
-        ' Each overflow step runs a single time, carrying seconds into minutes, minutes into
+        ' Each overflow step repeats until its field is in range, carrying seconds into minutes, minutes into
         ' hours and hours into the next day. Example: a base of 23:50:00 plus 15 minutes gives
         ' 65 minutes, then 5 minutes with hour 24, then hour 0 on the following day.
-        If secs > 59 Then
+        Do While secs > 59
             mins = mins + 1
             secs = secs - 60
-        End If
-        If mins > 59 Then
+        Loop
+        Do While secs < 0
+            mins = mins - 1
+            secs = secs + 60
+        Loop
+        Do While mins > 59
             mins = mins - 60
             hrs = hrs + 1
-            If hrs > 23 Then
-                hrs = hrs - 24
-                dayDate = Date.FromOADate(dayDate.ToOADate + 1)
-            End If
-        End If
+        Loop
+        Do While mins < 0
+            mins = mins + 60
+            hrs = hrs - 1
+        Loop
+        Do While hrs > 23
+            hrs = hrs - 24
+            dayDate = Date.FromOADate(dayDate.ToOADate + 1)
+        Loop
+        Do While hrs < 0
+            hrs = hrs + 24
+            dayDate = Date.FromOADate(dayDate.ToOADate - 1)
+        Loop
         ' The fields are joined without padding, so pOutTime reads like "0:5:0". pTo holds the
         ' combined date and time as a string.
         timeStr = hrs & ":" & mins & ":" & secs
