@@ -125,7 +125,7 @@ Partial Module CommonM
     End Function
 
 
-    Public Const TIME_ZONE_ID_UNKNOWN As Integer = 1
+    Public Const TIME_ZONE_ID_UNKNOWN As Integer = 0
     Public Const TIME_ZONE_ID_STANDARD As Integer = 1
     Public Const TIME_ZONE_ID_DAYLIGHT As Integer = 2
     Public Const TIME_ZONE_ID_INVALID As Integer = -1
@@ -602,7 +602,7 @@ Partial Module CommonM
     Public Const ErrCntEn As Short = 0
 
     ''' <summary>
-    ''' Indexes into count arrays such as TheCountsAR. All named indexes fall between 0 and 29,
+    ''' Indexes into count arrays such as TheCountsAR. All named indexes fall between 0 and 30,
     ''' below TCCntMaxEn (50), and 2 to 4, 8, 9 and 18 have no name.
     ''' </summary>
     Public Const WarnCntEn As Short = 1
@@ -626,7 +626,7 @@ Partial Module CommonM
     Public Const TCItemsQtyUpdateFailedEn As Short = 25
     Public Const TCItemsQtyUpdatedEn As Short = 26
     Public Const TCItemsQtyReqBlocksSentEn As Short = 27
-    Public Const TCItemsQtyReqBlocksResponedEn As Short = 28
+    Public Const TCItemsQtyReqBlocksResponedEn As Short = 30
     Public Const TCItemsQtyItemsSentEn As Short = 28
     Public Const TCUpLoadFailsEn As Short = 29
     Public Const TCCntMaxEn As Short = 50
