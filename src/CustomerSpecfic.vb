@@ -116,7 +116,7 @@ GoDoneUpItemGroup:
             If ItemNdx > -1 Then  'unnecessary but for safety
                 ' The "~~~" prefix on the list ID, together with the done flag, records the entry
                 ' as handled.
-                ItemChangedListIDAR(ItemNdx) = "~~~" & ItemChangedListIDAR(ItemNdx)
+                If Left(ItemChangedListIDAR(ItemNdx), 3) <> "~~~" Then ItemChangedListIDAR(ItemNdx) = "~~~" & ItemChangedListIDAR(ItemNdx)
                 ItemChangedDoneBolAR(ItemNdx) = True
                 'any suffix that is not a subitem (or a special item) is halted here only at the END!
                 'the first non subitems SKUis the MAIN PARENT sku that children look for and get WooPID as parent
@@ -149,7 +149,7 @@ ErrHand:
         ' statement.
         If MyTesting = True Then
             Stop
-            If retB = 70 Then
+            If Ern = 70 Then
                 retB = MsgBox("The file below is locked by another process. Please release the file then hit YES, no to terminate" & vbCrLf & TheFFN, MsgBoxStyle.YesNoCancel)
                 If retB = 2 Then
                     aaaBase.FormWebUpload.lblMsg.Text = "Canceled"
@@ -165,9 +165,9 @@ ErrHand:
             End If
             Resume
         End If
-        ' When the shared retB holds 70, the user is asked to release a locked file and Resume
+        ' When the error number is 70, the user is asked to release a locked file and Resume
         ' retries the failing statement. Answering No (7) closes the program through CloseEnd.
-        If retB = 70 Then
+        If Ern = 70 Then
             retB = MsgBox("The file below is locked by another process. Please release the file then hit YES, no to terminate" & vbCrLf & TheFFN, MsgBoxStyle.YesNoCancel)
             If retB = 2 Then
                 aaaBase.FormWebUpload.lblMsg.Text = "Canceled"
@@ -183,7 +183,8 @@ ErrHand:
             Resume Next
         End If
         ' Any other error is handed back in pOutReason and shown to the user, and the function
-        ' leaves through DoneExit. Its return value keeps whatever was set before the error.
+        ' leaves through DoneExit. Its return value is set to -2.
+        DoUploadQtySpecialSuffixes = -2
         pOutReason = Msg
         DoErrorsNoReturnCancelStop(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
         If retB = 2 Then
