@@ -20,6 +20,7 @@ Module CustomerSpecific
         Dim sOut As Object
         Dim iFlds As Object
         Dim Nt As Object
+        On Error GoTo ItemParseEdi_Err
         RET = False
         ItemParseEIS = RET
         ' pOutAR starts with two slots and grows on demand; L counts the lines written.
@@ -43,7 +44,7 @@ Module CustomerSpecific
                 If v2 > 0 Then
                     Util = Left(Util, v1 - 1) & Mid(Util, v2 + 1)
                 Else
-                    v1 = v1
+                    v1 = 0
                 End If
             End If
         Loop
@@ -137,7 +138,7 @@ contit:
         ReDim Preserve pOutAR(L + 4)
         ' Totals are read as label/value pairs. Amounts are taken as absolute values and those
         ' under 0.01 are skipped, as are Sub-total and Total, which have no branch.
-        For v1 = v1 To v2 Step 2
+        For v1 = v1 To v2 - 1 Step 2
             Nt = Math.Abs(FixVal(sAR(v1 + 1), False, True))
             If Nt < 0.01 Then Continue For
             v2 = InStr(sAR(v1), ":")
