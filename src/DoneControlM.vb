@@ -331,7 +331,7 @@ Module DoneControlM
                 DoIt = False
                 RecIsPayment = OrderDoneIsPaymentBolAR(I)
                 If TempStr <> "" Then
-                    If OrderNoFrom <> "" Or OrderNoTo <> "" And isPayment = RecIsPayment Then
+                    If (OrderNoFrom <> "" Or OrderNoTo <> "") And isPayment = RecIsPayment Then
                         ' order is within bounds , then zero the CtlTo array and update the datetime
                         If OrderNoFrom <> "" And OrderNoTo <> "" Then
                             'Test - if less than from - go to next
@@ -382,7 +382,7 @@ Module DoneControlM
                                     DoIt = True
                                 End If
                             ElseIf DateFromStr <> "" And DateToStr <> "" Then
-                                If XX >= DateFrom Then
+                                If XX >= DateFrom And XX <= DateTo Then
                                     DoIt = True
                                 End If
                             End If
@@ -466,8 +466,8 @@ Module DoneControlM
                         If Not CommonM.B Then
                             OrderDoneCtlAR(OrderDoneNdx) = OrderNoFrom
                             OrderDoneCtlToAR(OrderDoneNdx) = OrderNoTo
-                            If OrderNoTo = "" Then
-                                OrderNoTo = "-992"
+                            If OrderDoneCtlToAR(OrderDoneNdx) = "" Then
+                                OrderDoneCtlToAR(OrderDoneNdx) = "-992"
                             End If
                             OrderDoneTrnsDateStrAR(OrderDoneNdx) = "" 'maybe if we can find it
                             OrderDoneDateTimeMarkedStrAR(OrderDoneNdx) = CStr(Now)
@@ -698,8 +698,8 @@ localerr:
             ' Put it in and/or set the Done for this.
             x = Array.IndexOf(OrderDoneCtlAR, pID)
             If x >= 0 Then
-                If OrderDoneTxnIDAR(RecNdx) = pTxnID Then
-                    If OrderDoneTrnsTypeStrAR(RecNdx) = pTrnsTypeStr Then
+                If OrderDoneTxnIDAR(x) = pTxnID Then
+                    If OrderDoneTrnsTypeStrAR(x) = pTrnsTypeStr Then
                         RecNdx = x
                     End If
                 End If
@@ -1738,7 +1738,7 @@ localerr:
             pOutRecordID = DoneCtlGetRecord(pOrderID, pStoreNdx, "", pWhich, pOutReason)
         End If
 
-        If OrderDoneTxnIDAR Is Nothing Then
+        If (pWhich = "" AndAlso OrderDoneTxnIDAR Is Nothing) OrElse (pWhich <> "" AndAlso xOrderDoneTxnIDAR Is Nothing) Then
             pOutReason = "Done control is nothing "
         ElseIf pWhich = "" Then
             If pOutRecordID > -1 Then
