@@ -325,12 +325,14 @@ L0:
                                     & vbTab & vbTab & vbTab & pMsg)
                             Case 3
                                 ' The type is the tab caption unless the message has a fifth
-                                ' field. The name comes from sAR(2), so fewer than three fields
-                                ' raises an index error that goes to L0.
+                                ' field. The name comes from sAR(2) when there are at least three
+                                ' fields, and otherwise from the resolved name.
                                 TmpSS = .SSTab1.TabPages(iSev).Text
                                 If UBound(sAR) > 3 Then TmpSS = sAR(4)
+                                TmpS = pName2
+                                If UBound(sAR) > 1 Then TmpS = sAR(2)
 
-                                .DoViewAddOther(sAR(0), sAR(2), pRefNo2, pAmtStr2, pDate2, TmpSS, vbTab & vbTab _
+                                .DoViewAddOther(sAR(0), TmpS, pRefNo2, pAmtStr2, pDate2, TmpSS, vbTab & vbTab _
                                     & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab _
                                     & vbTab & vbTab & vbTab & pMsg)
                             Case Else
@@ -404,9 +406,11 @@ L0:
         If (ErrLogOpened = True) Then
 
             ' The note is logged only when the company file name differs from the previous call,
-            ' because sLastCompanyFile is updated at the end.
-            If (sLastCompanyFile <> (QBCompanyFileNameCurr)) AndAlso QBCompanyFileNameCurr <> "" Then _
-                          WriteLog("INFO" & vbTab & vbTab & vbTab & "Now using QB Company File Name=" & vbTab & QBCompanyFileNameCurr, True)
+            ' because sLastCompanyFile is updated before the note is written.
+            If (sLastCompanyFile <> (QBCompanyFileNameCurr)) AndAlso QBCompanyFileNameCurr <> "" Then
+                sLastCompanyFile = QBCompanyFileNameCurr
+                WriteLog("INFO" & vbTab & vbTab & vbTab & "Now using QB Company File Name=" & vbTab & QBCompanyFileNameCurr, True)
+            End If
 
 
             ' WriteLog can reach WriteErr again and refill the shared ErrLogFlds with the
@@ -497,7 +501,8 @@ L0:
         pMsg += vbCrLf _
         & "Rec#=" & InCntWorkingOn & ", Name=" & TheName & ", Ref#=" & TheRefNo
         If pErrCode = "" Then pErrCode = "ERROR"
-        ' The file line begins with the fields FillData last left in ErrLogFlds, followed by the
+        FillData(pErrCode, pMsg)
+        ' The file line begins with this message's fields from FillData, followed by the
         ' code, record, name, reference and message.
         pMsgFile = Join(ErrLogFlds, vbTab) _
             & vbTab & pErrCode _
@@ -505,7 +510,6 @@ L0:
             & vbTab & TheName _
             & vbTab & TheRefNo _
             & vbTab & pMsg
-        FillData(pErrCode, pMsg)
 
         ' Only the first pass counts the error, because pCountErrs is Not retBL. If the user picks
         ' pTermOn and then declines to terminate, the box is shown again. The loop ends on any
