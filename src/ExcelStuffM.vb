@@ -95,6 +95,10 @@ L1:     Ern = Err.Number
                 ' once per attempt.
                 Resume LTryOpen
             End If
+            If objApp IsNot Nothing Then
+                objApp.Quit()
+                objApp = Nothing
+            End If
             ErrorLogHandling.DoErrorsNoReturn(Msg, "ERROR" & vbTab & vbTab & vbTab & vbTab & Msg, "Click YES to continue, NO to terminate", MsgBoxStyle.YesNo, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
         End If
 
