@@ -50,6 +50,8 @@ Module FTPModule
         End Using
 
         fnDebug("FTP Upload File done size=" & u.ContentLength, 5, False, True, True, False, False, 100000, 10000000)
+        LastFFn = pFFn
+        LastTime = Now()
         FtpUploadFile = True
 ProcessExit:
         fnDebug("FTP Upload File exit " & FtpUploadFile & " " & pOutReason, 5, False, True, True, False, False, 100000, 10000000)
@@ -85,8 +87,9 @@ ErrorHandler:
         Dim request As FtpWebRequest = WebRequest.Create(pURL)
         request.Credentials = New NetworkCredential(ftpUser, ftpPassword)
         request.Method = WebRequestMethods.Ftp.GetDateTimestamp
-        Dim response As FtpWebResponse = request.GetResponse()
-        Return response.LastModified
+        Using response As FtpWebResponse = request.GetResponse()
+            Return response.LastModified
+        End Using
     End Function
     ''' <summary>
     ''' Sends an FTP size request and returns True as soon as the server responds, with pOutFileSize
@@ -115,6 +118,8 @@ ErrorHandler:
             End If
 
             pOutFileSize = Val(ftpResponse.ContentLength)
+            reader.Close()
+            ftpResponse.Close()
 
         Catch ex As System.Net.WebException
             Dim ftpResponse As FtpWebResponse = ex.Response
