@@ -58,7 +58,7 @@ Partial Friend Class frmMain
         InCnt = 0
         sAR = Split(pFFn, "\")
         I = UBound(sAR)
-        If I > 0 Then
+        If I >= 0 Then
             TheFN = sAR(I)
             sAR(I) = ""
             ThePath = Join(sAR, "\")
@@ -69,8 +69,8 @@ Partial Friend Class frmMain
             I = 0
         End If
 
-        If LCase(Strings.Left(sAR(I), 7)) = LCase("ErrRedo") Then
-            If LCase(fType) = "log" Then
+        If LCase(Strings.Left(TheFN, 7)) = LCase("ErrRedo") Then
+            If LCase(TheFN).EndsWith(".log") Then
                 bDoingRestart = True
                 fnDebug("Do It - Setting Redo " & pFFn)
             End If
@@ -337,7 +337,7 @@ Partial Friend Class frmMain
             SkipOrderToDate = Nothing
             If retB = 2 Then
                 pOutReason = pOutReason & " canceled  "
-                GoTo ExitIt
+                GoTo NormExit
             End If
         Else
             DoItWorthBol = True
@@ -468,6 +468,7 @@ DetErr:
         Msg = "Do It Err=" & Ern & " " & Erd
         If MyTesting Then Stop : Resume
         DoErrorsNoReturn(Msg, "ERROR" & vbTab & vbTab & vbTab & vbTab & Msg, "Click YES to continue, NO to terminate")
+        Resume NormExit
     End Function
 
 End Class
