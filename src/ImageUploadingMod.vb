@@ -43,7 +43,7 @@ Module ImageUploadingMod
             Dim TheItemName = pItemRet.Desc1.GetValue()
             Dim zname As String = TheItemName
             ' Until a file is found, pOutFn holds the search pattern. The loop overwrites it with
-            ' each file's bare name, so afterwards it holds the name of the last file enumerated.
+            ' each file's bare name, and it is then set to the bare name of the chosen file.
             pOutFn = TheItemListID & "_*.jpg"
             Dim di As IO.DirectoryInfo = New IO.DirectoryInfo(FormStores.txtQBPOSImagePath.Text)
             Ext = pOutFn.Split(".").Last.ToUpper
@@ -76,10 +76,11 @@ Module ImageUploadingMod
             ' Reached when files matched but every one was empty, since TheLargest stays 0 and the
             ' index keeps its starting value.
             If TheNdxOfLgst < 0 Then
-                pOutReason = "No file index found for listid=" & TheItemListID & " Count=" & aFiles.Count & " List=" & Join(aFiles, ",")
+                pOutReason = "No file index found for listid=" & TheItemListID & " Count=" & aFiles.Count & " List=" & Join(aFiles.Select(Function(f) f.Name).ToArray(), ",")
                 Exit Try
             End If
             pOutQBFFn = aFiles(TheNdxOfLgst).FullName
+            pOutFn = aFiles(TheNdxOfLgst).FullName.Split("\").Last
             fnDebug("Selected file  Ndx=" & TheNdxOfLgst & " Fn=" & pOutFn & " FileSize=" & TheLargest & " Count=" & aFiles.Count & " ffn=" & pOutQBFFn, 5, False, True, True, False, False, 100000, 10000000L)
             'We have the file to upload, if the image ok
             ItemNumber = pItemRet.ItemNumber.GetValue()
@@ -120,7 +121,7 @@ Module ImageUploadingMod
 
         Dim ffn As String = ""
         Dim ItemNumber As String = ""
-        Dim xGoodFile As Boolean = True
+        Dim xGoodFile As Boolean = False
         Dim NewFileName As String = ""
 
         Dim W As Integer
