@@ -126,7 +126,7 @@ Module ItemOptionStuffm
 			End If
 		End If
 		If frmMain.chkReplaceAttribute.Checked Then
-			TheAttribute = MakeReplace(TheAttribute, RepItemOptionsFndAR, RepItemOptionsAR, RepItemOptionsNdx, RepItemOptionsOptsAR, , , tItemOptionDidReplace)
+			TheAttribute = MakeReplace(TheAttribute, RepAttributesFndAR, RepAttributesAR, RepAttributesNdx, RepAttributesOptsAR, , , tItemOptionDidReplace)
 		End If
 
 		UseTheAttributeForItemSA = TheAttribute
@@ -157,11 +157,11 @@ Module ItemOptionStuffm
 				If frmStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(8) = True Then
 					If sarCnt > 0 Then
 						TheAttribute = sAR(sarCnt - 1)
-						tOrgItemOptions &= TheSize & " "
+						tOrgItemOptions &= TheAttribute & " "
 					End If
 					If sarCnt > 1 Then
 						TheSize = sAR(sarCnt)
-						tOrgItemOptions &= TheAttribute & " "
+						tOrgItemOptions &= TheSize & " "
 					End If
 
 				Else
@@ -409,8 +409,8 @@ Module ItemOptionStuffm
 		If TXT.Text <> "" Then
 			' Val returns 0 for non-numeric text.
 			SlotPtr = CShort(Val(TXT.Text))
-			If SlotPtr > -1 And SlotPtr <= UBound(pOutOptionsAR) Then
-				tSizeCOA = SlotPtr
+			If SlotPtr > 0 And SlotPtr <= UBound(pOutOptionsAR) Then
+				tSizeCOA = SlotPtr - 1S
 				TheSize = TheSizeOptionsAR(SlotPtr - 1, 1)
 				tTheSize_IOV_Clean = pOutOptionsAR(SlotPtr - 1, 1)
 				tTheSize_IOV_Orginal_Clean = TheSizeOptionsAR(SlotPtr - 1, 1)
@@ -441,7 +441,7 @@ Module ItemOptionStuffm
 
 			' The attribute takes the replaced value, and its original takes the unreplaced value
 			' from the same row.
-			If tAttributeCalcIndex > -1 And tAttributeCalcIndex <= UBound(pOutOptionsAR) And Not SlotPtr = tSizeCOA + 1 Then
+			If tAttributeCalcIndex > 0 And tAttributeCalcIndex <= UBound(pOutOptionsAR) And Not tAttributeCalcIndex = tSizeCOA + 1 Then
 				TheAttribute = pOutOptionsAR(tAttributeCalcIndex - 1, 1)
 				tTheAttribute_Clean = pOutOptionsAR(tAttributeCalcIndex - 1, 1)
 				tTheAttribute_IOV_Orginal_Clean = TheSizeOptionsAR(tAttributeCalcIndex - 1, 1)
