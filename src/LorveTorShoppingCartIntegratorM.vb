@@ -41,7 +41,7 @@ Module LorveTorShoppingCartIntegratorM
         End If
         B = Len(E) - 1 '120921 was 2
         C = Len(E) - 3
-        For A = B To C
+        For A = C To B
             ' Mid is 1-based, so A is a character position; a V there marks where the version
             ' digits begin.
             If Mid(E, A, 1) = "V" Then
