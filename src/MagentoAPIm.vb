@@ -28,8 +28,8 @@ Module MagentoAPIm
     ''' </summary>
     Private ISAPIKeyLen As Short
     ''' <summary>
-    ''' MagentoHouseKeeper sets this to True when the current store hierarchy has a store-credit
-    ''' mapping. No code here sets it back to False, so it stays True for the rest of the process.
+    ''' MagentoHouseKeeper sets this on every call: True when the current store hierarchy has a
+    ''' store-credit mapping, and False otherwise.
     ''' While True, the IC helper is used and the MagentoIC.XSLT argument is added to the download
     ''' command.
     ''' </summary>
@@ -140,8 +140,8 @@ Module MagentoAPIm
         If Not MappingHouseKeeper(XMLMappngFnam, True, pOutReason) Then GoTo L1
 
         ' If the store-credit amount program has a mapping for this hierarchy, internal store
-        ' credit is turned on.
-        If GetOthMapNm(PgmNamesAR(pgmFStoreCreditAmt), PgmMapNmAR, othMapNmAR, LPtr, ThisStoreHierachyName, False) Then InternalStoreCreditSupported = True
+        ' credit is turned on; otherwise it is turned off.
+        InternalStoreCreditSupported = GetOthMapNm(PgmNamesAR(pgmFStoreCreditAmt), PgmMapNmAR, othMapNmAR, LPtr, ThisStoreHierachyName, False)
 
         ' Restores the default SOLE helper name, undoing an IC choice left from an earlier call,
         ' unless the base name already contains SOLE.
@@ -327,7 +327,8 @@ L4:     Ern = Err.Number : Erd = Err.Description
         ' Output left from a previous run is deleted so the existence checks later cannot mistake
         ' a stale file for a fresh one.
         If My.Computer.FileSystem.FileExists(xSyncDBFile) Then Kill(xSyncDBFile)
-        If My.Computer.FileSystem.FileExists("~" & xSyncDBFile) Then Kill("~" & xSyncDBFile)
+        X1b = Left(xSyncDBFile, InStrRev(xSyncDBFile, "\")) & "~" & Mid(xSyncDBFile, InStrRev(xSyncDBFile, "\") + 1)
+        If My.Computer.FileSystem.FileExists(X1b) Then Kill(X1b)
 
         s = MagentoAPIServiceExe
 
@@ -465,7 +466,7 @@ L4:     Ern = Err.Number : Erd = Err.Description
             ' If there is no log yet but the temp file grew since the last poll, the wait restarts
             ' once after two seconds. A second growth, or no growth at all, ends the wait with the
             ' default status.
-            If SysFileObjInfo.Size > Cnt2 Then
+            If FileSize > Cnt2 Then
                 If Not WriteLogD0FileExists Then
                     WriteLogD0FileExists = True : frmWebDownLoad.lblMsg.Text = "File still growing - restarting timeout " : fnDebug("Magento API Get Orders - REDO REDO --- " & frmWebDownLoad.lblMsg.Text) : Sleep(2000)
                 Else
@@ -592,11 +593,11 @@ L3:     Ern = Err.Number : Erd = Err.Description
 
         MagentoCartId = FormStores.txtCartID(ThisStoreNdx).Text
         MagentoCartPW = DecodePSWD(FormStores.txtPW(ThisStoreNdx).Text)
-        MagentoLoginXML = Replace(Replace(HeaderXML & LoginXML, "%user%", MagentoCartId), "%apikey%", MagentoCartPW)
+        MagentoLoginXML = Replace(Replace(HeaderXML & LoginXML, "%user%", MagentoCartId), "%apikey%", System.Security.SecurityElement.Escape(MagentoCartPW))
 
         If MagentoLoginXML <> "" Then UTF8Bytes = System.Text.Encoding.ASCII.GetBytes(MagentoLoginXML)
         ' ================================================== api_v2_rest
-        If Not MagentoURL.ToLower.StartsWith("https://") Then MagentoURL = "https://" & MagentoURL
+        If Not MagentoURL.ToLower.StartsWith("https://") AndAlso Not MagentoURL.ToLower.StartsWith("http://") Then MagentoURL = "https://" & MagentoURL
         If Not MagentoURL.ToLower.EndsWith("soap/index/") Then MagentoURL = SlashAdd(MagentoURL, "/") & "index.php/api/v2_soap/index/"
 
         ' NewHTTPCode posts the envelope and returns the response text.
@@ -646,7 +647,7 @@ L1:     Ern = Err.Number : Erd = Err.Description
 
         If MagentoLoginXML <> "" Then UTF8Bytes = System.Text.Encoding.ASCII.GetBytes(MagentoLoginXML)
         ' ================================================== api_v2_rest
-        If Not MagentoURL.ToLower.StartsWith("https://") Then MagentoURL = "https://" & MagentoURL
+        If Not MagentoURL.ToLower.StartsWith("https://") AndAlso Not MagentoURL.ToLower.StartsWith("http://") Then MagentoURL = "https://" & MagentoURL
         If Not MagentoURL.ToLower.EndsWith("soap/index/") Then MagentoURL = SlashAdd(MagentoURL, "/") & "index.php/api/v2_soap/index/"
 
         XMLResponse = NewHTTPCode(MagentoLoginXML, MagentoURL, HTTPStatusCode, XMLHTTPStatus)
@@ -739,7 +740,7 @@ L2:     Ern = Err.Number : Erd = Err.Description : Msg = "Magento Item Changed Q
         Dim MagentoURL As String = FormStores.txtBaseURL(ThisStoreNdx).Text : If pItemsAR Is Nothing OrElse pItemsAR.Length = 0 Then pOutReason = "SKUS and IDs nothing or empty " : GoTo L3
         fnDebug("Magento Item Query Entered item(0)=" & pItemsAR(0) & " cnt=" & pItemsAR.Length)
 
-        If Not MagentoURL.ToLower.StartsWith("https://") Then MagentoURL = "https://" & MagentoURL
+        If Not MagentoURL.ToLower.StartsWith("https://") AndAlso Not MagentoURL.ToLower.StartsWith("http://") Then MagentoURL = "https://" & MagentoURL
         If Not MagentoURL.ToLower.EndsWith("soap/index/") Then MagentoURL = SlashAdd(MagentoURL, "/") & "index.php/api/v2_soap/index/"
 
         ResStr = "" : D = 0
@@ -767,7 +768,7 @@ L2:     Ern = Err.Number : Erd = Err.Description : Msg = "Magento Item Changed Q
                 ' Blank SKUs add neither a <string> element nor an XMLHTTP object.
                 If ProdId <> "" Then
                     '<product id="27455">SAMPLE2</product>
-                    ResStr = ResStr & Replace(catalogInventoryStockSKUXML, "%sku%", ProdId)
+                    ResStr = ResStr & Replace(catalogInventoryStockSKUXML, "%sku%", System.Security.SecurityElement.Escape(ProdId))
                     pOutInXMLHTTPObjAR(D) = New XMLHTTPClass : D += 1
                 End If
             Next
@@ -894,7 +895,7 @@ L5:     Ern = Err.Number : Erd = Err.Description : pOutReason = "Magent Inventor
         '<product id="27455">SAMPLE2</product>
         If pProductId <> "" Then ProductIdsAR(D) = pProductId : D += 1 Else ProductIdsAR(D) = pItem : D += 1
 
-        If Not MagentoURL.ToLower.StartsWith("https://") Then MagentoURL = "https://" & MagentoURL
+        If Not MagentoURL.ToLower.StartsWith("https://") AndAlso Not MagentoURL.ToLower.StartsWith("http://") Then MagentoURL = "https://" & MagentoURL
         If Not MagentoURL.ToLower.EndsWith("soap/index/") Then MagentoURL = SlashAdd(MagentoURL, "/") & "index.php/api/v2_soap/index/"
 
         If SessionID = "" Then
@@ -989,7 +990,7 @@ L5:     Ern = Err.Number : Erd = Err.Description : pOutReason = "Magent Inventor
                     If String.Concat(ErrCode, ErrMessage).ToLower.Contains("session expired") AndAlso D2 < ReturnedStatusCodeInt Then
                         D2 += 1
                         Y1 = "Magento Upload 1 Item " & pOutReason : fnDebug(Y1, 5, , , True)
-                        If Not MagentoLogoff(, pOutReason) Then DoErrorsNoReturnCancelStop(pOutReason) : GoTo L1
+                        MagentoLogoff(, Y) ' The expired session cannot be ended; only the local session is cleared.
                         If Not MagentoLogin(pOutReason) Then DoErrorsNoReturnCancelStop(pOutReason) : GoTo L1
                     End If
                     WriteLogFormated(pProductId, , , pOutReason, , "WARNING")
