@@ -174,7 +174,7 @@ Module Merge2M
             If ordIDCol < 0 Then
                 Msg = "OrderID or DetailsID not found " & pIdStrOrder
                 Call DoErrorsNoReturn(Msg, "ERROR", "Click YES to continue, NO to terminate", MsgBoxStyle.YesNo, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-                Exit Function
+                GoTo Merge2FilesEnd
             End If
 
 
@@ -192,7 +192,7 @@ Module Merge2M
                 If UBound(sOrdAR) <> ordColCnt Then ReDim Preserve sOrdAR(ordColCnt)
 
                 sOrdItmA = UCase(pSkipIDValOrder)
-                If OrderskipColIdx > 0 And sOrdItmA <> "" Then
+                If OrderskipColIdx > -1 And sOrdItmA <> "" Then
 
                     ' The flag is compared without regard to case, and a matching row is dropped
                     ' before it gets a key.
@@ -202,7 +202,7 @@ Module Merge2M
                 End If
 
                 If OrdersDateTimeColIdx > -1 Then
-                    If pOrderDateTimeToVal <> "" Then
+                    If pOrderDateTimeToVal <> "" Or pOrderDateTimeFromVal <> "" Then
                         s1 = sOrdAR(OrdersDateTimeColIdx)
 
                         ' The range is inclusive. A value IsDate cannot parse is kept rather than
@@ -265,7 +265,7 @@ Module Merge2M
             If ordItmIDCol < 0 Then
                 Msg = "DetailsID not found " & pIDStrDetails
                 Call DoErrorsNoReturn(Msg, "ERROR", "Click YES to continue, NO to terminate", MsgBoxStyle.YesNo, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-                Exit Function
+                GoTo Merge2FilesEnd
             End If
 
 
@@ -278,7 +278,7 @@ Module Merge2M
             If .cboSort.Items.Count = 0 Then
                 Msg = "No Orders Records to process "
                 Call DoErrorsNoReturn(Msg, "ERROR", "Click YES to continue, NO to terminate", MsgBoxStyle.YesNo, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-                Exit Function
+                GoTo Merge2FilesEnd
 
             End If
 
@@ -286,6 +286,7 @@ Module Merge2M
             ' The header line is the order header, a tab, then the detail header.
             PrintLine(nxtIdx, sOrdHdr & Chr(9) & sOrdItmHdr)
             lastIdx = 0
+            sOrdA = ""
             ItemsMissingOrders = ""
             OrderMisssingItems = ""
 
@@ -293,12 +294,17 @@ Module Merge2M
             ' matched order's ID and line across passes.
             While Not fnOrdItms.AtEndOfStream
                 rdOrdLineNo = rdOrdLineNo + 1
-                OrdID = .cboSort.Items(lineNo)
+                OrdID = .cboSort.Items(Math.Min(lineNo, .cboSort.Items.Count - 1))
                 sAR = Split(OrdID, Chr(9))
                 aitm = fnOrdItms.ReadLine() ' get file rec into var aitm
                 ParseCSV(aitm, sOrdItmAR, dlm, True, 90, True, 0, -999)
                 sOrdItmNxtKey = sOrdItmAR(ordItmIDCol)
                 If UBound(sOrdItmAR) <> orditmColCnt Then ReDim Preserve sOrdItmAR(orditmColCnt)
+
+                sOrdItmA = UCase(pSkipIDValDetail)
+                If skipOrderitemsColIdx > -1 And sOrdItmA <> "" Then
+                    If UCase(sOrdItmAR(skipOrderitemsColIdx)) = sOrdItmA Then GoTo SkipDetailReadNext
+                End If
 
                 ' An empty body is deliberate: the detail's ID was already logged as having no
                 ' order.
@@ -326,7 +332,7 @@ Module Merge2M
                         If UBound(sOrdAR) < ordColCnt Then ReDim Preserve sOrdAR(ordColCnt)
 
                         sOrdItmA = UCase(pSkipIDValDetail)
-                        If skipOrderitemsColIdx > 0 And sOrdItmA <> "" Then
+                        If skipOrderitemsColIdx > -1 And sOrdItmA <> "" Then
                             If UCase(sOrdItmAR(skipOrderitemsColIdx)) = sOrdItmA Then
                                 GoTo SkipDetailReadNext
                             End If
@@ -340,19 +346,20 @@ Module Merge2M
                         If sOrdA = sOrdItmNxtKey Then
 
                             lastOrdID = ""
+                            lastIdx = lineNo + 1
                             PrintLine(nxtIdx, s & Chr(9) & aitm)
                             Exit For
                         ElseIf sOrdA > sOrdItmNxtKey Then
                             ItemsMissingOrders = ItemsMissingOrders & sOrdItmNxtKey & " "
                             lastOrdID = sOrdItmNxtKey
+                            sOrdA = ""
                             GoTo SkipDetailReadNext
                         ElseIf sOrdA < sOrdItmNxtKey Then
                             lastOrdID = ""
                             Msg = "Order  " & sOrdA & " has no detail record "
                             OrderMisssingItems = OrderMisssingItems & sOrdA & " "
-                            Exit While
                         End If
-                        lastIdx = lineNo
+                        lastIdx = lineNo + 1
                     Next
 
                 End If
@@ -363,10 +370,10 @@ SkipDetailReadNext:
 
             ' Keys from the cursor to the end of the list never met a detail, so their order IDs
             ' are added to the missing-details list.
-            If lineNo < .cboSort.Items.Count - 1 Then
+            If lastIdx < .cboSort.Items.Count Then
                 ' if here we have more order lines to process that Detail record exists for
                 ' we have lines in .cboSort that have no detail
-                For i = lineNo To .cboSort.Items.Count - 1 ' read the list item for match OrderID
+                For i = lastIdx To .cboSort.Items.Count - 1 ' read the list item for match OrderID
 
                     OrdID = .cboSort.Items(i) ' this is the Order ID tab line # where all the orders items are sorted from the file
                     sAR = Split(OrdID, Chr(9))
@@ -413,6 +420,8 @@ Merge2FilesEnd:
         ' nxtIdx stays 0 until FreeFile assigns a number, so this closes only a file that was
         ' opened.
         If nxtIdx > 0 Then FileClose(nxtIdx)
+        If Not fnOrd Is Nothing Then fnOrd.Close()
+        If Not fnOrdItms Is Nothing Then fnOrdItms.Close()
 
         fnOrd = Nothing
         fnOrdItms = Nothing
@@ -434,6 +443,11 @@ Herr:
         SkipSPLs = False : AnyErrsThisTransBol = False
 
         If retB = 2 Then frmMain.lblMsg.Text = "Operation Canceled Web Download (LFL01759)"
+
+        On Error Resume Next
+        If nxtIdx > 0 Then FileClose(nxtIdx)
+        If Not fnOrd Is Nothing Then fnOrd.Close()
+        If Not fnOrdItms Is Nothing Then fnOrdItms.Close()
 
         Exit Function
     End Function
