@@ -128,8 +128,8 @@ DoErr1:
 
     ''' <summary>
     ''' Returns False from every early exit, including bad names, missing files, unmapped headers
-    ''' and Cancel on the missing-data prompts. The normal end and the ExitDo1 aborts both reach
-    ''' Return True with pOutFFN set to the merged file.
+    ''' and Cancel on the missing-data prompts. The normal end returns True and the ExitDo1 aborts
+    ''' return False, both with pOutFFN set to the merged file.
     ''' </summary>
     Public Function MergeOrder2(ByRef pPath As Object, ByRef pFn As Object, ByRef pOutFFN As Object) As Boolean
         On Error GoTo DoErr1
@@ -368,7 +368,7 @@ DoErr1:
         k = ArIDY(pgmFAmt)
         If OrdFlds(j) <> "" Then
             ' Comparison is between strings, so prev "9" and current "10" give a warning. Cancel
-            ' jumps to ExitDo1, which closes the partial output and still returns True.
+            ' jumps to ExitDo1, which closes the partial output and returns False.
             If OrdFlds(j) < LastOrderID And LastOrderID <> "" Then
                 Msg = "Order file is out of sequence at order # " & OrdFlds(j) & ", prev=" & LastOrderID
                 DoErrorsNoReturn(Msg, "WARNING" & vbTab & vbTab & OrdFlds(j) & vbTab & Msg, "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
@@ -448,8 +448,9 @@ DoErr1:
             If ItemRec = "" Or iItemFlds < 4 Then GoTo GetNex1     'only one column is wornd if out line > one and < rowdlm
             If ItemFlds(i) = TestNr Or OrdFlds(j) = TestNr Then ii = ii
             If ItemFlds(i) <> OrdFlds(j) Then
-' Moves the order file forward one record per pass until its number equals the item's. The merge
-' therefore expects each item's order number to still lie ahead in the order file. For example,
+                If IDBefore(ItemFlds(i), OrdFlds(j)) Then GoTo GetNex1
+' Moves the order file forward one record per pass until its number equals the item's. An item
+' whose order number lies behind the current order record has no order and is skipped. For example,
 ' item 105 with current order 103 reads 104, reports it as unmatched, then reads 105 and writes
 ' the pair.
 Do1:
@@ -531,13 +532,14 @@ Do1:
 
                 frmMain.lblMsg.Text = "Doing Merge Order 2 " & OrdFlds(j)
                 If ItemFlds(i) = OrdFlds(j) Then GoTo ItemEq
+                If IDBefore(ItemFlds(i), OrdFlds(j)) Then GoTo GetNex1
 
 
                 WhereAT = "MO2, DO8 "
                 OrdAmt = ""
-                ' The amount is taken only when the upper bound of the order fields is above k.
+                ' The amount is taken only when the upper bound of the order fields is at least k.
                 ' For example, k=5 with UBound 7 uses OrdFlds(5).
-                If iOrdS > k Then
+                If iOrdS >= k Then
                     OrdAmt = OrdFlds(k)
                 Else
                     OrdAmt = "not in rec"
@@ -605,7 +607,7 @@ ExitDo1:
         pOutFFN = OutFFn   'use thINCseters IMPORT PGM TO IMPORT THE tdu file we just made.
 
         fnDebug("Merge Order 2 Exit " & pOutFFN, 5, False, True, True, False, False, 100000, 10000000L)
-        Return True
+        Return MergeOrder2
 
 ' Error 70 offers a retry of the failing statement once the file is free, and No calls CloseEnd.
 ' Other errors are reported, and the function then returns False unless ExitDo0 was already
@@ -771,7 +773,7 @@ DoErr1:
 
         ' A pointer at or past the buffer end means every record in it was returned. For "A|B|"
         ' the pointer reaches 4, so no empty last record is made.
-        If pLastDlmPtr >= Len(pHoldRec) Or pLastDlmPtr < 0 Then
+        If pLastDlmPtr >= Len(pHoldRec) Or pLastDlmPtr < 1 - Len(pDLM) Then
             B2 = True
             B = pOutTextSTr Is Nothing
             If Not B Then B2 = pOutTextSTr.AtEndOfStream
@@ -863,6 +865,11 @@ DoErr1:
         Msg = "Get A Records of Merge Order 2=" & Ern & " " & Erd
         If MyTesting Then Stop : Resume
         DoErrorsNoReturn(Msg, "ERROR" & vbTab & vbTab & vbTab & vbTab & Msg, "Click YES to continue, NO to terminate", MsgBoxStyle.YesNo, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
+    End Function
+
+    Private Function IDBefore(ByVal pA As String, ByVal pB As String) As Boolean
+        If IsNumeric(pA) And IsNumeric(pB) Then Return Val(pA) < Val(pB)
+        Return pA < pB
     End Function
 
 End Module
