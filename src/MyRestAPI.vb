@@ -15,13 +15,15 @@ Public Class MyRestAPI
 
     Public Overrides Function DeserializeJSon(Of T)(jsonString As String) As T
         ' Runs only when the first non-blank character is '<'. Everything before the first '{' is
-        ' dropped, so '<b>x</b>{"a":1}' becomes '{"a":1}'. With no '{', IndexOf gives -1 and
-        ' Substring throws.
+        ' dropped, so '<b>x</b>{"a":1}' becomes '{"a":1}'. With no '{', the server's text is
+        ' raised as an exception message.
         If jsonString.Trim.StartsWith("<") Then
             'occur especially when server setting is not correct
             'old json string (e.g. {"data":[{"title":"ABCD", ....}]})
             'new json string (e.g. <b>Error Message: 'Storage_Exception'</b><p>Please contact to system administrator for resolving this problem.)
-            jsonString = jsonString.Substring(jsonString.IndexOf("{"), jsonString.Length - jsonString.IndexOf("{"))
+            Dim braceIndex As Integer = jsonString.IndexOf("{")
+            If braceIndex < 0 Then Throw New Exception(jsonString)
+            jsonString = jsonString.Substring(braceIndex, jsonString.Length - braceIndex)
         End If
         Return JsonConvert.DeserializeObject(Of T)(jsonString)
     End Function
