@@ -10,6 +10,7 @@ Partial Module ODBCm
         On Error GoTo DoProductCartErr
         ' Collects the index of every column position below 1, so the warning can list each
         ' missing one separated by spaces.
+        Msg = ""
         For iFldNdx = 0 To ConfigMaxCols
             If ConfigColAR(iFldNdx) < 1 Then Msg = Msg & CStr(iFldNdx) & Space(4)
         Next
@@ -60,24 +61,24 @@ Partial Module ODBCm
                 End If
 
                 SText = ""
-                V = Trim(ODBCRS2.Fields("StringProducts").Value)
-                If Not IsDBNull(V) Then SText = V
+                V = ODBCRS2.Fields("StringProducts").Value
+                If Not IsDBNull(V) Then SText = Trim(V)
                 StringProductsAR = Split(SText, ",")
 
                 SText = ""
-                V = Trim(ODBCRS2.Fields("StringValues").Value)
-                If Not IsDBNull(V) Then SText = V
+                V = ODBCRS2.Fields("StringValues").Value
+                If Not IsDBNull(V) Then SText = Trim(V)
                 StringValuesAR = Split(SText, ",")
 
                 SText = ""
-                V = Trim(ODBCRS2.Fields("stringQuantity").Value)
-                If Not IsDBNull(V) Then SText = V
+                V = ODBCRS2.Fields("stringQuantity").Value
+                If Not IsDBNull(V) Then SText = Trim(V)
                 StringQtyAR = Split(SText, ",")
 
 
                 SText = ""
-                V = Trim(ODBCRS2.Fields("StringPrice").Value)
-                If Not IsDBNull(V) Then SText = V
+                V = ODBCRS2.Fields("StringPrice").Value
+                If Not IsDBNull(V) Then SText = Trim(V)
                 StringPriceAR = Split(SText, ",")
 
             End If
@@ -153,8 +154,8 @@ Partial Module ODBCm
 
                         For iFldNdx = 0 To iPrtWordsTots2 - 1 ' scan the fields and get data
                             SText = ""
-                            V = Trim(ODBCRS2.Fields(iFldNdx).Value)
-                            If Not IsDBNull(V) Then SText = V
+                            V = ODBCRS2.Fields(iFldNdx).Value
+                            If Not IsDBNull(V) Then SText = Trim(V)
                             Hdr2 = Hdr & ODBCRS2.Fields(iFldNdx).Name & vbTab
 
                             ' Field names are lowercased before comparing, so a match needs
