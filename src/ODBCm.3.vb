@@ -40,9 +40,9 @@ Partial Module ODBCm
                     ' its key and value separated by tabs; the trailing ';' leaves a final empty
                     ' element.
                     sAR = Split(ResultOptsAR(optIdx), ";")
-                    sarCnt = UBound(sAR)
+                    sarCnt = UBound(sAR) - 1
                     For sarIdx As Integer = 0 To sarCnt
-                        sAR2 = Split(sAR(sarIdx), ";")
+                        sAR2 = Split(sAR(sarIdx), vbTab)
                         sarCnt = UBound(sAR)
                         For sar2Idx As Integer = 0 To sar2Cnt
                             sAR2 = Split(sAR2(sar2Idx), ";")
@@ -50,6 +50,7 @@ Partial Module ODBCm
 
                             txt = "SELECT modifier, modifier_type from " & DBTABNameProductOptionVariants & WhereCon & DBNameProductOptionID & " = " & Val(sAR2(0))
                             DOsqlString = SQLReplacements(txt, Nothing)
+                            If rs IsNot Nothing AndAlso rs.State <> ADODB.ObjectStateEnum.adStateClosed Then rs.Close()
                             ' Execute writes the affected-record count into cnt, which the next
                             ' line replaces with the field count of the result.
                             rs = ODBCCon.Execute(DOsqlString, cnt)
@@ -75,7 +76,7 @@ Partial Module ODBCm
                             optValues = optValues & Fld0Data(0) & vbTab
                         Next
 
-                        txt = "SELECT * from " & DBTABNameProductOptionsDesc & WhereCon & DBNameProductOptionVariantID & " = " & sAR2(1)
+                        txt = "SELECT * from " & DBTABNameProductOptionsDesc & WhereCon & DBNameProductOptionVariantID & " = " & Split(sAR(sarIdx), vbTab)(1)
                         cnt = rs.Fields.Count
                         ReDim Fld0Data(cnt)
                         ReDim Fld1Data(cnt)
@@ -98,6 +99,7 @@ NextFnd:
 
         End If
 BypassPOSTrans:
+        If rs IsNot Nothing AndAlso rs.State <> ADODB.ObjectStateEnum.adStateClosed Then rs.Close()
 
         Return
 
