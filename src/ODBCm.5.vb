@@ -59,6 +59,7 @@ Partial Module ODBCm
 
             If VB.Right(sChk, 1) = ";" Then
                 sChk = VB.Left(sChk, Len(sChk) - 1)
+                SQLString = sChk
             End If
             If bDownloadItemsOnly = True Then
                 ' Mid from position 6 drops the first five characters of the cart path text and
@@ -75,7 +76,7 @@ Partial Module ODBCm
                     End If
                     sAR = Split(sFilePath, ".")
                     NdxSrce = UBound(sAR)
-                    If NdxSrce < 0 Then
+                    If NdxSrce < 1 Then
                         Msg = "Invalid file path for SQL storendx=" & ThisStoreNdx
                         DoErrorsNoReturn(Msg, "ERROR" & vbTab & vbTab & vbTab & Msg, "Click YES to continue, NO to terminate", MsgBoxStyle.YesNo, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
                         GoTo DoODBCOthersEOJ
@@ -171,7 +172,7 @@ Partial Module ODBCm
                                     sFilePathItems = VB6.Format(.dtpFromLast(ThisStoreNdx).Value, "yyyy-MM-dd")
                                 End If
 
-                                SrceDateTime = VB6.Format(.dtpFromLast(ThisStoreNdx), "")
+                                SrceDateTime = sFilePathItems
                                 AndOr = VB6.Format(.dtpFromLastTime(ThisStoreNdx).Value, "hh:MM:ss")
                                 AndOr = VB6.Format(.dtpFromLastTime(ThisStoreNdx).Value, "HH:mm:ss")
                                 AndOr = VB6.Format(.dtpFromLastTime(ThisStoreNdx).Value, "HH:mm:ss")
@@ -203,7 +204,8 @@ Partial Module ODBCm
                                 End If
                                 ' The condition is strictly later than the chosen date and time,
                                 ' so the chosen moment itself is excluded.
-                                strAddToSQL = " " & DBNameDateWithConvt & " > '" & sFromValue & "' "
+                                If DBNameDateWithConvt <> "" Then sFilePath = DBNameDateWithConvt
+                                strAddToSQL = " " & sFilePath & " > '" & sFromValue & "' "
                             Else
                                 If .optOrderRange(ThisStoreNdx).Checked = True Then
                                     WhereAT = "DOOGSP, Order Range"
