@@ -24,7 +24,7 @@ Partial Module ODBCm
 
             MyOrderPrefix = ""
             ' The lowercase alias is tested first, so "o." wins when both forms could match.
-            If InStr(TheSQLString, " AS o,") > 0 Or InStr(UCase(TheSQLString), " AS o ") > 0 Or InStr(UCase(TheSQLString), " o.") > 0 Then
+            If InStr(TheSQLString, " AS o,") > 0 Or InStr(TheSQLString, " AS o ") > 0 Or InStr(TheSQLString, " o.") > 0 Then
                 MyOrderPrefix = "o."
             Else
                 If InStr(TheSQLString, " AS O,") > 0 Or InStr(UCase(TheSQLString), " AS O ") > 0 Or InStr(UCase(TheSQLString), " O.") > 0 Then
@@ -38,7 +38,7 @@ Partial Module ODBCm
                 SQLString = mSQLAR(0)
             End If
             If .optDateRange(ThisStoreNdx).Checked Then
-                FromDate = YYYYmmDD(.dtpTo(ThisStoreNdx).Value)
+                FromDate = YYYYmmDD(.dtpFrom(ThisStoreNdx).Value)
                 ToDate = YYYYmmDD(.dtpTo(ThisStoreNdx).Value)
                 ' The upper bound gets " 23:59:59" added so that orders from any time on the last
                 ' day still match.
@@ -297,7 +297,7 @@ ErrorHandler:
         End If
         Select Case DBType
             Case "Y"
-                s = Replace(Replace(pS, "'", "\'"), """", "\""")
+                s = Replace(Replace(Replace(pS, "\", "\\"), "'", "\'"), """", "\""")
             Case "W"
                 s = Replace(pS, "'", "''")
             Case Else
