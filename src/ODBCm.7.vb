@@ -124,21 +124,29 @@ TheError:
                 ' 30 gives 30 seconds.
                 If L <= 0 Or L > 120 Then L = 2
                 Sleep(L * 1000)
-                pCN.Open(ODBCConnString, "", "", -1)
-                Resume
+                If ODBCReopen(pCN) Then Resume
             End If
         End If
         If Ern = 429 Then Msg = "It appears that the Driver for ODBC is not installed (properly) for Interface " & frmMain.cboStoreCurrent.Text & vbNewLine & "Please install the appropriate driver " & vbNewLine & vbNewLine & Msg
         pOutReason = Msg
         DoErrorsNoReturn(Msg & vbNewLine & pSQL, "ERROR" & vbTab & vbTab & vbTab & Msg, "Click YES to continue, NO to terminate, or Cancel to STOP download", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, False, Nothing)
-        ' When retB is 2 the import is marked stopped but True is returned. Any other answer
+        ' When retB is 2 the import is marked stopped and False is returned. Any other answer
         ' resumes at ErrExit with False.
         If retB = 2 Then
             frmMain.lblMsg.Text = "Import Stopped (4)"
-            Return True
+            Return False
         End If
         Resume ErrExit
 
+    End Function
+
+    Private Function ODBCReopen(ByRef pCN As Connection) As Boolean
+        Try
+            pCN.Open(ODBCConnString, "", "", -1)
+            Return True
+        Catch
+            Return False
+        End Try
     End Function
 
 End Module
