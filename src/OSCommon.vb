@@ -322,7 +322,7 @@ Module OSCommon
                             End If
                         Else
                             S = sAR(0) & "\" & sAR(1) & "\Default\"
-                            If My.Computer.FileSystem.FileExists(S) Then
+                            If My.Computer.FileSystem.DirectoryExists(S) Then
                                 SafePath = S
                             End If
                         End If
@@ -444,8 +444,8 @@ Module OSCommon
     ''' <summary>
     ''' Fills many of the same fields as DoEnviron but without the .NET check, the environment
     ''' record or the hardware IDs. Registry reads go through RegistryStuffM. PublicPath falls back
-    ''' to ProgramFiles, which is only read later here, so the fallback sees whatever an earlier
-    ''' call left. With no error handler, exceptions reach the caller; otherwise it returns True.
+    ''' to the ProgramFiles variable, read directly at that point. With no error handler,
+    ''' exceptions reach the caller; otherwise it returns True.
     ''' </summary>
     Public Function DoEnviron_2022_11_18() As Boolean
 
@@ -464,7 +464,7 @@ Module OSCommon
                 PublicPath = PublicPath & "\"
             End If
         Else
-            PublicPath = ProgramFiles
+            PublicPath = SlashAdd(Environ$("ProgramFiles"), "\")
         End If
         ' Here LorveTorPublicPath is the Public folder itself, with no LorveTor subfolder.
         LorveTorPublicPath = SlashAdd(PublicPath, "\")
@@ -499,7 +499,7 @@ Module OSCommon
         If Right(UserAppData, 1) <> "\" Then
             UserAppData = UserAppData & "\"
         End If
-        S = Environ$("ProgramFiles (x86)")
+        S = Environ$("ProgramFiles(x86)")
         If S <> "" Then
             ProgramFiles = S
         End If
@@ -523,7 +523,7 @@ Module OSCommon
                     End If
                 Else
                     S = sAR(0) & "\" & sAR(1) & "\Default\"
-                    If My.Computer.FileSystem.FileExists(S) Then
+                    If My.Computer.FileSystem.DirectoryExists(S) Then
                         SafePath = S
                     End If
                 End If
@@ -783,6 +783,10 @@ L_Err:
         If MyTesting Then
             Stop
             Resume
+        End If
+        If ts IsNot Nothing Then
+            ts.Close()
+            ts = Nothing
         End If
         ' Choosing Yes falls through to End Function, which returns False. Choosing No ends the
         ' program.
