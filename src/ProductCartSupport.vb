@@ -83,8 +83,8 @@ Module ProductCartSupport
     Private StoreName As String = FormMain.cboStoreCurrent.Text
     ''' <summary>
     ''' Page size written into PageSize. ProductCartHouseKeeper uses 1000 when the box holds nothing
-    ''' positive. GetDownloadParms, which runs after housekeeping, reads the box again without that
-    ''' default.
+    ''' positive. GetDownloadParms, which runs after housekeeping, reads the box again and applies
+    ''' the same default.
     ''' </summary>
     Private RecordLimit As Integer
     Private Const ProductCartStatusTypesCon As String = "PAYMENT,SHIP"
@@ -174,8 +174,7 @@ Module ProductCartSupport
     ''' Reads the download option checked for the store at ThisStoreNdx and turns it into the module
     ''' filter fields. Results leave only through those fields, pOutReason, and the retB and bStop
     ''' globals. Every validation failure jumps to Done with success still False.
-    ''' ProductCartGetOrders carries on after a False result unless retB is 2, which is the value of
-    ''' MsgBoxResult.Cancel.
+    ''' ProductCartGetOrders ends the run after a False result.
     ''' </summary>
     Private Function GetDownloadParms(ByRef Parms2Add As String, ByRef pURL As String, ByRef OutPath As String, Optional ByRef pParmSep As String = "?", Optional ByVal pURLSep As String = "", Optional ByVal pDoing As String = "", Optional ByRef pOutReason As String = "") As Boolean
 
@@ -210,9 +209,12 @@ Module ProductCartSupport
 
         RecordLimitOverride = -3
 
-        ' Val of blank or non-numeric text is 0, so an empty limit box gives a page size of 0 from
-        ' here on.
+        ' Val of blank or non-numeric text is 0, so an empty limit box falls back to 1000, as in
+        ' housekeeping.
         RecordLimit = CInt(Val(FormWebDownload.txtLimitRecords(ThisStoreNdx).Text))
+        If RecordLimit <= 0 Then
+            RecordLimit = 1000
+        End If
 
         ' Chooses "?" as the query separator, or "&" when the URL already contains a query string.
         If pURLSep = "" OrElse pURLSep = " " Then
@@ -315,14 +317,18 @@ Module ProductCartSupport
 
                 Dim gmtChecked As Boolean = FormWebDownload.chkLastDateIsGMT(ThisStoreNdx).Checked OrElse frmStoresAdvanced.chkStoreTimeIsGMT(ThisStoreNdx).Checked
                 ' Builds one DateTime from the date part of dtpFromLast and the time of day from
-                ' dtpFromLastTime, by formatting each and parsing the joined text.
-                DT1 = CDate(Format(FormWebDownload.dtpFromLast(ThisStoreNdx).Value, "MM/dd/yyyy") & " " & Format(FormWebDownload.dtpFromLastTime(ThisStoreNdx).Value, "HH:mm:ss"))
+                ' dtpFromLastTime, without passing through culture-dependent text.
+                DT1 = FormWebDownload.dtpFromLast(ThisStoreNdx).Value.Date.Add(New TimeSpan(FormWebDownload.dtpFromLastTime(ThisStoreNdx).Value.Hour, FormWebDownload.dtpFromLastTime(ThisStoreNdx).Value.Minute, FormWebDownload.dtpFromLastTime(ThisStoreNdx).Value.Second))
                 ' The end of the range is local midnight at the start of tomorrow, so orders
                 ' placed up to now today fall inside the range.
                 DT2 = DateAdd(DateInterval.Day, 1, Today)
-                ' Both ends are converted from local time to UTC before formatting, so the gateway
-                ' receives UTC times.
-                DateFromStr = Format(DT1.ToUniversalTime, ThisDateFormat)
+                ' The start is converted from local time to UTC unless it is already GMT, and the
+                ' end is always converted, so the gateway receives UTC times.
+                If gmtChecked Then
+                    DateFromStr = Format(DT1, ThisDateFormat)
+                Else
+                    DateFromStr = Format(DT1.ToUniversalTime, ThisDateFormat)
+                End If
                 DateTo = DT2.ToUniversalTime
                 DateToStr = Format(DateTo, ThisDateFormat)
 
@@ -442,7 +448,7 @@ L2:
         If MyTesting Then
             My.Computer.FileSystem.WriteAllText(Ztemp & "ProductCartRequest_ReplaceStart.xml", x, False)
         End If
-        ' Page number and page size are always filled. A RecordLimit of 0 is sent as PageSize 0.
+        ' Page number and page size are always filled.
         xR = Replace(Replace(x, "%pageNo%", CStr(myPageNo)), "%pageSize%", CStr(RecordLimit))
         xR = Replace(xR, "%status%", "all")
         xR = Replace(xR, KWCustID, theCustomerId)
@@ -576,12 +582,12 @@ L2:
         ' searchString has %page% and %pagesize% and other information.
 
         If GetDownloadParms(do1Parms, do1URL, do1Path, "?", "", "", pOutReason) = False Then
-            ' A failed parameter read clears FileToImport, but only retB = 2 ends the run here.
-            ' Otherwise the download goes ahead with whatever filters were set before the failure.
+            ' A failed parameter read clears FileToImport and ends the run here.
             FileToImport = ""
             If retB = 2 Then
                 GoTo Done
             End If
+            GoTo Done
         End If
 
         ' Pages are numbered from 1.
@@ -847,6 +853,9 @@ L2:
         If MyTesting Then
             Stop
             Resume
+        End If
+        If outputFile IsNot Nothing Then
+            outputFile.Close()
         End If
 
         DoErrorsNoReturn(pOutReason, "CRITICAL" & vbTab & vbTab & vbTab & pOutReason, "Click YES to continue, NO to terminate", MsgBoxStyle.YesNo, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
@@ -1126,7 +1135,8 @@ L2:
         pOutReason = ""
         Dim RetryCnt As Integer
 
-        Dim SS As String = "Get URL Single Entered " & " URL=" & pURL & " xml=" & pRequestXML
+        Dim logURL As String = Replace(pURL, thePassword, "%password%")
+        Dim SS As String = "Get URL Single Entered " & " URL=" & logURL & " xml=" & pRequestXML
         fnDebug(SS, 5, False, True, True, False, False, 100000, 10000000)
 
         RequestCnt += 1
@@ -1153,7 +1163,7 @@ retry:
         ' comes early.
         For ii As Integer = 1 To 1
 
-            fnDebug("Get URL Single for " & CartProfile & " Store=" & StoreName & " URL=" & urlBase & " XML=" & vbCrLf & pRequestXML, 5, False, True, True, False, False, 100000, 10000000)
+            fnDebug("Get URL Single for " & CartProfile & " Store=" & StoreName & " URL=" & logURL & " XML=" & vbCrLf & pRequestXML, 5, False, True, True, False, False, 100000, 10000000)
 
             command = GetTagData(pRequestXML, "<Command>", 1, "<", ">", 0, 0, 0)
 
@@ -1205,10 +1215,12 @@ retry:
 
                 Dim SY As String = "Big Commerce Get Order Pages nothing " & CStr(httpResponseX.StatusCode) & " " & httpResponseX.StatusDescription
                 fnDebug(SY, 5, False, True, True, False, False, 100000, 10000000)
+                httpResponseX.Close()
                 Exit For
             Else
                 ' Any other status leaves searchResultsXML empty and sets the reason.
                 pOutReason = "Response error " & CStr(httpResponseX.StatusCode) & " " & httpResponseX.StatusDescription
+                httpResponseX.Close()
                 Exit For
             End If
 
@@ -1231,6 +1243,7 @@ retry:
                     End Using
                 End If
             End Using
+            httpResponseX.Close()
 
             If MyTesting Then
                 My.Computer.FileSystem.WriteAllText(Ztemp & "ProductCartResponse.xml", searchResultsXML, False)
@@ -1250,7 +1263,7 @@ retry:
 L1:
         My.Forms.frmMain.lblMsg.Text = "Request cnt=" & CStr(RequestCnt)
         My.Forms.frmMain.lblMsg.Refresh()
-        Dim zzz As String = "Get URL Single Exit " & pOutReason & " URL=" & pURL & " StatusCode=" & StatusCode & " ErrorCode=" & ErrorCode & " StatusMessage=" & StatusMessage & " ErrorDesc=" & ErrorDesc
+        Dim zzz As String = "Get URL Single Exit " & pOutReason & " URL=" & logURL & " StatusCode=" & StatusCode & " ErrorCode=" & ErrorCode & " StatusMessage=" & StatusMessage & " ErrorDesc=" & ErrorDesc
         fnDebug(zzz, 5, False, True, True, False, False, 100000, 10000000)
         Return searchResultsXML
 L2:
@@ -1355,8 +1368,8 @@ L2:
         End If
 
         xXml = ProductCartMarkOrderExportedXMLCon.Replace("%OrderID%", pOrderId)
-        ' The base URL is taken from FormMain, and only %user% is filled in.
-        pOutResponseXML = GetURLSingle(FormMain.txtBaseURL(ThisStoreNdx).Text.Replace("%user%", theUsername), xXml, pOutReason)
+        ' The base URL is taken from FormStores, with %user% and %password% filled in.
+        pOutResponseXML = GetURLSingle(FormStores.txtBaseURL(ThisStoreNdx).Text.Replace("%user%", theUsername).Replace("%password%", thePassword), xXml, pOutReason)
         If pOutResponseXML = "" Then
             pOutReason = CartProfile & " Get URL Single failed and cannot flag the order in " & CartProfile & " for store=" & StoreName & " " & pOutReason
             DoErrorsNoReturn(pOutReason, "WARNING" & vbTab & vbTab & vbTab & pOutReason, "Click YES to continue, NO to terminate", MsgBoxStyle.YesNo, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
@@ -1402,8 +1415,8 @@ L1:
         Dim SM As String = ""
         Dim SC As String = ""
 
-        ' The name and quantity are inserted into the template as they are given.
-        Dim xML As String = Replace(Replace(ProductCartInventoryUpdateXMLCon, "%itemname%", pItemName), "%qtyoh%", pQtyStr)
+        ' The name is escaped for XML and the quantity is inserted as it is given.
+        Dim xML As String = Replace(Replace(ProductCartInventoryUpdateXMLCon, "%itemname%", System.Security.SecurityElement.Escape(pItemName)), "%qtyoh%", pQtyStr)
 
         On Error GoTo L1
         pOutReason = ""
@@ -1431,8 +1444,8 @@ L1:
             GoTo Done
         End If
 
-        ' Uses the FormStores base URL with only %user% filled in.
-        pOutResponse = GetURLSingle(FormStores.txtBaseURL(ThisStoreNdx).Text.Replace("%user%", theUsername), xML, pOutReason)
+        ' Uses the FormStores base URL with %user% and %password% filled in.
+        pOutResponse = GetURLSingle(FormStores.txtBaseURL(ThisStoreNdx).Text.Replace("%user%", theUsername).Replace("%password%", thePassword), xML, pOutReason)
 
         If pOutResponse = "" Then
             pOutReason = CartProfile & " Get URL Single failed and cannot update item qty the item (" & pItemName & ") in " & CartProfile & " for store=" & StoreName & " " & pOutReason
