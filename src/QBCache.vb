@@ -20,8 +20,8 @@ Module QBCache
     Const ItemXMaxCon As Short = 2000
     Public Const ItemsCacheFN$ = "ItemsCache.iif"
     ''' <summary>
-    ''' BuildListARsFromCache builds this path with the QBPOSCommon.QBCompFile prefix before the
-    ''' file name, while DoItemsCacheWriteIIF sets it to the cache folder plus ItemsCacheFN$ only.
+    ''' BuildListARsFromCache and DoItemsCacheWriteIIF both build this path with the
+    ''' QBPOSCommon.QBCompFile prefix before the file name.
     ''' </summary>
     Public ItemsCacheFFn$
     Public Const CustomersCacheFN$ = "CustomersCache.iif"
@@ -31,8 +31,8 @@ Module QBCache
     Public QBCachePth$
     ''' <summary>
     ''' InGroupBol, InAssembleBol and GrpAsmCntL are parse state shared between
-    ''' BuildListARsFromCache and DoItemBuildIIF. They are reset only at the start of
-    ''' BuildListARsFromCache and are not cleared when a group or assembly ends.
+    ''' BuildListARsFromCache and DoItemBuildIIF. They are reset at the start of
+    ''' BuildListARsFromCache, and the flag and count are cleared when a group or assembly ends.
     ''' </summary>
     Dim InGroupBol As Boolean
     Dim InAssembleBol As Boolean
@@ -121,12 +121,11 @@ Module QBCache
                 If Len(ln$) > 5 And Left$(ln$, 5) <> vbTab & vbTab & vbTab & vbTab & vbTab Then 'whatever to skip empty records
                     CommonHeaderIIFM.GetDynaNdxAR()
                     TheNdxAR = Support.CopyArray(CommonHeaderIIFM.sNdxAR)
-                    ' ENDASSEMBLY and ENDGRP rows only clear their flag. GrpAsmCntL keeps its
-                    ' count.
+                    ' ENDASSEMBLY and ENDGRP rows clear their flag and reset GrpAsmCntL.
                     If Flds(0) = "ENDASSEMBLY" Then
-                        InAssembleBol = False
+                        InAssembleBol = False : GrpAsmCntL = 0
                     ElseIf Flds(0) = "ENDGRP" Then
-                        InGroupBol = False
+                        InGroupBol = False : GrpAsmCntL = 0
                     ElseIf Flds(0) = "INVITEM" Then
                         If CommonHeaderIIFM.sNdxAR(CommonHeaderIIFM.fNAME) < 0 Then idx = idx
                         DoItemBuildIIF()
@@ -217,7 +216,7 @@ E1:
                                 QBPOSCommon.ItemXTypeCodeAR(QBPOSCommon.ItemXndx))
         End If
         CommonHeadingsM.GetFldIfThere(QBPOSCommon.ItemXPriceAR(ItemXndx), CommonHeaderIIFM.fPRICE)   'order price and Cost may differ. which default??
-        CommonHeadingsM.GetFldIfThere(QBPOSCommon.ItemXPriceAR(ItemXndx), CommonHeaderIIFM.fCOST)     'curr
+        CommonHeadingsM.GetFldIfThere(QBPOSCommon.ItemXOrderCostAR(ItemXndx), CommonHeaderIIFM.fCOST)     'curr
         CommonHeadingsM.GetFldIfThere(QBPOSCommon.ItemXDesc1AR(ItemXndx), CommonHeaderIIFM.fDESC)
         CommonHeadingsM.GetFldIfThere(Value$, CommonHeaderIIFM.fISPASSEDTHRU, True)
         If Value$ = "Y" Then
@@ -320,14 +319,13 @@ E1:
         DoErrorsNoReturn(Msg, $"CRITICAL{vbTab}{vbTab}{vbTab}{Msg}", "Click YES to continue, NO to terminate", MsgBoxStyle.YesNo)
     End Function
     ''' <summary>
-    ''' Opens the customers cache on the shared number and calls each writer with pOpen and pClose
-    ''' False, so their rows all go into that one file. The function assigns no result, so it
-    ''' returns False.
+    ''' Has the items writer open the items cache on the shared number, then calls the other
+    ''' writers with pOpen and pClose False, so their rows all go into that one file. The function
+    ''' assigns no result, so it returns False.
     ''' </summary>
     Function DoCacheWriteIIF() As Boolean
-        FileOpen(QBCacheListFNo, CustomersCacheFFn, OpenMode.Output)
+        DoItemsCacheWriteIIF(True, False)
         DoCustomersCacheWriteIIF(False, False)
-        DoItemsCacheWriteIIF(False, False)
         DoVendorsCacheWriteIIF(False, False)
         FileClose(QBCacheListFNo)
     End Function
@@ -422,7 +420,7 @@ E1:
         End If
         If MyTesting Then Stop : Resume
         DoErrorsNoReturn(Msg, $"CRITICAL{vbTab}{vbTab}{vbTab}{Msg}", "Click YES to continue, NO to terminate", MsgBoxStyle.YesNo)
-        DoVendorsCacheWriteIIF = True
+        DoVendorsCacheWriteIIF = False
     End Function
     ''' <summary>
     ''' Writes one header and one INVITEM row per slot 0 to ItemXndx-1, with columns NAME, LISTID,
@@ -436,7 +434,7 @@ E1:
         On Error GoTo E1
 
         Dim Pth$ = ProdPath & "Cache\"
-        ItemsCacheFFn = Pth$ & ItemsCacheFN$
+        ItemsCacheFFn = Pth$ & QBPOSCommon.QBCompFile & ItemsCacheFN$
         If Not My.Computer.FileSystem.DirectoryExists(Pth$) Then MkDir(Pth$)
         If pOpen Then
             FileOpen(QBCacheListFNo, ItemsCacheFFn, OpenMode.Output)
