@@ -100,7 +100,7 @@ ReDo:
                 ' In XML mode the request is sent as text so that the placeholders can be swapped
                 ' for the stored descriptions. Each placeholder is replaced only at its first
                 ' occurrence. The request set is then rebuilt from the edited text, so later
-                ' logging and clearing work on that version.
+                ' logging works on that version; clearing empties both it and the original set.
                 If FormSpecial.chkPOSXMLDescLenFix.Checked Then
                     ReqXMLDoc = Msgs.ToXMLString
                     If MyTesting Then
@@ -210,25 +210,24 @@ ReDo:
                                     ' box once any "%" is removed; "-5" and "5%" both give 5.
                                     Dim MaxAdj = Math.Abs(Val(Replace(FormQBCompany.txtNotInBalanceAutoAdjustMax.Text, "%", "")))
 
-                                    ' A percent limit is turned into an amount of D3; for example,
-                                    ' "2%" with D3 = 150 gives 2 / 100 * 150 = 3. If FAmt is not
-                                    ' numeric, the plain number 2 is kept.
+                                    ' A percent limit is turned into an amount of the record's Amt
+                                    ' field (FAmt); for example, "2%" with FAmt = 150 gives
+                                    ' 2 / 100 * 150 = 3. If FAmt is not numeric, the plain number 2
+                                    ' is kept.
                                     If FormQBCompany.txtNotInBalanceAutoAdjustMax.Text <> "" AndAlso FormQBCompany.txtNotInBalanceAutoAdjustMax.Text.Contains("%") Then
-                                        QBPOSGetVal(CStr(FAmt), pgmFAmt, False, False)
+                                        GetFldIfThere(FAmt, pgmFAmt)
                                         If IsNumeric(FAmt) Then
                                             MaxAdj /= 100
-                                            MaxAdj *= D3
+                                            MaxAdj *= FixVal(FAmt, False, True)
                                         Else
 
                                         End If
 
                                     End If
 
-                                    ' The limit is rounded to a whole number with .NET's default
-                                    ' banker's rounding, so 0.4 gives 0 and 2.5 gives 2. A limit
-                                    ' under 0.5 therefore allows only a difference of exactly
-                                    ' zero.
-                                    MaxAdj = Math.Round(MaxAdj)
+                                    ' The limit is rounded to cents with .NET's default
+                                    ' banker's rounding, so 0.125 gives 0.12.
+                                    MaxAdj = Math.Round(MaxAdj, 2)
                                     ' The fix is applied only when the size of the difference is
                                     ' within the limit; for example, D2 = 0.02 with a limit of 1
                                     ' passes.
@@ -304,10 +303,11 @@ ReDo:
 
                                         End If
                                         ' Marks the single fix as used and resends. The resend
-                                        ' always uses RequestMsgSet, even if the caller supplied
-                                        ' pRequestMsgSet.
+                                        ' uses pRequestMsgSet when the caller supplied it,
+                                        ' otherwise RequestMsgSet.
                                         ResponseOK = True
                                         Msgs = RequestMsgSet
+                                        If pRequestMsgSet IsNot Nothing Then Msgs = pRequestMsgSet
                                         GoTo ReDo
                                     End If
                                 End If
@@ -357,8 +357,8 @@ ReDo:
                                 ListID = SalesReceiptRet.CustomerListID.GetValue()
                             End If
                             ' The line items are collected only when pGetLines is set and the
-                            ' module's SalesReceiptItemRetList field is not Nothing.
-                            If pGetLines And SalesReceiptItemRetList IsNot Nothing Then
+                            ' receipt's SalesReceiptItemRetList is not Nothing.
+                            If pGetLines AndAlso SalesReceiptRet.SalesReceiptItemRetList IsNot Nothing Then
                                 For Ndx = 0 To SalesReceiptRet.SalesReceiptItemRetList.Count - 1
                                     SalesReceiptItemRet = SalesReceiptRet.SalesReceiptItemRetList.GetAt(Ndx)
                                     If pCollection IsNot Nothing Then pCollection.Add(SalesReceiptItemRet)
@@ -371,12 +371,14 @@ ReDo:
                 ' Requests are cleared only after every response was handled without error, so the
                 ' next call starts from an empty set.
                 If pClear Then Msgs.ClearRequests()
+                If pClear AndAlso pRequestMsgSet IsNot Nothing Then pRequestMsgSet.ClearRequests()
+                If pClear AndAlso pRequestMsgSet Is Nothing Then RequestMsgSet.ClearRequests()
             End If
 
         Catch ex As Exception
             ' The reason combines the error number, the exception message and any inner exception
-            ' message. OK keeps whatever value it last had, so an exception after a successful
-            ' response can still return True.
+            ' message. OK is set to False, so an exception always returns False.
+            OK = False
             pOutReason = "QB POS Do Request Err=" & CStr(Err.Number) & " " & ex.Message
             If ex.InnerException IsNot Nothing Then pOutReason &= " " & ex.InnerException.Message
             If MyTesting Then Debugger.Break()
