@@ -130,10 +130,14 @@ Partial Module QBPOSCommon
 
                     SalesReceiptQuery.ORTimeModifiedFilters.TimeModifiedFilter.MatchNumericCriterion.SetValue(ENMatchNumericCriterion.mnGreaterThanEqual)
                 Else
-                    ' With pToModDate set, ModDateADO is rebuilt from pFromModDate. When that
-                    ' value holds no space, pToModTime supplies the time instead.
-                    ModDateADO = pFromModDate
-                    If InStr(ModDateADO, " ") > 0 Then
+                    ' With pToModDate set, the from value goes into FromTimeModified and ModDateADO is
+                    ' rebuilt from pToModDate. When that value holds no space, pToModTime supplies the
+                    ' time instead.
+                    SalesReceiptQuery.ORTimeModifiedFilters.TimeModifiedRangeFilter.FromTimeModified.SetValue(ModDateADO, B)
+                    B = True
+                    ModDateADO = pToModDate
+                    x = InStr(ModDateADO, " ")
+                    If x > 0 Then
                         'the date and time are both in the date variable
                         B = False
                         nowModTimeStr = Trim(Mid(ModDateADO, x + 1))
@@ -151,6 +155,7 @@ Partial Module QBPOSCommon
                             ModDateADO = GetDateTimeDBFormat(ModDateADO, nowModTimeStr, " ")
                         End If
                     End If
+                    SalesReceiptQuery.ORTimeModifiedFilters.TimeModifiedRangeFilter.ToTimeModified.SetValue(ModDateADO, B)
                 End If
 
             End If 'if pFromModDate
