@@ -42,7 +42,7 @@ Partial Module QBPOSCommon
         pOutReason = ""
         Dim Msg3 As String = "Sales Order Query Sub Entered " & pName & " from trans date=" & pFromTrnsDate & " to trans date=" & pToTrnsDate &
             " pFromModDate=" & pFromModDate & " pFromModTime=" & pFromModTime _
-            & " pToModDate=" & pToModDate & " pFromModTime=" & pFromModTime
+            & " pToModDate=" & pToModDate & " pToModTime=" & pToModTime
         fnDebug(Msg3, 5, False, True, True, False, False, 100000, 10000000L)
 
         ' Both output collections are emptied first, so results from an earlier call never mix
@@ -114,12 +114,11 @@ Partial Module QBPOSCommon
                             sDate = GetDateTimeDBFormat(CDate(sDate), sTime, " ")
                         End If
                     Else 'pFromModTime <> ""
-                        ' Only the presence of pFromModTime is checked here. The date and time
-                        ' used are whatever CDate reads from pFromModDate, reformatted to
-                        ' yyyy-MM-dd HH:mm:ss; if pFromModDate is not a date, sDate stays raw and
+                        ' The date part of pFromModDate is joined with pFromModTime through
+                        ' GetDateTimeDBFormat; if pFromModDate is not a date, sDate stays raw and
                         ' B stays True.
                         If IsDate(pFromModDate) Then
-                            sDate = Format(CDate(pFromModDate), "yyyy-MM-dd HH:mm:ss")
+                            sDate = GetDateTimeDBFormat(CDate(pFromModDate).Date, pFromModTime, " ")
                             B = False
                         End If
                     End If
@@ -130,9 +129,13 @@ Partial Module QBPOSCommon
                         SalesOrderQuery.ORTimeModifiedFilters.TimeModifiedFilter.TimeModified.SetValue(CDate(sDate), B)
                         SalesOrderQuery.ORTimeModifiedFilters.TimeModifiedFilter.MatchNumericCriterion.SetValue(Interop.qbposfc4.ENMatchNumericCriterion.mncGreaterThanEqual)
                     Else
-                        ' When an end date is given, the start value is rebuilt from pFromModDate.
-                        ' Its time is taken from text after a space, or else from pToModTime.
-                        sDate = pFromModDate
+                        ' When an end date is given, the start value goes into FromTimeModified and
+                        ' sDate is rebuilt from pToModDate. Its time is taken from text after a
+                        ' space, or else from pToModTime.
+                        sDate = TimeGMTAdjust(sDate)
+                        SalesOrderQuery.ORTimeModifiedFilters.TimeModifiedRangeFilter.FromTimeModified.SetValue(CDate(sDate), B)
+                        B = True
+                        sDate = pToModDate
                         iPos = InStr(sDate, " ")
                         If iPos > 0 Then
                             B = False
@@ -147,6 +150,8 @@ Partial Module QBPOSCommon
                                 sDate = GetDateTimeDBFormat(CDate(sDate), sTime, " ")
                             End If
                         End If
+                        sDate = TimeGMTAdjust(sDate)
+                        SalesOrderQuery.ORTimeModifiedFilters.TimeModifiedRangeFilter.ToTimeModified.SetValue(CDate(sDate), B)
                     End If
                 End If
             End If
