@@ -88,13 +88,16 @@ Partial Module QBPOSCommon
                         StrDate = CommonM.GetDateTimeDBFormat(CDate(StrDate), pFromModTime)
                         CommonM.B = False
                     End If
-                    ' Only a from-date with no to-date is applied to the query, as a
-                    ' modified-at-or-after filter.
+                    ' A from-date with no to-date is applied as a modified-at-or-after filter;
+                    ' with both dates a modified range filter is applied.
                     If pToModDate = "" Then
                         VoucherQuery.ORTimeModifiedFilters.TimeModifiedFilter.TimeModified.SetValue(CDate(StrDate), CommonM.B)
                         VoucherQuery.ORTimeModifiedFilters.TimeModifiedFilter.MatchNumericCriterion.SetValue(Interop.qbposfc4.ENMatchNumericCriterion.emc_GreaterThanEqualTo) 'mcGreaterthanequal
                     Else
-                        StrDate = pFromModDate
+                        VoucherQuery.ORTimeModifiedFilters.TimeModifiedRangeFilter.FromTimeModified.SetValue(CDate(StrDate), CommonM.B)
+                        CommonM.B = True
+                        StrDate = pToModDate
+                        Pos1 = InStr(StrDate, " ")
                         If InStr(StrDate, " ") > 0 Then 'there is a time within the date to mod ie mod date is date time and will be converted to UTC
                             CommonM.B = False
                             StrTime = Trim(Mid(StrDate, Pos1 + 1))
@@ -108,6 +111,7 @@ Partial Module QBPOSCommon
                                 StrDate = CommonM.GetDateTimeDBFormat(CDate(StrDate), StrTime)
                             End If
                         End If
+                        VoucherQuery.ORTimeModifiedFilters.TimeModifiedRangeFilter.ToTimeModified.SetValue(CDate(StrDate), CommonM.B)
                     End If
                 End If
             End If
@@ -372,10 +376,10 @@ ErrorHandler:
             Else
                 ' Only the two list-ID arrays are bounds-checked; a shorter array in either set
                 ' causes an index error, which goes to the error handler.
-                If ToNdx < 0 OrElse ToNdx > ItemXListIDAR.Length - 1 Then
+                If ToNdx < 0 OrElse ToNdx > ItemXListIDPrevAR.Length - 1 Then
                     pOutReason = "To index is invalid " & ToNdx & "/" & ItemXListIDPrevAR.Length
                 Else
-                    If FromNdx < 0 OrElse FromNdx > ItemXListIDPrevAR.Length - 1 Then
+                    If FromNdx < 0 OrElse FromNdx > ItemXListIDAR.Length - 1 Then
                         pOutReason = "from index is invalid " & FromNdx & "/" & ItemXListIDAR.Length
                     Else
 
