@@ -53,6 +53,7 @@ Partial Module QBPOSCommon
                     End If
                 Next x
 
+                ItemXPrevNdx = PrevNdx
                 UpdateItemXPrevs = True
 
             Else
