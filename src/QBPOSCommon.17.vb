@@ -76,7 +76,7 @@ Partial Module QBPOSCommon
         fnDebug("Customer Query Sub Entered Name=" & pName & ",Match=" & pMatchCriterion & ",Id=" & pListID & ", DoRev=" & pDoReverseIfFails & "/" & pDoReverseAlso & " use Cust Tax Category" & useCustTaxCategory & " Cust Tax Category=" & CustTaxCategory & " Cust Tax Item=" & "" & " FName=" & pFName & " LName=" & pLName)
         ' Splits a single free-form name into first and last only when neither was supplied
         ' separately. sAR is module-level and is reused further down for the return-element list.
-        If sWork <> "" And pFrst = "" And pLs = "" Then
+        If sWork <> "" And pFrst = "" And pLName = "" Then
             ' The replaces run in order: 4 spaces, then 3, then 2. A run of 5 spaces becomes 2
             ' after the first replace and 1 after the last, so most runs end as single spaces.
             sWork = Replace(Replace(Replace(sWork, "    ", " "), "   ", " "), "  ", " ")
@@ -206,15 +206,15 @@ Partial Module QBPOSCommon
                         QBPOSSetVal(CustomerQuery.ORPhoneFilters.PhoneFilter.Phone, pPhonesAR(1))
                         CustomerQuery.ORPhoneFilters.PhoneFilter.MatchStringCriterion.SetValue(QBPOSFC4.ENMatchStringCriterion.msEqual)
                     End If
-                    If pPhonesAR(1) <> "" Then
+                    If pPhonesAR(2) <> "" Then
                         QBPOSSetVal(CustomerQuery.ORPhone2Filters.Phone2Filter.Phone2, pPhonesAR(2))
                         CustomerQuery.ORPhone2Filters.Phone2Filter.MatchStringCriterion.SetValue(QBPOSFC4.ENMatchStringCriterion.msEqual)
                     End If
-                    If pPhonesAR(1) <> "" Then
+                    If pPhoneNosCt >= 3 AndAlso pPhonesAR(3) <> "" Then
                         QBPOSSetVal(CustomerQuery.ORPhone3Filters.Phone3Filter.Phone3, pPhonesAR(3))
                         CustomerQuery.ORPhone3Filters.Phone3Filter.MatchStringCriterion.SetValue(QBPOSFC4.ENMatchStringCriterion.msEqual)
                     End If
-                    If pPhonesAR(1) <> "" Then
+                    If pPhoneNosCt >= 4 AndAlso pPhonesAR(4) <> "" Then
                         QBPOSSetVal(CustomerQuery.ORPhone4Filters.Phone4Filter.Phone4, pPhonesAR(4))
                         CustomerQuery.ORPhone4Filters.Phone4Filter.MatchStringCriterion.SetValue(QBPOSFC4.ENMatchStringCriterion.msEqual)
                     End If
@@ -407,6 +407,7 @@ Partial Module QBPOSCommon
                     End If
                     QBPOSGetValFN(CustomerRet, sWork)
                     On Error GoTo ErrorHandler
+                    CustNm = sWork
 
                     QBPOSGetVal(CustomerRet.TaxCategory, sWork2)
                     If pDoReverseAlso Then
@@ -446,7 +447,7 @@ Partial Module QBPOSCommon
                                     QBPOSGetVal(CustomerRet.Phone4, xPhone)
                                     lPhone = lPhone & xPhone & " "
                                     xPhone = UCase(Trim(PhoneNoClean(lPhone)))
-                                    If xPhone <> "" AndAlso sWork.Contains(lPhone) = UCase(xPhone) Then GoTo CustAccept
+                                    If xPhone <> "" AndAlso xPhone.Contains(UCase(sWork)) Then GoTo CustAccept
                                 End If
                                 xPhone = ""
                                 ' iX runs over the address field indexes from pgmFBADDR1 to
@@ -477,7 +478,7 @@ Partial Module QBPOSCommon
 ' Each accepted record overwrites the outputs and the module-level ListID, so when several are
 ' accepted the pOut values describe the last one.
 CustAccept:
-                    CustomerNm = sWork
+                    CustomerNm = CustNm
                     ListID = CustomerRet.ListID.GetValue
 
                     pOutName = CustomerNm
