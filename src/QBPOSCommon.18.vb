@@ -85,8 +85,8 @@ Partial Module QBPOSCommon
         End If
 
 20:
-        ' Retry entry point: the outputs and the request set are cleared on every pass, so each
-        ' attempt starts with a fresh customer-add request.
+        ' The outputs and the request set are cleared here, so the customer-add request starts
+        ' fresh.
         pOutListID = ""
         pOutName = ""
         pOutEditSequence = ""
@@ -257,6 +257,9 @@ Partial Module QBPOSCommon
         Else
             GetIfThere(termsVal, TheNdxAR, pgmFTerms, Flds, False, 0, True, False, True)
         End If
+        If termsVal <> "" Then
+            CObj(CustomerAdd).TermsRef.FullName.SetValue(termsVal)
+        End If
 
         ' Customer type follows the same order. Here "-- Blank --" gives an empty value but leaves
         ' UseCustomerType unchanged.
@@ -292,8 +295,8 @@ Partial Module QBPOSCommon
 
         WhereAT = "CASCH - add it"
 21:
-        ' Resubmit entry point: each pass counts one attempt, including passes that came back
-        ' through label 20, and a cancel is honoured before anything is sent.
+        ' Resubmit entry point: each pass counts one attempt, and a cancel is honoured before
+        ' anything is sent.
         tryCnt += 1 ' say tried again one more time
         If bStop Then
             bStop = False
@@ -417,12 +420,12 @@ Partial Module QBPOSCommon
                                 End If
 
                                 ' Otherwise the reversed name is set, and control returns to label
-                                ' 20 while fewer than 10 attempts have been made. After that, or
+                                ' 21 while fewer than 10 attempts have been made. After that, or
                                 ' if reversal gives nothing, the duplicate is reported below.
                                 CObj(CustomerAdd).Name.SetValue(sNewName)
                                 bNameChanged = True
 
-                                If tryCnt < 10 Then GoTo 20
+                                If tryCnt < 10 Then GoTo 21
                             End If
                         End If
                     End If
