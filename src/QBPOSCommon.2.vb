@@ -164,7 +164,7 @@ Err_Renamed:
                     End If
                     dxn = dxr.DataExtName.GetValue()
                     dxt = dxr.DataExtType.GetValue()
-                    Call QBPOSGetVal(DataExtRet.DataExtValue, dxv)
+                    Call QBPOSGetVal(dxr.DataExtValue, dxv)
                 Next
 
             End If
