@@ -46,12 +46,12 @@ Partial Module QBPOSCommon
                 Return True
             ElseIf ii = 1 Then
                 Call QBPOSSetVal(pObj.ShipAddress.Addr1, sAR(0), False, "", Nothing, 0, True)
-                Call QBPOSSetVal(pObj.ShipAddress.Addr1, sAR(1), False, "", Nothing, 0, True)
+                Call QBPOSSetVal(pObj.ShipAddress.Addr2, sAR(1), False, "", Nothing, 0, True)
                 Return True
             ElseIf ii = 2 Then
                 Call QBPOSSetVal(pObj.ShipAddress.Addr1, sAR(0), False, "", Nothing, 0, True)
-                Call QBPOSSetVal(pObj.ShipAddress.Addr1, sAR(1), False, "", Nothing, 0, True)
-                Call QBPOSSetVal(pObj.ShipAddress.Addr1, sAR(2), False, "", Nothing, 0, True)
+                Call QBPOSSetVal(pObj.ShipAddress.Addr2, sAR(1), False, "", Nothing, 0, True)
+                Call QBPOSSetVal(pObj.ShipAddress.Addr3, sAR(2), False, "", Nothing, 0, True)
                 Return True
             ElseIf ii > 2 Then
                 ar(16) = sAR(ii)
@@ -160,8 +160,8 @@ L0:
         End If
 
         ' Probes for a Street2 property: if the assignment raises no error, Street gets only slot
-        ' 0. Otherwise slots 0 to 2 are joined with no separator, so ["10 Main St","Apt 4",""]
-        ' becomes "10 Main StApt 4".
+        ' 0. Otherwise slots 0 to 2 are joined with single spaces, so ["10 Main St","Apt 4",""]
+        ' becomes "10 Main St Apt 4".
         On Error Resume Next
         Call QBPOSSetVal(pAddrObj.Street2, pAddrAR(1), False, "", Nothing, 0, True)
         Ern = Err.Number
@@ -171,7 +171,7 @@ L0:
 
         If Ern = 0 Then j = 0
         For i = k To j
-            Fx += pAddrAR(i)
+            Fx = Trim(Fx & " " & pAddrAR(i))
         Next i
 
         Call QBPOSSetVal(pAddrObj.Street, Fx, False, "", Nothing, 0, True)
@@ -276,7 +276,7 @@ L0:
 
         ' Reads the fields after line one, as many as lie between pgmFBADDR2 and pgmFBAddr5, and
         ' stores the non-empty ones in the next free slots.
-        For i = ppgmFaddr1 + 1 To ppgmFaddr1 + pgmFBAddr5 - pgmFBADDR2
+        For i = ppgmFaddr1 + 1 To ppgmFaddr1 + 1 + pgmFBAddr5 - pgmFBADDR2
             Call GetFldIfThere(Fld, i, False, 0, False, Nothing, True)
             If Fld <> "" Then
                 pOutAddrAR(pOutNdx) = Fld
