@@ -296,9 +296,9 @@ Partial Module QBPOSCommon
 
         CommonM.fnDebug("Do Cust Add Upddate Entered " & pTax, 5, False, True, True, False, False, 100000, 10000000L)
 
-        ' DoCustCommonAddr reports its own errors, and this method goes on to the phone fields
-        ' whatever it returns.
-        DoCustCommonAddr(pobj, "")
+        ' DoCustCommonAddr reports its own errors; when it fails, this method returns False with
+        ' its reason in pOutReason.
+        If Not DoCustCommonAddr(pobj, pOutReason) Then Exit Function
 
         ' Both phone lookups pass the same pOutReason by reference, so a reason set by the second
         ' replaces one set by the first.
