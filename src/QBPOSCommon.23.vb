@@ -30,10 +30,11 @@ Partial Module QBPOSCommon
         Dim ParentAR() As String
         Dim Parent As String = ""
         ' Static, so one counter is shared by every call, recursive ones included. It rises on
-        ' entry and falls at L1, so it tracks nesting depth. Before jumping to L1 the code stores
+        ' entry and is reset at L1, so it tracks nesting depth. Before jumping to L1 the code stores
         ' a negative value such as -3, -5, -43, -44 or -55 to record why the call ended, and the
         ' exit log prints it as level.
         Static ndxx As Int16 = 0
+        Dim EntryLevel As Int16 = ndxx
         Dim ndxy As Int16
         Dim lookupFlds() As String
         Dim i2 As Integer
@@ -227,7 +228,7 @@ Partial Module QBPOSCommon
                     ndxx = -43
                     GoTo L1
                 End If
-                UseName = Trim(ParentAR(ndxx - 1)) 'ok...get the parent...continue
+                UseName = Trim(ParentAR(ndxy - 1)) 'ok...get the parent...continue
             End If
         ElseIf ndxy = 0 Then
             UseName = Trim(ParentAR(ndxy))
@@ -348,13 +349,14 @@ Partial Module QBPOSCommon
                 End If
             End If
 
-            ' If the operator picks Cancel, retB becomes 2, and the exit below skips both the
-            ' logging and the level decrement at L1.
+            ' If the operator picks Cancel, retB becomes 2, and the exit below skips the logging
+            ' at L1 but restores the level first.
             DoErrorsNoReturnStd(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ")
 
             If retB = 2 Then
                 frmMain.lblMsg.Text = "Operation Stopped (050107)"
                 frmMain.SetCtls(True)
+                ndxx = EntryLevel
                 Exit Function
             End If
 
@@ -368,9 +370,9 @@ Partial Module QBPOSCommon
 
 L1:
         fnDebug("ItemInventory AddSub Exit " & QBPOSItemInventoryAddSub & " " & pOutReason & " level=" & ndxx, 5)
-        ' Undoes this call's increment, so the next call, including a caller resuming after
+        ' Restores the level held on entry, so the next call, including a caller resuming after
         ' recursion, sees the depth as before.
-        ndxx = ndxx - 1
+        ndxx = EntryLevel
         Exit Function
 
 L2:
@@ -408,7 +410,7 @@ L2:
         End If
 
         ' Every other error ends through the normal exit at L1, so the level is still logged and
-        ' decremented, and the result stays False unless success was already set.
+        ' restored, and the result stays False unless success was already set.
         Resume L1
     End Function
 
