@@ -44,7 +44,7 @@ Partial Module QBPOSCommon
             ' The line ID is set only when one is given, so an empty pLineTxnID leaves that
             ' element unset.
             QBPOSSetVal(request.ORListTxn.TxnDataExt.TxnLineID, pLineTxnID, , , , , True)
-            On Error GoTo 0
+            On Error GoTo ErrorHandler
         End If
         request.DataExtValue.SetValue(pData)
         what = "Data Ext Mod"
