@@ -169,7 +169,7 @@ ERH:
             If Len(mPending) = 0 Then mPending = frmMain.chkMarkPending.Checked
             SalesReceiptAdd = RequestMsgSet.AppendSalesReceiptAddRq()
 
-            SalesReceiptAdd.SalesReceiptType.SetValue(pType)
+            SalesReceiptAdd.SalesReceiptType.SetValue(xType)
             QBPOSSetVal(SalesReceiptAdd.SalesOrderTxnID, pTxnID, , , , , True)
             QBPOSSetVal(SalesReceiptAdd.StoreNumber, pStoreNo, , , , , True) 'IFNUM not all props
             ' Only a True result here allows the credit negation below.
