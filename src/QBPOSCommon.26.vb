@@ -100,7 +100,7 @@ Partial Module QBPOSCommon
                 GetFldIfThere(aaaBase.ThisQBPOSStoreNo, pgmFStoreNo, False, 0, False, Nothing, True)
                 If aaaBase.ThisQBPOSStoreNo <> "" Then
                     '`This allows a different pos store # to be assigned to different stores off of the same QB company
-                    aaaBase.ThisQBPOSStoreNo = aaaBase.MakeReplace(ListID, aaaBase.RepStoreNoFndAR, aaaBase.RepStoreNoAR, aaaBase.RepStoreNoNdx, Nothing, Nothing, False, False, False, False, False, Nothing, "", "")
+                    aaaBase.ThisQBPOSStoreNo = aaaBase.MakeReplace(aaaBase.ThisQBPOSStoreNo, aaaBase.RepStoreNoFndAR, aaaBase.RepStoreNoAR, aaaBase.RepStoreNoNdx, Nothing, Nothing, False, False, False, False, False, Nothing, "", "")
                 End If
                 If aaaBase.ThisQBPOSStoreNo = "" Then aaaBase.ThisQBPOSStoreNo = aaaBase.FormQBCompany.cboQBPOSStoreNo(aaaBase.ThisStoreNdx).Text
             Else
@@ -113,6 +113,7 @@ Partial Module QBPOSCommon
 
             WhereAT = "SRASCH Exit "
         Catch ex As Exception
+            SalesReceiptAddSubComHdr = False
             ' Err.Number and any inner exception message are added so the full reason is reported.
             pOutReason = "Sales Receipt Add Sub Com Hdr Err=" & Err.Number & " " & ex.Message
             If ex.InnerException IsNot Nothing Then
