@@ -186,7 +186,7 @@ Partial Module QBPOSCommon
 
         ' now the extended amount
         WhereAT = "SOLASCH, 55555 "
-        If TheNdxAR(pgmFLineAmt) > 1 Then
+        If TheNdxAR(pgmFLineAmt) > -1 Then
             pGStr5 = "" ' <- there may not be antying in the cell
             pGStr2 = GetAmt(pgmFLineAmt, Nothing, CShort(pOffSet), False, 0, pGStr5, pOutReason)
             D2 = Val(FixAmt(pGStr2, False, True))
@@ -353,7 +353,7 @@ Partial Module QBPOSCommon
                 ' The item is treated as taxable when the taxable field reads Y, T or 1.
                 If pGStr2 = "Y" OrElse pGStr2 = "T" OrElse pGStr2 = "1" Then
 
-                    CObj(pItemObj).SalesReceiptItemAddList.Append.TaxCode.SetValue(DefaultTaxableSalesTaxCode)
+                    CObj(pItemObj).TaxCode.SetValue(DefaultTaxableSalesTaxCode)
                 End If
 
                 If UseSalesReceiptType = enQBPOSSalesOrder Then
