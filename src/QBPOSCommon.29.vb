@@ -135,6 +135,7 @@ L1:
         ' exit log and returns the result already set.
         If Ern < 0 Then
             Msg = "Invoice Failed " + vbCrLf + Msg
+            pOutReason = Msg
             DoErrorsNoReturn(Msg, "ERROR" & vbTab & InCntWorkingOn & vbTab & Msg,
                              "Click YES to continue, NO to terminate",
                              vbYesNo, vbNo, False, False, True, vbOK, True, Nothing)
