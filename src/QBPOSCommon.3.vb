@@ -130,8 +130,8 @@ OpenItem2:
             QBPOSSessionManager.BeginSession(QBPOSOpenConnString)
             ' The connection string is parsed back into the combo's delimited form so the matching
             ' entry can be selected. For "Computer Name=HOST", IndexOf("=") is 13 and Mid from
-            ' position 15 yields "HOST". Company and Version parts are appended whole, prefixes
-            ' included, each followed by a delimiter.
+            ' position 15 yields "HOST". Company and Version values are taken the same way, with a
+            ' delimiter between parts.
             sAR = QBPOSOpenConnString.Split(";")
             sSrv = ""
             For Each s In sAR
@@ -141,10 +141,10 @@ OpenItem2:
                     sSrv = sVer & QBPOSConnStrDlm
                 Else
                     If s.StartsWith("Company") Then
-                        sSrv = sSrv & s & QBPOSConnStrDlm
+                        sSrv = sSrv & sVer & QBPOSConnStrDlm
                     Else
                         If s.StartsWith("Ver") Then
-                            sSrv = sSrv & s & QBPOSConnStrDlm
+                            sSrv = sSrv & sVer
                         Else
                             ConnectErr = ConnectErr
                         End If
@@ -182,10 +182,10 @@ OpenItem2:
                     sSrv = sVer & QBPOSConnStrDlm
                 Else
                     If s.StartsWith("Company") Then
-                        sSrv = sSrv & s & QBPOSConnStrDlm
+                        sSrv = sSrv & sVer & QBPOSConnStrDlm
                     Else
                         If s.StartsWith("Ver") Then
-                            sSrv = sSrv & s & QBPOSConnStrDlm
+                            sSrv = sSrv & sVer
                         Else
                             ConnectErr = ConnectErr
                         End If
@@ -348,10 +348,10 @@ TryIt:
             StoreList = CompanyRet.StoreList
             ' A company counts as multi-store only when StoreList holds more than one store; its
             ' own code and number come from CompanyRet, not from the list.
-            QBPOSMultiStore.IsQBPOSMultiStore = CompanyRet.StoreList.Count > 1
+            QBPOSMultiStore.IsQBPOSMultiStore = Not StoreList Is Nothing AndAlso StoreList.Count > 1
             QBPOSMultiStore.ThisStoreCode = CompanyRet.StoreCode.GetValue
             QBPOSMultiStore.ThisStoreNumber = CompanyRet.StoreNumber.GetValue
-            fnDebug("QB POS OPEN StoreCode=" & QBPOSMultiStore.ThisStoreCode & " Store Number=" & QBPOSMultiStore.ThisStoreNumber & " Is Multi-Interface=" & QBPOSMultiStore.IsQBPOSMultiStore & " Store Cnt=" & CompanyRet.StoreList.Count, LogLevPerformance, False, True, True, False, False, 100000, 10000000)
+            fnDebug("QB POS OPEN StoreCode=" & QBPOSMultiStore.ThisStoreCode & " Store Number=" & QBPOSMultiStore.ThisStoreNumber & " Is Multi-Interface=" & QBPOSMultiStore.IsQBPOSMultiStore & " Store Cnt=" & If(StoreList Is Nothing, "Nothing", CStr(StoreList.Count)), LogLevPerformance, False, True, True, False, False, 100000, 10000000)
             If StoreList Is Nothing Then
                 fnDebug("QB POS OPEN Store List is nothing ", LogLevPerformance, False, True, True, False, False, 100000, 10000000)
             Else
@@ -378,10 +378,10 @@ TryIt:
             End If
 
             ' A failed MSPopulate ends the open only when retB is 2 (MsgBoxResult.Cancel). That
-            ' exit skips OpenDone, so the function returns False although QBPOSOpened is already
-            ' True.
+            ' exit closes the session and skips OpenDone, so the function returns False.
             If Not QBPOSMultiStore.MSPopulate(pOutReason) Then
                 If retB = 2 Then
+                    QBPOSClose("")
                     GoTo OpenDoneA
                 End If
             End If
@@ -457,8 +457,8 @@ ErrorHandler:
                 Msg = "No connection info provided " & vbCrLf & Msg
                 DoErrorsNoReturn(Msg, "CRITICAL" & vbTab & Msg, "Click YES to continue, NO to terminate", MsgBoxStyle.YesNo, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
             End If
-            ' A successful GetNewServers resumes at the statement that raised the error, not at
-            ' TryItAgain; a failed scan returns False.
+            ' A successful GetNewServers restarts the open from TryItAgain; a failed scan returns
+            ' False.
             FormMain.lblMsg.Text = "Scanning for Servers "
             FormMain.lblMsg.Refresh()
             s = FormMain.cboServers.Text : FormMain.cboServers.Text = ""
@@ -466,7 +466,7 @@ ErrorHandler:
             If MyTesting Then System.Diagnostics.Debugger.Break()
             If GetNewServers("") Then
                 ConnectErr = ConnectErr
-                Resume
+                Resume TryItAgain
             End If
             Return False
         ElseIf Ern = ErrActiveXNotInstalled Then
@@ -516,7 +516,7 @@ ErrorHandler:
             ' A missing unattended authorization is reported and returns False without any retry.
             Msg = "The application has not been properly authorized to run in unatteneded mode. Please check the Integrated Applications Preferences in QuickBooks Point Of Sale®" & vbCrLf & vbCrLf & Msg
             DoErrorsNoReturn(Msg, "CRITICAL" & vbTab & vbTab & vbTab & Msg, "Click YES to continue, NO to terminate", MsgBoxStyle.YesNo, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-            Return False
+            GoTo OpenDoneA
         ElseIf Ern = -2147199473 Then
 
             ' The saved server selection is cleared and saved so the next start asks for a server;
@@ -581,7 +581,7 @@ ErrorHandler:
             End If
             retB = MsgBox("The program is not authorized to access the QuickBooks Point Of Sale® files." & vbCrLf & "Please contact the QuickBooks Point Of Sale® administrator" & vbCrLf & "err=" & Ern, MsgBoxStyle.Critical, "VelmeLor")
             CloseEnd()
-        ElseIf (Ern = qbErrNotOpen Or Ern = -2147220458) Then
+        ElseIf (Ern = qbErrNotOpen Or (Ern = -2147220458 And Not pUnAttended)) Then
 
             ' Both error numbers here mean the point-of-sale company is not open or no user with
             ' the proper authority is logged on.
@@ -597,7 +597,8 @@ ErrorHandler:
             DoErrorsNoReturn(sNum, "ERROR" & vbTab & sNum, s, i2, i1, True, False, True, MsgBoxResult.Ok, True, Nothing)
             QBPOSClose(sNum)
             ' No stores the error number in retB and leaves through OpenDoneA with a False result;
-            ' any other answer retries from TryItAgain.
+            ' Cancel ends the program through CloseEnd, and any other answer retries from TryItAgain.
+            If retB = MsgBoxResult.Cancel Then CloseEnd()
             If retB = MsgBoxResult.No Then
                 fnDebug("QB open retb = vbNo " & sNum & "=" & s & "," & i2 & ", i4=" & i1, 5, False, True, True, False, False, 100000, 10000000)
                 retB = Ern : GoTo OpenDoneA
