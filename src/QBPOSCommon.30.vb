@@ -192,7 +192,8 @@ Partial Module QBPOSCommon
                     Call QBPOSSetVal(SalesOrderItemAdd.Desc2, pItem, False, QBPOSXMLDesc2Con, QBPOSXMLDesc2AR, QBPOSXMLDesc2Ndx, True)
                 Case 2  ' "UPC"
                     If isUPCValid(pItem, pOutReason) = False Then
-                        pOutReason = pOutReason & "Invalid UPC used " & pOutReason
+                        pOutReason = "Invalid UPC used " & pOutReason
+                        GoTo OutaHereFalse
                     Else
                         Call QBPOSSetVal(SalesOrderItemAdd.UPC, pItem, False, "", Nothing, 0, True)
                         If QBPOSXMLDesc1Ndx = 0 Then
