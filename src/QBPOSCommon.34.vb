@@ -135,6 +135,7 @@ ErrorHandler:
         End If
         ErrorLogHandling.DoErrorsNoReturn(CommonM.Msg, "ERROR" & vbTab & vbTab & CommonM.Msg, "Click YES to continue, NO to terminate", MsgBoxStyle.YesNo, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
 
+        pOutReason = CommonM.Msg
         Exit Function
     End Function
 
@@ -188,7 +189,7 @@ ErrorHandler:
         ' Quantity is written only when CheckRegItem returned non-zero, since a non-zero Integer
         ' converts to True.
         If t Then
-            If Not IsNothing(pQty) Then
+            If pQty <> "" Then
                 QBPOSSetVal(PurchaseOrderItemAdd.Qty, pQty, False, "", Nothing, 0, True)
             Else
                 QBPOSSetValNdx(PurchaseOrderItemAdd.Qty, CommonHeadingsM.pgmFLineQty, False, 0, True)
