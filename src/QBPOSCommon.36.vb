@@ -283,8 +283,8 @@ Err_Renamed:
         End If
         vX = Array.IndexOf(VendorCompanyNameAR, pName)
         If vX < 0 Then vX = Array.IndexOf(VendorCompanyNameAR, pName.ToUpper)
-        ' The code lookup runs only when the name lookup gave -1 or 0.
-        If pCode <> "" AndAlso vX <= 0 Then
+        ' The code lookup runs only when the name lookup gave -1.
+        If pCode <> "" AndAlso vX < 0 Then
             vRetCode = Array.IndexOf(VendorCodeAR, pCode)
             If vRetCode > -1 Then Return vRetCode
         End If
