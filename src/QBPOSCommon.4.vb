@@ -74,8 +74,11 @@ L1:
         ' The flag is cleared before the session calls, so it reads False even if EndSession
         ' fails.
         QBPOSOpened = False
-        QBPOSSessionManager.EndSession()
-        QBPOSSessionManager.CloseConnection()
+        Try
+            QBPOSSessionManager.EndSession()
+        Finally
+            QBPOSSessionManager.CloseConnection()
+        End Try
         Return True
 
     End Function
