@@ -138,16 +138,19 @@ Partial Module QBPOSCommon
                     ItemInventoryQuery.ORTimeModifiedFilters.TimeModifiedRangeFilter.FromTimeModified.SetValue(s, B)
                 End If
 
-                ' The end of the range is only written when both an end date and an end time are
-                ' given.
+                ' The end of the range is written whenever an end date is given, with or without
+                ' an end time.
                 If pToModDate <> "" Then
                     B = True
                     s = pToModDate
                     If pToModTime <> "" Then
                         B = False
                         s = GetDateTimeDBFormat(pToModDate, pToModTime)
-                        ItemInventoryQuery.ORTimeModifiedFilters.TimeModifiedRangeFilter.ToTimeModified.SetValue(s, B)
+                    Else
+                        s = GetDateTimeDBFormat(pToModDate)
                     End If
+                    s = TimeGMTAdjust(s)
+                    ItemInventoryQuery.ORTimeModifiedFilters.TimeModifiedRangeFilter.ToTimeModified.SetValue(s, B)
                 End If
             ElseIf pGetDefaultSearch AndAlso (pName <> "") AndAlso pListID = "" Then
                 ReDim sAR(9)
@@ -155,10 +158,11 @@ Partial Module QBPOSCommon
                 ' picks the Case below: 0 ALU, 1 item number, 2 UPC, 3 Desc1, 4 Desc2, 5 web SKU.
                 listcounter = -1111
                 s = QBPOSGetItemLookUPValue(, listcounter)
-                ' A non-numeric name cannot be an item number, so item-number lookup falls back to
-                ' Desc1. For example, "blue mug" with code 1 becomes code 3.
+                ' A name that is not numeric, even with hyphens removed, cannot be an item number
+                ' or range, so item-number lookup falls back to Desc1. For example, "blue mug"
+                ' with code 1 becomes code 3.
                 If listcounter = 1 Then
-                    If Not IsNumeric(pName) Then
+                    If Not IsNumeric(pName) AndAlso Not IsNumeric(Replace(pName, "-", "")) Then
                         listcounter = 3
                     End If
                 End If
@@ -595,7 +599,7 @@ Partial Module QBPOSCommon
                     If bStop Then
                         bStop = False
                         retB = 2
-                        Return False
+                        GoTo ExitFunction
                     End If
                     iteratorID = Response.iteratorID
                     iremain = Response.iteratorRemainingCount
