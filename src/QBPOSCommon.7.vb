@@ -197,7 +197,7 @@ EndErrHandler:
                     ' Errors from Shell are captured here so a failed launch is only logged rather
                     ' than re-entering this handler.
                     On Error Resume Next
-                    iRet = Shell(sFullpath, AppWinStyle.MaximizedFocus)
+                    iRet = Shell("msiexec /i """ & sFullpath & """", AppWinStyle.MaximizedFocus)
                     Ern = Err.Number
                     Erd = Err.Description
                     On Error GoTo EndErrHandler
@@ -250,7 +250,9 @@ EndErrHandler:
             End If
             frmMain.FolderBrowserDialog1.Description = "Find QBPOS Folder "
             frmMain.FolderBrowserDialog1.RootFolder = Environment.SpecialFolder.Personal
-            frmMain.FolderBrowserDialog1.ShowDialog()
+            If frmMain.FolderBrowserDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+                sSubName = System.IO.Path.GetFileName(frmMain.FolderBrowserDialog1.SelectedPath)
+            End If
             sSubName = InputBox("Enter Folder/Company Name", , sSubName)
             If sSubName = "" Then
                 CloseEnd()
@@ -444,7 +446,7 @@ Err2:
     End Sub
 
     ''' <summary>
-    ''' Sets pobj.FullName, cutting the text to pobj's maximum length when that is positive; blank
+    ''' Sets pobj.FullName, cutting the text to the field's maximum length when that is positive; blank
     ''' text is skipped unless pBlanksOK. Unlike QBPOSSetVal, an error from setValue is not handled
     ''' here and goes to the caller.
     ''' </summary>
@@ -454,7 +456,7 @@ Err2:
         If Len(pDat) = 0 And pBlanksOK = False Then Exit Sub
 
         On Error Resume Next
-        iLen = pobj.GetMaxLength()
+        iLen = pobj.FullName.GetMaxLength()
         On Error GoTo 0
 
         If Len(pDat) > Val(iLen) And Val(iLen) > 0 Then
