@@ -246,9 +246,9 @@ ErrorHandler:
     DoErrorsNoReturnStdCancel(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
     If retB = MsgBoxResult.Cancel Then
         frmMain.lblMsg.Text = "Operation Canceled (XXXXX00000)"
-        Return False
+        Return ""
     End If
-    Return False
+    Return ""
 End Function
 
 ''' <summary>
