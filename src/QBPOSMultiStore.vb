@@ -52,8 +52,8 @@ Module QBPOSMultiStore
             i = i + 1
             StoreNo = XMLGetObjText(xmlnode("StoreNumber"), True, True)
 
-            POSMSNameCol.Add(XMLGetObjText(xmlnode("StoreCode"), True, True), StoreNo)
-            POSMSCodeCol.Add(XMLGetObjText(xmlnode("StoreName"), True, True), StoreNo)
+            POSMSNameCol.Add(XMLGetObjText(xmlnode("StoreName"), True, True), StoreNo)
+            POSMSCodeCol.Add(XMLGetObjText(xmlnode("StoreCode"), True, True), StoreNo)
             xmlnode = xmlnode.NextSibling
             If xmlnode IsNot Nothing Then
                 If xmlnode.Name <> "Store" Then Exit While
@@ -228,6 +228,7 @@ L1:
                         pOutQtyExcl = pOutQtyExcl + oh(ThisStoreNo - 1)
                     End If
                 Else
+                    FoundIt = False
                     For NdxRel0 = 0 To myRet.Count - 1
                         AvailStore = myRet.GetAt(NdxRel0)
                         'check this avail store vs all-store-cb-ptr
@@ -370,7 +371,7 @@ L1:
             D3 = AvailStore.QuantityOnOrder.GetValue
             MyONOQty = MyONOQty + D3
 
-            D5 = oh(ThisStoreNo - 1)
+            D5 = oh(StoreNo - 1)
             D5 = D5 - D1
             D5 = D5 - D2
 
@@ -569,7 +570,7 @@ L1:
 
         myRet = pItemInventoryRet.AvailableQtyList
         NoStores = 9
-        If thisPV >= 9 AndAlso myRet IsNot Nothing Then
+        If myRet IsNot Nothing AndAlso (thisPV >= 9 OrElse myRet.Count - 1 < NoStores) Then
             NoStores = myRet.Count - 1
         End If
         If myRet IsNot Nothing = True Then
