@@ -105,7 +105,7 @@ ErrorHandler:
             End If
             ' A value equal to the text NULL is turned into an empty string, so callers never see
             ' that placeholder.
-            If pAR(i) = "NULL" Then
+            If TypeOf pAR(i) Is String AndAlso pAR(i) = "NULL" Then
                 pAR(i) = ""
             End If
 NextI:
@@ -164,7 +164,7 @@ ErrorHandler:
         ReDim pOutFldsPerAR(liMaxTmps, liMaxTmps)
 
 
-        lsSQL = Trim(pSQL)
+        lsSQL = Trim(Replace(Replace(Replace(pSQL, vbCr, " "), vbLf, " "), vbTab, " "))
         If Right(lsSQL, 1) = ";" Then
             lsSQL = Left(lsSQL, Len(lsSQL) - 1)
         End If
@@ -203,6 +203,7 @@ ErrorHandler:
                     For liFldPos = 0 To UBound(pOutFldsAR)
                         lsSQL = pOutFldsAR(liFldPos)
                         liRtn = InStr(lsSQL, pOutTablesAR(liTablePosinAR) & ".")
+                        If liRtn > 1 AndAlso Mid(lsSQL, liRtn - 1, 1) Like "[A-Za-z0-9_]" Then liRtn = 0
                         If liRtn > 0 Then
                             ' A field matches when it contains the table name followed by a dot,
                             ' and only the text after that dot is kept: for table b and " b.y" the
