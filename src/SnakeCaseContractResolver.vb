@@ -34,7 +34,7 @@ Inherits DefaultContractResolver
       Dim after = If((isSecondToLast OrElse isLast), Nothing, input(i + 2))
 
       ' The current character should always be lowercase.
-      result &= Char.ToLower(current)
+      result &= Char.ToLowerInvariant(current)
 
       If Not Char.IsDigit(current) AndAlso Char.IsUpper([next]) Then
         If Char.IsUpper(current) Then
