@@ -160,10 +160,11 @@ Module SpecialCharReplacmentsM
                 End If
             End If
         ElseIf pConverTo = "X" Then
+            W = Replace(W, "&", AmpXMLStr)
             For Y = 0 To SpecCharNdx Step 2
-                ' Encodes in table order, plain value to entity. "&" is escaped before "<", ">"
-                ' and the quote mark, so the entities added later keep a single ampersand.
-                W = Replace(W, SpecCharRepAR(Y + 1), SpecCharRepAR(Y))
+                ' Encodes in table order, plain value to entity. "&" is escaped before the loop,
+                ' so the entities added here keep a single ampersand.
+                If SpecCharRepAR(Y) <> AmpXMLStr Then W = Replace(W, SpecCharRepAR(Y + 1), SpecCharRepAR(Y))
             Next
         End If
 
@@ -216,8 +217,9 @@ L1:
             ' alone.
             If pConvertQ2 <> "" Then W = Replace(W, "?", pConvertQ2)
         ElseIf pConverTo = "X" Then
+            W = Replace(W, "&", AmpXMLStr)
             For Y = 0 To SpecCharNdx Step 2
-                W = Replace(W, SpecCharRepAR(Y + 1), SpecCharRepAR(Y))
+                If SpecCharRepAR(Y) <> AmpXMLStr Then W = Replace(W, SpecCharRepAR(Y + 1), SpecCharRepAR(Y))
             Next
         End If
 
@@ -244,8 +246,8 @@ L0:
 
     ''' <summary>
     ''' Replaces numeric character references with the character they stand for. It finds the first
-    ''' "&amp;#", reads digits up to the first ";" in the string, and splices in Chr of the value.
-    ''' Each pass restarts the search from the beginning of the text, and there are at most six
+    ''' "&amp;#", reads digits up to the next ";" after it, and splices in Chr of the value.
+    ''' Each pass continues the search just after the previous "&amp;#", and there are at most six
     ''' passes.
     ''' </summary>
     Public Function ReplaceHexCtls(pS) As String
@@ -290,6 +292,7 @@ L0:
         LenStr = Len("&#")
         X = pS
         Dim Strt As Int16
+        Dim SrchFrom As Integer = 1
         ' Strt caps the loop at six passes, so at most six references are decoded in one call.
         Do Until (Y = 0) Or (Strt > 5)
             Strt += 1
@@ -299,12 +302,13 @@ L0:
             Srch = False
             ' Y moves from the position of "&" to the first digit. For "ab&#39;c", "&" is at 3 and
             ' the digits start at 5.
-            Y = InStr(W, "&#")
+            Y = InStr(SrchFrom, W, "&#")
             If Y > 0 Then
+                SrchFrom = Y + 1
                 Y = Y + Len("&#")
-                ' SemiC is the first ";" anywhere in the text, and Cnt is the number of characters
+                ' SemiC is the first ";" after the digits' start, and Cnt is the number of characters
                 ' between the digits' start and that semicolon.
-                SemiC = InStr(W, ";")
+                SemiC = InStr(Y, W, ";")
                 If SemiC > 0 Then
                     Cnt = SemiC - Y
                     ' A lowercase "x" marks a hex reference. The start skips past it and LenStr
@@ -340,9 +344,9 @@ L0:
                                 End If
                                 Y = Y
                             Next
-                            ' A value above 256 ends all decoding for this call and leaves the
+                            ' A value above 255 ends all decoding for this call and leaves the
                             ' reference as it is.
-                            If TtlNum > 256 Then Exit Do
+                            If TtlNum > 255 Then Exit Do
                             Replacement = Chr(TtlNum)
                             Y = Y
                         Else
@@ -358,8 +362,8 @@ L0:
                         W = X
                     End If
                 End If
-                ' The scan restarts from the top, so references that are skipped because they are
-                ' too long are found again on the next pass.
+                ' The next pass searches on from just after this "&", so references that are
+                ' skipped because they are too long are not found again.
                 Y = 1
             End If
         Loop
@@ -411,8 +415,8 @@ L0:
             ACH = Replace(ACH, Chr(190), " 3/4 ") ' 3/4
             ACH = Replace(ACH, Chr(193), "A") 'Aacute
             ACH = Replace(ACH, Chr(209), "N") 'Ntilde
-            ACH = Replace(ACH, Chr(211), "o") 'Oacute
-            ACH = Replace(ACH, Chr(223), " ") 'szlig
+            ACH = Replace(ACH, Chr(211), "O") 'Oacute
+            ACH = Replace(ACH, Chr(223), "ss") 'szlig
             ACH = Replace(ACH, Chr(228), "a") 'auml
             ACH = Replace(ACH, Chr(229), "a") 'aring
             ACH = Replace(ACH, Chr(232), "e") 'egrave
@@ -544,6 +548,8 @@ L200:
                     Else
                         Y += 1
                     End If
+                Else
+                    Y += 1
                 End If
             End If
         End While
@@ -618,8 +624,8 @@ L0:
         ACH = Replace(ACH, Chr(190), " 3/4 ") ' ¾
         ACH = Replace(ACH, Chr(193), "A") 'Aacute
         ACH = Replace(ACH, Chr(209), "N") 'Ntilde
-        ACH = Replace(ACH, Chr(211), "o") 'Oacute
-        ACH = Replace(ACH, Chr(223), " ") 'szlig
+        ACH = Replace(ACH, Chr(211), "O") 'Oacute
+        ACH = Replace(ACH, Chr(223), "ss") 'szlig
         ACH = Replace(ACH, Chr(228), "a") 'auml
         ACH = Replace(ACH, Chr(229), "a") 'aring
         ACH = Replace(ACH, Chr(232), "e") 'egrave
@@ -732,8 +738,8 @@ L200:
 
                     pS = Left(pS, W - 1) & X & Z
                     Y = Y
-                    W = W + pCDATAstr.Length
                 End If
+                W = W + pCDATAstr.Length
             End If
         End While
 
