@@ -303,12 +303,12 @@ DoErr:
         theTaxAmtNo = ""
         Call GetFldIfThere(theTaxAmtNo, pgmFSalesTax, False, 0, B2)
         ' The header and line tax fields are summed by GetTaxAmt. The Double is stored back as
-        ' text and read again with Val and CDbl below.
+        ' text and read again with CDbl below.
         theTaxAmtNo = GetTaxAmt()
 
         ' Zero tax with option 6 returns the non-tax category and a reason, with the result left
         ' False. The code stays the taxable default.
-        If Val(theTaxAmtNo) = 0 Then
+        If CDbl(theTaxAmtNo) = 0 Then
             If FormSettings.optTaxesNewCust(6).Checked Then
                 pOutTaxCategory = FormSettings.cboNonTaxItem.Text
                 pOutReason = "No Tax and If Col "
@@ -404,8 +404,9 @@ DoErr:
         taxByZipFromSt = UCase(taxByZipFromSt)
         theZipCode = UCase(theZipCode)
         B2 = False
-        ' CBool takes text such as "True", "False" or a number; an empty flag leaves B2 False.
-        If pTaxAmtNot0TF <> "" Then B2 = CBool(pTaxAmtNot0TF)
+        ' The flag is True when its first character is T, Y or 1 in any case, as in the
+        ' transaction version; an empty flag leaves B2 False.
+        If pTaxAmtNot0TF <> "" Then B2 = (InStr("TY1", UCase(Left(pTaxAmtNot0TF, 1))) > 0)
         ' Same gate as the transaction version: one of the three file options, plus a loaded
         ' table.
         If (FormSettings.optTaxUseStateCodeExternalFile.Checked=vbTrue OR
@@ -538,6 +539,8 @@ DoErr:
         Dim s, szColDelim As String
         Dim tmpStr As String = vbTab
 
+        On Error GoTo DoErr
+
         TaxCodesTabNdx = 0
         Call FnDebug("Get Tax Code Table Entered ")
         ' Initial capacity of 201 slots (0 to 200); the arrays grow by 100 when full.
@@ -645,6 +648,7 @@ DoErr:
 
         Exit Function
 
+DoErr:
         Ern  = Err.Number
         Erd  = Err.Description
         Msg = "Get Tax Code Table Err=" & Ern & " " & Ern
