@@ -18,7 +18,7 @@ Module VariationExtensions
         End If
 
         For Each oldAttribute As VariationAttribute In oldVariation.attributes
-            Dim newAttibute As VariationAttribute = newVariation.attributes.FirstOrDefault(Function(x) x.id = oldAttribute.id)
+            Dim newAttibute As VariationAttribute = newVariation.attributes.FirstOrDefault(Function(x) x.id = oldAttribute.id AndAlso x.name = oldAttribute.name)
             If Not CustomVariationAttributeEquals(newAttibute, oldAttribute) Then
                 Return False
             End If
@@ -28,7 +28,7 @@ Module VariationExtensions
         ' equal counts and both old entries find new id 1, but new id 2 finds no old attribute and
         ' yields False.
         For Each newAttibute As VariationAttribute In newVariation.attributes
-            Dim oldAttribute As VariationAttribute = oldVariation.attributes.FirstOrDefault(Function(x) x.id = newAttibute.id)
+            Dim oldAttribute As VariationAttribute = oldVariation.attributes.FirstOrDefault(Function(x) x.id = newAttibute.id AndAlso x.name = newAttibute.name)
             If Not CustomVariationAttributeEquals(oldAttribute, newAttibute) Then
                 Return False
             End If
@@ -39,9 +39,9 @@ Module VariationExtensions
 
             ' Both sale prices absent counts as equal; otherwise the values are compared directly.
             Dim isSalePriceEqual As Boolean = If(oldVariation.sale_price Is Nothing AndAlso newVariation.sale_price Is Nothing, True, oldVariation.sale_price = newVariation.sale_price)
-            Dim isRegularPriceEqual As Boolean = oldVariation.regular_price = newVariation.regular_price
+            Dim isRegularPriceEqual As Boolean = If(oldVariation.regular_price Is Nothing AndAlso newVariation.regular_price Is Nothing, True, oldVariation.regular_price = newVariation.regular_price)
 
-            Dim isStockQuantityEqual As Boolean = oldVariation.stock_quantity = newVariation.stock_quantity
+            Dim isStockQuantityEqual As Boolean = If(oldVariation.stock_quantity Is Nothing AndAlso newVariation.stock_quantity Is Nothing, True, oldVariation.stock_quantity = newVariation.stock_quantity)
 
             Dim isDescriptionEqual As Boolean = (oldVariation.description Is Nothing AndAlso newVariation.description Is Nothing) OrElse oldVariation.description = newVariation.description
 
