@@ -101,9 +101,9 @@ Module XML2FileM
             FileOpen(MyFile, myFFn, OpenMode.Input)
             Do Until EOF(MyFile)
                 myFFn = LineInput(MyFile)
-                ' Lines are joined with CR and LF removed, and tabs become the text "&tab;". For
+                ' Lines are joined with CR and LF removed, and tabs become spaces. For
                 ' example, the lines "<a>" and "<b>x</b></a>" become "<a><b>x</b></a>".
-                myFFn = Replace(Replace(Replace(myFFn, vbCr, ""), vbLf, ""), vbTab, "&tab;")
+                myFFn = Replace(Replace(Replace(myFFn, vbCr, ""), vbLf, ""), vbTab, " ")
                 MyXML = MyXML & myFFn
             Loop
             FileClose(MyFile)
@@ -176,7 +176,8 @@ L0:
         ' Input XML file
         ' output TDT file
 
-        Dim i As Integer, s As Short, o As Integer
+        Dim i As Integer, o As Integer
+        Static s As Short
 
         Dim sh As MSXML2.DOMDocument40 = New MSXML2.DOMDocument40Class
         Dim myXML As String, myFFn As String
@@ -243,13 +244,16 @@ L0:
         End If
 
         Dim strLine As String
+        Dim bRowHasVal As Boolean
         ' Row 0 is written first, so the file's first line is the header.
         For iRow = 0 To UBound(XMLAR, 2)
 
             strLine = ""
+            bRowHasVal = False
             For iCol = 0 To UBound(XMLAR, 1)
                 If iVecIdx(iCol) = False Then Continue For
                 myFFn = XMLAR(iCol, iRow)
+                If myFFn <> "" Then bRowHasVal = True
                 ' Quoting applies only with a comma delimiter and a field containing a comma.
                 ' Inner quotes are doubled, then the field is wrapped, so a,"b" becomes "a,""b""".
                 If pDLM = "," Then
@@ -262,11 +266,14 @@ L0:
                 ' with one.
                 strLine = strLine & myFFn & pDLM
             Next iCol
-            PrintLine(s, strLine)
+            If iRow = 0 Or bRowHasVal Then PrintLine(s, strLine)
 
         Next iRow
 
-        If pClose Then FileClose(s)
+        If pClose Then
+            FileClose(s)
+            s = 0
+        End If
         XML2FileSetUp = True
 
 L0:
@@ -298,7 +305,7 @@ L2:
         End If
         ' The output handle is closed before reporting, and the message is returned through
         ' pOutReason.
-        If s > 0 Then FileClose(s)
+        If s > 0 Then FileClose(s) : s = 0
         pOutReason = Msg
         DoErrorsNoReturn(Msg, "CRITICAL" & vbTab & vbTab & vbTab & vbTab & Msg, _
                                "Click YES to continue, NO to terminate", 4, 7, False, False, True, 1, True, Nothing)
@@ -338,6 +345,13 @@ L2:
         ' Incremented on entry and decremented on exit, so iLevel is the depth of pNode's children
         ' and indexes HdrAR and NodeNamesAR.
         iLevel = iLevel + 1
+        ' Grows the per-level arrays once the depth passes their upper bound.
+        If iLevel > UBound(NodeNamesAR) Then
+            ReDim Preserve HdrAR(iLevel + 5)
+            ReDim Preserve NodeNamesAR(iLevel + 5)
+            ReDim Preserve iColNodeStartAR(iLevel + 5)
+            ReDim Preserve iColNodeEndAR(iLevel + 5)
+        End If
         Dim iChildCount As Short
         iChildCount = 0
         If Not (pNode.childNodes Is Nothing) Then iChildCount = pNode.childNodes.length
@@ -381,12 +395,13 @@ L2:
             ' row 5 receives that value and columns from 2 are filled again as the repeat is read.
             For i = 0 To iLevel
                 If nn = NodeNamesAR(i) Then
-                    For o = 0 To UBound(XMLAR, 1)
+                    For o = 0 To UBound(pAR, 1)
                         s = iRow + 1
                         ' Rows are the last dimension, so ReDim Preserve can grow them directly,
                         ' with ten spare rows each time.
-                        If s > UBound(XMLAR, 2) Then ReDim Preserve XMLAR(UBound(XMLAR, 1), s + 10)
-                        XMLAR(o, s) = XMLAR(o, iRow)
+                        If s > UBound(pAR, 2) Then ReDim Preserve pAR(UBound(pAR, 1), s + 10)
+                        ' A repeated root record takes only the root's own values, not the last record's.
+                        If i <> 1 OrElse o < iColNodeStartAR(1) Then pAR(o, s) = pAR(o, iRow)
                     Next o
                     iCol = iColNodeStartAR(i)
                     iRow = iRow + 1
@@ -398,14 +413,6 @@ L2:
 
 
             NewNameBol = True
-
-            ' Grows the per-level arrays once the depth passes their upper bound.
-            If iLevel > UBound(NodeNamesAR) Then
-                ReDim Preserve HdrAR(nnNdx + 5)
-                ReDim Preserve NodeNamesAR(nnNdx + 5)
-                ReDim Preserve iColNodeStartAR(nnNdx + 5)
-                ReDim Preserve iColNodeEndAR(nnNdx + 5)
-            End If
 
             If iLevel = 1 Then
                 i = i
@@ -543,8 +550,14 @@ L0:
         ' Tracks the widest column reached.
         If iCol > iColLast Then iColLast = iCol
         ' Finishing a child of the root element, which brings the walk back to level 1, ends a
-        ' record, so the next root child starts on a new row.
-        If iLevel = 1 Then iRow = iRow + 1
+        ' record, so the next root child starts on a new row. A next child that repeats a
+        ' recorded name gets its new row from the repeat step instead.
+        If iLevel = 1 Then
+            If pNode.nextSibling Is Nothing OrElse _
+               (pNode.nextSibling.nodeName <> NodeNamesAR(0) AndAlso pNode.nextSibling.nodeName <> NodeNamesAR(1)) Then
+                iRow = iRow + 1
+            End If
+        End If
         If NodeNamesAR(iLevel) = MyF Then
             i = i
         End If
@@ -789,7 +802,7 @@ L2:
                 Dim MyPath As String
                 MyPath = Join(sAR, "\")
                 ' The same flattening XML2File applies when it reads a file itself.
-                s = Replace(Replace(Replace(s, vbCr, ""), vbLf, ""), vbTab, "&tab;")
+                s = Replace(Replace(Replace(s, vbCr, ""), vbLf, ""), vbTab, " ")
                 ' The comparisons give Booleans: only the entry at index 0 opens the output, and
                 ' only the entry at the last index closes it.
                 If XML2File(MyPath, MyL, pFFnOut, s, i = 0, i = UBound(pNamesAR, 1)) = False Then

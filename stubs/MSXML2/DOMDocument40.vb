@@ -92,6 +92,12 @@ Namespace MSXML2
             End Get
         End Property
 
+        Public ReadOnly Property nextSibling As IXMLDOMNode
+            Get
+                Return Wrap(Node.NextSibling)
+            End Get
+        End Property
+
         ' Nothing for nodes that hold no attributes, such as the document.
         Public ReadOnly Property attributes As IXMLDOMNamedNodeMap
             Get
