@@ -64,7 +64,7 @@ Module XMLGenericAPIs
                                         Optional ByVal pHdr As String = "<response>", Optional ByVal pEnding As String = "</response>", _
                                         Optional ByVal pRemoveHdrTo As String = "</version>", Optional ByVal pRemoveEndFrom As String = "</response>", _
                                         Optional ByVal pAddAfterTag As String = "</start>", Optional ByVal pDateFmt As String = "MM/dd/yyyy", _
-                                        Optional ByVal pOutReason As String = "") As Boolean
+                                        Optional ByRef pOutReason As String = "") As Boolean
         On Error GoTo ErrHandler
         Dim I As Integer, J As Integer, X As String, Y As String, Z As String, TempS As String, TempStr As String, TempX As String, _
         PosBeenCalled As Integer, QuotePos As Integer, NTAG As Integer, RetCode As Integer, SRet As Integer, RetStatus As Integer, _
@@ -219,7 +219,7 @@ Module XMLGenericAPIs
             possibleParmKeyWordsAR(0) = "fromDate" : possibleParmValAR(0) = X
             TempStr = TempStr & "<" & pDateToKW & ">" & Y & "</" & pDateToKW & ">"
             Sep1StStr = pSep2nd
-            possibleParmKeyWordsAR(0) = "toDate" : possibleParmValAR(1) = Y
+            possibleParmKeyWordsAR(1) = "toDate" : possibleParmValAR(1) = Y
             HousekeepingOk = True
             ReDim SXAM(0)
         Else
@@ -240,7 +240,7 @@ Module XMLGenericAPIs
         ' written by this run.
         FileToImport = DataPath & "LorveTorDownload" & FormStores.cboStoreCurrent.Text & tmnow & ".tdt"
 
-        TheFFN = DataPath & FileToImport
+        TheFFN = FileToImport
         If SysFileObj.FileExists(TheFFN) Then Kill(TheFFN)
         ' LogDir is rebuilt from the shared sAR array by prefixing "~" to its last element and
         ' joining with backslashes. For example {"C:", "Data", "out.txt"} gives
@@ -626,7 +626,7 @@ PagesDone:
                         Msg = "Invalid key - please re-enter your Authorization Code on the store tab" & vbCrLf & _
                         "This must be the XMLGen API Key" & vbCrLf & vbCrLf & Msg
                     End If
-                    If sarCnt > 0 Then RetStatus = Val(sAR(1))
+                    If sarCnt > 0 Then RetStatus = Val(sAR(0))
                     TempX = "ERROR"
                     If RetStatus > 0 And RetStatus < 5 Then TempX = "INFO"
                     FrmDL.lblMsg.Text = "Converter with error " & Msg
@@ -688,7 +688,7 @@ ErrHandler:
                                         Optional ByVal pSep1st As String = "", Optional ByVal pSep2nd As String = "", _
                                         Optional ByVal pTagFndStart As String = "<", Optional ByVal pTagFndEnd As String = ">", _
                                         Optional ByVal pRemoveHdrTo As String = "</version>", Optional ByVal pRemoveEndFrom As String = "</response>", _
-                                        Optional ByVal pOutReason As String = "") As Boolean
+                                        Optional ByRef pOutReason As String = "") As Boolean
         Dim I As Integer, QuotePos As Integer, OrderTagCount As Integer, X As String, XMLOut As String, PgmT2x As String, Sep1StStr As String, _
         LastIDTxt As String, RetCode As Integer, FileNoLLong As Integer, PageNo As Integer, XMLGenNoShell As Boolean, ExtraPosiblePage() As String
         On Error GoTo ErrHandler
