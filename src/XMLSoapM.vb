@@ -38,7 +38,7 @@ Module XMLSoapM
         SoapKeyWordsAR(Ndx1) = ">AccountID>" : Ndx1 += 1
         SoapKeyWordsAR(Ndx1) = ">CompanyName>" : Ndx1 += 1
         SoapKeyWordsAR(Ndx1) = ">Address1>" : Ndx1 += 1
-        SoapKeyWordsAR(Ndx1) = ">Addres2>" : Ndx1 += 1
+        SoapKeyWordsAR(Ndx1) = ">Address2>" : Ndx1 += 1
         SoapKeyWordsAR(Ndx1) = ">State>" : Ndx1 += 1
         SoapKeyWordsAR(Ndx1) = ">ZipCode>" : Ndx1 += 1
         SoapKeyWordsAR(Ndx1) = ">Country>" : Ndx1 += 1
@@ -143,7 +143,7 @@ Module XMLSoapM
             sAR2(sar2Cnt) = ""
             ReDim Preserve sAR2(sar2Cnt - 1)
         End If
-        sFFn = Join(sAR2, "\")
+        sFFn = Join(sAR2, ".")
 
         xPath = Pth
         If pPth <> "" Then xPath = pPth
@@ -271,7 +271,7 @@ TryXMLSoapAgain:
                     bStopIgnore = False
                     retB = 2 ' stop request
                 Else
-                    jj = CShort(frmSettings.txtTimeOut.Text) ' number of seconds to wait for shell program to run
+                    jj = Val(frmSettings.txtTimeOut.Text) ' number of seconds to wait for shell program to run
                     ' The sleep between checks is the settings delay in seconds times 1000, e.g. 2
                     ' gives 2000 ms. A positive pXMLWaitTime overrides it, and the default of -33
                     ' keeps the setting.
@@ -384,7 +384,7 @@ OpenTDT:
 
                             Msg = "Soap TDT file not found " & sPth & vbCrLf & vbCrLf & "Look Again?"
                             DoErrorsNoReturnCancelStop(Msg, "ERROR" & vbTab & vbTab & vbTab & vbTab & Msg, "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-                            If retB = 2 Then GoTo EndTrailer
+                            If retB = 2 OrElse retB = 7 Then GoTo EndTrailer
                             If retB = 6 Then GoTo OpenTDT ' Try again
                         End If
 
@@ -543,7 +543,7 @@ ErrHandler:
                 Next
                 ' xEl3 is late-bound, so a missing node or an index past the last child raises an
                 ' error at run time that is caught below.
-                XMLNds = xEl3.childnodes(pNdx) ' 3 is the correct one
+                XMLNds = xEl3.childnodes(pNdx).childnodes ' 3 is the correct one
             End If
             ' Each record's inner XML is wrapped in an <R> root so that a fragment with several
             ' sibling elements parses as one document. Only the first ID and result elements in it
