@@ -237,7 +237,7 @@ Module aws3DCartSupport
             ' In testing mode with updates blocked, the debugger breaks on a request whose text
             ' holds an update element, so nothing is posted by mistake.
             If TestingDontUpdate Then
-                If InStr(UCase(XMLRequest), "<UPDATE") > 0 Then
+                If InStr(UCase(pXML), "<UPDATE") > 0 Then
                     Stop
                 End If
             End If
@@ -746,6 +746,7 @@ ErrHand:
                 ' x held the reply text from the call above and is reused here for the page file
                 ' path. The path is appended to the names list before the reply is written to it.
                 x = OSCommon.ProdPath & "LorveTorDownload" & frmMain.cboStoreCurrent.Text
+                DBDownPageNo = iStart
                 y = x & DBDownMaxPageNo & "_" & DBDownPageNo & ".XML"
                 PrintLine(FFNO, y)
                 sTmp = ("Channel Advisors SOAP Processing FFN=" & y)
@@ -773,7 +774,7 @@ ErrHand:
 
             Loop
 
-            iRecs = TagRows
+            iRecs = iCnt
 
             .lblMsg.Text = FormStores.cboStoreCurrent.Text & " Download complete File=" & FileToImport
             frmMain.lblMsg.Text = .lblMsg.Text
@@ -782,8 +783,8 @@ ErrHand:
             frmWebDownLoad.SetCtls(True)
 
 
-            ' The record count is estimated from TagRows and the page size. With five rows and a
-            ' limit of 50, for example, (5 - 1) * 50 gives 200. A blank or zero limit uses 100.
+            ' The record count is estimated from the pages downloaded and the page size. With five
+            ' pages and a limit of 50, for example, (5 - 1) * 50 gives 200. A blank or zero limit uses 100.
             If Val(.txtLimitRecords(ThisStoreNdx).Text) > 0 Then
                 OutWebCntLng = (iRecs - 1) * Val(.txtLimitRecords(ThisStoreNdx).Text)
             Else
@@ -854,7 +855,7 @@ ErrHand:
             End If
             frmWebDownLoad.SetCtls(True)
             FileClose(5)
-            Resume
+            Resume StdExit
         End If
         If MyTesting Then
             Stop
@@ -1129,10 +1130,10 @@ ErrHand:
                 ' The split on "-" decides the layout from the from value. One dash means prefix
                 ' plus number, taking the number from part 1. No dash means a plain number in part
                 ' 0.
-                If sar1Cnt = 1 And sar2Cnt = sar2Cnt Then
+                If sar1Cnt = 1 And sar2Cnt = sar1Cnt Then
                     sProcessSel = True
                     l = 1
-                ElseIf sar1Cnt = 0 And sar2Cnt = sar2Cnt Then
+                ElseIf sar1Cnt = 0 And sar2Cnt = sar1Cnt Then
                     sProcessSel = True
                     l = 0
                 End If
@@ -1149,7 +1150,7 @@ ErrHand:
                     If l = 1 Then
                         sp2Root = SAR1(0) & "-"
                     End If
-                    If IsNumeric(SAR1(l)) And IsNumeric(SAR1(l)) Then
+                    If IsNumeric(SAR1(l)) And IsNumeric(sAR2(l)) Then
                         i = Val(SAR1(l))
                         j = Val(sAR2(l))
                         If i <= j Then
@@ -1205,7 +1206,13 @@ ErrHand:
                             End If
                         End If
                     Else
-                        If Not (sar1Cnt = 1) And Not (sar2Cnt = 1) Then
+                        If Not IsNumeric(SAR1(l)) Then
+                            pOutReason = "Invoice from not numeric " & sp1
+                            GoTo StdExit
+                        ElseIf Not IsNumeric(sAR2(l)) Then
+                            pOutReason = "Invoice to not numeric " & sp2
+                            GoTo StdExit
+                        ElseIf Not (sar1Cnt = 1) And Not (sar2Cnt = 1) Then
                             pOutReason = "Invoice Prefixes cannot be different types " & sp1 & " " & sp2
                             GoTo StdExit
                         ElseIf SAR1(0) = sAR2(0) Then
@@ -1301,6 +1308,7 @@ ErrHand:
             ' single line.
             sX = LineInput(txtFileNo)
             FileClose(txtFileNo)
+            txtFileNo = 0
 
         End If
         iInvNo = pInvNo
@@ -1351,6 +1359,9 @@ ErrHand:
         If MyTesting Then
             Stop
             Resume
+        End If
+        If txtFileNo <> 0 Then
+            FileClose(txtFileNo)
         End If
         Msg = "Failure occurd in 3dCart Support module Cannot import orders" & vbCrLf & Msg
         DoErrorsNoReturn(Msg, "CRITICAL" & vbTab & Msg, "Click YES to continue, NO to terminate", MsgBoxStyle.YesNo, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
