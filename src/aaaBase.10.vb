@@ -5,14 +5,14 @@ Partial Module aaaBase
 
   Public Function WebSQLExec(ByRef pURLSQL, ByRef pOutAffectedRows, ByRef pOutRegPage, ByRef pOutHtmlPage) As Boolean
     Dim t As String
-    Dim StartPOS As Short
-    Dim EndPos As Short
+    Dim StartPOS As Integer
+    Dim EndPos As Integer
     Dim StartPOS1 As Short
     Dim EndPos1 As Short
     Dim StartPOS2 As Short
     Dim EndPos2 As Short
     Dim FixInsertSql As Short
-    Dim TepStartPos As Short
+    Dim TepStartPos As Integer
 
     On Error GoTo WebSQLExecErr
 fnDebug("Web SQL Exec Entered " & pURLSQL)
@@ -119,7 +119,7 @@ fnDebug("Web SQL Exec Entered " & pURLSQL)
           EndPos = InStr(StartPOS, RegPage, " ")
           ' With no space after the count, the rest of the reply is taken instead.
           If EndPos = 0 Then EndPos = Len(RegPage) + 1
-          t = Mid(RegPage, StartPOS, EndPos - 2)
+          t = Mid(RegPage, StartPOS, EndPos - StartPOS)
           ' Val reads only the leading number. For example, "Rows Affected=0 done" gives 0, which
           ' raises the warning below when chkRowsAffected is ticked.
           pOutAffectedRows = Val(t)
