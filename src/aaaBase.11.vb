@@ -121,13 +121,14 @@ Partial Module aaaBase
                     FirstTimePerStoreSyncBol = False
 
                 ElseIf CartProfile = InfusionSoft AndAlso
-                        My.Forms.frmStoresAdvanced.lstOptsStore(ThisStoreNdx).GetSelected(9) = False Then
+                        My.Forms.frmStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(9) = False Then
                 ElseIf FormStores.cboCart(ThisStoreNdx).Text = a3DCartAPI Then
                     If Not a3dCartChangeState(OrderIDStr, "", "", False) Then
                         Msg = "Unable to set the Export State for order=" & OrderIDStr
                         Call DoErrorsNoReturnStdCancel(Msg, "WARNING", "Click YES to continue, NO to terminate, Cancel to STOP ", vbYesNoCancel, vbNo, False, False, True, vbOK, True, Nothing)
                         If retB = 2 Then
                             My.Forms.frmMain.lblMsg.Text = "Operation canceled (DCSE 1001 CA)"
+                            GoTo ErrExit
                         End If
                     Else
                         If MyTesting Then
@@ -314,7 +315,7 @@ Partial Module aaaBase
                                             ws = "?"
                                             If InStr(ss3, "?") > 0 Then ws = "&"
 
-                                            ss3 = ss3 & ws & "action=ExecSQL&SQL=" & sss
+                                            ss3 = ss3 & ws & "action=ExecSQL&SQL=" & Uri.EscapeDataString(Replace(Replace(Replace(sss, "%ordertable%", DBTabNameOrders), "%qbimportedflag%", DBNameQBImportedFlag), "%ordersidname%", DBNameOrderID))
 
                                             Call fnDebug("Do Common SQL Web Exec =" & ss3, 5, False, True, True, False, False, 100000, 10000000)
 
@@ -353,7 +354,7 @@ Partial Module aaaBase
                             ss3 = My.Forms.frmMain.txtBaseURL(ThisStoreNdx).Text & My.Forms.frmMain.txtCartPath(ThisStoreNdx).Text
                             ws = "?"
                             If InStr(ss3, "?") > 0 Then ws = "&"
-                            ss3 = ss3 & ws & "action=ExecSQL&SQL=" & sss
+                            ss3 = ss3 & ws & "action=ExecSQL&SQL=" & Uri.EscapeDataString(Replace(Replace(Replace(sss, "%ordertable%", DBTabNameOrders), "%qbimportedflag%", DBNameQBImportedFlag), "%ordersidname%", DBNameOrderID))
 
                             If WebSQLExec(ss3, ODBCm.iAffectedRows, wStatusMsg, sSql) = False Then
                                 Msg = "Failure during exectution of Trans Err SQL=" & sss
