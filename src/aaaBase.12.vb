@@ -10,8 +10,9 @@ Partial Module aaaBase
     ''' <summary>
     ''' Runs each statement of pSQLar in order on pCN and adds its rows-affected count to
     ''' iAffectedRows, which is never reset here. A failing statement is reported and appended to
-    ''' pOutReason, but the loop goes on and the function still returns True. Callers must check
-    ''' pOutReason to detect partial failure. Only the error handler leaves the result False.
+    ''' pOutReason, but unless the user cancels, the loop goes on and the function still returns True.
+    ''' Callers must check pOutReason to detect partial failure. Only a cancel or the error handler
+    ''' leaves the result False.
     ''' </summary>
     Public Function DOCommonODBCSQL(ByRef pSQLar() As String, ByRef pCN As ADODB.Connection, Optional ByRef pOutRS As ADODB.Recordset = Nothing, Optional ByRef pOutReason As String = "") As Boolean
         Dim UBX As Integer = 0
@@ -40,11 +41,12 @@ Partial Module aaaBase
                         Msg = "Failure during exectution of Trans OK SQL=" & ThisSQL
                         pOutReason = pOutReason & Msg
                         Call DoErrorsNoReturn(Msg, "WARNING" & vbTab & InCntWorkingOn & vbTab & vbTab & Msg, "Click YES to continue, NO to terminate, Cancel to STOP ", 3, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-                        ' retB = 2 is the Cancel answer; only the labels change and the remaining
-                        ' statements still run.
+                        ' retB = 2 is the Cancel answer; the labels change and the remaining
+                        ' statements are not run.
                         If retB = 2 Then
                             frmMain.lblMsg.Text = "Import Stopped (5)"
                             frmWebUpload.lblMsg.Text = frmMain.lblMsg.Text
+                            Exit Function
                         End If
                     End If
                     ' With the retry option checked, a statement that touched 0 rows is run once
@@ -143,6 +145,7 @@ ERH:
         ' pForm only changes which form is refreshed after the dialog closes.
         If pForm IsNot Nothing Then fmx = pForm
         pOutFn = ""
+        SaveFile.FileName = ""
         If Len(pFn) > 0 Then
             fnOld = pFn
             storeMDBPATHar = Split(pFn, "\")
@@ -218,7 +221,7 @@ ERH:
         For X = 0 To frmSpecial.txtDBID.Count - 1
             If aDBID <> "" Then
                 tDBID = UCase(frmSpecial.txtDBID(X).Text)
-                If InStr(aDBID, tDBID) > 0 Then
+                If tDBID <> "" And InStr(aDBID, tDBID) > 0 Then
                     ' %firstlimit% always becomes empty; only %lastlimit% takes the configured
                     ' limit.
                     Lim1 = ""
