@@ -98,7 +98,7 @@ Partial Module aaaBase
 
 
                     If MyTesting Then
-                        mySqlCnTo = Replace(mySqlCnTo, "sysdate", "'" & Today & "'")
+                        NewSql = Replace(NewSql, "sysdate", "'" & Today & "'")
                     End If
 
                     ' do to the SQL statement now to get Id and do other updats to inventory
