@@ -7,7 +7,7 @@ Imports System.Net.Mail
 Partial Module aaaBase
     Public Function PutFileRangeIntoArray(ByRef pFn As String, ByRef pNoAR() As Object, Optional ByRef pCheckNum As Boolean = True, Optional ByVal pColumn As String = "A", Optional ByVal pStartRow As Short = 2, Optional ByVal pAsk As Boolean = True, Optional ByRef pOutReason As String = "") As Boolean
         Dim tabPos As Integer
-        Dim whatColumn As String = ""
+        Dim whatColumn As String = pColumn
         Dim whatRow As String = ""
         Dim rString As String = ""
         Dim inString As String = ""
@@ -41,6 +41,7 @@ Partial Module aaaBase
         Dim ts As Scripting.TextStream
         ts = SysFileObj.GetFile(TheFFN).OpenAsTextStream(IOMode.ForReading, Tristate.TristateFalse)
         Dim fileLines() As String = Split(ts.ReadAll(), vbCrLf)
+        ts.Close()
         Dim fileLineCnt As Integer = UBound(fileLines)
         If fileLines.Length > 0 Then
             If delim <> "" Then
@@ -97,7 +98,7 @@ again:
         For InCnt = RowStart To fileLineCnt
             inString = fileLines(InCnt)
             If Left(inString, 1) <> ";" And inString <> "" Then
-                ParseIt(inString, Flds, vbTab, True, 30, True, 0, 0, "")
+                ParseIt(inString, Flds, If(delim <> "", delim, vbTab), True, 30, True, 0, 0, "")
                 If Flds(columnNo) = "" Then Continue For
                 If pCheckNum = False Then
                     pNoAR(L2) = Flds(columnNo)
@@ -121,7 +122,7 @@ Err_:
         MsgBox(Msg)
         Resume Exit_
     End Function
-    Public Function PutFileRangeIntoArrayOld(ByVal pFn As String, ByVal pNoAR() As Object, Optional ByVal pCheckNum As Boolean = True) As Object
+    Public Function PutFileRangeIntoArrayOld(ByVal pFn As String, ByRef pNoAR() As String, Optional ByVal pCheckNum As Boolean = True) As Object
         Dim ts As Scripting.TextStream
         Dim L2 As Integer = 0
         Dim i As Integer = 0
@@ -149,6 +150,7 @@ Err_:
 
         ts = SysFileObj.GetFile(TheFFN).OpenAsTextStream(IOMode.ForReading, Tristate.TristateFalse)
         sAR = Split(ts.ReadAll(), vbCrLf)
+        ts.Close()
         sarCnt = UBound(sAR)
         ReDim pNoAR(sarCnt)
         i = 0
