@@ -44,7 +44,7 @@ Partial Module aaaBase
         If FormCartDefaults.chkCAMultiSendSyncs.Checked Then
             ' OrderIDSyncNdx is the highest used slot, so slots 0 through OrderIDSyncNdx are
             ' visited, inclusive.
-            If OrderIDSyncNdx > 0 Then
+            If OrderIDSyncNdx >= 0 Then
                 'go thru the objects waiting for them to come back 
                 WhereAT = "DMSSCR, MSS and Ndx=" & OrderIDSyncNdx
                 If (CartProfile = ChannelAdvisors) Then
@@ -64,7 +64,7 @@ Partial Module aaaBase
                                 TimeoutStartTime = DateAndTime.Timer
                                 WaitLoopCounter = 1
                                 WhereAT = "DMSSCR,   SyncPtr timer "
-                                While WaitLoopCounter > 0
+                                While True
                                     ' Keeps the form responsive while polling so a stop request
                                     ' can set bStop.
                                     DoEvents()
@@ -218,7 +218,7 @@ ERH:
             If (ii < L) Then            'we want to not get stuck in a loop                 
                 ' Only traces the current slot's readyState; the retry goes ahead whether or not
                 ' the slot is in range.
-                If (SyncPtrStart < UBound(OrderSyncXMLHTTPobjAR)) Then
+                If (SyncPtrStart <= UBound(OrderSyncXMLHTTPobjAR)) Then
                     If Not OrderSyncXMLHTTPobjAR(SyncPtrStart) Is Nothing Then
                         fnDebug("XML Soap Do Request XMLHTTPobj.ReadyState=" & OrderSyncXMLHTTPobjAR(SyncPtrStart).readyState)
                     Else
