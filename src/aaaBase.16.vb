@@ -119,11 +119,11 @@ Partial Module aaaBase
                     Loop
 NextL1:
                 Next
-                ' BailOut holds the value set for the request handled last in the wait loop; when
-                ' it is True the whole response pass is skipped.
+                ' BailOut holds the value set for the request handled last in the wait loop; the
+                ' response pass below skips each request that is still pending on its own.
                 If BailOut Then
                     i = i
-                Else
+                End If
                     frmMain.lblMsg.Text = "Channel Advisor - checking sync responses for Interface " & frmMain.cboStoreCurrent.Text
                     frmMain.lblMsg.Refresh()
                     ' The response pass is bounded by OrderIDSyncNdx, not by the array size used
@@ -131,9 +131,9 @@ NextL1:
                     For L = 0 To OrderIDSyncNdx - 1
                         ItemBlank = ""
                         ResponseX = ""
-                        ' A readyState of 0 means the request was never opened, so there is no
-                        ' response to read.
-                        If ItemSyncXMLHTTPobjAR(L).readyState <> 0 Then
+                        ' Only a readyState of 4 means the request has completed; requests never
+                        ' opened or still pending have no response to read.
+                        If ItemSyncXMLHTTPobjAR(L).readyState = 4 Then
                             ' XMLSoapCheckResponse fills ResponseX. On failure this request is
                             ' skipped, unless it also set retB to 2, in which case the function
                             ' leaves through NormExit.
@@ -165,19 +165,22 @@ NextL1:
                                     ' and upper-cased before it is converted to a Boolean.
                                     ItemBlank = UCase(GetTagDataOld(XMLData, "Result", SkuPos, "<", ">", ResultPos))
                                     j = ResultPos
-                                    If ItemBlank <> "" Then
-                                        ' A linear search of the whole grid for the returned SKU
-                                        ' text; ff and gg record where it was found.
-                                        For gIndex = 0 To UBound(ItemSyncSKUSAR) - 1
-                                            For aIndex = 0 To UBound(ItemSyncSKUSAR, 2) - 1
-                                                XMLData3 = ItemSyncSKUSAR(gIndex, aIndex)
-                                                If XMLData3 = sX Then
-                                                    ff = gIndex
-                                                    gg = aIndex
-                                                    Exit For
-                                                End If
-                                            Next
+                                    ' A linear search of the whole grid for the returned SKU
+                                    ' text; ff and gg record where it was found.
+                                    ff = -3
+                                    gg = -3
+                                    For gIndex = 0 To UBound(ItemSyncSKUSAR) - 1
+                                        For aIndex = 0 To UBound(ItemSyncSKUSAR, 2) - 1
+                                            XMLData3 = ItemSyncSKUSAR(gIndex, aIndex)
+                                            If XMLData3 = sX Then
+                                                ff = gIndex
+                                                gg = aIndex
+                                                Exit For
+                                            End If
                                         Next
+                                        If ff >= 0 Then Exit For
+                                    Next
+                                    If ItemBlank <> "" Then
                                         If ff < 0 Or gg < 0 Then
                                             fnDebug("Do MS Send Item Update SKU not found " & sX)
                                         Else
@@ -195,17 +198,17 @@ NextL1:
                                                 ' sweep then skips.
                                                 ItemSyncSKUSAR(ff, gg) = "~" & ItemSyncSKUSAR(ff, gg)
                                             Else
-                                                ItemSkuFail = ItemSkuFail & ResponseX & " (Failed) "
+                                                ItemSkuFail = ItemSkuFail & sX & " (Failed) "
                                                 ' "~!" still begins with "~", so a SKU that returned
                                                 ' false is not listed again by the sweep; its
-                                                ' response text was already added to ItemSkuFail.
+                                                ' SKU was already added to ItemSkuFail.
                                                 ItemSyncSKUSAR(ff, gg) = "~!" & ItemSyncSKUSAR(ff, gg)
                                             End If
                                         End If
                                     Else
                                         ' An empty Result is marked "~!-" and reported as a blank
                                         ' response.
-                                        ItemSyncSKUSAR(ff, gg) = "~!-" & ItemSyncSKUSAR(ff, gg)
+                                        If ff >= 0 And gg >= 0 Then ItemSyncSKUSAR(ff, gg) = "~!-" & ItemSyncSKUSAR(ff, gg)
                                         ItemSkuFail = ItemSkuFail & ResponseX & " (blank response) "
                                     End If
                                 End If
@@ -213,7 +216,6 @@ NextL1:
                         End If
 NextL:
                     Next
-                End If
             End If
             ' Any non-empty grid entry without the "~" prefix received no answer and is added to
             ' ItemSkuFail. This sweep runs for every cart profile once the outer condition holds.
@@ -448,8 +450,10 @@ MsgErr:
         sarCnt = CType(UBound(sAR), Int16)
         If sarCnt < 0 Then
         Else
-            ' When ThisStoreNdx is past the last list element, the sub exits before picking one.
+            ' When ThisStoreNdx is past the last element of a list of two or more, MyID is cleared;
+            ' a single value, as UpdateQBItemRecordWithID stores it, is kept for every store.
             If ThisStoreNdx > sarCnt Then
+                If sarCnt > 0 Then MyID = ""
                 Exit Sub
             End If
             ' The chosen element is trimmed, so spaces around the commas are not kept.
@@ -486,12 +490,13 @@ MsgErr:
             Dim eType As String = ""
             ' pID is stored as given in the item's custom field, replacing any existing value. Any
             ' store list or pAid form must already be built by the caller.
+            Err.Clear()
             If Not DataExtModListSub(mu, mID, mListID, listTag, autoAdd, replace, eType) Then
                 mTmp = mTmp
+            ElseIf Err.Number = 0 Then
+                ' True is returned only when DataExtModListSub reports the value was stored.
+                UpdateQBItemRecordWithID = True
             End If
-            ' True is returned whenever a field name is configured, whatever DataExtModListSub
-            ' reports.
-            UpdateQBItemRecordWithID = True
         End If
         Exit Function
 MsgErr:
