@@ -142,9 +142,9 @@ Partial Module aaaBase
         UBonD = Array.IndexOf(ItemChangedDesc1AR, pDesc1)
         If UBonD > -1 Then
             ' Scans forward from that first Desc1 row and returns the first index at or after it
-            ' whose size and attribute both equal the inputs; -200 when the scan ends without one.
+            ' whose Desc1, size and attribute all equal the inputs; -200 when the scan ends without one.
             For UBonD = UBonD To ItemChangedDesc1AR.Length - 1
-                If ItemChangedSizeAR(UBonD) = pSize Then
+                If ItemChangedDesc1AR(UBonD) = pDesc1 AndAlso ItemChangedSizeAR(UBonD) = pSize Then
                     If ItemChangedAttrbAR(UBonD) = pAttr Then
                         ThisSub = UBonD
                         Exit For
@@ -228,6 +228,7 @@ Partial Module aaaBase
 
         If Not ItIsTax Then
             If o(19) = True Then
+                TestVal = UCase(Item)
                 If UBoundTaxItem > -1 And TestVal <> "" Then
                     For UBonD = 0 To UBoundTaxItem
                         ' "~" in a pattern stands for a space, and both sides are upper-cased
