@@ -282,8 +282,8 @@ Err_Handler:
                 PriceStr = Format(PriceDbl, FormatPrice)
                 ' A blank or "0" line amount is left as it is.
                 If LineAmtStr <> "" AndAlso LineAmtStr <> "0" Then
-                    LineAmtDbl = Val(PriceStr) * theMasterItemQtyDbl
-                    LineAmtStr = Format(PriceDbl, FormatAmt)
+                    LineAmtDbl = Val(LineAmtStr) * theMasterItemQtyDbl
+                    LineAmtStr = Format(LineAmtDbl, FormatAmt)
                 End If
             End If
         Else
