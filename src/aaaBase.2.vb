@@ -34,10 +34,10 @@ Partial Module aaaBase
     ''' </summary>
     Public TimeDiffGMTInMins As Integer = TimeZone.CurrentTimeZone.GetUtcOffset(Now).TotalMinutes
     ''' <summary>
-    ''' Hours are scaled by 100 so the whole hours land before the literal colon. For example, an
+    ''' Whole hours are scaled by 100 and the leftover minutes added, so the hours land before the literal colon. For example, an
     ''' offset of +120 minutes gives 200 and then "2:00", and Main prefixes "+" to that result.
     ''' </summary>
-    Public TimeZoneSuffix As String = Format((TimeDiffGMTInMins / 60 * 100), "0:00")
+    Public TimeZoneSuffix As String = Format(((TimeDiffGMTInMins \ 60) * 100 + (TimeDiffGMTInMins Mod 60)), "0:00")
     Public NewNumStr As String = "", NewNumLng As Integer = 0
     Public sCost As String = ""
     Public UseCustomerTerms As String = ""
