@@ -48,14 +48,14 @@ Partial Module aaaBase
         ' belong to.
         i = 0
         IniIgnoreKWAR(i) = "chkMultiSendSyncs"
-        IniRepKWFormAR(i) = "frmSettingsBase"
+        IniIgnoreKWFormAR(i) = "frmSettingsBase"
         IniRepKWAR(i) = "chkCAMultiSendSyncs"
         IniRepKWFormAR(i) = "frmSettings"
 
 
         i += 1
         IniIgnoreKWAR(i) = "txtDebugLevel"
-        IniRepKWFormAR(i) = "frmSpecial"
+        IniIgnoreKWFormAR(i) = "frmSpecial"
 
         IniRepKWFormAR(i) = "frmSettingsBase"
 
@@ -221,7 +221,7 @@ ErrHandler:
         If TheNdxAR(pDat) < 0 Then
             Exit Sub
         End If
-        DataWObj = Flds(TheNdxAR(pDat))
+        DataWObj = Flds(TheNdxAR(pDat) + pOffSet)
         ' The blank test reads the column shifted by pOffSet; an empty value is skipped unless
         ' pBlanksOK is True.
         If Len(Flds(TheNdxAR(pDat) + pOffSet)) = 0 Then
@@ -235,12 +235,12 @@ ErrHandler:
         MaxLen = pObj.GetMaxLength
 
         SavDataWObj = Flds(TheNdxAR(pDat) + pOffSet)
-        If Len(Flds(TheNdxAR(pDat))) > Val(MaxLen) Then
+        If Len(Flds(TheNdxAR(pDat) + pOffSet)) > Val(MaxLen) Then
             ' A maximum of zero or less leaves the value whole; otherwise, for example with a
             ' maximum of 30 and a 40-character field, Left keeps the first 30 characters of the
             ' offset column and a debug line is logged.
             If Val(MaxLen) > 0 Then
-                Msg = "Length Exceeded Maximum - truncating " & Flds(TheNdxAR(pDat))
+                Msg = "Length Exceeded Maximum - truncating " & Flds(TheNdxAR(pDat) + pOffSet)
                 fnDebug(Msg, 5, False, True, True, False, False, 100000, 10000000L)
                 DataWObj = Left(Flds(TheNdxAR(pDat) + pOffSet), MaxLen)
             End If
