@@ -137,7 +137,7 @@ Partial Module aaaBase
                             .AddItemToARandCollection(RepItemAR(Lx), IvAdd, ItemType, -4, True, Nothing, "", "")
                             IvAdd = Nothing
                         Else
-                            Str = Str & RepItemAR(Lx) & ", Rep Rec#" & (Lx + 1)
+                            Str = Str & RepItemAR(Lx) & ", Rep Rec#" & (Lx + 1) & vbCrLf
                         End If
                         ' Released on every pass so the next query starts with no result held
                         ' over.
