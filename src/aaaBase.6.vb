@@ -220,7 +220,7 @@ FoundIt:
                         For I = 0 To iFlds
                             Flds(I) = Trim(Flds(I))
                             If Right(Flds(I), 1) = """" And Left(Flds(I), 1) = """" Then Flds(I) = Mid(Flds(I), 2, Len(Flds(I)) - 2)
-                            If Right(Flds(I), 1) = "'" Then Flds(I) = Mid(Flds(I), 2)
+                            If Right(Flds(I), 1) = "'" Then Flds(I) = Left(Flds(I), Len(Flds(I)) - 1)
                         Next
                     End If
                     ' now load into repl a
@@ -250,7 +250,7 @@ FoundIt:
                         If iFlds > 2 Then pTab3AR(pNdx) = Flds(3)
                         ' With a condition column present, each row's condition value goes into
                         ' pTab4AR at the same index as its find and replace values.
-                        If pOutCondCol > -1 Then pTab4AR(pNdx) = Flds(pOutCondCol)
+                        If pOutCondCol > -1 AndAlso pOutCondCol <= iFlds Then pTab4AR(pNdx) = Flds(pOutCondCol)
                         pRepAR(pNdx) = Flds(1)
                         FndSt = UCase(Flds(1))
                         MissingPM = ""
@@ -302,6 +302,7 @@ ErrHand:
             Stop
             Resume
         End If
+        FileClose(1)
         DoErrorsNoReturn(Msg, "CRITICAL" & vbTab & vbTab & vbTab & Msg, "Click YES to continue, NO to terminate",
                          MsgBoxStyle.YesNo, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
 
@@ -354,7 +355,7 @@ ErrHand:
                         pOutWasFound = True
                         MakeReplace = pFndAR(JJJ)
                         If IsMissing(pTab3AR) = False AndAlso IsMissing(pOut3) = False Then pOut3 = pTab3AR(JJJ)
-                        MakeReplace = pRepAR(JJJ)
+                        MakeReplace = pFndAR(JJJ)
                         Exit For
                     End If
                 Next
@@ -371,7 +372,7 @@ ErrHand:
                     ' replacement column is tried first, then the find column.
                     TabS1 = UCase(pFndAR(JJJ))
                     If pLookIn2ndCol Then
-                        TabS2 = UCase(pFndAR(JJJ))
+                        TabS2 = UCase(pRepAR(JJJ))
                     ElseIf pLookInEither Then
                         TabS1 = UCase(pRepAR(JJJ))
                         TabS2 = UCase(pFndAR(JJJ))
