@@ -98,6 +98,7 @@ Partial Module aaaBase
                 End If
                 ' Compact form: "0327" and "327" both give month "03" and year "27", so on this
                 ' path pToYYYYY holds only two digits.
+                If whereCnt = 1 Then s = Right("0" & Trim(whereIs(0)), 2) & Right(Trim(whereIs(1)), 2)
                 ccStr3 = Right(s, 2)
                 ccYearTmp = ccStr3
 
@@ -295,9 +296,10 @@ Partial Module aaaBase
             If FormMain.optCust1Name(ThisStoreNdx).Checked Then
                 bName = Trim(tmpNm & geNm & bP & QBPOSCommon.Email & addr)
                 rv = bName
+                useCustFirstNm = tmpNm : useCustLastNm = geNm
                 GoTo lFind
             ElseIf FormMain.optCustLastAndFirst(ThisStoreNdx).Checked Then
-                bName = Trim(tmpNm) & " " & Trim(geNm)
+                bName = Trim(Trim(tmpNm) & " " & Trim(geNm))
                 If bName = "" Then
                     bName = addr
                 End If
