@@ -241,7 +241,7 @@ PROC_ERR:
                 ' never checked.
                 If Len(SupQtyTypesAR(LoopT)) = 0 Then Exit For
                 If ItemXTypeAR(ThisItemNdx) = SupQtyTypesAR(LoopT) Then
-                    Dbg = LoopC + 1
+                    Dbg = ThisItemNdx + 1
                     GoTo Getout2
                 End If
             Next LoopT
