@@ -50,7 +50,11 @@ Partial Module aaaBase
                     If pVendor = UCase(pItem) Then
                         ItemCollection.Remove(C + 1)
                         On Error GoTo ErrorHandler
-                        ItemCollection.Add(pItemObj, , C + 1)
+                        If C + 1 > ItemCollection.Count Then
+                            ItemCollection.Add(pItemObj)
+                        Else
+                            ItemCollection.Add(pItemObj, , C + 1)
+                        End If
                         GoTo Cont1
                     End If
                 Next C
@@ -267,6 +271,7 @@ ErrorHandler:
                     SQLStringTransOKAR = Split(SQLStringTransOK, ";")
                 Else
                     Msg = "SQL File (" & fFN & ") missing  " & vbNewLine
+                    pOutReason = Msg
                     DoErrorsNoReturn(Msg, "ERROR" & vbTab & vbTab & vbTab & Msg, "Hit Yes to continue without the file, No to terminate, Cancel to cancel operation", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
                     .Hide()
                     .Show()
