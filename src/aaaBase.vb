@@ -232,7 +232,7 @@ Partial Module aaaBase
     Public Const AccntNoInd As String = "--Account No.--"
     Public Const FOBInd As String = "--FOB--"
     Public Const PONumInd As String = "--PONum--"
-    Public Const MemoInd As String = "--PONum--"
+    Public Const MemoInd As String = "--Memo--"
     Public Const AuthKeyNoOf As Short = 21
     Public Const RC4Con As String = "RC4"
     Public Const AuthFile As String = "extra.dat"
