@@ -36,9 +36,10 @@ Module aaaJSONSupport
                         ' Mid counts from 1, so x + 1 starts at the zero-based index x. In the
                         ' example, Mid(str, 7, 4) gives "42" with its quotes.
                         tVal = Mid(pFromJSONStr, x + 1, i - x)
+                        If pTrim Then tVal = Trim(tVal)
                         If tVal <> "" Then
-                            ' The quote check comes before trimming, so a value with a space
-                            ' before its opening quote keeps its quotes.
+                            ' Trimming comes before the quote check, so a value with a space
+                            ' before its opening quote still has its quotes found.
                             If tVal.StartsWith("""") AndAlso tVal.EndsWith("""") Then
                                 pOutHasDQs = True
                                 If pRemoveDQs Then tVal = Mid(tVal, 2, Len(tVal) - 2)
@@ -103,8 +104,9 @@ ErrorHandler:
             tNameStr = Left(tJSONStr, im)
             i = tJSONStr.IndexOf(",", im)
             ' tVal starts after the opening brace and is i + 2 characters long, so it runs past
-            ' the first comma.
+            ' the first comma. With no comma it runs up to the closing brace.
             tVal = Mid(tJSONStr, 1 + 1, i + 2).Trim
+            If i < 0 Then tVal = Mid(tJSONStr, 1 + 1, tJSONStr.LastIndexOf("}") - 1).Trim
             im = im
             im = im
             tJSONStr = pOutInJSONObj.ToString.Replace(vbCrLf, "").Replace(vbCr, "").Replace(vbLf, "")
@@ -120,11 +122,19 @@ ErrorHandler:
             If im > -1 Then
                 im += 1
                 im += Len(tVal)
-                ' If tNameStr occurs again later, only the text between that brace and the end of
-                ' tVal is cut. Otherwise the whole enclosing object is removed.
+                ' Whether or not tNameStr occurs again later, the whole enclosing object is
+                ' removed.
                 n = tJSONStr.IndexOf(tNameStr, im)
                 If n > -1 Then
-                    tTemp = Left(tJSONStr, x) & Mid(tJSONStr, im)
+                    For m = x To tJSONStr.Length
+                        If Mid(tJSONStr, m, 1) = "{" Then
+                            cBrack += 1
+                        ElseIf Mid(tJSONStr, m, 1) = "}" Then
+                            cBrack -= 1
+                            If cBrack = 0 Then Exit For
+                        End If
+                    Next
+                    tTemp = Left(tJSONStr, x - 1) & Mid(tJSONStr, m + 2)
                     im = im
                     pOutInJSONObj = Newtonsoft.Json.Linq.JObject.Parse(tTemp)
                 Else
