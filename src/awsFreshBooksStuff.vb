@@ -343,7 +343,7 @@ Const FndMarker As String = "~" 'in sImportExprtFile
                                                 & "<quantity>%qty%</quantity>" _
                                                 & "<tax1_name>%tax1code%</tax1_name>" _
                                                 & "<tax2_name>%tax2code%</tax2_name>" _
-                                                & "<tax1_percent>%tax1pc</tax1_percent>" _
+                                                & "<tax1_percent>%tax1pc%</tax1_percent>" _
                                                 & "<tax2_percent>%tax2pc%</tax2_percent>" _
                                          & "</line>"
     ''' <summary>
