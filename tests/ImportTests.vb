@@ -99,6 +99,22 @@ Public Class ImportTests
         Next
     End Sub
 
+    ''' <summary>The interface's map gives the memo by column number (#21) after the headings it names: all are linked.</summary>
+    <Fact>
+    Public Sub MapWithAColumnNumberAmongHeadingsLinksThemAll()
+        Ready()
+        Dim map = Path.Combine(ProgramRun.DataDir, "Documents", "LorveTor", "VelmeLor", "MAPs", "TestShop.Map")
+        IO.File.WriteAllText(map, "HdrRow=1" & String.Concat(From f In {"DocNum|Order Number", "TrnsDate|Order Date", "Fname|First Name", "Lname|Last Name", "EMAIL|Email", "BCITY|City", "InvItem|Item", "Desc|Description", "LineQty|Quantity", "LinePrice|Price", "Amt|Order Total", "Memo|#21"} Select vbCrLf & f.Replace("|", vbTab)))
+        Try
+            Assert.Contains("Orders=1,", Import("imp5701.csv", Heading & vbCrLf & "5701,12/03/2026,Cole,Colnum,cole@example.com,555-0571,7 Num Rd,Elmira,NY,14901,IMP-CUP,Cup,2,6.00,0.00,,0.00,0.00,12.00,Visa,Leave at door" & vbCrLf))
+        Finally
+            IO.File.Delete(map)
+        End Try
+        Dim receipt = ReceiptsOf("Colnum").Single()
+        Assert.Equal("IMP-CUP 2 6.00", receipt.Elements("SalesReceiptItemRet").Select(Function(l) l.Element("ALU").Value & " " & l.Element("Qty").Value & " " & l.Element("Price").Value).Single())
+        Assert.NotEmpty(If(receipt.Element("Memo")?.Value, ""))
+    End Sub
+
     ''' <summary>
     ''' Help > See Results while See Import Details shows the results window, and again once the user has closed it:
     ''' shown each time, not modal, with the main window usable (the click is posted, so a modal window can't hang the test).
