@@ -226,7 +226,7 @@ DoneLL:
         Msg = "Web Upload Logical Load Err=" & Ern & " " & Erd
         If MyTesting Then
             Stop
-            If retB = 70 Then
+            If Ern = 70 Then
                 retB = MsgBox("The file below is locked by another process. Please release the file then hit YES, no to terminate" & vbNewLine & TheFFN, vbYesNoCancel)
                 If retB = 2 Then lblMsg.Text = "Canceled"
                 If retB = 7 Then CloseEnd()
@@ -235,7 +235,7 @@ DoneLL:
             If Ern = 438 Or Ern = -2147220725 Then Resume Next
             Resume
         End If
-        If retB = 70 Then
+        If Ern = 70 Then
             retB = MsgBox("The file below is locked by another process. Please release the file then hit YES, no to terminate" & vbNewLine & TheFFN, vbYesNoCancel)
             If retB = 2 Then lblMsg.Text = "Canceled"
             If retB = 7 Then CloseEnd()
