@@ -41,7 +41,7 @@ ErrorHandler:
         Msg = "Do Pre Update Stuff err=" & Ern & " " & Erd & " " & WhereAT
         If MyTesting = True Then
             Stop
-            If retB = 70 Then
+            If Ern = 70 Then
                 retB = MsgBox("The file below is locked by another process. Please release the file then hit YES, no to terminate" & vbNewLine & TheFFN,
                               MsgBoxStyle.YesNoCancel)
                 If retB = MsgBoxResult.Cancel Then
@@ -207,7 +207,7 @@ ErrorHandler:
         Msg = "Do Upload Qty Err=" & Ern & " " & Erd & " " & WhereAT & vbNewLine & "doing " & TheItemName
         If MyTesting = True Then
             Stop
-            If retB = 70 Then
+            If Ern = 70 Then
                 retB = MsgBox("The file below is locked by another process. Please release the file then hit YES, no to terminate" & vbNewLine & TheFFN,
                               MsgBoxStyle.YesNoCancel)
                 If retB = MsgBoxResult.Cancel Then
@@ -222,7 +222,7 @@ ErrorHandler:
             If Ern = 438 Or Ern = -2147220725 Then Resume Next
             Resume
         Else
-            If retB = 70 Then
+            If Ern = 70 Then
                 retB = MsgBox("The file below is locked by another process. Please release the file then hit YES, no to terminate" & vbNewLine & TheFFN,
                               MsgBoxStyle.YesNoCancel)
                 If retB = MsgBoxResult.Cancel Then
@@ -233,7 +233,7 @@ ErrorHandler:
                 End If
                 Resume
             End If
-            ' Outside testing, a file-lock (retB = 70) prompt retries the failing statement, and
+            ' Outside testing, a file-lock (error 70) prompt retries the failing statement, and
             ' errors 438 and -2147220725 resume at the next statement; others go to the shared
             ' dialog.
             If Ern = 438 Or Ern = -2147220725 Then Resume Next
@@ -474,7 +474,7 @@ Err_Renamed:
         Msg = "Do Upload Qtys Add Err=" & Ern & " " & Erd & " " & WhereAT & vbNewLine & "doing " & TheItemName
         If MyTesting = True Then
             Stop
-            If retB = 70 Then
+            If Ern = 70 Then
                 retB = MsgBox("The file below is locked by another process. Please release the file then hit YES, no to terminate" & vbNewLine & TheFFN,
                               MsgBoxStyle.YesNoCancel)
                 If retB = MsgBoxResult.Cancel Then
@@ -489,7 +489,7 @@ Err_Renamed:
             If Ern = 438 Or Ern = -2147220725 Then Resume Next
             Resume
         Else
-            If retB = 70 Then
+            If Ern = 70 Then
                 retB = MsgBox("The file below is locked by another process. Please release the file then hit YES, no to terminate" & vbNewLine & TheFFN,
                               MsgBoxStyle.YesNoCancel)
                 If retB = MsgBoxResult.Cancel Then
