@@ -538,7 +538,7 @@ DoUploadFor1StoresBySystemERR:
         ' In testing mode the debugger breaks, and Resume re-runs the failing statement.
         If MyTesting = True Then
             Call System.Diagnostics.Debugger.Break()
-            If retB = 70 Then
+            If Ern = 70 Then
                 retB = MsgBox("The file below is locked by another process. Please release the file then hit YES, no to terminate" & vbCrLf & TheFFN, MsgBoxStyle.YesNoCancel)
                 If retB = MsgBoxResult.Cancel Then lblMsg.Text = "Canceled"
                 If retB = MsgBoxResult.No Then CloseEnd()
@@ -548,9 +548,9 @@ DoUploadFor1StoresBySystemERR:
             If Ern = 438 Or Ern = -2147220725 Then Resume Next
             Resume
         End If
-        ' When retB holds 70, the user gets a locked-file prompt. No calls CloseEnd. Yes or Cancel
+        ' When the error number is 70, the user gets a locked-file prompt. No calls CloseEnd. Yes or Cancel
         ' re-runs the failing statement, and Cancel also sets the label to "Canceled".
-        If retB = 70 Then
+        If Ern = 70 Then
             retB = MsgBox("The file below is locked by another process. Please release the file then hit YES, no to terminate" & vbCrLf & TheFFN, MsgBoxStyle.YesNoCancel)
             If retB = MsgBoxResult.Cancel Then lblMsg.Text = "Canceled"
             If retB = MsgBoxResult.No Then CloseEnd()
