@@ -483,7 +483,7 @@ GetOut:
         Exit Sub
 
 
-' When retB is 70, the user is asked to release TheFFN. Every answer then resumes at the failing
+' When the error number is 70, the user is asked to release TheFFN. Every answer then resumes at the failing
 ' statement, and No also calls CloseEnd first. Errors 438 and -2147220725 continue with the next
 ' statement. In testing mode any other error re-runs the failing statement; otherwise the error
 ' dialog is shown.
@@ -493,7 +493,7 @@ ErrorHandler:
         Msg = "cmd Upload Err=" & Ern & " " & Erd
         If MyTesting = True Then
             System.Diagnostics.Debugger.Break()
-            If retB = 70 Then
+            If Ern = 70 Then
                 retB = MsgBox("The file below is locked by another process. Please release the file then hit YES, no to terminate" & vbCrLf & TheFFN, vbYesNoCancel)
                 If retB = vbCancel Then lblMsg.Text = "Canceled"
                 If retB = vbNo Then CloseEnd()
@@ -503,7 +503,7 @@ ErrorHandler:
                 Resume ' *** just skip for now
             End If
         End If
-        If retB = 70 Then
+        If Ern = 70 Then
             retB = MsgBox("The file below is locked by another process. Please release the file then hit YES, no to terminate" & vbCrLf & TheFFN, vbYesNoCancel)
             If retB = vbCancel Then lblMsg.Text = "Canceled"
             If retB = vbNo Then CloseEnd()
@@ -571,7 +571,7 @@ GetOut:
         Exit Function
 
 
-' Same recovery pattern as cmdUpload_Click, including the retB 70 prompt and the skip for errors
+' Same recovery pattern as cmdUpload_Click, including the error 70 prompt and the skip for errors
 ' 438 and -2147220725.
 ErrorHandler:
         Ern = Err.Number
@@ -579,7 +579,7 @@ ErrorHandler:
         Msg = "cmd Upload Err=" & Ern & " " & Erd
         If MyTesting = True Then
             System.Diagnostics.Debugger.Break()
-            If retB = 70 Then
+            If Ern = 70 Then
                 retB = MsgBox("The file below is locked by another process. Please release the file then hit YES, no to terminate" & vbCrLf & TheFFN, vbYesNoCancel)
                 If retB = vbCancel Then lblMsg.Text = "Canceled"
                 If retB = vbNo Then CloseEnd()
@@ -589,7 +589,7 @@ ErrorHandler:
                 Resume ' *** just skip for now
             End If
         End If
-        If retB = 70 Then
+        If Ern = 70 Then
             retB = MsgBox("The file below is locked by another process. Please release the file then hit YES, no to terminate" & vbCrLf & TheFFN, vbYesNoCancel)
             If retB = vbCancel Then lblMsg.Text = "Canceled"
             If retB = vbNo Then CloseEnd()
