@@ -22,10 +22,10 @@ Partial Friend Class frmMain
         fnDebug("Process The File " & pFFn, 5, False, True, True, False, False, 100000, 10000000L)
         ' Blanking the last element before Join leaves the folder with its trailing backslash, so
         ' "C:\in\orders.xml" gives TheFN "orders.xml" and ThePath "C:\in\". With no backslash,
-        ' TheFN and ThePath keep whatever values they held before.
+        ' TheFN is the whole name and ThePath is empty.
         sAR = Strings.Split(pFFn, "\")
         i = UBound(sAR)
-        If i > 0 Then
+        If i >= 0 Then
             TheFN = sAR(i)  'file only
             sAR(i) = ""
             ThePath = Join(sAR, "\") 'if there were more ppaths, concat them back together
@@ -139,7 +139,7 @@ Partial Friend Class frmMain
             lblMsg.Text = "XML converted to tdt " & TheFFN
             sAR = Strings.Split(TheFFN, "\")
             i = UBound(sAR)
-            If i > 0 Then
+            If i >= 0 Then
                 TheFN = sAR(i)  'file only
                 sAR(i) = ""
                 ThePath = Join(sAR, "\") 'if there were more ppaths, concat them back together
