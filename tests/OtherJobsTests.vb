@@ -175,6 +175,23 @@ Public Class OtherJobsTests
                      IO.File.ReadAllLines(OSCommon.ProdPath.Replace("\", "/") & "M2ORD.tdt"))
     End Sub
 
+    ''' <summary>CustomCart{File2Merge}: an item row whose order is not in the order file is left out, and the item rows after it still join their orders.</summary>
+    <Fact>
+    Public Sub ImportFileMergesTheItemsAfterAnItemWithoutItsOrder()
+        ProgramRun.Start()
+        Interfaces("Merge Shop|CustomCart{File2Merge}|")
+        Dim T = vbTab
+        Dim dir = ProgramRun.OnUi(Function() CommonM.Pth).Replace("\", "/")
+        IO.File.WriteAllText(ProgramRun.OnUi(Function() CommonM.MapPath).Replace("\", "/") & "Merge Shop.Map", String.Join(vbCrLf, {"DocNum" & T & "Order No", "InvItem" & T & "SKU", "LineQty" & T & "Qty", "LinePrice" & T & "Price", "Desc" & T & "Desc", "Name" & T & "Name", "Amt" & T & "Total", "EMAIL" & T & "Email", "TrnsDate" & T & "Date"}))
+        IO.File.WriteAllText(dir & "M3ORD.txt", String.Join("|", {"Order No" & T & "Name" & T & "Total" & T & "Email" & T & "Date", "2001" & T & "Ann" & T & "6.00" & T & "a@x.example" & T & "12/01/2026", "2003" & T & "Cy" & T & "4.00" & T & "c@x.example" & T & "12/03/2026"}))
+        IO.File.WriteAllText(dir & "M3ORDB.txt", String.Join("|", {"Order No" & T & "SKU" & T & "Qty" & T & "Price" & T & "Desc", "2001" & T & "A1" & T & "1" & T & "6.00" & T & "a", "2002" & T & "A2" & T & "1" & T & "5.00" & T & "b", "2003" & T & "A1" & T & "1" & T & "4.00" & T & "c"}))
+        ImportFile("M3ORD.txt")
+        Assert.Equal({"Order No" & T & "SKU" & T & "Qty" & T & "Price" & T & "Desc" & T & "Order No" & T & "Name" & T & "Total" & T & "Email" & T & "Date",
+                      "2001" & T & "A1" & T & "1" & T & "6.00" & T & "a" & T & "2001" & T & "Ann" & T & "6.00" & T & "a@x.example" & T & "12/01/2026",
+                      "2003" & T & "A1" & T & "1" & T & "4.00" & T & "c" & T & "2003" & T & "Cy" & T & "4.00" & T & "c@x.example" & T & "12/03/2026"},
+                     IO.File.ReadAllLines(OSCommon.ProdPath.Replace("\", "/") & "M3ORD.tdt"))
+    End Sub
+
     ''' <summary>Import File of two orders for one item, then File > Write Pick Tickets File: one line of their total.</summary>
     <Fact>
     Public Sub WritePickTicketsFileWritesTheImportedPicks()
