@@ -157,6 +157,23 @@ Public Class OdbcTests
         Assert.Equal("ODBCA-2 1 7.25 = 7.25", Receipt("Odbcordb"))
     End Sub
 
+    ''' <summary>The download window's date range takes the orders from its From date to its To date.</summary>
+    <Fact>
+    Public Sub DateRangeDownloadsTheOrdersFromTheFromDate()
+        MakeCart("Odbcrangea", "Odbcrangeb")
+        Sql("UPDATE orders SET date_purchased = ? WHERE orders_id = ?", Today.AddDays(-2), 7001)
+        SetUpInterface()
+        Dim file = InDownloadDialog(Function() aaaBase.FormMain.cmdDownload, Function(d)
+                                                                                d.optDateRange(0).Checked = True
+                                                                                d.dtpFrom(0).Value = Today.AddDays(-3)
+                                                                                d.dtpTo(0).Value = Today
+                                                                                d.cmdGo.PerformClick()
+                                                                                Return aaaBase.FileToImport
+                                                                            End Function)
+        Dim lines = IO.File.ReadAllLines(file).Where(Function(l) l <> "").ToArray()
+        Assert.Equal({"7001", "7002"}, lines.Skip(1).Select(Function(l) l.Split(vbTab(0))(0)).ToArray())
+    End Sub
+
     <Fact>
     Public Sub ImportedOrdersAreFlaggedAndNotSelectedAgain()
         MakeCart("Odbcflaga", "Odbcflagb")
