@@ -135,7 +135,10 @@ Partial Module QBPOSCommon
                         PurchaseOrderQuery.ORTimeModifiedFilters.TimeModifiedFilter.TimeModified.setValue(CDate(cTxnDate), B)
                         PurchaseOrderQuery.ORTimeModifiedFilters.TimeModifiedFilter.MatchNumericCriterion.setValue(ENMatchNumericCriterion.mnmnGreaterThanEqual)
                     Else
-                        cTxnDate = pFromModDate
+                        cTxnDate = TimeGMTAdjust(cTxnDate)
+                        PurchaseOrderQuery.ORTimeModifiedFilters.TimeModifiedRangeFilter.FromTimeModified.setValue(CDate(cTxnDate), B)
+                        B = True
+                        cTxnDate = pToModDate
                         iPos = InStr(cTxnDate, " ")
                         If iPos > 0 Then
                             B = False
@@ -150,6 +153,8 @@ Partial Module QBPOSCommon
                                 cTxnDate = GetDateTimeDBFormat(CDate(cTxnDate), cTime, " ")
                             End If
                         End If
+                        cTxnDate = TimeGMTAdjust(cTxnDate)
+                        PurchaseOrderQuery.ORTimeModifiedFilters.TimeModifiedRangeFilter.ToTimeModified.setValue(CDate(cTxnDate), B)
                     End If
                 End If
             End If
