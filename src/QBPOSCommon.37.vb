@@ -152,10 +152,13 @@ Partial Module QBPOSCommon
                 InventoryQtyAdjustmentQuery.ORTimeModifiedFilters.TimeModifiedFilter.MatchNumericCriterion.
                     SetValue(Interop.qbposfc4.ENMatchNumericCriterion.mncGreaterThanEqual)
             Else
-                ' When a to-date is passed, this branch only rebuilds TM from pFromModDate, using
-                ' pToModTime as the time if pFromModDate has no space. No modified-time filter is
-                ' added to the query here.
-                TM = pFromModDate
+                ' When a to-date is passed, TM goes into FromTimeModified and is rebuilt from
+                ' pToModDate, using pToModTime as the time if pToModDate has no space, for
+                ' ToTimeModified.
+                TM = TimeGMTAdjust(TM)
+                InventoryQtyAdjustmentQuery.ORTimeModifiedFilters.TimeModifiedRangeFilter.FromTimeModified.SetValue(CDate(TM), B)
+                B = True
+                TM = pToModDate
                 J10 = InStr(TM, " ")
                 If J10 > 0 Then
                     B = False
@@ -170,6 +173,8 @@ Partial Module QBPOSCommon
                         TM = GetDateTimeDBFormat(CDate(TM), TMT, " ")
                     End If
                 End If
+                TM = TimeGMTAdjust(TM)
+                InventoryQtyAdjustmentQuery.ORTimeModifiedFilters.TimeModifiedRangeFilter.ToTimeModified.SetValue(CDate(TM), B)
             End If
         End If
 
