@@ -189,6 +189,16 @@ Public Class RestCartTests
         Assert.True(CInt(CartServerRun.Records("items", "ProductCart")(0)("QtyOH")) = 6, msg)
     End Sub
 
+    ''' <summary>Upload sends the quantity of an item whose code holds an ampersand.</summary>
+    <Fact>
+    Public Sub ProductCartUploadSendsTheQuantityOfAnItemCodeWithAnAmpersand()
+        CartServerRun.Write("items", "ProductCart", JArray.Parse("[{""ItemId"": 403, ""ItemCode"": ""PC-A&B"", ""QtyOH"": 0}]"))
+        ProgramRun.AddItems("PC-A<![CDATA[&]]>B=5") ' the item PC-A&B (AddItems writes its text into the XML as it is)
+        SetUpInterface("ProductCart{API}", "PCart", CartServerRun.BaseUrl & "pc/gateway.asp", "pcuser")
+        Dim msg = Upload(since:=Today)
+        Assert.True(CInt(CartServerRun.Records("items", "ProductCart")(0)("QtyOH")) = 5, msg)
+    End Sub
+
     ''' <summary>The import flags each order back with the store's Status Done (PUT orders/id), so the next download skips it.</summary>
     <Fact>
     Public Sub WooCommerceDownloadsOrdersIntoAFileThatImportsAndFlagsThemCompleted()
