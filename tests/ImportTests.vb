@@ -115,6 +115,15 @@ Public Class ImportTests
         Assert.NotEmpty(If(receipt.Element("Memo")?.Value, ""))
     End Sub
 
+    ''' <summary>A line total in the file's first column is the line's amount, not price times quantity.</summary>
+    <Fact>
+    Public Sub LineTotalInFirstColumnIsTheLinesAmount()
+        Dim msg = WithMap("LineAmt" & vbTab & "Line Total", Function() Import("imp5702.csv", "Line Total," & Heading & vbCrLf &
+            "15.00,5702,12/03/2026,Lin,Total,lin@example.com,555-0571,7 Sum St,Hudson,NY,12534,IMP-MUG,Mug,2,8.00,0.00,,0.00,0.00,15.00,Visa," & vbCrLf))
+        Assert.Contains("Orders=1,", msg)
+        Assert.Equal("15.00", ReceiptsOf("Total").Single().Element("SalesReceiptItemRet").Element("ExtendedPrice")?.Value)
+    End Sub
+
     ''' <summary>
     ''' Help > See Results while See Import Details shows the results window, and again once the user has closed it:
     ''' shown each time, not modal, with the main window usable (the click is posted, so a modal window can't hang the test).
@@ -154,6 +163,18 @@ Public Class ImportTests
                                    f.cmdGo.PerformClick()
                                    Return f.lblMsg.Text
                                End Function)
+    End Function
+
+    ''' <summary>Runs f with the interface's own map (MAPs\TestShop.Map): the cart's map and the extra line.</summary>
+    Private Shared Function WithMap(pExtra As String, f As Func(Of String)) As String
+        Ready()
+        Dim maps = Path.Combine(ProgramRun.DataDir, "Documents", "LorveTor", "VelmeLor", "MAPs")
+        IO.File.WriteAllText(Path.Combine(maps, "TestShop.Map"), IO.File.ReadAllText(Path.Combine(maps, "CustomCart.Map")).TrimEnd() & vbCrLf & pExtra & vbCrLf)
+        Try
+            Return f()
+        Finally
+            IO.File.Delete(Path.Combine(maps, "TestShop.Map"))
+        End Try
     End Function
 
     ''' <summary>
