@@ -124,6 +124,15 @@ Public Class ImportTests
         Assert.Equal("15.00", ReceiptsOf("Total").Single().Element("SalesReceiptItemRet").Element("ExtendedPrice")?.Value)
     End Sub
 
+    ''' <summary>The terms of the order's customer, from the file's terms column, go with the customer added.</summary>
+    <Fact>
+    Public Sub CustomerAddedGetsTheTermsOfTheFile()
+        Dim msg = WithMap("Terms" & vbTab & "Terms", Function() Import("imp5801.csv", Heading & ",Terms" & vbCrLf &
+            "5801,12/03/2026,Tera,Termer,tera@example.com,555-0581,8 Due Rd,Olean,NY,14760,IMP-CUP,Cup,1,6.00,0.00,,0.00,0.00,6.00,Visa,,Net 30" & vbCrLf))
+        Assert.Contains("Customers added=1,", msg)
+        Assert.Equal("Net 30", QBPOSData().Elements("CustomerRet").Single(Function(c) c.Element("LastName")?.Value = "Termer").Element("TermsRef")?.Element("FullName")?.Value)
+    End Sub
+
     ''' <summary>
     ''' Help > See Results while See Import Details shows the results window, and again once the user has closed it:
     ''' shown each time, not modal, with the main window usable (the click is posted, so a modal window can't hang the test).
