@@ -133,6 +133,40 @@ Public Class ImportTests
         Assert.Equal("Net 30", QBPOSData().Elements("CustomerRet").Single(Function(c) c.Element("LastName")?.Value = "Termer").Element("TermsRef")?.Element("FullName")?.Value)
     End Sub
 
+    ''' <summary>An .xml order file laid out with tab indents, as editors save it, is imported like one on a single line.</summary>
+    <Fact>
+    Public Sub XmlOrderFileIndentedWithTabsIsImported()
+        Ready()
+        Dim map = Path.Combine(ProgramRun.DataDir, "Documents", "LorveTor", "VelmeLor", "MAPs", "TestShop.Map")
+        IO.File.WriteAllText(map, "HdrRow=1" & String.Concat(From f In {"DocNum No", "TrnsDate Date", "Fname First", "Lname Last", "EMAIL Email", "BADDR1 Address", "BCITY City", "BSTATE State", "BPOSTALCODE Zip", "InvItem Item", "LineQty Qty", "LinePrice Price", "Amt Total"} Select vbCrLf & f.Replace(" ", vbTab & "Orders:Order:")))
+        Dim fields = {"<No>5901</No>", "<Date>12/03/2026</Date>", "<First>Tab</First>", "<Last>Xmltab</Last>", "<Email>tab@example.com</Email>", "<Address>7 Tab Rd</Address>", "<City>Ithaca</City>", "<State>NY</State>", "<Zip>14850</Zip>", "<Item>IMP-CUP</Item>", "<Qty>2</Qty>", "<Price>6.00</Price>", "<Total>12.00</Total>"}
+        Try
+            Assert.Contains("Orders=1,", Import("imp5901.xml", "<Orders>" & vbCrLf & vbTab & "<Order>" & String.Concat(From f In fields Select vbCrLf & vbTab & vbTab & f) & vbCrLf & vbTab & "</Order>" & vbCrLf & "</Orders>" & vbCrLf))
+        Finally
+            IO.File.Delete(map)
+        End Try
+        Assert.Equal("IMP-CUP 2 6.00", ReceiptsOf("Xmltab").Single().Elements("SalesReceiptItemRet").Select(Function(l) l.Element("ALU").Value & " " & l.Element("Qty").Value & " " & l.Element("Price").Value).Single())
+    End Sub
+
+    ''' <summary>
+    ''' An .xml file whose root holds a value of its own before its orders: each order gets that value, and only
+    ''' its own fields (the second order has no phone, its last field, and gets none).
+    ''' </summary>
+    <Fact>
+    Public Sub XmlRootValueGoesToEveryOrderOfTheFile()
+        Ready()
+        Dim map = Path.Combine(ProgramRun.DataDir, "Documents", "LorveTor", "VelmeLor", "MAPs", "TestShop.Map")
+        IO.File.WriteAllText(map, "HdrRow=1" & vbCrLf & "Memo" & vbTab & "Orders:Batch" & String.Concat(From f In {"DocNum No", "TrnsDate Date", "Fname First", "Lname Last", "BADDR1 Address", "BCITY City", "BSTATE State", "BPOSTALCODE Zip", "InvItem Item", "LineQty Qty", "LinePrice Price", "Amt Total", "PHONE Phone"} Select vbCrLf & f.Replace(" ", vbTab & "Orders:Order:")))
+        Dim order = Function(no As Integer, last As String, phone As String) "<Order><No>" & no & "</No><Date>12/03/2026</Date><First>Ro</First><Last>" & last & "</Last><Address>8 Root Rd</Address><City>Ithaca</City><State>NY</State><Zip>14850</Zip><Item>IMP-MUG</Item><Qty>1</Qty><Price>8.00</Price><Total>8.00</Total>" & phone & "</Order>"
+        Try
+            Assert.Contains("Orders=2,", Import("imp5911.xml", "<Orders><Batch>Gift run</Batch>" & order(5911, "Rootone", "<Phone>555-0581</Phone>") & order(5912, "Roottwo", "") & "</Orders>"))
+        Finally
+            IO.File.Delete(map)
+        End Try
+        Assert.Equal({"Gift run", "Gift run"}, {"Rootone", "Roottwo"}.Select(Function(n) ReceiptsOf(n).Single().Element("Memo")?.Value).ToArray())
+        Assert.Equal("", If(QBPOSData().Elements("CustomerRet").Single(Function(c) c.Element("LastName")?.Value = "Roottwo").Element("Phone")?.Value, ""))
+    End Sub
+
     ''' <summary>
     ''' Help > See Results while See Import Details shows the results window, and again once the user has closed it:
     ''' shown each time, not modal, with the main window usable (the click is posted, so a modal window can't hang the test).
