@@ -289,6 +289,22 @@ Public Class SoapCartTests
         Assert.Equal("Exported", ServerRecord("orders", "ChannelAdvisor", "OrderID", "4502")("ExportState").ToString)
     End Sub
 
+    ''' <summary>Reset Database Flags with "FILE:" and a file of order IDs in the From box: each order of the file is marked exported.</summary>
+    <Fact>
+    Public Sub ChannelAdvisorResetFromAFileOfIdsMarksThemExported()
+        UseChannelAdvisor()
+        IO.File.WriteAllText(ProdFile("caids.txt"), "4501" & vbCrLf & "4502" & vbCrLf)
+        ProgramRun.Answers.Insert(0, New KeyValuePair(Of String, String)("Is this to RESET Exported flag", "No"))
+        InDownloadDialog(Sub(W)
+                             W.optOrderRange(0).Checked = True
+                             W.txtFromOrder(0).Text = "FILE:caids.txt"
+                             W.txtToOrder(0).Text = ""
+                             Click(W.cmdDataBaseReset)
+                         End Sub)
+        Assert.Equal("Exported", ServerRecord("orders", "ChannelAdvisor", "OrderID", "4501")("ExportState").ToString)
+        Assert.Equal("Exported", ServerRecord("orders", "ChannelAdvisor", "OrderID", "4502")("ExportState").ToString)
+    End Sub
+
     <Fact>
     Public Sub ChannelAdvisorUploadSetsTheItemsQuantity()
         UseChannelAdvisor()
