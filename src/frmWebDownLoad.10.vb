@@ -169,6 +169,7 @@ navLoop:
 
 317:        dEndTimer = Microsoft.VisualBasic.Timer
 320:        timeDiffInSecs = dEndTimer - dStartTimer
+        If timeDiffInSecs < 0 Then timeDiffInSecs = timeDiffInSecs + 86400
 
 
 325:        CommonM.fnDebug("Get Web - Navigate loop status =" & .ReadyState)
