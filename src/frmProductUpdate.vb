@@ -338,6 +338,7 @@ Friend Class frmProductUpdate
                 End If
                 Ntime = CInt(DateAndTime.Timer)
                 v3 = Ntime - Stime
+                If v3 < 0 Then v3 = v3 + 86400
                 Me.lblMsg.Text = "Nav Loop - Timer=" & CStr(v3) & " " & CStr(Ntime) & ", Status = " & WB.ReadyState
 
                 If v3 > 120 Then
