@@ -168,6 +168,24 @@ Public Class ImportTests
     End Sub
 
     ''' <summary>
+    ''' A note sent as a serialized PHP array, read through the map's PARSEPHPARSIMPLE option: a boolean entry
+    ''' is passed over and a value with a semicolon is taken whole, as its declared length says.
+    ''' </summary>
+    <Fact>
+    Public Sub PhpArrayNoteIsReadThroughTheMapOption()
+        Ready()
+        Dim map = Path.Combine(ProgramRun.DataDir, "Documents", "LorveTor", "VelmeLor", "MAPs", "TestShop.Map")
+        IO.File.WriteAllText(map, "HdrRow=1" & vbTab & vbTab & "OPT" & String.Concat(From f In {"DocNum No", "TrnsDate Date", "Fname First", "Lname Last", "InvItem Item", "LineQty Qty", "LinePrice Price", "Amt Total", "Memo Note"} Select vbCrLf & f.Replace(" ", vbTab & "Orders:Order:")) & vbTab & "PARSEPHPARSIMPLE(note,1)")
+        Try
+            Assert.Contains("Orders=1,", Import("imp5921.xml", "<Orders><Order><No>5921</No><Date>12/03/2026</Date><First>Pia</First><Last>Phparray</Last><Item>IMP-CUP</Item><Qty>1</Qty><Price>6.00</Price><Total>6.00</Total>" &
+                "<Note>a:2:{s:4:""wrap"";b:1;s:4:""note"";s:20:""Ring bell; back door"";}</Note></Order></Orders>"))
+        Finally
+            IO.File.Delete(map)
+        End Try
+        Assert.Equal("Ring bell; back door", ReceiptsOf("Phparray").Single().Element("Memo").Value)
+    End Sub
+
+    ''' <summary>
     ''' Help > See Results while See Import Details shows the results window, and again once the user has closed it:
     ''' shown each time, not modal, with the main window usable (the click is posted, so a modal window can't hang the test).
     ''' </summary>
