@@ -119,8 +119,8 @@ Partial Friend Class frmWebDownLoad
 
             InStrPos = InStr(theURL, "%flag%")
 
-            theURL = Replace(Replace(Replace(theURL, "%qbimportedflag%", DBNameQBImportedFlag), "%ordertable%", DBTabNameOrders), "%ordersidname%", DBNameOrderID)
             SQL = Replace(Replace(Replace(SQL, "%qbimportedflag%", DBNameQBImportedFlag), "%ordertable%", DBTabNameOrders), "%ordersidname%", DBNameOrderID)
+            theURL = s1 & myChar.Value & "action=ExecSQL&SQL=" & Uri.EscapeDataString(SQL)
 
             If InStrPos > 0 Then
                 retB = MyMsgBox("Is this to RESET imported flag so the orders will re-import? (Click on YES)" & vbCrLf & "Other to NOT import (click on NO)", MsgBoxStyle.YesNoCancel, "", Nothing, Nothing, Nothing)
@@ -140,7 +140,7 @@ Partial Friend Class frmWebDownLoad
                 End If
 
 
-                theURL = s1 & myChar.Value & "action=ExecSQL&SQL=" & SQL
+                theURL = s1 & myChar.Value & "action=ExecSQL&SQL=" & Uri.EscapeDataString(SQL)
 
                 lblMsg.Text = "Issuing " & SQL
                 Msg = "Please confirm the database Reset " & vbCrLf & SQL & vbCrLf
