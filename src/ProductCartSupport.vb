@@ -584,9 +584,6 @@ L2:
         If GetDownloadParms(do1Parms, do1URL, do1Path, "?", "", "", pOutReason) = False Then
             ' A failed parameter read clears FileToImport and ends the run here.
             FileToImport = ""
-            If retB = 2 Then
-                GoTo Done
-            End If
             GoTo Done
         End If
 

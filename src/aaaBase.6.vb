@@ -355,7 +355,6 @@ ErrHand:
                         pOutWasFound = True
                         MakeReplace = pFndAR(JJJ)
                         If IsMissing(pTab3AR) = False AndAlso IsMissing(pOut3) = False Then pOut3 = pTab3AR(JJJ)
-                        MakeReplace = pFndAR(JJJ)
                         Exit For
                     End If
                 Next
