@@ -102,14 +102,7 @@ Public Class ImportTests
     ''' <summary>The interface's map gives the memo by column number (#21) after the headings it names: all are linked.</summary>
     <Fact>
     Public Sub MapWithAColumnNumberAmongHeadingsLinksThemAll()
-        Ready()
-        Dim map = Path.Combine(ProgramRun.DataDir, "Documents", "LorveTor", "VelmeLor", "MAPs", "TestShop.Map")
-        IO.File.WriteAllText(map, "HdrRow=1" & String.Concat(From f In {"DocNum|Order Number", "TrnsDate|Order Date", "Fname|First Name", "Lname|Last Name", "EMAIL|Email", "BCITY|City", "InvItem|Item", "Desc|Description", "LineQty|Quantity", "LinePrice|Price", "Amt|Order Total", "Memo|#21"} Select vbCrLf & f.Replace("|", vbTab)))
-        Try
-            Assert.Contains("Orders=1,", Import("imp5701.csv", Heading & vbCrLf & "5701,12/03/2026,Cole,Colnum,cole@example.com,555-0571,7 Num Rd,Elmira,NY,14901,IMP-CUP,Cup,2,6.00,0.00,,0.00,0.00,12.00,Visa,Leave at door" & vbCrLf))
-        Finally
-            IO.File.Delete(map)
-        End Try
+        Assert.Contains("Orders=1,", WithOwnMap("HdrRow=1" & String.Concat(From f In {"DocNum|Order Number", "TrnsDate|Order Date", "Fname|First Name", "Lname|Last Name", "EMAIL|Email", "BCITY|City", "InvItem|Item", "Desc|Description", "LineQty|Quantity", "LinePrice|Price", "Amt|Order Total", "Memo|#21"} Select vbCrLf & f.Replace("|", vbTab)), Function() Import("imp5701.csv", Heading & vbCrLf & "5701,12/03/2026,Cole,Colnum,cole@example.com,555-0571,7 Num Rd,Elmira,NY,14901,IMP-CUP,Cup,2,6.00,0.00,,0.00,0.00,12.00,Visa,Leave at door" & vbCrLf)))
         Dim receipt = ReceiptsOf("Colnum").Single()
         Assert.Equal("IMP-CUP 2 6.00", receipt.Elements("SalesReceiptItemRet").Select(Function(l) l.Element("ALU").Value & " " & l.Element("Qty").Value & " " & l.Element("Price").Value).Single())
         Assert.NotEmpty(If(receipt.Element("Memo")?.Value, ""))
@@ -136,15 +129,8 @@ Public Class ImportTests
     ''' <summary>An .xml order file laid out with tab indents, as editors save it, is imported like one on a single line.</summary>
     <Fact>
     Public Sub XmlOrderFileIndentedWithTabsIsImported()
-        Ready()
-        Dim map = Path.Combine(ProgramRun.DataDir, "Documents", "LorveTor", "VelmeLor", "MAPs", "TestShop.Map")
-        IO.File.WriteAllText(map, "HdrRow=1" & String.Concat(From f In {"DocNum No", "TrnsDate Date", "Fname First", "Lname Last", "EMAIL Email", "BADDR1 Address", "BCITY City", "BSTATE State", "BPOSTALCODE Zip", "InvItem Item", "LineQty Qty", "LinePrice Price", "Amt Total"} Select vbCrLf & f.Replace(" ", vbTab & "Orders:Order:")))
         Dim fields = {"<No>5901</No>", "<Date>12/03/2026</Date>", "<First>Tab</First>", "<Last>Xmltab</Last>", "<Email>tab@example.com</Email>", "<Address>7 Tab Rd</Address>", "<City>Ithaca</City>", "<State>NY</State>", "<Zip>14850</Zip>", "<Item>IMP-CUP</Item>", "<Qty>2</Qty>", "<Price>6.00</Price>", "<Total>12.00</Total>"}
-        Try
-            Assert.Contains("Orders=1,", Import("imp5901.xml", "<Orders>" & vbCrLf & vbTab & "<Order>" & String.Concat(From f In fields Select vbCrLf & vbTab & vbTab & f) & vbCrLf & vbTab & "</Order>" & vbCrLf & "</Orders>" & vbCrLf))
-        Finally
-            IO.File.Delete(map)
-        End Try
+        Assert.Contains("Orders=1,", WithOwnMap("HdrRow=1" & String.Concat(From f In {"DocNum No", "TrnsDate Date", "Fname First", "Lname Last", "EMAIL Email", "BADDR1 Address", "BCITY City", "BSTATE State", "BPOSTALCODE Zip", "InvItem Item", "LineQty Qty", "LinePrice Price", "Amt Total"} Select vbCrLf & f.Replace(" ", vbTab & "Orders:Order:")), Function() Import("imp5901.xml", "<Orders>" & vbCrLf & vbTab & "<Order>" & String.Concat(From f In fields Select vbCrLf & vbTab & vbTab & f) & vbCrLf & vbTab & "</Order>" & vbCrLf & "</Orders>" & vbCrLf)))
         Assert.Equal("IMP-CUP 2 6.00", ReceiptsOf("Xmltab").Single().Elements("SalesReceiptItemRet").Select(Function(l) l.Element("ALU").Value & " " & l.Element("Qty").Value & " " & l.Element("Price").Value).Single())
     End Sub
 
@@ -154,15 +140,8 @@ Public Class ImportTests
     ''' </summary>
     <Fact>
     Public Sub XmlRootValueGoesToEveryOrderOfTheFile()
-        Ready()
-        Dim map = Path.Combine(ProgramRun.DataDir, "Documents", "LorveTor", "VelmeLor", "MAPs", "TestShop.Map")
-        IO.File.WriteAllText(map, "HdrRow=1" & vbCrLf & "Memo" & vbTab & "Orders:Batch" & String.Concat(From f In {"DocNum No", "TrnsDate Date", "Fname First", "Lname Last", "BADDR1 Address", "BCITY City", "BSTATE State", "BPOSTALCODE Zip", "InvItem Item", "LineQty Qty", "LinePrice Price", "Amt Total", "PHONE Phone"} Select vbCrLf & f.Replace(" ", vbTab & "Orders:Order:")))
         Dim order = Function(no As Integer, last As String, phone As String) "<Order><No>" & no & "</No><Date>12/03/2026</Date><First>Ro</First><Last>" & last & "</Last><Address>8 Root Rd</Address><City>Ithaca</City><State>NY</State><Zip>14850</Zip><Item>IMP-MUG</Item><Qty>1</Qty><Price>8.00</Price><Total>8.00</Total>" & phone & "</Order>"
-        Try
-            Assert.Contains("Orders=2,", Import("imp5911.xml", "<Orders><Batch>Gift run</Batch>" & order(5911, "Rootone", "<Phone>555-0581</Phone>") & order(5912, "Roottwo", "") & "</Orders>"))
-        Finally
-            IO.File.Delete(map)
-        End Try
+        Assert.Contains("Orders=2,", WithOwnMap("HdrRow=1" & vbCrLf & "Memo" & vbTab & "Orders:Batch" & String.Concat(From f In {"DocNum No", "TrnsDate Date", "Fname First", "Lname Last", "BADDR1 Address", "BCITY City", "BSTATE State", "BPOSTALCODE Zip", "InvItem Item", "LineQty Qty", "LinePrice Price", "Amt Total", "PHONE Phone"} Select vbCrLf & f.Replace(" ", vbTab & "Orders:Order:")), Function() Import("imp5911.xml", "<Orders><Batch>Gift run</Batch>" & order(5911, "Rootone", "<Phone>555-0581</Phone>") & order(5912, "Roottwo", "") & "</Orders>")))
         Assert.Equal({"Gift run", "Gift run"}, {"Rootone", "Roottwo"}.Select(Function(n) ReceiptsOf(n).Single().Element("Memo")?.Value).ToArray())
         Assert.Equal("", If(QBPOSData().Elements("CustomerRet").Single(Function(c) c.Element("LastName")?.Value = "Roottwo").Element("Phone")?.Value, ""))
     End Sub
@@ -173,15 +152,8 @@ Public Class ImportTests
     ''' </summary>
     <Fact>
     Public Sub PhpArrayNoteIsReadThroughTheMapOption()
-        Ready()
-        Dim map = Path.Combine(ProgramRun.DataDir, "Documents", "LorveTor", "VelmeLor", "MAPs", "TestShop.Map")
-        IO.File.WriteAllText(map, "HdrRow=1" & vbTab & vbTab & "OPT" & String.Concat(From f In {"DocNum No", "TrnsDate Date", "Fname First", "Lname Last", "InvItem Item", "LineQty Qty", "LinePrice Price", "Amt Total", "Memo Note"} Select vbCrLf & f.Replace(" ", vbTab & "Orders:Order:")) & vbTab & "PARSEPHPARSIMPLE(note,1)")
-        Try
-            Assert.Contains("Orders=1,", Import("imp5921.xml", "<Orders><Order><No>5921</No><Date>12/03/2026</Date><First>Pia</First><Last>Phparray</Last><Item>IMP-CUP</Item><Qty>1</Qty><Price>6.00</Price><Total>6.00</Total>" &
-                "<Note>a:2:{s:4:""wrap"";b:1;s:4:""note"";s:20:""Ring bell; back door"";}</Note></Order></Orders>"))
-        Finally
-            IO.File.Delete(map)
-        End Try
+        Assert.Contains("Orders=1,", WithOwnMap("HdrRow=1" & vbTab & vbTab & "OPT" & String.Concat(From f In {"DocNum No", "TrnsDate Date", "Fname First", "Lname Last", "InvItem Item", "LineQty Qty", "LinePrice Price", "Amt Total", "Memo Note"} Select vbCrLf & f.Replace(" ", vbTab & "Orders:Order:")) & vbTab & "PARSEPHPARSIMPLE(note,1)", Function() Import("imp5921.xml", "<Orders><Order><No>5921</No><Date>12/03/2026</Date><First>Pia</First><Last>Phparray</Last><Item>IMP-CUP</Item><Qty>1</Qty><Price>6.00</Price><Total>6.00</Total>" &
+            "<Note>a:2:{s:4:""wrap"";b:1;s:4:""note"";s:20:""Ring bell; back door"";}</Note></Order></Orders>")))
         Assert.Equal("Ring bell; back door", ReceiptsOf("Phparray").Single().Element("Memo").Value)
     End Sub
 
@@ -230,11 +202,18 @@ Public Class ImportTests
     Private Shared Function WithMap(pExtra As String, f As Func(Of String)) As String
         Ready()
         Dim maps = Path.Combine(ProgramRun.DataDir, "Documents", "LorveTor", "VelmeLor", "MAPs")
-        IO.File.WriteAllText(Path.Combine(maps, "TestShop.Map"), IO.File.ReadAllText(Path.Combine(maps, "CustomCart.Map")).TrimEnd() & vbCrLf & pExtra & vbCrLf)
+        Return WithOwnMap(IO.File.ReadAllText(Path.Combine(maps, "CustomCart.Map")).TrimEnd() & vbCrLf & pExtra & vbCrLf, f)
+    End Function
+
+    ''' <summary>Runs f with the interface's own map (MAPs\TestShop.Map) holding the text pMap.</summary>
+    Private Shared Function WithOwnMap(pMap As String, f As Func(Of String)) As String
+        Ready()
+        Dim map = Path.Combine(ProgramRun.DataDir, "Documents", "LorveTor", "VelmeLor", "MAPs", "TestShop.Map")
+        IO.File.WriteAllText(map, pMap)
         Try
             Return f()
         Finally
-            IO.File.Delete(Path.Combine(maps, "TestShop.Map"))
+            IO.File.Delete(map)
         End Try
     End Function
 
