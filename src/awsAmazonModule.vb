@@ -27,8 +27,7 @@ Module awsAmazonModule
     ''' </summary>
     Dim MinLevel4 As String = ""
     ''' <summary>
-    ''' Second instance of the support class. In this module it is only read for AmazonResultsReason
-    ''' when a download fails.
+    ''' Second instance of the support class. It is not read in this module.
     ''' </summary>
     Dim AmazonSupportCL As New LorveTorAmazonSupportClass.AmazonClass
     ''' <summary>
@@ -457,7 +456,7 @@ StandardEx:
                         ' Both arrays grow together once the next index reaches the last slot.
                         If SettlementOrderNdx >= SettlementOrderIDSAR.Length - 1 Then ReDim Preserve SettlementOrderIDSAR(SettlementOrderNdx + 100) : ReDim Preserve SettlementFulfillmentIDAR(SettlementOrderNdx + 100)
                         SettlementOrderIDSAR(SettlementOrderNdx) = OrderIDStr
-                        SettlementFulfillmentIDAR(SettlementOrderNdx) = Flds(SettlementFulfillmentIDCol)
+                        SettlementFulfillmentIDAR(SettlementOrderNdx) = If(SettlementFulfillmentIDCol >= 0, Flds(SettlementFulfillmentIDCol), "")
                         SettlementOrderNdx = SettlementOrderNdx + 1
                     End If
                     InAcct = OrderIDStr
@@ -559,8 +558,9 @@ StandardEx:
                     ReDim Preserve SettlementFulfillmentIDAR(SettlementOrderNdx - 1)
                     Array.Sort(SettlementFulfillmentIDAR, SettlementOrderIDSAR)
 
-                    ' A slot is opened for the description only when no current slot is set;
-                    ' otherwise the amount adds to the current slot.
+                    ' A slot is opened for a new non-empty description; a known description
+                    ' adds to its own slot.
+                    ThisFeesTypePtr = Array.IndexOf(FeesTypesAR, Desc)
                     If Desc <> "" AndAlso
                        ThisFeesTypePtr < 0 Then
                         If FeesTypesNdx > UBound(FeesTypesAR) Then
@@ -965,7 +965,7 @@ StandardEx:
         'dont want to do an Exit Sub here
         If bStop Then
             ' A cancel leaves with the result still False and retB set to 2.
-            bStopIgnore = False : retB = 2
+            bStopIgnore = False : bStop = False : retB = 2
             GoTo SuccessEx
         End If
 
@@ -1710,7 +1710,7 @@ Err_Renamed:
             ' Any old FBA file is deleted, and TheFFN goes back to the main output name.
             If My.Computer.FileSystem.FileExists(TheFFN) Then Kill(TheFFN)
             TheFFN = FileToImport
-            u = " filefba " & u
+            u = " filefba " & Replace(u, " ", "~")
         End If
         ' Arguments are separated by spaces, so spaces in the output path become "~" to keep the
         ' path as one token.
@@ -1736,11 +1736,11 @@ Err_Renamed:
             GoTo StandardEx
         End If
 
-        ' On failure, the reason from AmazonSupportCL is appended and FileToImport is cleared so
+        ' On failure, the reason from AmazonClass is appended and FileToImport is cleared so
         ' that nothing is imported. The result stays False.
         If Not AmazonClass.AmazonDoFunction(FormWebDownload.lblMsg.Text, pOutReason) Then
             FormWebDownload.DownloadTimerFrom = ""
-            pOutReason = pOutReason & " " & AmazonSupportCL.AmazonResultsReason
+            pOutReason = pOutReason & " " & AmazonClass.AmazonResultsReason
             frmWebDownLoad.lblMsg.Text = "Failed " & pOutReason
             frmWebDownLoad.lblMsg.Refresh()
             fnDebug(frmWebDownLoad.lblMsg.Text)
@@ -1770,10 +1770,16 @@ Err_Renamed:
             a = 0
             For i = 1 To FileNdx
                 If ketchup(i) <> "" Then
-                    FileToImportForThisStoreAR(i - 1) = ketchup(i)
+                    FileToImportForThisStoreAR(a) = ketchup(i)
                     a = a + 1
                 End If
             Next
+            If a = 0 Then
+                ReDim FileToImportForThisStoreAR(0)
+                pOutReason = "No settlement report file returned " & pOutReason
+                FileToImport = ""
+                GoTo StandardEx
+            End If
             ReDim Preserve FileToImportForThisStoreAR(a - 1)
             TheFFN = FileToImportForThisStoreAR(0)
         End If
@@ -1790,6 +1796,7 @@ Err_Renamed:
         e = e
 
 StandardEx:
+        If Not AmazonAPIGet AndAlso x = "DownloadOrdersAndByDateAndFBA" AndAlso d > -1 Then FileToImportPerStoreAR(d) = ""
         fnDebug("Amazon API Get Exit " & AmazonAPIGet & " " & FileToImport &
                                 " reason=" & pOutReason &
             " From Last=" & FormWebDownload.dtpFromLast(ThisStoreNdx).Value & "|" &
@@ -1823,12 +1830,11 @@ Err_Renamed:
                 Resume 'Retry here
             End If
             If MyTesting Then Stop : Resume
-            If Ern = 429 Then
-                Msg = "It looks like the LorveTorAmazonSupportingClass module was not installed " & Ern & " " & Erd
-                DoErrorsNoReturn(Msg, "INFO" & vbTab & vbTab & Msg, "Click YES to continue, NO to terminate",
-                                 4, vbNo, True, False, True, vbOK, True)
-                Resume StandardEx
-            End If
+            Resume StandardEx
+        ElseIf Ern = 429 Then
+            Msg = "It looks like the LorveTorAmazonSupportingClass module was not installed " & Ern & " " & Erd
+            DoErrorsNoReturn(Msg, "INFO" & vbTab & vbTab & Msg, "Click YES to continue, NO to terminate",
+                             4, vbNo, True, False, True, vbOK, True)
             Resume StandardEx
         End If
         If MyTesting Then Stop : Resume
