@@ -286,11 +286,11 @@ Partial Module awsChannelAdvisorsStuff
             End If
 
             ' saves on looping
-            If InStr(xmlStr, errMsg) > 0 Then  ' no more searches
+            If errMsg <> "" AndAlso InStr(xmlStr, errMsg) > 0 Then  ' no more searches
                 If IsMissing(pOutNoMore) = False Then
                     pOutNoMore = True
                 End If
-            ElseIf InStr(xmlStr, Replace(errMsg, " ", "")) > 0 Then  ' no more searches
+            ElseIf errMsg <> "" AndAlso InStr(xmlStr, Replace(errMsg, " ", "")) > 0 Then  ' no more searches
                 If IsMissing(pOutNoMore) = False Then
                     pOutNoMore = True
                 End If
@@ -371,7 +371,7 @@ Partial Module awsChannelAdvisorsStuff
                                     End If
 
                                     tagMyState = ItemSyncSKUsMulAR(ItemsCnt)
-                                    tagMyCity = ItemSyncQtyNewMulBlockAR(n) ' items new price
+                                    If n > -1 Then tagMyCity = ItemSyncQtyNewMulBlockAR(n) Else tagMyCity = "" ' items new price
                                     tagMyReason = ""
                                     ' Counter slot 26 tallies successes and slot 25 tallies
                                     ' failures; wrapup and the branch for replies without item
@@ -405,7 +405,7 @@ Partial Module awsChannelAdvisorsStuff
                             End If
                         End While
 
-                        ReDim pOutItemResultsAR(itemNdx)
+                        ReDim Preserve pOutItemResultsAR(itemNdx)
                     End If
                 End If
             End If
