@@ -6,15 +6,15 @@ Partial Module awsChannelAdvisorsStuff
     ''' </summary>
 
     Public Function GetCAInventoryData(ByRef pFFN As String, Optional ByRef pOutReason As String = "") As Boolean
-        Dim SKUsAlreadyReadInThisFile As Short
-        Dim SKUFNum As Short
+        Dim SKUsAlreadyReadInThisFile As Integer
+        Dim SKUFNum As Integer
         Dim WriteCnt As Integer
         Dim CATMPFileFNum As Short
         Dim CustomPropertyARCnt As Short
         Dim ValueNew As String
         Dim ValueChar As String
         Dim bGotInvData As Boolean
-        Dim RecPtr As Short
+        Dim RecPtr As Integer
         Dim xmlItemNode, xmlChildNode, xmlRootNode As MSXML2.IXMLDOMNode
         Dim tfile As Scripting.TextStream
         Dim ndx As Integer
@@ -22,7 +22,7 @@ Partial Module awsChannelAdvisorsStuff
         Dim SKUsInThisFileAR() As String
         Dim AllLines() As String
         Dim AllLinesHeaderAR() As String
-        Dim GetFieldCnt, SKUidx, NewRecCount, CheckSKUListCnt, NewPgCnt As Short
+        Dim GetFieldCnt, SKUidx, NewRecCount, CheckSKUListCnt, NewPgCnt As Integer
         Dim PgCntStr As String
         Dim xmlDoc, xmlDocCopy, xmlDocHold, xmlDocVariants, xmlDocImages As MSXML2.DOMDocument40
         Dim xmlDocParse As New MSXML2.DOMDocument40
@@ -95,6 +95,7 @@ Partial Module awsChannelAdvisorsStuff
         '----- lets figure out which is the sku field in this file ----
         AllLinesHeaderAR = Split(AllLines(0), vbTab)
         GetFieldCnt = UBound(AllLinesHeaderAR)
+        SKUFNum = -1
 
         For ndx = 0 To GetFieldCnt
             ' The first header ending in SKU, in any case, is taken as the SKU column; for
@@ -105,9 +106,8 @@ Partial Module awsChannelAdvisorsStuff
             End If
         Next
 
-        ' SKUFNum keeps 0 when no header matches, so a SKU column in the first position is
-        ' rejected the same way as a missing one.
-        If SKUFNum < 1 Then
+        ' SKUFNum keeps -1 when no header matches, so a missing SKU column is rejected.
+        If SKUFNum < 0 Then
             pOutReason = "CA SKU field is missing " & pFFN
             ErrorLogHandling.DoErrorsNoReturn(pOutReason, "ERROR" & vbTab & pOutReason, "Click YES to continue, NO to terminate", vbYesNo, vbNo, False, False, True, vbOK, True, Nothing)
             GoTo PgOut
