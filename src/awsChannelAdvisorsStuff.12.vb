@@ -253,9 +253,9 @@ NextOne:
                         Msg = VB.Mid(Item, 2) & " not found Channel Advisor trying to get product information"
                         DoErrorsNoReturnCancelStop(Msg, "WARNING", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
                     Else
-                        ' Replace with count -1 doubles every skuList placeholder. Each remaining
-                        ' item therefore grows the envelope before its name is substituted.
-                        authkey = Replace(authkey, CASKUListCon, "<web:string>%skulist%</web:string><web:string>%skulist%</web:string>", 1, -1)
+                        ' Replace with count 1 puts an item-name entry ahead of the skuList
+                        ' placeholder. The item's name is then substituted into that entry.
+                        authkey = Replace(authkey, CASKUListCon, "<web:string>%itemname%</web:string>" & CASKUListCon, 1, 1)
                         authkey = Replace(authkey, "%itemname%", Item, 1, 1)
                     End If
                 End If
