@@ -75,8 +75,6 @@ Partial Module awsChannelAdvisorsStuff
                         Exit For
                     End If
 
-                    pass = 0
-
                     fnDebug("Get CA Inventory Data Get Attrs Sleeping on ndx=" & n, 5, False, True, True, False, False, 100000, 10000000)
 
                     If i Mod 5 = 0 AndAlso i > 0 Then
@@ -165,6 +163,7 @@ Partial Module awsChannelAdvisorsStuff
                     Else
                         ' Retries are used up, so this SKU is reported as failed.
                         s1 = "Failed to get attributes for sku=" & SKUsInThisFileAR(n) ' we have already waited maxtries*delaytime
+                        pass = 0
                     End If
                     FormWebDownload.lblMsg.Text = s1 & " for Interface=" & FormMain.cboStoreCurrent.Text
                     FormWebDownload.lblMsg.Refresh()
