@@ -166,7 +166,7 @@ Partial Module awsChannelAdvisorsStuff
                 e = InStr(SKUIsThis, "<Sku>")
                 If e = 0 Then
                     fnDebug("Get CA Inventory SKU tag not found ", 5, False, True, True, False, False, 100000, 10000000L)
-                    GoTo ItemListParsed
+                    GoTo FSKUFoundAs
                 End If
                 ' Every field is read the same way: from just after the opening tag to the next
                 ' "<", with newline, CR, LF and tab removed and the result trimmed. For "<Sku>
@@ -186,7 +186,7 @@ Partial Module awsChannelAdvisorsStuff
                 e = InStr(SKUIsThis, "<Cost>")
                 If e = 0 Then
                     fnDebug("Get CA Inventory Cost tag not found ", 5, False, True, True, False, False, 100000, 10000000L)
-                    GoTo ItemListParsed
+                    GoTo FSKUFoundAs
                 End If
                 e = e + Len("<Cost>")
                 i = InStr(e, SKUIsThis, "<")
