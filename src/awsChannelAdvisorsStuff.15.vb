@@ -100,8 +100,8 @@ Partial Module awsChannelAdvisorsStuff
             ' These are the positions of the style and size columns in the expanded header.
             ' IndexOf returns -1 when a name is absent, and a -1 position makes the later checks
             ' skip that value.
-            iAttrNamesAR = Array.IndexOf(cy, AttrNamesAR(ThisStoreNdx))
-            iSizeNamesAR = Array.IndexOf(cy, SizeNamesAR(ThisStoreNdx))
+            iAttrNamesAR = Array.IndexOf(cy, AttrNamesAR(0))
+            iSizeNamesAR = Array.IndexOf(cy, SizeNamesAR(0))
 
             If iAttrNamesAR <> 163 OrElse iSizeNamesAR <> 164 Then
                 c = c
@@ -200,6 +200,13 @@ Partial Module awsChannelAdvisorsStuff
                     Exit For
                 End If
             Next
+            If i >= SKUInThisFileNdx Then
+                sAR = Split(MySAR(RecPtr), vbTab)
+                If Not ProductHdrNo > UBound(sAR) Then
+                    sAR(ProductHdrNo) = New String(ControlChars.Tab, UBound(Split(ProductHdr, ",")))
+                    MySAR(RecPtr) = Join(sAR, vbTab)
+                End If
+            End If
             ' Every data row is written, whether or not a SKU match was found.
             PrintLine(iFL, MySAR(RecPtr))
         Next RecPtr
