@@ -29,7 +29,9 @@ Partial Module awsChannelAdvisorsStuff
         Dim pos, resNdx As Short
         Dim skuName As String
         Dim startNdx, j As Short
-        Dim req As String
+        Dim extraOne As Short = pExtraOne
+        Dim batchFailed As Boolean
+        Dim req, reqTemplate As String
         CommonM.fnDebug("CA Check SKUs In List Entered ", 5, False, True, True)
         ' In testing mode a retB of 2 from CartSetup leaves before any request, with the result
         ' still False.
@@ -49,12 +51,14 @@ Partial Module awsChannelAdvisorsStuff
         End If
         XMLRequest = "<soapenv:Envelope xmlns:soapenv = ""http://schemas.xmlsoap.org/soap/envelope/"" xmlns:web = ""http://api.channeladvisor.com/webservices/""> <soapenv:Header>  " & vbCrLf & "<web:APICredentials>  " & vbCrLf & "<web:DeveloperKey>%DevlKeyKW%</web:DeveloperKey>  <web:Password>%DevlPwdKW%</web:Password>  </web:APICredentials>  " & vbCrLf & "</soapenv:Header>" & vbCrLf & "<soapenv:Body><web:DoesSkuExistList><web:accountID>%AccntIdKW%</web:accountID>  <web:skuList>%skulist%</web:skuList></web:DoesSkuExistList></soapenv:Body></soapenv:Envelope>"
         req = "<soapenv:Envelope xmlns:soapenv = ""http://schemas.xmlsoap.org/soap/envelope/"" xmlns:web = ""http://api.channeladvisor.com/webservices/""> <soapenv:Header>  " & vbCrLf & "<web:APICredentials>  " & vbCrLf & "<web:DeveloperKey>%DevlKeyKW%</web:DeveloperKey>  <web:Password>%DevlPwdKW%</web:Password>  </web:APICredentials>  " & vbCrLf & "</soapenv:Header>" & vbCrLf & "<soapenv:Body><web:DoesSkuExistList><web:accountID>%AccntIdKW%</web:accountID>  <web:skuList>%skulist%</web:skuList></web:DoesSkuExistList></soapenv:Body></soapenv:Envelope>"
-        ' Example with pSKUsNdx=7, pLimit=3, pExtraOne=0: the batches read indexes 0-2, then 4-6,
-        ' and the third batch starts at 7, which is past the end, so it sends nothing.
+        reqTemplate = req
+        ' Example with pSKUsNdx=7, pLimit=3, pExtraOne=0: the batches read indexes 0-2, then 3-5,
+        ' and the third batch reads only index 6.
         For startNdx = 0 To pSKUsNdx - 1 Step pLimit
+            req = reqTemplate
             pOutSKUs = 0
             For j = 0 To pLimit - 1
-                s = startNdx + j + pExtraOne
+                s = startNdx + j + extraOne
                 If s > pSKUsNdx - 1 Then
                     Exit For
                 End If
@@ -67,13 +71,13 @@ Partial Module awsChannelAdvisorsStuff
                     pOutSKUs += 1
                 End If
             Next
-            ' From the second batch on every index is shifted up by one, and the caller sees
+            ' The offset read at entry applies to every batch, and the caller sees
             ' pExtraOne as 1 afterwards because it is passed ByRef.
             pExtraOne = 1
             ' Strips any list-entry element still left over before sending.
             req = Replace(req, CASKUListCon, "")
-            ' The text returned by CAReplaceKWs is what is sent; req itself is not reset between
-            ' batches.
+            ' The text returned by CAReplaceKWs is what is sent; req is rebuilt from the template
+            ' at the start of each batch.
             t = CAReplaceKWs(req)
             e = InStr(t, "eb:skuList>")
             If e > 0 Then
@@ -84,20 +88,21 @@ Partial Module awsChannelAdvisorsStuff
                 If Not XMLSoapDoRequest(t, y, "", soapOK, "DoesSkuExistList", CAInventoryServiceCon, aa, True, True, Nothing, -5, 0, 0, 0, CInt(Val(aaaBase.FormSettings.txtWebDelay.Text)), "", True, False, pOutReason) Then
                     ' On failure the reply is scanned for "<h1" so a fragment of the error page
                     ' can go into the message.
+                    batchFailed = True
                     e = InStr(y, "<h1")
                     aa = ""
                     If e > 0 Then
                         e = e + 3
                         i = InStr(e, y, "<")
                         If i > 0 Then
-                            aa = Mid(y, e, i - 2)
+                            aa = Mid(y, e, i - e)
                         End If
                     End If
-                    CommonM.Msg = "Failure to download products - Invalid Request " & aa & " reason=" & pOutReason
                     ' Line breaks and tabs become spaces so the text stays on one label line and
                     ' does not split the tab-separated log entry.
                     aa = Replace(Replace(Replace(Replace(aa, x, " "), vbCr, " "), vbLf, " "), vbTab, " ")
-                    My.Forms.frmMain.lblMsg.Text = CommonM.Msg & aa
+                    CommonM.Msg = "Failure to download products - Invalid Request " & aa & " reason=" & pOutReason
+                    My.Forms.frmMain.lblMsg.Text = CommonM.Msg
                     ErrorLogHandling.DoErrorsNoReturnCancelStop(My.Forms.frmMain.lblMsg.Text, "ERROR" & vbTab & My.Forms.frmMain.lblMsg.Text, "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
                     ' Only a retB of 2 (Cancel) ends the whole check with the result still False;
                     ' any other answer moves on to the next batch.
@@ -111,7 +116,7 @@ Partial Module awsChannelAdvisorsStuff
                     ' follow.
                     y = CommonM.RemoveWhites(y)
                     pos = 1
-                    resNdx = 0
+                    resNdx = startNdx + extraOne
                     ' Walks each <Sku> and the <Result> after it, stopping at the end or at any
                     ' tag that is cut off.
                     Do While pos > 0
@@ -135,9 +140,12 @@ Partial Module awsChannelAdvisorsStuff
                             ' Only the first character of the result is read, so a result starting
                             ' with F or f marks the entry.
                             aa = UCase(Mid(y, pos, 1))
+                            Do While resNdx < pSKUsNdx - 1 AndAlso pSKUsAR(resNdx) = ""
+                                resNdx += 1
+                            Loop
                             If Left(aa, 1) = "F" Then
-                                ' resNdx starts at 0 for each reply, so the n-th result in a reply
-                                ' marks pSKUsAR(n).
+                                ' resNdx starts at the batch start for each reply, so the n-th
+                                ' result marks the n-th non-empty entry of that batch.
                                 pSKUsAR(resNdx) = "-" & pSKUsAR(resNdx)
                             End If
                             resNdx += 1
@@ -147,7 +155,7 @@ Partial Module awsChannelAdvisorsStuff
                 End If
             End If
         Next
-        CACheckSKUsInList = True
+        CACheckSKUsInList = Not batchFailed
 ExitFunc:
         CommonM.fnDebug("CA Check SKU In List Exit " & CACheckSKUsInList & " " & pOutReason, 5, False, True, True)
         Exit Function
@@ -218,7 +226,10 @@ ErrHandler:
                     col += 1
                     CommonM.sAR(col) = aaaBase.SizeNamesAR(0)
                     col += 1
-                    CommonM.sAR(col) = CommonM.sAR3(1)
+                    If CommonM.sAR2.Length > 1 Then
+                        CommonM.sAR3 = Split(CommonM.sAR2(1), vbTab)
+                        If CommonM.sAR3.Length > 1 Then CommonM.sAR(col) = CommonM.sAR3(1)
+                    End If
                     col += 1
                     ' Goes into the ProductCost slot, index 5.
                     CommonM.sAR(col) = SKUsProductDataAR(storeNdx, rowNdx)
