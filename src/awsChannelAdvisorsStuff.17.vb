@@ -91,12 +91,10 @@ Partial Module awsChannelAdvisorsStuff
             "Not enabled or supported in edition " & thisPV
          GoTo out
       End If
-      ' The size and attribute name lists load only once, splitting the text on ";". Only element
+      ' The size and attribute name lists load for the store being read, splitting the text on ";". Only element
       ' 0 of each list is matched below.
-      If SizeNamesAR Is Nothing Then _
-         SizeNamesAR = Split(FormStoresAdvanced.txtSizeNames(ThisStoreNdx).Text, ";")
-      If AttrNamesAR Is Nothing Then _
-         AttrNamesAR = Split(FormStoresAdvanced.txtAttrNames(ThisStoreNdx).Text, ";")
+      SizeNamesAR = Split(FormStoresAdvanced.txtSizeNames(If(pStoreNdx < 0, ThisStoreNdx, pStoreNdx)).Text, ";")
+      AttrNamesAR = Split(FormStoresAdvanced.txtAttrNames(If(pStoreNdx < 0, ThisStoreNdx, pStoreNdx)).Text, ";")
       FF = FreeFile()
       Dim xIx As Integer = pStoreNdx
       If xIx < 0 Then xIx = ThisStoreNdx 'this store
@@ -151,7 +149,7 @@ Partial Module awsChannelAdvisorsStuff
       ItRec = LineInput(FF)
       InpRecCnt += 1
       If InpRecCnt = 1 Then ''remove annoying BOM cruft
-         If ItRec <> "" Then If ItRec.StartsWith(ChrW(&HFEFF)) Then ItRec = Mid(ItRec, 4)
+         If ItRec <> "" Then If ItRec.StartsWith(ChrW(&HFEFF)) Then ItRec = Mid(ItRec, 2)
       End If
       ' The header is split on tabs. The comma split is used only when the tab split yields no
       ' elements.
@@ -230,18 +228,18 @@ Partial Module awsChannelAdvisorsStuff
          If attrNdx >= SKUsAttributeDataAR.GetLength(1) Then
             ReDim Preserve SKUsAttributeDataAR(MaxStores, attrNdx + 200)
          End If
-         SKUsAllAR(xIx, invNo) = Flds(FldNdxES(0))
+         SKUsAllAR(xIx, invNo) = CAFldAt(Flds, FldNdxES(0))
          ' Stores the attribute pair and then the size pair, each as name TAB value followed by
          ' the "|||" separator.
          SKUsAttributeDataAR(xIx, invNo) =
-            Flds(FldNdxES(12) - 1) & vbTab & Flds(FldNdxES(12)) & CAAttrSepCon &
-            Flds(FldNdxES(11) - 1) & vbTab & Flds(FldNdxES(11)) & CAAttrSepCon
+            CAFldAt(Flds, FldNdxES(12) - 1) & vbTab & CAFldAt(Flds, FldNdxES(12)) & CAAttrSepCon &
+            CAFldAt(Flds, FldNdxES(11) - 1) & vbTab & CAFldAt(Flds, FldNdxES(11)) & CAAttrSepCon
          ' Product details are stored only when the MPN column is past column 0. They are
          ' tab-joined in the order cost, MPN, ASIN, UPC, ISBN, tax code.
          If FldNdxES(5) > 0 Then
             SKUsProductDataAR(xIx, invNo) =
-            Flds(FldNdxES(10)) & vbTab & Flds(FldNdxES(5)) & vbTab & Flds(FldNdxES(8)) & vbTab & Flds(FldNdxES(6)) & vbTab &
-            Flds(FldNdxES(7)) & vbTab & Flds(FldNdxES(9))
+            CAFldAt(Flds, FldNdxES(10)) & vbTab & CAFldAt(Flds, FldNdxES(5)) & vbTab & CAFldAt(Flds, FldNdxES(8)) & vbTab & CAFldAt(Flds, FldNdxES(6)) & vbTab &
+            CAFldAt(Flds, FldNdxES(7)) & vbTab & CAFldAt(Flds, FldNdxES(9))
          End If
          ' Both counters advance once per data line, so after the loop they hold the same row
          ' count.
@@ -292,6 +290,14 @@ Errhand:
                        MsgBoxStyle.YesNo, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
       Resume out
 
+   End Function
+
+   ''' <summary>
+   ''' Returns the field at pNdx, or "" when the row has no such field.
+   ''' </summary>
+   Private Function CAFldAt(pFlds() As String, pNdx As Integer) As String
+      If pFlds Is Nothing OrElse pNdx < 0 OrElse pNdx > UBound(pFlds) Then Return ""
+      Return pFlds(pNdx)
    End Function
 
    ''' <summary>
