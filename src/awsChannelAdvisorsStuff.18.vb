@@ -335,17 +335,17 @@ L3:
             ' A stop request here skips the send and leaves through L1 with a False result.
             DoEvents()
             If bStop Then
-                bStopIgnore = False
+                bStop = False
                 retB = 2
                 GoTo L1
             End If
 
             'soap sends one file at a time set pNDX = xxxx  ( file list is set up previously)
 
-            pXMLHTTPObj.Open("POST", TempS)
+            pXMLHTTPObj.Open("POST", TempS, Not pWaitFor OrElse nSleepSecsSave > 0)
 
-            ' The Open just above passes no async flag, which MSXML treats as asynchronous. That
-            ' is why readyState is polled after Send.
+            ' The Open just above is synchronous only when waiting with no delay set; otherwise it
+            ' is asynchronous. That is why readyState is polled after Send.
             pXMLHTTPObj.setRequestHeader("Content-Type", "text/xml")
 
             pXMLHTTPObj.setRequestHeader("Connection", "close")
