@@ -22,15 +22,14 @@ Partial Module awsChannelAdvisorsStuff
     ' ********************************************************************************************************
     Public Function XMLSoapDoRequestCheckStatus(pXML As String, ByRef MyStoreNdx As Integer, ByRef pOutFaultMessage As String, ByRef pOutXMLResponse As String, mEndString As String, pReportErr As Boolean, ByRef pOutNoMore As Boolean, ByRef pXMLHttpObj As MSXML2.XMLHTTP, Optional ByRef pOutReason As String = "") As Boolean
 
-        ' The search positions here are Short while InStr returns Integer, so a match past
-        ' position 32767 raises an overflow that ErrorHandler1 catches, and the function returns
-        ' False.
+        ' The search positions used with InStr are Integer like its result, so a match past
+        ' position 32767 is handled the same as any other position.
         Dim s As Short = 0
-        Dim e As Short = 0
-        Dim b As Short = 0
+        Dim e As Integer = 0
+        Dim b As Integer = 0
 
         Dim BeginString As Integer
-        Dim EndString As Short = 0
+        Dim EndString As Integer = 0
         Dim LenString As Short = 0
 
         Dim soapMethod As String = ""
@@ -214,7 +213,7 @@ ErrorHandler1:
 ''' Each element holds its own keyword as placeholder text, which SoapCustomerReplace swaps for the
 ''' matching value.
 ''' </summary>
-Public Const SoapCustomerArrayBegin As String = "<CustomerArray><CustomerDetail><AccountID>AccountID</AccountID><CompanyName>CompanyName</CompanyName><Address1>Address1</Address1><Addres2>Addres2</Addres2><State>State</State><ZipCode>ZipCode</ZipCode><Country>Country</Country><ContactTitle>ContactTitle</ContactTitle><ContactFirstName>ContactFirstName</ContactFirstName><ContactSurname>ContactSurname</ContactSurname><Username>Username</Username><Password>Password</Password><AccountStatus>AccountStatus</AccountStatus><PriceListID>PriceListID</PriceListID><Accountbalance>Accountbalance</Accountbalance><CreditLimit>CreditLimit</CreditLimit><SettlementDiscount>SettlementDiscount</SettlementDiscount><ResellerPermitID>ResellerPermitID</ResellerPermitID><PaymentMethod>%PaymentMethod%</PaymentMethodKey><Deleted>Deleted</Deleted></CustomerDetail>"
+Public Const SoapCustomerArrayBegin As String = "<CustomerArray><CustomerDetail><AccountID>AccountID</AccountID><CompanyName>CompanyName</CompanyName><Address1>Address1</Address1><Addres2>Addres2</Addres2><State>State</State><ZipCode>ZipCode</ZipCode><Country>Country</Country><ContactTitle>ContactTitle</ContactTitle><ContactFirstName>ContactFirstName</ContactFirstName><ContactSurname>ContactSurname</ContactSurname><Username>Username</Username><Password>Password</Password><AccountStatus>AccountStatus</AccountStatus><PriceListID>PriceListID</PriceListID><Accountbalance>Accountbalance</Accountbalance><CreditLimit>CreditLimit</CreditLimit><SettlementDiscount>SettlementDiscount</SettlementDiscount><ResellerPermitID>ResellerPermitID</ResellerPermitID><PaymentMethod>%PaymentMethod%</PaymentMethod><Deleted>Deleted</Deleted></CustomerDetail>"
 Public Const SoapCustomerArrayEnd As String = "</CustomerArray></CustomerManager>"
 
 Public Function SoapCustomerBuild(ByRef pXMLseg As String, ByRef SoapKeyWordsAR() As String, SoapKeyValAR() As String) As Boolean
