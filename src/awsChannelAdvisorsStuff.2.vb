@@ -61,7 +61,7 @@ Partial Module awsChannelAdvisorsStuff
 
         ' On success each tag value has CRLF, CR, LF and tabs removed and is then trimmed, so a
         ' raw "\r\n\t Success \r\n" compares equal to "Success".
-        If XMLSoapDoRequest(wsGRs, resultD, "", CommonM.B, CAGetDistCentersListAction, CAInventoryServiceCon, pOutReason, False, True, reqDCs, -5, 0, 0, 0, 5, "", True, False, ExcpM) Then
+        If XMLSoapDoRequest(wsGRs, resultD, "", CommonM.B, CAGetDistCentersListAction, Replace(CAInventoryServiceCon, ChannelAdvVersionKW, ChannelAdvVersion), pOutReason, False, True, reqDCs, -5, 0, 0, 0, 5, "", True, False, ExcpM) Then
             'Post Process the returned data
             rStatus = Trim(Replace(Replace(Replace(Replace(GetTagData(resultD, "<Status>", 1, "<", ">", 0, 0, 0), x, ""), vbCr, ""), vbLf, ""), vbTab, ""))
             ' For this call ResultData is only logged; unlike the pings, success does not require
@@ -73,8 +73,8 @@ Partial Module awsChannelAdvisorsStuff
             ' Reset so that a failed status leaves nothing half-built before the node walk.
             docResults = Nothing : nodeItm = Nothing
             If B Then
-                pOutDCNameLO = New List(Of String)
-                pOutDCCodeLO = New List(Of String)
+                Dim newDCNameLO As New List(Of String)
+                Dim newDCCodeLO As New List(Of String)
 
                 ' The response is parsed a second time as a DOM here, because the records are read
                 ' node by node and not by tag search.
@@ -94,9 +94,9 @@ Go_Next_Record:
                     ' Code and name are added one after the other for each record, which keeps the
                     ' two lists parallel: index i in one belongs to index i in the other.
                     DCCode = XMLGetObjText(nodeItm("DistributionCenterCode"), True, True)
-                    pOutDCCodeLO.Add(DCCode)
+                    newDCCodeLO.Add(DCCode)
                     DCName = XMLGetObjText(nodeItm("DistributionCenterName"), True, True)
-                    pOutDCNameLO.Add(DCName)
+                    newDCNameLO.Add(DCName)
                     DCType = XMLGetObjText(nodeItm("DistributionCenterType"), True, True)
                     ContactName = XMLGetObjText(nodeItm("ContactName"), True, True)
                     City = XMLGetObjText(nodeItm("City"), True, True)
@@ -113,6 +113,8 @@ Go_Next_Record:
                         GoTo Go_Next_Record
                     End If
                 End If
+                pOutDCNameLO = newDCNameLO
+                pOutDCCodeLO = newDCCodeLO
             End If
             Flg1 = Flg1
         Else
