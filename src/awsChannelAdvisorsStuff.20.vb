@@ -167,7 +167,7 @@ Partial Module awsChannelAdvisorsStuff
 
         DoEvents()
         If bStop = True Then
-            bStopIgnore = False
+            bStop = False
             retB = 2
             GoTo XMLSoapDoRequestExit
         End If
@@ -297,7 +297,7 @@ Partial Module awsChannelAdvisorsStuff
             ' The three account values are replaced by placeholders.
             My.Computer.FileSystem.WriteAllText(OSCommon.ProdPath & "~CAXMLDoRequestResp_" & Now.ToString("yyyyMMdd_HHmmss") & ".xml", Replace(Replace(Replace(txtReceived2, CAAccnt, "aaa"), CApswd, "ppp"), CAMyAccnt, "ccc"), False)
 
-            If Len(txtReceived2) < 20000 Then
+            If Len(txtReceived2) >= 20000 Then
                 i = i
             Else
                 If txtReceived2 = "" Then
