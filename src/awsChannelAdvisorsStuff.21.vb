@@ -168,10 +168,10 @@ Partial Module awsChannelAdvisorsStuff
                     ' No fault was found. A response containing the no-data marker, either as
                     ' typed or with its spaces removed, tells the caller there is nothing more
                     ' to fetch.
-                    If InStr(hold, pTag) > 0 Then
+                    If pTag <> "" AndAlso InStr(hold, pTag) > 0 Then
                         pOutNoMore = True
                     Else
-                        If InStr(hold, Replace(pTag, " ", "")) > 0 Then
+                        If Replace(pTag, " ", "") <> "" AndAlso InStr(hold, Replace(pTag, " ", "")) > 0 Then
                             pOutNoMore = True
                         End If
                     End If
