@@ -62,10 +62,8 @@ Partial Module awsChannelAdvisorsStuff
                     Else
                         Found = False
                     End If
-                    ' The dictionary value is the Result text converted to Boolean by Visual
-                    ' Basic, not Found. Text that is not a Boolean literal therefore raises an
-                    ' error, which ends the loop.
-                    rDic.Add(SkuL, ResS)
+                    ' The dictionary value is Found, so it agrees with the table and the lists.
+                    rDic.Add(SkuL, Found)
                     pOutDataTable.Rows.Add(SkuL, Found)
                     If Found Then
                         pOutSkusExistsLO.Add(SkuL)
@@ -402,9 +400,10 @@ lbl_Exit:
                                         rTagS = ">"
                                         rTagE = "_" & Cnt & ">"
                                         rSSS2 = Replace(rRestS, rTagS, rTagE)
-                                        ' The renamed segment is spliced back in, followed by a
-                                        ' closing ItemPromoList tag and the text after E5.
-                                        pS = Left(pS, ixE2 - 2) & rSSS2 & XMLSoapStatEndTag & rForI & "ItemPromoList>" & Mid(pS, E5 + 1)
+                                        ' The renamed segment is spliced back in, followed by the
+                                        ' text after it, and E5 moves by the change in length.
+                                        pS = Left(pS, ixE2 - 2) & rSSS2 & Mid(pS, a + 1)
+                                        E5 = E5 + rSSS2.Length - rRestS.Length
                                         rDupCnt = rDupCnt + 1
                                         If Cnt > MaxDup Then MaxDup = Cnt
                                         ' The prefix is recorded once per renamed segment for the
