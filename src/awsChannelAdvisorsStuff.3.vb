@@ -50,7 +50,7 @@ Partial Module awsChannelAdvisorsStuff
         pOutResponse = ""
 
         ' The default of -4, or any negative index, means the current store (ThisStoreNdx);
-        ' otherwise the given store row is used for the password and name lookups.
+        ' otherwise the given store row is used for the password, auth code and name lookups.
         Dim Y As Integer = ThisStoreNdx
         If pStoreNdx > -1 Then Y = pStoreNdx
 
@@ -73,7 +73,7 @@ Partial Module awsChannelAdvisorsStuff
 
         ProfileID = localID
 
-        CAAccnt = GetAuthCode(frmMain.txtAuthCode(ThisStoreNdx).Text, -2, -4, pOutReason)
+        CAAccnt = GetAuthCode(frmMain.txtAuthCode(Y).Text, -2, Y, pOutReason)
         ' For example, a local ID of 12345 becomes <web:localID>12345</web:localID> inside the
         ' body, which is then appended to the header so the envelope is complete.
         localID = CAHeaderCon & Replace(CAGetAuthList, "%localid%", localID)
@@ -183,7 +183,7 @@ Err_:
                             CAGetAuthListAction,
                             Replace(CAAdminServiceURL, ChannelAdvVersionKW, ChannelAdvVersion), pOutReason,
                             False, True, oXMLH, -5, 0, 0, 0, 5, "", True, False, pOutReason) = False Then
-                If InStr(LCase(pOutReason), "object reference not set to an instance (auth list)") > 0 Then
+                If InStr(LCase(pOutReason), "object reference not set to an instance") > 0 Then
                     pOutReason = "Invalid or unfound profile id (auth list)" & ProfileID & x & pOutReason
                 Else
                     pOutReason = "Invalid profile id (auth list)" & ProfileID & x & pOutReason
@@ -349,6 +349,7 @@ Err_:
         Ern = Err.Number : Erd = Err.Description
         msg = "CA GetReports Of Invoices Err=" & Ern & " " & Erd & " " & WhereAT
         If MyTesting = True Then Debugger.Break() : Resume
+        If fileNum > 0 Then FileClose(fileNum)
 
         msg = "Error occurred attempting to add an item" & vbCrLf & msg
         ErrorLogHandling.DoErrorsNoReturnStd(msg, "CRITICAL", "Click YES to continue, NO to terminate",
