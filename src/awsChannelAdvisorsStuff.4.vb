@@ -132,7 +132,7 @@ Partial Module awsChannelAdvisorsStuff
             ' Each pass handles one batch of item numbers. Without a range option Ndx moves by one
             ' per pass, so the loop runs CAInvoiceNoCnt times.
             Do While Ndx < CAInvoiceNoCnt 'how many pages we have
-                dOutput = False
+                If Ndx = 0 Then dOutput = False
                 S = "Channel Advisors SOAP Processing page " & Ndx
                 fnDebug(S, 5, False, True, True, False, False, 100000, 10000000)
                 ' ItemNums is cleared and resized for each batch, so numbers from an earlier batch
@@ -325,7 +325,7 @@ EndPointProcessing:
 EndSubRoutine:
             ' The list file is closed before conversion starts.
             If FN > 0 Then FileClose(FN)
-            ' dOutput is False only if the last batch finished without any failure setting it.
+            ' dOutput is False only if no batch had a failure setting it.
             If Not dOutput Then
                 .lblMsg.Text = "XML Download for orders complete, Pages=" & PageCnt & " now converting files for Interface " & FormMain.cboStoreCurrent.Text
                 frmMain.lblMsg.Text = .lblMsg.Text
@@ -381,9 +381,9 @@ EndSubRoutine:
                 End If
                 RetBool = True
             Else
-                ' The message and buttons depend on TotalOrders. Only the Yes/No/Cancel path can
+                ' The message and buttons depend on PageCnt. Only the Yes/No/Cancel path can
                 ' turn a partial download into a True result.
-                If TotalOrders = 0 Then
+                If PageCnt <= 1 Then
                     Msg = FileControlCard
                     DoErrorsNoReturn(Msg, "ERROR" & vbTab & vbTab & Msg, "Click YES to continue, NO to terminate",
                                      MsgBoxStyle.YesNo, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
