@@ -29,6 +29,8 @@ Partial Module awsChannelAdvisorsStuff
         Dim TimeBitGMT As String = ""
         Dim TimeBitGMTEndOfDay As String = ""
 
+        On Error GoTo GetParmFiltersErr
+
         ' Cleared first so numbers from an earlier call cannot leak into this filter.
         CAInvoiceNoCnt = 0
         ReDim CAInvoiceNoAR(0)
@@ -53,7 +55,7 @@ Partial Module awsChannelAdvisorsStuff
 
                 CAInvoiceNoCnt = UBound(CAInvoiceNoAR) + 1
 
-                If (CAInvoiceNoCnt < 1) And IsNumeric(FormWebDownload.txtToOrder(ThisStoreNdx).Text) Then
+                If (CAInvoiceNoCnt = 1) And IsNumeric(FormWebDownload.txtToOrder(ThisStoreNdx).Text) Then
                     L2 = Val(FormWebDownload.txtFromOrder(ThisStoreNdx).Text)
                     L3 = Val(FormWebDownload.txtToOrder(ThisStoreNdx).Text)
                     L4 = L3 - L2
@@ -68,7 +70,7 @@ Partial Module awsChannelAdvisorsStuff
                     End If
                     ReDim CAInvoiceNoAR(L4)
                     CAInvoiceNoCnt = 0
-                    For L1 = L2 To L4
+                    For L1 = L2 To L3
                         SDT = L1
                         CAInvoiceNoAR(CAInvoiceNoCnt) = SDT
                         CAInvoiceNoCnt = CAInvoiceNoCnt + 1
@@ -167,9 +169,9 @@ Partial Module awsChannelAdvisorsStuff
                         SDT = Today
                         CaTimeStr = TimeOfDay
 
-                        ' DtGMT is handed back to the caller holding the local clock value from
-                        ' Now.
-                        DtGMT = Now
+                        ' DtGMT is handed back to the caller holding the current UTC clock
+                        ' value.
+                        DtGMT = DateTime.UtcNow
 
                         ' Converting the Date to a String uses the current culture. The text is
                         ' then split at the first space into a date part and a time part.
@@ -206,7 +208,7 @@ Partial Module awsChannelAdvisorsStuff
                         Else
                             ' With no parameters, a large count and page cap are set to fetch
                             ' everything.
-                            If FormWebDownload.optNoParms(ThisStoreCode).Checked Then
+                            If FormWebDownload.optNoParms(ThisStoreNdx).Checked Then
 
 
                                 '----------------------------------------
@@ -251,11 +253,11 @@ GetParmFiltersErr:
             DoErrorsNoReturn(Msg, "INFO" & vbTab & vbTab & Msg, "Click YES to continue, NO to terminate", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, True, False, True, MsgBoxResult.Ok, True, Nothing)
 
             ' Yes retries the failing statement. Otherwise the controls are re-enabled, file 5 is
-            ' closed and the statement is still retried.
+            ' closed and the function exits through GetFilters2.
             If retB = vbYes Then Resume
             frmWebDownLoad.SetCtls(True)
             FileClose(5)
-            Resume
+            Resume GetFilters2
         End If
 
         ' While testing, the debugger stops and the statement is retried.
@@ -273,7 +275,7 @@ GetParmFiltersErr:
             If retB = vbYes Then Resume
         End If
 
-        If (Ern = 5) And (InStr(LCase(Ern), "not a legal oleaut date") > 0) Then
+        If (Ern = 5) And (InStr(LCase(Erd), "not a legal oleaut date") > 0) Then
             Resume Next
         End If
 
@@ -352,6 +354,8 @@ GetParmFiltersErr:
            & "</web:UpdateInventoryItemQuantityAndPrice>" & vbCrLf _
            & "</soapenv:Body></soapenv:Envelope>"
 
+            End If
+
                 '-----------------------------------------------
                 '  Ths little bit gets rid of EndList and adds the loop around it for multiples
                 XMLRequest = Replace(XMLRequest, CAUpdateQtyAndPriceEndListCon, "" _
@@ -364,8 +368,6 @@ GetParmFiltersErr:
                    & "</web:QuantityInfo>" & vbCrLf _
                    & "</web:InventoryItemQuantityAndPrice>" & vbCrLf _
                    & "</web:itemQuantityAndPriceList>")
-
-            End If
 
 
         End If
