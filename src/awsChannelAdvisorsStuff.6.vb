@@ -174,6 +174,9 @@ Partial Module awsChannelAdvisorsStuff
             End If
         End If
 
+        ' In block mode the block carries this item's entry, so the template's filled entry is dropped.
+        If MyDoingMutPerBlock Then MyXMLRequest = Replace(MyXMLRequest, CAReplaceKWs(CAItemAndPriceCon), "")
+
         If Not MyWaitFor Then
             ' Not waiting in block mode: the filled entry is added to the pending string and the
             ' SKU and quantity are recorded. Until MyDoSendXML is set, the call returns True
@@ -262,7 +265,7 @@ Partial Module awsChannelAdvisorsStuff
             i = InStr(stringtosearch, "<Message>")
             If i > 0 Then
                 i += Len("<Message>")
-                j = InStr(i + 1, stringtosearch, "<")
+                j = InStr(i, stringtosearch, "<")
                 If j > 0 Then
                     MyResultStr = Mid(stringtosearch, i, j - i)
                     pOutResponse = Replace(Replace(Replace(Replace(MyResultStr, x, ""), vbCr, ""), Chr(10), ""), vbTab, " ")
@@ -303,7 +306,7 @@ Partial Module awsChannelAdvisorsStuff
                                     myItemLine = "WARNING" & vbTab & vbTab & ItemSyncSKUs111AR(i) & vbTab & ErrStr
                                     WriteLog(myItemLine, False, "", "", "", "", "", "")
                                 Else
-                                    ErrStr = "Item Sync succeeded for item=" & vbTab & ItemSyncSKUs111AR(i) & " new qty=" & pQtyStr & " for Interface=" & FormMain.cboStoreCurrent.Text
+                                    ErrStr = "Item Sync succeeded for item=" & vbTab & ItemSyncSKUs111AR(i) & " new qty=" & ItemSyncQtyNewAR(i) & " for Interface=" & FormMain.cboStoreCurrent.Text
                                     myItemLine = "INFO" & vbTab & vbTab & ItemSyncSKUs111AR(i) & vbTab & ErrStr
                                     WriteLog(myItemLine, False, "", "", "", "", "", "")
                                 End If
@@ -374,7 +377,7 @@ Partial Module awsChannelAdvisorsStuff
                                         If sAR(3) <> "The specified Sku does not exist!" Then
                                             ErrStr = "ERROR"
                                             DoRet = True
-                                            pOutReason = "Item " & sAR(0) & " Qty Update failed " & pOutReason & " " & pOutResponse
+                                            pOutReason = "Item " & sAR(0) & " Qty Update failed " & sAR(3)
                                         End If
                                     End If  'If Not CBool(sAR(1)) Then
                                     If DoRet Then
