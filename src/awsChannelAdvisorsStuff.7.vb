@@ -139,7 +139,7 @@ Partial Module awsChannelAdvisorsStuff
 
             ' The order check runs only when the array still has exactly two slots, so file lists
             ' of any other length skip it.
-            If sAR(0) > sAR(1) AndAlso UBound(sAR) = 1 Then
+            If If(IsNumeric(sAR(0)) AndAlso IsNumeric(sAR(1)), Val(sAR(0)) > Val(sAR(1)), sAR(0) > sAR(1)) AndAlso UBound(sAR) = 1 Then
                 Msg = "'From' (" & sAR(0) & ") must be less than or equal 'to' " & sAR(1)
                 Call DoErrorsNoReturn(Msg, "ERROR" & vbTab & Msg, "Click YES to continue, NO to terminate", vbYesNo, vbNo, False, False, True, vbOK, True, Nothing)
                 GoTo L1
@@ -189,7 +189,7 @@ Partial Module awsChannelAdvisorsStuff
                             sLine = ""
                             ' Joins the IDs of a batch with tabs, and stops early at the end of
                             ' the list.
-                            For j = 0 To DoThisMany
+                            For j = 0 To DoThisMany - 1
                                 I = IdNdx + j
                                 If I > UBound(sAR) Then Exit For
                                 sLine = sLine & sAR(I) & vbTab
@@ -237,9 +237,13 @@ Partial Module awsChannelAdvisorsStuff
                     ' Range mode calls the service once per number from `sAR(0)` onward, and skips
                     ' numbers that are not positive. The first failure ends the loop.
                     For RangeNdx = 0 To i_
-                        KKK = sAR(0) + RangeNdx
+                        If IsNumeric(sAR(0)) Then
+                            KKK = sAR(0) + RangeNdx
+                        Else
+                            KKK = 1
+                        End If
                         If KKK > 0 Then
-                            OrderIDStr = KKK
+                            OrderIDStr = If(IsNumeric(sAR(0)), CStr(KKK), sAR(0))
                             If Not CASetExportState(DoSetFlag, Nothing, True, "", "RESET", "", pOutReason) Then
                                 frmWebDownLoad.lblMsg.Text = "Exported State Reset failed (2) reason=" & pOutReason & " on id " & KKK
                                 If (retB = vbCancel) Then Exit Function
@@ -258,7 +262,7 @@ Partial Module awsChannelAdvisorsStuff
                     ' A file list reports its first ID as From and leaves To empty.
                     FromOrder = sAR(0)
                 Else
-                    If DoThis > sAR(1) Then
+                    If DoThis > Val(sAR(1)) Then
                     Else
                     End If
                     FromOrder = sAR(0)
