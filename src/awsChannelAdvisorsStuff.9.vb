@@ -133,10 +133,11 @@ Partial Module awsChannelAdvisorsStuff
                 l2pos = l2pos
             End If
             lp1 = lp2
+            lpos1 = lpos1 + Len(pStatusTag)
         Next lTotalPtr
         l2pos = l2pos
-        ' Every False result ends here, so this text replaces any reason set inside the loop.
-        If rtnState = False Then
+        ' Every False result ends here; this text is used only when no reason was set inside the loop.
+        If rtnState = False AndAlso pOutReason = "" Then
             pOutReason = "Not Found - Fall thru"
         End If
         Return rtnState
@@ -483,7 +484,7 @@ ChannelAdvisorCheckResponseerr:
             lFilters = SoapGetStatusUpdateFilters
             ' The status-update filter needs the flag and a non-empty array whose first element is
             ' set. Element 1 is read as the end, so the array needs at least two elements.
-            If Not pStatusUpdateDatesAR Is Nothing AndAlso pStatusUpdateDatesAR.Length > 0 AndAlso pStatusUpdateDatesAR(0) IsNot Nothing AndAlso pDoStatusUpdateDates Then
+            If Not pStatusUpdateDatesAR Is Nothing AndAlso pStatusUpdateDatesAR.Length > 1 AndAlso pStatusUpdateDatesAR(0) IsNot Nothing AndAlso pDoStatusUpdateDates Then
                 lFilters = Replace(lFilters, "%statusUpdateTimeBegin%", pStatusUpdateDatesAR(0))
                 lFilters = Replace(lFilters, "%statusUpdateTimeEnd%", pStatusUpdateDatesAR(1))
                 SoapMessage = SoapMessage & lFilters
@@ -493,10 +494,10 @@ ChannelAdvisorCheckResponseerr:
         Else
             lFilters = ""
             Dim lIDsAR As String() = pOrderIDAR
-            ' UBound fails on a Nothing array, which sends control to caxmlsoapdlerr. A single
+            ' A Nothing array counts as no IDs. A single
             ' empty element counts as no IDs, and then no ID list is added.
-            l2Pos = UBound(lIDsAR)
-            If l2Pos = 0 And lIDsAR(0) = "" Then
+            l2Pos = If(lIDsAR Is Nothing, -1, UBound(lIDsAR))
+            If l2Pos = 0 AndAlso lIDsAR(0) = "" Then
                 l2Pos = -1
             End If
             If l2Pos > -1 And pDoOrderIds Then
