@@ -44,7 +44,7 @@ Module awsEBayAPIMod
     Private Const eBSessionIDkw = "%sessionid%"
 
     Private Const UserSignInURLProdCon = "https://signin.ebay.com/ws/eBayISAPI.dll?SignIn&RuName=" & eBRuNameProdCon & "&SessID=%sessionid%"
-    Private Const UserSignInURLSandBoxCon = "https://signin.sandbox.ebay.com/ws/eBayISAPI.dll?SignIn&RuName=" & eBRuNameProdCon & "&SessID=%sessionid%"
+    Private Const UserSignInURLSandBoxCon = "https://signin.sandbox.ebay.com/ws/eBayISAPI.dll?SignIn&RuName=" & eBRuNameSandBoxCon & "&SessID=%sessionid%"
 
     Private UserSignInURLCon As String
 
@@ -288,11 +288,13 @@ L0:
             MsgBox("Error " & Err.Number & ": " & Err.Description)
         End If
         System.Windows.Forms.Cursor.Current = Cursors.Default
-        Stop
-        If Ern = -2147024891 And Left(Erd, 17) = "Access is denied." Then
+        If MyTesting = True Then
+            Stop
+            If Ern = -2147024891 And Left(Erd, 17) = "Access is denied." Then
 
-        Else
-            Resume
+            Else
+                Resume
+            End If
         End If
 
     End Function
@@ -405,6 +407,7 @@ L0:
             Else
                 pOutReason = frmMain.lblMsg.Text
                 fnDebug("DER, frmMain.lblMsg.caption & nl & " & F, 5, False)
+                GoTo L0
 
             End If
             DoEBayResponse = True
@@ -431,8 +434,10 @@ L2:
             MsgBox("Error " & Err.Number & ": " & Err.Description)
         End If
         System.Windows.Forms.Cursor.Current = Cursors.Default
-        Stop
-        Resume
+        If MyTesting = True Then
+            Stop
+            Resume
+        End If
 
     End Function
     Public Function EBayAPIGet(Optional ByRef pOutReason As String = "") As Boolean
@@ -513,8 +518,8 @@ L2:
             If My.Computer.FileSystem.FileExists(VCmd) Then
                 Kill(VCmd)
             End If
-            If My.Computer.FileSystem.FileExists("~" & VCmd) Then
-                Kill("~" & VCmd)
+            If My.Computer.FileSystem.FileExists(DataPath & "~" & Mid(VCmd, Len(DataPath) + 1)) Then
+                Kill(DataPath & "~" & Mid(VCmd, Len(DataPath) + 1))
             End If
 
             PathStr = "LorveTor" & FormStores.cboStoreCurrent.Text & "Downloader"
@@ -584,6 +589,7 @@ L2:
 
             If FormStores.txtAuthCode(ThisStoreNdx).Text = "" Then
                 frmMain.lblMsg.Text = "Authorization Code (User Token) is blank "
+                Msg = frmMain.lblMsg.Text
                 DoErrorsNoReturn(Msg, "ERROR" & vbTab & Msg, "Click YES to continue, NO to terminate", MsgBoxStyle.YesNo, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, False, Nothing)
                 GoTo L6
             Else
@@ -784,7 +790,7 @@ L4:
                         L = FreeFile()
                         FileOpen(L, StatusFfn, OpenMode.Input, OpenAccess.Default)
 
-                        EBayAPIDownloadStatus = LineInput(L)
+                        If Not EOF(L) Then EBayAPIDownloadStatus = LineInput(L)
                         FileClose(L)
                         Exit Do
                     End If
@@ -850,7 +856,7 @@ L4:
 
                 End If
 
-                .lblMsg.Text = "Download complete. file=" & FileToImport & ", " & SAR(2)
+                .lblMsg.Text = "Download complete. file=" & FileToImport & ", " & If(SARCnt >= 2, SAR(2), EBayAPIDownloadStatus)
                 fnDebug("Do EBayAPI Get " & .lblMsg.Text, 5, False)
 
                 fnDebug("Web Download XML pages complete File To Import=" & FileToImport)
