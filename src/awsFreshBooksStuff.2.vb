@@ -45,7 +45,7 @@ Partial Module awsFreshBooksStuff
                 If LCase(ARName(i)) = FBInvoice Then
                     DoInvoices = True
                 ElseIf LCase(ARName(i)) = FBPayment Then
-                    DoInvoices = True
+                    DoPayments = True
                 ElseIf LCase(ARName(i)) = FBEstimate Then
                     DoEstimates = True
                 ElseIf LCase(ARName(i)) = FBTimeEntries Then
@@ -229,7 +229,7 @@ L0:
                     n = UBound(FBCombinedDetTagDataAR, 1)
                     i = i
                     If col >= UBound(FBCombinedDetTagDataAR, 2) Then
-                        ReDim Preserve FBCombinedDetTagHdrAR(col + 1)
+                        ReDim Preserve FBCombinedDetTagDataAR(UBound(FBCombinedDetTagDataAR, 1), col + 1)
                     End If
                     For s = 0 To (FBXMLPaymentDetTagHdrNdx - 1)
                         FBCombinedDetTagDataAR(s, col) = FBXMLPaymentDetTagDataAR(s, ARNDX)  'Combine Pay and Inv data
@@ -346,7 +346,7 @@ L0:
                         ' Each data line starts with its status entry, the table name (invoice at
                         ' this point), the email and the user name, matching the four header
                         ' columns.
-                        PrintLine(102, AaaTeXStatusAR(i) & vbTab & FBTable & vbTab & FBEmail & vbTab & FBUserName & vbTab & StoreName)
+                        PrintLine(102, If(i <= UBound(AaaTeXStatusAR), AaaTeXStatusAR(i), "") & vbTab & FBTable & vbTab & FBEmail & vbTab & FBUserName & vbTab & StoreName)
                         OutCnt += 1
                     End If
                 Else
@@ -394,8 +394,16 @@ L6:
         End If
         ' Other errors are reported; the function then ends without assigning a result, so it
         ' returns False.
+        CloseFileQuiet(102)
         DoErrorsNoReturn(Msg, "ERROR" & vbTab & Msg, "Click YES to continue, NO to terminate", vbYesNo)
     End Function
 #Enable Warning BC42105 ' Function 'FBXMLProcessing' doesn't return a value on all code paths. Are you missing a 'Return' statement?
+
+    Private Sub CloseFileQuiet(ByVal pFileNo As Integer)
+        Try
+            FileClose(pFileNo)
+        Catch
+        End Try
+    End Sub
 
 End Module
