@@ -204,7 +204,7 @@ Partial Module awsFreshBooksStuff
                 ' Copying of this record stops once the default position passes the last column of
                 ' the combined data.
                 If p > UBound(FBCombinedDetTagDataAR, 1) Then Exit For
-                If Not FBXMLInvoiceDetTagDataAR(strt, invNdx) = "" Then
+                If Not FBCombinedDetTagDataAR(strt, invNdx) = "" Then
                     i = i
                 End If
                 FBCombinedDetTagDataAR(strt, invNdx) = FBXMLInvoiceDetTagDataAR(j, invNdx)
