@@ -70,9 +70,9 @@ Partial Module awsFreshBooksStuff
                     pOutTransNoCnt = UBound(pOutTransNoAR) + 1
                     ' Splitting an empty from box gives an empty array with UBound -1, so the
                     ' count is 0, and a numeric to box then selects the numeric range instead.
-                    If pOutTransNoCnt < 1 And IsNumeric(.txtToOrder(aaaBase.ThisStoreNdx)) Then
-                        CommonM.L2 = CLng(Val(.txtFromOrder(aaaBase.ThisStoreNdx)))
-                        CommonM.L3 = CLng(Val(.txtToOrder(aaaBase.ThisStoreNdx)))
+                    If pOutTransNoCnt < 1 And IsNumeric(.txtToOrder(aaaBase.ThisStoreNdx).Text) Then
+                        CommonM.L2 = CLng(Val(.txtFromOrder(aaaBase.ThisStoreNdx).Text))
+                        CommonM.L3 = CLng(Val(.txtToOrder(aaaBase.ThisStoreNdx).Text))
                         CommonM.L4 = CommonM.L3 - CommonM.L2
                         ' Ranges are capped at 100: from 10 to 150 gives 140, which is logged, and
                         ' the function returns False.
@@ -104,9 +104,9 @@ Partial Module awsFreshBooksStuff
                 Else
                     pOutTransNoAR = Split(sTxt, ",")
                     pOutTransNoCnt = UBound(pOutTransNoAR) + 1
-                    If pOutTransNoCnt < 1 And IsNumeric(.txtToOrderID(aaaBase.ThisStoreNdx)) Then
-                        CommonM.L2 = CLng(Val(.txtFromOrderID(aaaBase.ThisStoreNdx)))
-                        CommonM.L3 = CLng(Val(.txtToOrderID(aaaBase.ThisStoreNdx)))
+                    If pOutTransNoCnt < 1 And IsNumeric(.txtToOrderID(aaaBase.ThisStoreNdx).Text) Then
+                        CommonM.L2 = CLng(Val(.txtFromOrderID(aaaBase.ThisStoreNdx).Text))
+                        CommonM.L3 = CLng(Val(.txtToOrderID(aaaBase.ThisStoreNdx).Text))
                         CommonM.L4 = CommonM.L3 - CommonM.L2
                         If CommonM.L4 > 100 Then
                             CommonM.Msg = "Range over the max of 100, requested=" & CStr(CommonM.L4) & " from=" & .txtFromOrderID(aaaBase.ThisStoreNdx).Text & " to=" & .txtToOrderID(aaaBase.ThisStoreNdx).Text
@@ -264,7 +264,7 @@ Partial Module awsFreshBooksStuff
                     ' after the XML declaration, so the dump has a single root.
                     ix = CShort(InStr(sResp, "?>"))
                     If ix > 0 Then
-                        sTxt = Left(sResp, ix + 2) & "<FBXMLResp>" & Mid(sResp, ix + 3) & "</FBXMLResp>"
+                        sTxt = Left(sResp, ix + 1) & "<FBXMLResp>" & Mid(sResp, ix + 2) & "</FBXMLResp>"
                     End If
                     CommonM.XMLDeb(sTxt, False, "", "", "FBResp504" & pType & ".xml")
                 End If
@@ -317,7 +317,7 @@ Partial Module awsFreshBooksStuff
                         End If
                     Next
                     ' For each payment row, an invoice ID that already appears in the detail rows
-                    ' jumps to PaymentsDone, which ends the whole follow-up. Otherwise
+                    ' is skipped and the next payment is checked. Otherwise
                     ' GetInvoiceForPayment fetches that invoice, and a failed fetch stops the
                     ' loop. With no payment invoice column, nothing is fetched; with no invoice ID
                     ' column, every payment's invoice is fetched.
@@ -329,7 +329,7 @@ Partial Module awsFreshBooksStuff
                                     If pDetTagDataAR(InvIDPtr, detNdx) <> "" Then
                                         sHaveID = pDetTagDataAR(InvIDPtr, detNdx)
                                         If sHaveID = sInvID Then
-                                            GoTo PaymentsDone
+                                            GoTo NextPayment
                                         End If
                                     End If
                                 Next
@@ -337,6 +337,7 @@ Partial Module awsFreshBooksStuff
                             If Not GetInvoiceForPayment(sInvID, FBXMLInvoiceListFndTagsAR, pListTagDataAR, pDetTagDataAR, pListTagNdx) Then
                                 Exit For
                             End If
+NextPayment:
                         Next
                     End If
 PaymentsDone:
