@@ -128,10 +128,10 @@ Partial Module awsFreshBooksStuff
                     XMLDeb(rStr, False, , , "FBXMLResponse822" & pType & ".XML")
                 End If
                 ' A response over 65000 characters is cut to its first 30000 and last 1000
-                ' characters around a separator line; pResponse, the status search, paging and
-                ' joining below all use this shortened copy.
-                If Len(rStr) > 65000 Then rStr = Left(rStr, 30000) & vbCrLf & "============================" & vbCrLf & Right(rStr, 1000)
+                ' characters around a separator line for pResponse; the status search, paging and
+                ' joining below use the whole response.
                 pResponse = rStr
+                If Len(pResponse) > 65000 Then pResponse = Left(pResponse, 30000) & vbCrLf & "============================" & vbCrLf & Right(pResponse, 1000)
                 rStr = RemoveWhites(rStr)
                 ' Reads the value of the first status attribute: for status="fail", tStr points
                 ' just past the opening quote, y lands one past the closing quote, and the length
@@ -231,16 +231,16 @@ Partial Module awsFreshBooksStuff
                                 tStr = tStr ' exit
                             End If
                         Else
-                            ' On later pages the response is cut to the text after the first
-                            ' record start tag, and that text is appended to the joined string at
-                            ' tStartPos.
+                            ' On later pages the response is cut to the text from the first
+                            ' record start tag, and that text is appended to the joined string
+                            ' just before tStartPos.
                             tStr = InStr(rStr, StartDetailAuditTagStr)
                             If tStr > 0 Then
                                 tStr += Len(StartDetailAuditTagStr)
-                                rStr = Mid(rStr, tStr)
+                                rStr = Mid(rStr, tStr - Len(StartDetailAuditTagStr))
                                 tStr = tStr
                             End If
-                            PageAllXMLStr = Left(PageAllXMLStr, tStartPos) & rStr
+                            PageAllXMLStr = Left(PageAllXMLStr, tStartPos - 1) & rStr
                             ' The search for the closing list tag is repeated from the old
                             ' position, so each page's records are placed before the tag. If the
                             ' tag is not found, tStartPos becomes 0.
@@ -346,7 +346,7 @@ ErrHand:
             If InStr(XMLGenTagsValsAR(x), "T") = 0 And XMLGenTagsValsAR(x) <> "" Then XMLGenTagsValsAR(x) &= "T" & tStartHH
             x = XMLGenTagCreateDateEndEn
             XMLGenTagsValsAR(x) = XMLCreateDateAR(1)
-            If InStr(XMLGenTagsValsAR(x), "T") = 0 Then XMLGenTagsValsAR(x) &= "T" & tStartHH
+            If InStr(XMLGenTagsValsAR(x), "T") = 0 Then XMLGenTagsValsAR(x) &= "T" & tEndHH
         End If
         If TheSQLString <> "" Then
             If UCase(Left(TheSQLString, 5)) <> UCase(Left(XMLGenStart, 5)) Then TheSQLString = XMLGenStart & TheSQLString
@@ -354,8 +354,8 @@ ErrHand:
         Else
             XMlEndData = XMLGenStart 'different XML version
         End If
-        ' The date-range path needs pCreateDatesAR to hold at least two items whenever a start
-        ' date is set; a shorter array raises an error that goes to ErrHand2.
+        ' The date-range path takes the end date from XMLCreateDateAR, so a single passed date
+        ' keeps the default end date.
         If Not pDoOrderIds Then
             If frmWebDownLoad.chkOrderFlagIgnore(ThisStoreNdx).Checked Then
             End If
@@ -363,7 +363,7 @@ ErrHand:
                 If XMLGenTagsValsAR(XMLGenTagCreateDateStartEn) <> "" Then
                     x = x
                     XMLGenStartDate = pCreateDatesAR(0)
-                    XMLGenEndDate = pCreateDatesAR(1)
+                    XMLGenEndDate = XMLCreateDateAR(1)
                 End If
             End If
             If Not IsMissing(pStatusUpdateDatesAR) And pDoStatusUpdateDates Then
@@ -371,10 +371,10 @@ ErrHand:
             End If
         Else    'of List IDs
             XMLOrderIDStr = ""
-            Dim tR() As String = pOrderIDAR
+            Dim tR() As String = If(pOrderIDAR, New String() {""})
             Dim tMax As Short = UBound(tR)
             ' A single empty ID counts as no IDs, so no list element is added. A Nothing array
-            ' makes UBound raise an error, which goes to ErrHand2.
+            ' is treated as a single empty ID.
             If tMax = 0 And tR(0) = "" Then tMax = -1 ' no orders to pound
             If tMax > -1 And pDoOrderIds Then
                 For y = 0 To tMax
@@ -385,8 +385,8 @@ ErrHand:
                         XMLOrderIDStr &= "<ord:int>" & tR(y) & "</ord:int>" & vbCrLf
                     End If
                 Next y
-                XMlEndData &= Replace("<ord:OrderIDList>" & vbCrLf & "%%", "%%", XMLOrderIDStr)
-                XMlEndData &= "</ord:OrderIDList>" & vbCrLf
+                XMLOrderIDStr = Replace("<ord:OrderIDList>" & vbCrLf & "%%", "%%", XMLOrderIDStr) & "</ord:OrderIDList>" & vbCrLf
+                If InStr(XMlEndData, "</request>") > 0 Then XMlEndData = Replace(XMlEndData, "</request>", XMLOrderIDStr & "</request>") Else XMlEndData &= XMLOrderIDStr
                 x = x
             End If
         End If
