@@ -481,14 +481,14 @@ XMLPrsTransErr:
                 ' InvIDsInPymntsAR gets a "~" prefix so the missing-invoice pass skips it. With a
                 ' related ID, the related ID is fetched and the own ID is queued in
                 ' InvIDsInPymntsAR.
-                CurrentOrderID = pListTagDataAR(8, CurTagNdx)
+                CurrentOrderID = RelatedIDString
                 If CurrentOrderID = "" Then
                     CurrentOrderID = OrderIDString
                     For BigNdx = 0 To InvIDsInPNdx - 1
                         If CurrentOrderID = InvIDsInPymntsAR(BigNdx) Then
                             InvIDsInPymntsAR(BigNdx) = "~" & InvIDsInPymntsAR(BigNdx)
                             If CurNdx3 > -1 Then
-                                PayIDsAR(CurNdx3) = "~" & PayIDsAR(PayIDsNdx - 1)
+                                PayIDsAR(CurNdx3) = "~" & PayIDsAR(CurNdx3)
                             Else
                                 PayIDsAR(BigNdx) = "~" & PayIDsAR(BigNdx)
                             End If
@@ -548,10 +548,10 @@ XMLPrsTransErr:
                         Return False
                     End If
 
-                    ' The reply for index 0 is kept whole except its last character. Later replies
+                    ' The first reply kept is whole except its last character. Later replies
                     ' also lose everything up to and including the first ">", so a leading
                     ' declaration is added only once.
-                    If CurTagNdx = 0 Then
+                    If ResultsXML = "" Then
                         ResultsXML = Left(WrkSafe, TotalNdx - 1)
                     Else
                         WrkSafe = Left(WrkSafe, TotalNdx - 1)
@@ -647,7 +647,7 @@ XMLPrsTransErr:
             ' In testing mode the joined XML is also written to a debug file named after the
             ' current type.
             If MyTesting Then
-                XMLDeb("<XMLFBDet>" & vbCrLf & ResultsXML & "</XMLGenDet>", False, "", "", "FBXMLDet1398" & DoingType & ".xml")
+                XMLDeb("<XMLFBDet>" & vbCrLf & ResultsXML & "</XMLFBDet>", False, "", "", "FBXMLDet1398" & DoingType & ".xml")
             End If
 
         End With
