@@ -13,9 +13,9 @@ Partial Module awsFreshBooksStuff
     ''' rows for repeated items. It returns True on success and the default False after an error.
     ''' </summary>
     Private Function GetTagDetData(pXML As String,
-                                       ByVal pDetTagHdrAR() As String,
-                                       ByVal pDetTagDataAR(,) As String,
-                                       ByVal pDetTagHdrNdx As Short,
+                                       ByRef pDetTagHdrAR() As String,
+                                       ByRef pDetTagDataAR(,) As String,
+                                       ByRef pDetTagHdrNdx As Short,
                                        ByVal pThisDetTagNdx As Short,
                                        ByVal pTranTag As String,
                                        ByVal pDetTagRows As Short,
@@ -150,9 +150,9 @@ Oops:
     ''' </summary>
     Private Function GetTagDetDataDetail(pXML As String,
                                                ByRef pDetTagRows As Short,
-                                             ByVal pDetTagHdrAR() As String,
-                                             ByVal pDetTagDataAR(,) As String,
-                                             ByVal pDetTagHdrNdx As Short,
+                                             ByRef pDetTagHdrAR() As String,
+                                             ByRef pDetTagDataAR(,) As String,
+                                             ByRef pDetTagHdrNdx As Short,
                                              ByVal pThisDetTagNdx As Short) As Boolean
 
         On Error GoTo Oops
@@ -217,10 +217,11 @@ Oops:
         Do While False = (iStart <= 0 Or iStart >= Len(stringold))
             iStart = InStr(iStart, stringold, "<")
 
-            ' A closing tag found at the scan position is stepped over to the next "<". If that
-            ' next tag is also a closing tag, it is handled in the empty-value branch, where the
-            ' path is popped.
+            ' A closing tag found at the scan position pops the path and is stepped over to the
+            ' next "<". If that next tag is also a closing tag, it is handled in the empty-value
+            ' branch, where the path is popped.
             If Mid(stringold, iStart + 1, 1) = "/" Then
+                TabFNRemove(Counts, InnerLoops, stringqq, Tag, pThisDetTagNdx, pDetTagRows, pDetTagHdrAR, pDetTagDataAR, iTI, pDetTagHdrNdx)
                 iStart = InStr(iStart + 2, stringold, "<")
 
             End If
@@ -349,6 +350,7 @@ Oops:
                                 i = i
                             Else
                                 If Mid(stringold, iEnd + 1, 2) = "</" Then
+                                    iNextTagClose = iEnd + Len(Tag) + 4
 
                                     TagAdd2FN(Counts, InnerLoops, stringqq, pThisDetTagNdx, Tag, pDetTagHdrAR, iTI, pDetTagRows, pDetTagDataAR, pDetTagHdrNdx)
                                     TagAdd2Array(pThisDetTagNdx,
@@ -595,7 +597,7 @@ Oops:
             If pDetTagHdrNdx > UBound(pDetTagHdrAR, 1) Then
                 TagRedim1(pDetTagDataAR)
                 ReDim Preserve pDetTagHdrAR(pDetTagHdrNdx + XMLGenTagDetailLevEn)
-                ReDim Preserve pDetTagDataAR(UBound(pDetTagDataAR, 1), pDetTagHdrNdx + XMLGenTagDetailLevEn)
+                ReDim Preserve pDetTagDataAR(UBound(pDetTagDataAR, 1), Math.Max(UBound(pDetTagDataAR, 2), pDetTagHdrNdx + XMLGenTagDetailLevEn))
             End If
 
             ' New headers are appended in first-seen order, so column order follows the order in
