@@ -29,7 +29,7 @@ Module awsProStoresStuff
     Private Const x As String = ""
     ''' <summary>
     ''' Set to True by ProStoresHouseKeeper when the base URL's host part before ".com" lacks
-    ''' "prostores". Nothing in this module sets it back to False. PSRepl and ProStoresGet change
+    ''' "prostores", and back to False when it has it. PSRepl and ProStoresGet change
     ''' their URLs when it is True.
     ''' </summary>
     Private ItIsBok As Boolean
@@ -349,7 +349,7 @@ process:
         ' sets TheDBProductID from the first ProductNumber in the reply, and the blank check
         ' further down relies on that side effect.
         If TheDBProductID = "" Then
-            MyT = Replace(PSProdQueryCon, "%itemname%", Item)
+            MyT = Replace(PSProdQueryCon, "%itemname%", System.Security.SecurityElement.Escape(Item))
             awsChannelAdvisorsStuff.XMLRequest = PSHdrCon & MyT
             WhereAT = "ProStoresProductQ  "
             StoreSKU = ""
@@ -789,6 +789,8 @@ BAAD1:
             If InStr(ConTextStr, "prostores") = 0 Then
                 'Not a prostores host - we need this for Test environ w/ the bok in the URL
                 ItIsBok = True
+            Else
+                ItIsBok = False
             End If
         End If
 
@@ -1332,7 +1334,7 @@ BAAD1:
         Dim TokenStrD As String
         Dim MaskedToken As String
         Dim PageText As String
-        Dim FormWasVisible As Boolean
+        Static FormWasVisible As Boolean
         Dim AddD As Boolean
         Dim ParinfoARD() As String
         Dim ParCntD As Short
@@ -1393,11 +1395,9 @@ BAAD1:
             D2 = DateDiff(DateInterval.Second, GMTDate, DateNow)
             i = DateDiff(DateInterval.Hour, DT1970, DT1970GMT) 'Ts Includes this offset at start - sub from final
             If GMTITmeDif = Nothing Then GMTITmeDif = 5
-            ' Timestamp for most steps: seconds from DT1970 to the local clock, plus GMTITmeDif
-            ' hours, which is 5 when unset. Example: with an offset of 5, a local clock one day
-            ' past DT1970 gives 86400 + 18000 = 104400.
-            ProStoresMakeTSD = DateDiff(DateInterval.Second, DT1970, DateNow)
-            ProStoresMakeTSD = ProStoresMakeTSD + (3600 * GMTITmeDif)
+            ' Timestamp for most steps: seconds from DT1970 to the current UTC clock. Example: a
+            ' UTC clock one day past DT1970 gives 86400.
+            ProStoresMakeTSD = DateDiff(DateInterval.Second, DT1970, GMTDateNow)
 
             D3 = D2 - ProStoresMakeTSD
             TSStamp = ProStoresMakeTS()
@@ -1502,8 +1502,8 @@ BAAD1:
                         End If
                         ' The download form is shown if it was hidden, so the user can finish the
                         ' login in its browser. The token step puts the old visibility back.
+                        FormWasVisible = .Visible
                         If .Visible = False Then
-                            FormWasVisible = .Visible
                             frmWebDownLoad.Visible = True
                         End If
                         frmWebDownLoad.txtURL.Text = MyURL
@@ -1999,17 +1999,17 @@ BAAD1:
         PSWhereStr = NotOpenStr
         If (frmWebDownLoad.optLastOrder(ThisStoreNdx).Checked = True) Then
             TempStrOrderID = frmWebDownLoad.txtLastOrder(ThisStoreNdx).Text
-            PSWhereStr = "<InvoiceNumber operator=""&gt;"">" & TempStrOrderID & "</InvoiceNumber>"
+            PSWhereStr = "<InvoiceNumber operator=""&gt;"">" & System.Security.SecurityElement.Escape(TempStrOrderID) & "</InvoiceNumber>"
         ElseIf frmWebDownLoad.optIDRange(ThisStoreNdx).Checked = True Then
             TempStrOrderID = frmWebDownLoad.txtFromOrderID(ThisStoreNdx).Text
             BuiltListStr = frmWebDownLoad.txtToOrderID(ThisStoreNdx).Text
-            PSWhereStr = "<InvoiceNumber operator=""&gt;="">" & TempStrOrderID & "</InvoiceNumber>" &
-                        "<InvoiceNumber operator=""&lt;="">" & BuiltListStr & "</InvoiceNumber>"
+            PSWhereStr = "<InvoiceNumber operator=""&gt;="">" & System.Security.SecurityElement.Escape(TempStrOrderID) & "</InvoiceNumber>" &
+                        "<InvoiceNumber operator=""&lt;="">" & System.Security.SecurityElement.Escape(BuiltListStr) & "</InvoiceNumber>"
         ElseIf frmWebDownLoad.optOrderRange(ThisStoreNdx).Checked = True Then
             TempStrOrderID = frmWebDownLoad.txtFromOrder(ThisStoreNdx).Text
             BuiltListStr = frmWebDownLoad.txtToOrder(ThisStoreNdx).Text
-            PSWhereStr = "<InvoiceNumber operator=""&gt;="">" & TempStrOrderID & "</InvoiceNumber>" &
-                        "<InvoiceNumber operator=""&lt;="">" & BuiltListStr & "</InvoiceNumber>"
+            PSWhereStr = "<InvoiceNumber operator=""&gt;="">" & System.Security.SecurityElement.Escape(TempStrOrderID) & "</InvoiceNumber>" &
+                        "<InvoiceNumber operator=""&lt;="">" & System.Security.SecurityElement.Escape(BuiltListStr) & "</InvoiceNumber>"
         ElseIf frmWebDownLoad.optNoParms(ThisStoreNdx).Checked = True Then
             i = i
         ElseIf frmWebDownLoad.optDateRange(ThisStoreNdx).Checked = True Then
@@ -2118,8 +2118,8 @@ BAAD1:
                 GoTo ReturnPoint
             End If
 
-            If ProStoresSendRequest(10, awsChannelAdvisorsStuff.XMLRequest, DatStr, Replace(sql, "%co%", ConID), "", True, "", "") = False Then
-                pOutReason = "Send Request Failed "
+            If ProStoresSendRequest(10, awsChannelAdvisorsStuff.XMLRequest, DatStr, Replace(sql, "%co%", ConID), "", True, "", pOutReason) = False Then
+                pOutReason = "Send Request Failed " & pOutReason
                 GoTo ReturnPoint
             End If
 
