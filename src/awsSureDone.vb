@@ -335,9 +335,8 @@ Module awsSureDone
             End If
             FormWebDownload.txtLastOrderID(ThisStoreNdx).Text = Trim(FormWebDownload.txtLastOrderID(ThisStoreNdx).Text)
             OIDAfter = FormWebDownload.txtLastOrderID(ThisStoreNdx).Text
-            ' A non-numeric last ID always returns False here, whatever the prompt answer.
-            ' SureDoneGetOrderPages still carries on with the URL built so far unless the answer
-            ' was Cancel.
+            ' A non-numeric last ID always returns False here, whatever the prompt answer, and
+            ' SureDoneGetOrderPages then stops.
             If Not IsNumeric(OIDAfter) Then
                 pOutReason = "oid's must be numeric"
                 DoErrorsNoReturnCancelStop(pOutReason, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
@@ -426,8 +425,9 @@ Module awsSureDone
             End If
 
             ' Val compares the numbers, so a from of 9 and a to of 10 pass, where a string compare
-            ' would reverse them. A reversed range only shows a label message and returns False.
-            If Val(OIDAfter) > Val(OIDBefore) Then
+            ' would reverse them. A reversed range only shows a label message and returns False;
+            ' a blank to is no bound and is not compared.
+            If OIDBefore <> "" AndAlso Val(OIDAfter) > Val(OIDBefore) Then
                 pOutReason = "OID from (" & OIDAfter & ") > to " & OIDBefore & ")"
                 LabelUpdate(FormWebDownload.lblMsg, pOutReason, True, False, 5)
                 GoTo gg
@@ -467,9 +467,9 @@ Module awsSureDone
 
             GMTAdj = FormWebDownload.chkLastDateIsGMT(ThisStoreNdx).Checked OrElse frmStoresAdvanced.chkStoreTimeIsGMT(ThisStoreNdx).Checked
 
-            ' The date comes from one picker and the time from another. Formatting each and
-            ' parsing the joined text merges them into one value.
-            DT1 = CDate(Format(FormWebDownload.dtpFromLast(ThisStoreNdx).Value, "MM/dd/yyyy") & " " & Format(FormWebDownload.dtpFromLastTime(ThisStoreNdx).Value, "HH:mm:ss"))
+            ' The date comes from one picker and the time from another. Adding the second's time
+            ' of day to the first's date merges them into one value.
+            DT1 = FormWebDownload.dtpFromLast(ThisStoreNdx).Value.Date + FormWebDownload.dtpFromLastTime(ThisStoreNdx).Value.TimeOfDay
             ' DT2 is GetStoreTime's result for that value. GMTAdj is set when either the download
             ' tab or the advanced store tab marks store times as GMT.
             DT2 = GetStoreTime(DT1, GMTAdj)               ' Start Date
@@ -649,7 +649,7 @@ ErrRtn:
             ' The import file name carries the store and the run timestamp from
             ' SureDoneHouseKeeper, so each run writes a new name.
             FileToImport = DataPath & "LorveTorDownload_" & FormStores.cboStoreCurrent.Text & DateTime4FFn & ".tdt"
-            TheFFN = DataPath & FileToImport
+            TheFFN = FileToImport
             If My.Computer.FileSystem.FileExists(TheFFN) Then
                 Kill(TheFFN)
             End If
@@ -861,12 +861,9 @@ ErrRtn:
                 pURLSep = " "
             End If
 
-            ' Only a Cancel answer aborts here. Any other GetURLParms failure carries on with the
-            ' URL as built so far.
+            ' Any GetURLParms failure, including a Cancel answer, aborts here.
             If Not GetURLParms(FilePath4Temp, pAPIURL, OutPath, ParmSep, pURLSep, MyDoing, pOutReason) Then
-                If retB = MsgBoxResult.Cancel Then
-                    Exit Try
-                End If
+                Exit Try
             End If
 
             ' After GetURLParms the separator is ? when nothing added a query, and & after
@@ -1397,15 +1394,18 @@ EndIt:
                         GoTo gg
                     End If
                 End If
-                ' The text is cut at the "all": marker, the order's item text is appended and the
-                ' marker is put back, so the next order finds the marker again.
-                pOutJSONstr = Left(pOutJSONstr, Ndx)
-                pOutJSONstr = pOutJSONstr & FixedJSONStr & """all"":"
-                My.Computer.FileSystem.WriteAllText("z:\Temp\ItemAr.JSON", FixedJSONStr, False)
-                My.Computer.FileSystem.WriteAllText("Z:\Temp\OrderFixed.JSON", FixedJSONStr, False)
+                ' The order's item text is inserted just before the "all": marker and the rest of
+                ' the text follows it, so the next order finds the marker again.
+                pOutJSONstr = Left(pOutJSONstr, Ndx) & FixedJSONStr & Mid(pOutJSONstr, Ndx + 1)
+                If MyTestingSDWrites Then
+                    My.Computer.FileSystem.WriteAllText("z:\Temp\ItemAr.JSON", FixedJSONStr, False)
+                    My.Computer.FileSystem.WriteAllText("Z:\Temp\OrderFixed.JSON", FixedJSONStr, False)
+                End If
 
                 Ndx = Ndx
-                My.Computer.FileSystem.WriteAllText("Z:\Temp\OrderAllFixed.JSON", pOutJSONstr, False)
+                If MyTestingSDWrites Then
+                    My.Computer.FileSystem.WriteAllText("Z:\Temp\OrderAllFixed.JSON", pOutJSONstr, False)
+                End If
 
             Next OrdNo
             Ndx = Ndx
@@ -1417,11 +1417,12 @@ gg:
 ErrRtn:
         Ern = Err.Number
         Erd = Err.Description
-        Stop
+        If MyTesting Then Debugger.Break()
         If WhereAT = "LoadIt" AndAlso Ern = 9 Then
             Resume Next
         End If
-        Resume
+        pOutReason = "Make Item Array For Block Err=" & Ern & " " & Erd
+        Resume gg
     End Function
 
     ' Exact duplicate in other carts from pjsonobj to pJSONStr routine
@@ -1465,7 +1466,8 @@ ErrRtn:
 
         Dim ItemArray() As Object = Nothing
 
-        ' Items are split on pSep, while the other fields are split on single spaces. A missing
+        ' Items, names, titles, qtys and prices are split on pSep, while the other fields are
+        ' split on single spaces. A missing
         ' items key converts to Nothing, which Split treats as an empty string, giving one item
         ' with an empty name.
         MyItemsAR = Split(LocJO(otemsNoFrameCon), pSep)
@@ -1484,13 +1486,13 @@ ErrRtn:
             For ItemNo = 0 To MyItemsAR.Length - 1 ' go thru one at a time
                 ' The field lists are read again on every item pass, and values are matched to
                 ' items by position.
-                MyNamesAR = Split(LocJO("names"), " ")
-                MyTitlesAR = Split(LocJO("titles"), " ")
-                MyQtysAR = Split(LocJO(qtysNoFrameCon), " ")
-                MyPricesAR = Split(LocJO(pricesNoFrameCon), " ")
+                MyNamesAR = Split(LocJO("names"), pSep)
+                MyTitlesAR = Split(LocJO("titles"), pSep)
+                MyQtysAR = Split(LocJO(qtysNoFrameCon), pSep)
+                MyPricesAR = Split(LocJO(pricesNoFrameCon), pSep)
                 MyMediasAR = Split(LocJO("media"), " ")
                 MyWeightsAR = Split(LocJO("weights"), " ")
-                MyURIsAR = Split(LocJO("iris"), " ")
+                MyURIsAR = Split(LocJO("uris"), " ")
                 MyDimWeightsAR = Split(LocJO("dimweights"), " ")
                 MyBoxWeightsAR = Split(LocJO("boxweights"), " ")
                 MyBoxLengthsAR = Split(LocJO("boxlengths"), " ")
@@ -1503,7 +1505,7 @@ ErrRtn:
                 ThisItem(i) = MyItemsAR(ItemNo) : i += 1
                 ' Each field is taken only when its list has an entry at ItemNo; shorter lists
                 ' leave the slot as Nothing, which is written as an empty string. Example: items
-                ' A*B with qtys "2 5" and prices "9" give B a quantity of 5 and an empty price.
+                ' A*B with qtys "2*5" and prices "9" give B a quantity of 5 and an empty price.
                 If MyNamesAR.Length > ItemNo Then ThisItem(i) = MyNamesAR(ItemNo)
                 i += 1
                 If MyTitlesAR.Length > ItemNo Then ThisItem(i) = MyTitlesAR(ItemNo)
@@ -1575,11 +1577,12 @@ gg:
 ErrRtn:
         Ern = Err.Number
         Erd = Err.Description
-        Stop
+        pOutReason = "Make Item Array From Str For 1 Err=" & Ern & " " & Erd
+        If MyTesting Then Debugger.Break()
         If WhereAT = "LoadIt" AndAlso Ern = 9 Then
             ' do nothing
         End If
-        Resume
+        Resume gg
     End Function
 
     ' This JSON source is a mess.  There are all kinds of repaired needed.
@@ -2000,7 +2003,7 @@ ErrRtn:
 
         Next ItemNo
 
-        If pFixDummyItem AndAlso Not ItemNames Is Nothing AndAlso (cnt <> ItemNames.Length) > 1 Then
+        If pFixDummyItem AndAlso Not ItemNames Is Nothing AndAlso cnt <> ItemNames.Length Then
             pOutReason = "Possible unknown item to SureDone. Number of items in array (" & cnt & ") <> number in items field (" & ItemNames.Length & "). " & pOutReason
             If ItemNames.Length > 1 Then
                 For xCnt = 0 To ItemNo - 1
