@@ -92,7 +92,7 @@ Module awsVolusionAPIModule
                 End If
                 ' The range starts at the entered ID and spans 1000 IDs; for example 1500 gives
                 ' 1500 to 2499.
-                OrderIDRng(0) = Val(.txtToOrderID(ThisStoreNdx).Text)
+                OrderIDRng(0) = Val(.txtFromOrderID(ThisStoreNdx).Text)
                 OrderIDRng(1) = OrderIDRng(0) + 999
                 NumOrders = 999
                 .lblMsg.Text = "Range limited to 999 orders"
@@ -265,6 +265,7 @@ Module awsVolusionAPIModule
                     fnDebug(Msg, 5)
                     frmWebDownLoad.lblMsg.Text = Msg
                     frmMain.lblMsg.Text = Msg
+                    TheFiles(X) = ""
                     GoTo ErrorSkip
                 Else
                     Sleep(sleepTime)
