@@ -21,7 +21,7 @@ Module awsWooCommerceProductAddNew
         Return DecodePSWD(FormStores.txtPW(ThisStoreNdx).Text)
     End Function
     ''' <summary>
-    ''' Cache of attribute terms, keyed by uppercased option text, filled by CreateAttributeTerm. As
+    ''' Cache of attribute terms, keyed by attribute id and uppercased option text, filled by CreateAttributeTerm. As
     ''' a module field it lives for the whole run and is shared by every product uploaded.
     ''' </summary>
     Public WCTermsDict As Dictionary(Of String, String)
@@ -87,6 +87,9 @@ Module awsWooCommerceProductAddNew
 
                 Dim wcDepartmentObjects = New WCObject(wcDepartment)
                 GetCategories(wcDepartmentObjects, pOutReason)
+                If CategoryNameUCDict Is Nothing Then
+                    Throw New Exception(pOutReason)
+                End If
             End If
             Dim catNum As String
             ' Matching on the uppercased name lets "Shoes" and "SHOES" resolve to the same
@@ -415,12 +418,13 @@ business_exit:
     ''' <summary>
     ''' Makes sure a color or size option exists as a term of the given attribute before a variation
     ''' refers to it. Known options are answered from WCTermsDict without a REST call. Keys hold
-    ''' only the uppercased option text, so "red" and "Red" share an entry, and a size and a color
-    ''' spelled the same also share one. pAttributeId is ByVal, so changes to it never reach the
+    ''' the attribute id and the uppercased option text, so "red" and "Red" share an entry, but a
+    ''' size and a color spelled the same do not. pAttributeId is ByVal, so changes to it never reach the
     ''' caller.
     ''' </summary>
     Private Function CreateAttributeTerm(ByVal pAttributeId As Integer, ByVal pOption As String, ByVal wc As WCObject, Optional IsColor As Boolean = True, Optional ByRef pOutReason As String = "") As Boolean
         pOutReason = ""
+        Dim termKey As String = pAttributeId & "|" & pOption.ToUpper
         ' On the first call the dictionary is new and empty, so the term is always sent to the
         ' shop.
         If WCTermsDict Is Nothing Then
@@ -428,8 +432,8 @@ business_exit:
         Else
             ' A cache hit returns True at once, so an option used by many products is posted only
             ' once per run.
-            If WCTermsDict.ContainsKey(pOption.ToUpper) Then
-                pAttributeId = CInt(WCTermsDict.ContainsValue(pOption.ToUpper))
+            If WCTermsDict.ContainsKey(termKey) Then
+                pAttributeId = CInt(WCTermsDict(termKey))
                 pOutReason = "Found " & pOption & "," & pAttributeId
                 CreateAttributeTerm = True
                 GoTo business_exit
@@ -445,7 +449,7 @@ business_exit:
             pApt = wc.Attribute.Terms.Add(pApt, pAttributeId)
             CreateAttributeTerm = True
             ' The Integer id is converted implicitly to String for the dictionary value.
-            WCTermsDict.Add(pOption.ToUpper, pApt.id.Value)
+            WCTermsDict.Add(termKey, pApt.id.Value)
             pOutReason = "New Term Added to dictionary " & pOption & "," & pAttributeId
         Catch ex As Exception
             pOutReason = "Create Attribute Term Err=" & Err.Number & " " & ex.Message
@@ -458,7 +462,7 @@ business_exit:
             If pOutReason.Contains("A term with the name provided already exist") Then
                 fnDebug("Create Attribute Term err=" & CreateAttributeTerm & " " & pOutReason, 6)
 
-                WCTermsDict.Add(pOption.ToUpper, pAttributeId)
+                WCTermsDict.Add(termKey, pAttributeId)
                 CreateAttributeTerm = True
                 pOutReason = "Existing Term Added to dictionary " & pOption & "," & pAttributeId
             Else
@@ -474,8 +478,8 @@ business_exit:
 
     ''' <summary>
     ''' Finds or creates the variable product and its variations. It searches the shop by the shared
-    ''' Item value: a single hit is reused, several hits are narrowed to an exact name match, and no
-    ''' hit creates a new product. It then sets categories and color/size attributes and adds or
+    ''' Item value: a single hit is reused only if its name matches exactly, several hits are narrowed
+    ''' to an exact name match, and no match creates a new product. It then sets categories and color/size attributes and adds or
     ''' updates the product. Each variant is then matched by SKU against the product's variations
     ''' and added, updated or left alone. A final Update saves the variation ids. Returns False on
     ''' an ambiguous match or any uncaught error.
@@ -506,7 +510,7 @@ business_exit:
             Dim foundProduct2 As New List(Of Integer)
             'use the name to find existing and get id from it
             'if the id exists then use it, otherwise add it
-            If foundProduct IsNot Nothing AndAlso foundProduct.Count = 1 Then
+            If foundProduct IsNot Nothing AndAlso foundProduct.Count = 1 AndAlso foundProduct(0).name.ToUpper = QBPOSCommon.Item.ToUpper Then
                 pProductID = foundProduct(0).id
                 If foundProduct(0).images Is Nothing Then
                     foundProduct(0).images = New List(Of WooCommerceNET.WooCommerce.v3.ProductImage)
@@ -560,9 +564,9 @@ business_exit:
             ' Covers calls that did not come through WooCommerceAddProducts. Reloading also
             ' rebuilds CategoryNameUCDict.
             If allCategories Is Nothing Then
-                GetCategories(wcParentObjects)
+                GetCategories(wcParentObjects, pOutReason)
                 If allCategories Is Nothing Then
-                    i += 0
+                    Throw New Exception(pOutReason)
                 Else
                     If allCategories.Count = 0 Then
                         i += 0
@@ -672,7 +676,17 @@ business_exit:
                 ' locally instead of with a request per variant.
                 If pDoGetAllVars Then
                     'get the variations for this new plus current product
-                    UploadedProduct = wcParentObjects.Product.Variations.GetAll(pProduct.id)
+                    UploadedProduct = New List(Of WooCommerceNET.WooCommerce.v3.Variation)
+                    Dim varPage As Integer = 1
+                    Dim varBatch As List(Of WooCommerceNET.WooCommerce.v3.Variation)
+                    Do
+                        Dim varParms As New Dictionary(Of String, String) From {{"per_page", "100"}, {"page", varPage.ToString}}
+                        varBatch = wcParentObjects.Product.Variations.GetAll(pProduct.id, varParms)
+                        If varBatch IsNot Nothing Then
+                            UploadedProduct.AddRange(varBatch)
+                        End If
+                        varPage += 1
+                    Loop While varBatch IsNot Nothing AndAlso varBatch.Count > 0
                 End If
                 Dim ndx As Integer = 0
                 For Each createProductVarOpt In pVariants
@@ -687,14 +701,18 @@ business_exit:
                     ' option names an existing term.
                     VariationsAttributes = New List(Of VariationAttribute)()
                     If createProductVarOpt.Color <> "" Then
-                        CreateAttributeTerm(colorAttributeId.Value, createProductVarOpt.Color, wcParentObjects)
+                        If Not CreateAttributeTerm(colorAttributeId.Value, createProductVarOpt.Color, wcParentObjects, True, pOutReason) Then
+                            Throw New Exception(pOutReason)
+                        End If
                         VariationsAttributes.Add(New VariationAttribute With {
                                                      .id = colorAttributeId,
                                                      .name = "Color",
                                                      .option = createProductVarOpt.Color})
                     End If
                     If createProductVarOpt.Size <> "" Then
-                        CreateAttributeTerm(sizeAttributeId.Value, createProductVarOpt.Size, wcParentObjects, False)
+                        If Not CreateAttributeTerm(sizeAttributeId.Value, createProductVarOpt.Size, wcParentObjects, False, pOutReason) Then
+                            Throw New Exception(pOutReason)
+                        End If
                         VariationsAttributes.Add(New VariationAttribute With {
                                                      .id = sizeAttributeId,
                                                      .name = "Size",
@@ -801,7 +819,8 @@ business_exit:
 
                             fnDebug(pOutReason, 5, , , True)
                             ' Duplicate-SKU and existing-variation errors are recognised and never
-                            ' stop the debugger. Every other error does when MyTesting is on.
+                            ' stop the debugger. Every other error does when MyTesting is on, and then
+                            ' fails the product.
                             If pOutReason.Contains("duplicated SKU") Then
                                 i += 0
                             ElseIf pOutReason.Contains("Cannot create existing product_variation") Then
@@ -810,6 +829,7 @@ business_exit:
                                 If MyTesting Then
                                     Stop
                                 End If
+                                Throw New Exception(pOutReason, ex)
                             End If
                         End Try
                     Else
@@ -878,8 +898,8 @@ cExit:
     ''' Reads every shop category page by page and resets both allCategories and CategoryNameUCDict.
     ''' It asks for 10 at a time with a growing offset until a page comes back empty. With 23
     ''' categories it reads offsets 0, 10 and 20 (10, 10 and 3 rows), gets an empty page at 30 and
-    ''' stops with Ofs = 30. Returns True when at least one page was read. On an exception, the
-    ''' pages already read stay in both collections.
+    ''' stops with Ofs = 30. Returns True when at least one page was read. On an exception, both
+    ''' collections are set to Nothing.
     ''' </summary>
     Public Function GetCategories(wc As WCObject,
                                Optional ByRef pOutReason As String = "") As Boolean
@@ -919,6 +939,8 @@ cExit:
             Next
         Catch ex As Exception
             pOutReason = "Get Categories Err=" & Err.Number & " " & ex.Message
+            allCategories = Nothing
+            CategoryNameUCDict = Nothing
             If ex.InnerException IsNot Nothing Then
                 pOutReason = pOutReason & " " & ex.InnerException.Message
             End If
