@@ -637,8 +637,8 @@ vbeHndlr:
     ''' Reads the current item's POS fields into ChannelAdvsiorSyncItemAR and builds its submit
     ''' fragment in useCAItemSyncAddedtoXML. Image, custom attribute and quantity parts are filled
     ''' directly in the text, and parts left empty are removed. Array values are escaped through
-    ''' XMLReplaceFldToXML at the end; text put straight into the fragment does not go through that
-    ''' pass. Returns True, or False after reporting an error.
+    ''' XMLReplaceFldToXML at the end; text put straight into the fragment is escaped with it as it
+    ''' is inserted. Returns True, or False after reporting an error.
     ''' </summary>
     Private Function CAPutDataIntoArrayFromFlds() As Boolean
         Dim lAPICntr As Integer
@@ -751,7 +751,7 @@ vbeHndlr:
                     ' Each image also writes its URL into the array slot, so after the loop the
                     ' slot holds the last image's URL.
                     ChannelAdvsiorSyncItemAR(CAImageFileNameORURLEn) = lVal & lKWVal
-                    useCAItemSyncAddedtoXML = Replace(useCAItemSyncAddedtoXML, "%ImageFileNameORURL%", lVal & lKWVal, 1, 1)
+                    useCAItemSyncAddedtoXML = Replace(useCAItemSyncAddedtoXML, "%ImageFileNameORURL%", XMLReplaceFldToXML(lVal & lKWVal), 1, 1)
                     useCAItemSyncAddedtoXML = Replace(useCAItemSyncAddedtoXML, "%ImagePlacementName%", lPOSImageKW, 1, 1)
                 End If
             Next
@@ -803,7 +803,7 @@ vbeHndlr:
                         ' Name, entries Size/L and Color/Red, and a spare that is removed below.
                         useCAItemSyncAddedtoXML = Replace(useCAItemSyncAddedtoXML, CAItemSyncClassAttrInfoCon, CAItemSyncClassAttrInfoCon & CAItemSyncClassAttrInfoCon)
                         lKWFldPosition += 1 'increase to search fields to replace the field template KWs with data
-                        useCAItemSyncAddedtoXML = Replace(Replace(Replace(useCAItemSyncAddedtoXML, "%ClassName%", lCustFldClassName, 1, 1), CAClassAttrNameKW, lCustFldName, 1, 1), "%ClassAttrVal%", lCustFldVal, 1, 1)
+                        useCAItemSyncAddedtoXML = Replace(Replace(Replace(useCAItemSyncAddedtoXML, "%ClassName%", XMLReplaceFldToXML(lCustFldClassName), 1, 1), CAClassAttrNameKW, XMLReplaceFldToXML(lCustFldName), 1, 1), "%ClassAttrVal%", XMLReplaceFldToXML(lCustFldVal), 1, 1)
                         Call fnDebug("CA Put Data Into Array Custom Fields Did Rep " & useCAItemSyncAddedtoXML)
                         lAPICntr = lAPICntr
                     End If
