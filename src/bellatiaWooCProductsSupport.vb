@@ -60,7 +60,7 @@ Module bellatiaWooCProductsSupport
     ''' </summary>
     Public Function WCpAddProductFromQBPOS(ByVal pItemRet As Interop.qbposfc4.IItemInventoryRet, Optional ByRef pOutReason As String = "") As Boolean
 
-        Dim Quit As Boolean
+        Dim Quit As Boolean = True
 
         Dim Value As String = ""
         Dim ProductID As String
@@ -234,7 +234,7 @@ Module bellatiaWooCProductsSupport
 
             theWCProductID = aCat(0)("id")
 
-            TheWCNameId = aobjectsku("id")
+            TheWCNameId = aCat(0)("id")
 
             WhereAT = "6. WC Add Products 6." & vbTab & "Update Attribs for variation? Need ProductID from above PUT /wc/v2/products/1022773 id=" & theWCProductID
             ' Removes the "slug":"%slug%", pair so the PUT does not resend a slug. For example,
@@ -542,9 +542,9 @@ Module bellatiaWooCProductsSupport
 
 
             Else
-                ' A failed call that returned a body other than "[]" is reported as Not Found. An
-                ' empty array is reported with the API's own reason.
-                If pOutJSON <> "[]" Then
+                ' A failed call that returned "[]" is reported as Not Found. Any other body is
+                ' reported with the API's own reason.
+                If pOutJSON = "[]" Then
                     pOutReason = $"Not Found {pProductID}"
                     Exit Try
                 Else
@@ -555,9 +555,12 @@ Module bellatiaWooCProductsSupport
                 End If
             End If
 
-            ' Strips the surrounding brackets, assuming exactly one product came back.
-            pOutJSON = Mid(pOutJSON, 2, pOutJSON.Length - 2)
-            pOutJObject = JObject.Parse(pOutJSON)
+            ' A list response yields its first product. A single object is parsed as it is.
+            If pOutJSON.StartsWith("[") Then
+                pOutJObject = CType(JArray.Parse(pOutJSON)(0), JObject)
+            Else
+                pOutJObject = JObject.Parse(pOutJSON)
+            End If
             ' Keeps only the text before the first space. For example, "Tee Shirt Red" gives
             ' "Tee".
             pOutItemName = pOutJObject("name").ToString.Split(Chr(32))(0)
@@ -613,18 +616,18 @@ Module bellatiaWooCProductsSupport
         If SlugSanitize <> "" Then
 
 
-            ' A run of three spaces collapses to one before hyphenation. For example, "a   b"
-            ' becomes "a-b", but two spaces still give "a--b".
-            SlugSanitize = SlugSanitize.Replace("   ", " ").Replace(" ", " ").Replace(" ", "-")
+            ' Runs of two or three spaces collapse to one before hyphenation. For example, "a   b"
+            ' and "a  b" both become "a-b".
+            SlugSanitize = SlugSanitize.Replace("   ", " ").Replace("  ", " ").Replace(" ", "-")
 
-            ' Hyphenation has already happened, so spaces inserted by rep stay as spaces. With
-            ' pSingleRepChar "", "C# Guide" becomes "c Sharp-guide". With the default, "C++ Tips"
-            ' becomes "c---tips".
+            ' Hyphenation has already happened, so rep words are lowercased and their spaces
+            ' hyphenated. With pSingleRepChar "", "C# Guide" becomes "c-sharp-guide". With the
+            ' default, "C++ Tips" becomes "c---tips".
             For itmCount = 0 To CInt(sc.Length - 1)
                 If pSingleRepChar <> "" Then
                     SlugSanitize = SlugSanitize.Replace(sc(itmCount), pSingleRepChar)
                 Else
-                    SlugSanitize = SlugSanitize.Replace(sc(itmCount), rep(itmCount))
+                    SlugSanitize = SlugSanitize.Replace(sc(itmCount), rep(itmCount).ToLower.Replace(" ", "-"))
                 End If
             Next
 
