@@ -270,7 +270,7 @@ Friend Class frmAbout
         '------------------------------------------------------------
         ' Open RegKey Under KeyRoot {HKEY_LOCAL_MACHINE...}
         '------------------------------------------------------------
-        rc = RegOpenKeyEx(KeyRoot, KeyName, 0, KEY_ALL_ACCESS, hKey) 'Open Registry Key
+        rc = RegOpenKeyEx(KeyRoot, KeyName, 0, KEY_QUERY_VALUE, hKey) 'Open Registry Key
 
         If rc <> ERROR_SUCCESS Then GoTo GetKeyError ' Handle Error
 
@@ -299,11 +299,11 @@ Friend Class frmAbout
             Case REG_DWORD 'Double Word Registry Key Data Type
                 Dim i2 As Integer
                 i2 = Len(tmpVal)
-                ' The characters are walked from last to first, and each one is hexed without
-                ' padding. Codes 2C,01,00,00 give "0"&"0"&"1"&"2C"="0012C", which Format turns
+                ' The characters are walked from last to first, and each one is hexed and padded
+                ' to two digits. Codes 2C,01,00,00 give "00"&"00"&"01"&"2C"="0000012C", which Format turns
                 ' into 300. The digits are appended to KeyVal as passed in.
                 For hDepth = i2 To 1 Step -1 'Convert Each Bit
-                    KeyVal = KeyVal & Hex(Asc(Mid(tmpVal, hDepth, 1))) 'Build Value Char. By Char.
+                    KeyVal = KeyVal & Strings.Right("0" & Hex(Asc(Mid(tmpVal, hDepth, 1))), 2) 'Build Value Char. By Char.
                 Next
                 KeyVal = Microsoft.VisualBasic.Compatibility.VB6.Support.Format("&h" & KeyVal, "") 'Convert Double Word To String
         End Select
