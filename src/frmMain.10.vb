@@ -398,14 +398,14 @@ E1:
                 ' From here until On Error GoTo 0, a failing lookup on a control does not stop the
                 ' scan; execution continues with the next statement.
                 On Error Resume Next
-                KeepThisControlName = ControlReference.Name
+                KeepThisControlName = aFormName.Name
                 ' A blank name sends the scan straight to the next control.
                 If KeepThisControlName = "" Then
                     'this would crash it on error resume next tries to form.controls.form.name is invalid
                     GoTo DCCNextControl
                 End If
                 ControlReference = GetBaseContainter((aFormName.Parent), pContainterName)
-                ControlReference = ControlReference.Name
+                ContainerName = ControlReference.Name
                 If ContainerName = "" Then
                     GoTo DCCNextControl
                 End If
@@ -421,6 +421,7 @@ E1:
                             aCtl(iMax) = aFormName
                             aCtlIndex(iMax) = ctlIndex
                             aCtlValueOf(iMax) = FromSrcCtl
+                            iMax += 1
                         End If
                     End If
                 End If
