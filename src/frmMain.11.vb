@@ -219,7 +219,7 @@ L3:
         ' A file name passed in bypasses the list box entirely.
         If Len(pFFn) > 0 Then
             TheFileName = pFFn
-            ProcessTheFile(TheFileName, "")
+            DoShipAccountBol = ProcessTheFile(TheFileName, "")
             GoTo SkipFileDialoger
         End If
 
@@ -234,7 +234,7 @@ L3:
                 k += 1
                 TheFileName = filXLS.Path & "\" & filXLS.Items(j)
 
-                ' Outside testing, the result of ProcessTheFile is not checked. In testing, a
+                ' Outside testing, a failed ProcessTheFile does not end the run early. In testing, a
                 ' failure with retB = 2 (Cancel) goes straight to LSubEnd.
                 If Not (MyTesting) Then
                     If FileTakenBol Then
@@ -246,12 +246,13 @@ L3:
                     End If
                     FileTakenBol = True
 
-                    ProcessTheFile(TheFileName, "")
+                    DoShipAccountBol = ProcessTheFile(TheFileName, "")
                     Exit For
                 End If
 
                 FileTakenBol = True
-                If Not ProcessTheFile(TheFileName, "") Then
+                DoShipAccountBol = ProcessTheFile(TheFileName, "")
+                If Not DoShipAccountBol Then
                     If retB = 2 Then
                         GoTo LSubEnd
                     End If
@@ -284,6 +285,7 @@ LSubEnd:
 ' Also the landing point for runs that end with no file processed or with a second file refused.
 LSubExit:
         fnDebug("Do the file Exit " & CStr(DoShipAccountBol), 5, False, True, True, False, False, 100000, 10000000L)
+        DoTheFile = DoShipAccountBol
         Exit Function
 
 L2:
@@ -291,8 +293,7 @@ L2:
         Erd = Err.Description
         Msg = "Do The File Err=" & Ern & " " & Erd
         ' Error 70 (permission denied) is treated as a locked file. No (7) calls CloseEnd, and
-        ' Cancel (2) leaves the function with retB = 2. Yes falls through to the general error
-        ' report and, outside testing, does not retry.
+        ' Cancel (2) leaves the function with retB = 2. Yes (6) retries the failing line.
         If Ern = 70 Then
             retB = (MyMsgBox(TheFFN & " File is locked by another process, please free it then hit yes, No to terminate", vbYesNoCancel, "", Nothing, Nothing, Nothing))
             If retB = 7 Then
@@ -300,6 +301,9 @@ L2:
             End If
             If retB = 2 Then
                 Exit Function
+            End If
+            If retB = 6 Then
+                Resume
             End If
         End If
         If MyTesting Then
