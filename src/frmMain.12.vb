@@ -13,6 +13,7 @@ Partial Friend Class frmMain
         Dim gCnt As Short = 0
         Dim ff As String
 
+        On Error GoTo UnexpectedError
         pOutReason = ""
         retB = 0
         TheFFN = pFFn  'full file and path
