@@ -574,7 +574,7 @@ Partial Class frmMain
         '
         Me._optCustFLNamePhone_0.AutoSize = True
         Me._optCustFLNamePhone_0.BackColor = System.Drawing.SystemColors.Control
-        Me._optCustFLNamePhone_0.Cursor = System.Windows.Forms.Cursors.WaitCursor
+        Me._optCustFLNamePhone_0.Cursor = System.Windows.Forms.Cursors.Default
         Me._optCustFLNamePhone_0.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me._optCustFLNamePhone_0.ForeColor = System.Drawing.SystemColors.ControlText
         Me._optCustFLNamePhone_0.Location = New System.Drawing.Point(8, 54)
@@ -586,7 +586,7 @@ Partial Class frmMain
         Me._optCustFLNamePhone_0.Text = "First Last Phone (only alphnumerics)"
         Me.ToolTip1.SetToolTip(Me._optCustFLNamePhone_0, "First space last and phone digits")
         Me._optCustFLNamePhone_0.UseVisualStyleBackColor = False
-        Me._optCustFLNamePhone_0.UseWaitCursor = True
+        Me._optCustFLNamePhone_0.UseWaitCursor = False
         '
         '_optCustLFName_0
         '
