@@ -9,9 +9,9 @@ Partial Friend Class frmMain
     Public txtOrderStatusCodesIgnore As List(Of TextBox)
 
     ''' <summary>
-    ''' Runs one import pass and returns bAllDone, which only the list branch sets True, and only
-    ''' when every selected file went through DoIt without failing. A single-file run, a cancel, a
-    ''' failed requirements check and the error handler all return whatever bAllDone holds when they
+    ''' Runs one import pass and returns bAllDone, which is set True only when the single file or
+    ''' every selected list file went through DoIt without failing. A cancel, a failed
+    ''' requirements check and the error handler all return whatever bAllDone holds when they
     ''' reach PDI_Exit. pOutReason carries the failure text back to the caller.
     ''' </summary>
     Public Function PreDoIt(Optional ByVal pFn As String = "", Optional ByRef pOutReason As String = "") As Boolean
@@ -152,7 +152,7 @@ Partial Friend Class frmMain
                         sAR = Split(sTmp, ",") 'array of values to set in the row
                         Ndx = UBound(sAR)
                         If Ndx > UBound(sOrderStatusAsAR, 2) Then
-                            ReDim Preserve sOrderStatusAsAR(iRow, Ndx)
+                            ReDim Preserve sOrderStatusAsAR(UBound(sOrderStatusAsAR, 1), Ndx)
                         End If
 
                         ' When the split yields no elements, Ndx stays -1, so the copy loop does
@@ -228,14 +228,14 @@ Partial Friend Class frmMain
             sAR = Split(sDel2, ",")
             Ndx = UBound(sAR)
             ' For one code the whole text is stored in slot 0 with count 1. For "A,B,C" the array
-            ' holds three codes and IgnoreCodesNdx ends at 2, because the Else branch assigns Ndx.
+            ' holds three codes and IgnoreCodesNdx ends at 3, because the Else branch assigns Ndx + 1.
             IgnoreCodesNdx = Ndx + 1 'if just one value Ndx 0 and codescndx should be 1
             If Ndx = 0 Then
                 IgnoreCodesAR(0) = txtOrderStatusCodesIgnore(ThisStoreNdx).Text
                 IgnoreCodesNdx = 1
             Else
                 IgnoreCodesAR = VB6CopyArray(sAR)
-                IgnoreCodesNdx = Ndx
+                IgnoreCodesNdx = Ndx + 1
             End If
         End If
 
@@ -306,6 +306,7 @@ Partial Friend Class frmMain
             End If
             TheFFN = sTmp
             sLastFile = sTmp
+            OrigFFn = sTmp
             If DoIt(sTmp, pOutReason) = False Then
                 Cursor.Current = Cursors.Default
                 cmdGo.Enabled = True
@@ -320,6 +321,7 @@ Partial Friend Class frmMain
                 lblMsg.Text = Msg
                 GoTo PDI_Exit
             End If
+            bAllDone = True
         Else
 
             WhereAT = "PDI, 11111 "
@@ -374,6 +376,7 @@ Partial Friend Class frmMain
                 MyMsgBox("Nothing selected (2) ", MsgBoxStyle.Information, "VelmeLor", Nothing, Nothing, Nothing)
                 Cursor.Current = Cursors.Default
                 pOutReason = "Nothing Selected"
+                bAllDone = False
                 GoTo PDI_Exit
             End If
         End If
@@ -463,6 +466,7 @@ PDI_Skip_all_but_Q:
                         Exit For
                     End If
                 Next J
+                If J = 0 Then J = Len(OrigFFn) + 1
                 sDel2 = VB.Left(OrigFFn, J - 1) ' lop off the dot
                 sTmp = GetDateTimeString(Nothing, Nothing, Nothing, Nothing)
                 sNewName = sDel2 & sTmp & Mid(OrigFFn, J)
@@ -507,7 +511,7 @@ L3:
 
         ErrorLogHandling.DoErrorsNoReturn(Msg, "CRITICAL" & vbTab & Msg, "Click YES to continue, NO to terminate", MsgBoxStyle.YesNo, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
         ' Other errors are reported and the method exits through PDI_Exit. That returns the
-        ' current bAllDone, which is still False unless the list loop had already finished.
+        ' current bAllDone, which is still False unless the import had already finished.
         Resume PDI_Exit
 
     End Function
