@@ -39,6 +39,10 @@ Partial Friend Class frmMain
 
         fnDebug("DMH Name=" & useMapName, 5, False, True, True, False, False, 100000, 10000000L)
 
+        If Len(useMapName) = 0 Then
+            useMapName = MapPath & cboCart(ThisStoreNdx).Text & ".map"
+        End If
+
         ' Example: "Shop" has no backslash, so it becomes MapPath & "Shop", and having no dot it
         ' then gets ".MAP". A name with any dot anywhere in it is treated as already having an
         ' extension.
@@ -52,10 +56,6 @@ Partial Friend Class frmMain
         sarCnt = UBound(sAR)
         If sarCnt = 0 Then  'no file extension
             useMapName = useMapName & ".MAP"
-        End If
-
-        If Len(useMapName) = 0 Then
-            useMapName = MapPath & cboCart(ThisStoreNdx).Text & ".map"
         End If
 
         lookingToChange = useMapName
