@@ -84,9 +84,9 @@ Partial Friend Class frmMain
         '/*******************************************
 
         If DoingXLS Then
-            ' For Excel, the end is reached once the row counter passes the worksheet's used-range
+            ' For Excel, the end is reached once the row counter reaches the worksheet's used-range
             ' row count. For text, the stream's AtEndOfStream decides.
-            If CommonM.InCnt > CType(ExcelStuffM.WS, Excel._Worksheet).UsedRange.Rows.Count Then
+            If CommonM.InCnt >= CType(ExcelStuffM.WS, Excel._Worksheet).UsedRange.Rows.Count Then
                 iEof = True
                 CommonM.SysFileNoMoreData = iEof
             End If
@@ -218,6 +218,11 @@ Partial Friend Class frmMain
             Row = CommonM.InCnt
         Else
             CommonM.WhereAT = "get Rec -   XLS"
+            If iEof Then
+                Flds = VB6CopyArray(nxtFlds)
+                ReDim nxtFlds(UBound(nxtFlds))
+                GoTo L1
+            End If
             ' Excel reading advances Row to InCnt + 1 and takes columns A to AZ of that row, at
             ' most 52 cells.
             Row = CommonM.InCnt
@@ -407,7 +412,9 @@ L3:
                 Exit Function
             End If
             s = sFNam & txtArchiveFN.Text
-            ArchiveOpen(s)
+            If Not ArchiveOpen(s) Then
+                Exit Function
+            End If
         End If
         ReDim e(iArchiveNames - 1)
 
@@ -471,7 +478,6 @@ L0:
             Conn.Open("PROVIDER=Microsoft.Jet.OLEDB.4.0;" &
             "Data Source=" & pFn & ";")
 
-            ArchiveOpened = True
             Rs = Conn.Execute("SELECT * FROM Orders WHERE '[Orders ID]' = 'DFD';")
             e = Rs.Fields.Count
             ReDim ArchiveNmAR(e)
@@ -483,6 +489,7 @@ L0:
             Next
 
             iArchiveNames = e
+            ArchiveOpened = True
         End If
 
         ArchiveOpen = True
