@@ -42,7 +42,7 @@ Partial Friend Class frmMain
 
                 If ln <> "" OrElse retB = 2 Then Exit For
 
-                If retB = 1 Then Exit Function
+                If retB = 1 Then GoTo DoTheFileOpenErrNoDta
                 Continue For
 
             Next
@@ -140,7 +140,7 @@ Partial Friend Class frmMain
                     CloseWmsg(Msg)
                 End If
 
-                If ln = "" AndAlso retB = 2 Then Exit Function
+                If ln = "" AndAlso retB = 2 Then GoTo DoTheFileOpenErrNoDta
 
             Loop
 
@@ -163,7 +163,7 @@ Partial Friend Class frmMain
             For fldNdx = InCnt To 99
                 ln = GetRec(False) 'Altgh reading many records seems not to go past the first record
 
-                If ln = "" AndAlso retB = 2 Then Exit Function
+                If ln = "" AndAlso retB = 2 Then GoTo DoTheFileOpenErrNoDta
 
                 s = Trim(Join(nxtFlds, " "))
                 If Len(s) > 4 Then 'sometimeds there is an empty line
@@ -175,7 +175,7 @@ Partial Friend Class frmMain
             Next
             Msg = "Hdr Row not found"
             DoErrorsNoReturn(Msg, "ERROR" & vbTab & vbTab & vbTab & vbTab & Msg)
-            Exit Function
+            GoTo DoTheFileOpenErrNoDta
         End If
 
         ' With a known header row ahead of the current record, the records before it are read and
@@ -185,7 +185,7 @@ Partial Friend Class frmMain
             For fldNdx = InCnt To HdrRow - 1
                 ln = GetRec(False)
 
-                If ln = "" AndAlso retB = 2 Then Exit Function
+                If ln = "" AndAlso retB = 2 Then GoTo DoTheFileOpenErrNoDta
             Next
         End If
 
@@ -194,12 +194,12 @@ Partial Friend Class frmMain
         If Strings.Left(nxtFlds(1), Len("AaaTeXdownload")) = "AaaTeXdownload" OrElse ln = "" Then
             ln = GetRec(True) 'have to read in the first record to make everything start OK
 
-            If ln = "" AndAlso retB = 2 Then Exit Function
+            If ln = "" AndAlso retB = 2 Then GoTo DoTheFileOpenErrNoDta
 
             If Strings.Left(nxtFlds(1), Len("AaaTeXdownload")) = "AaaTeXdownload" OrElse ln = "" Then
                 ln = GetRec(True) 'have to read in the 3rd record to make everything start OK
 
-                If ln = "" AndAlso retB = 2 Then Exit Function
+                If ln = "" AndAlso retB = 2 Then GoTo DoTheFileOpenErrNoDta
             End If
 
         End If
@@ -209,7 +209,7 @@ Partial Friend Class frmMain
         If Strings.Left(UCase(nxtFlds(1)), Len("SELECT ")) = "SELECT " Then
 
             ln = GetRec(True) 'have to read in the 2nd record to make good prompts
-            If ln = "" AndAlso retB = 2 Then Exit Function
+            If ln = "" AndAlso retB = 2 Then GoTo DoTheFileOpenErrNoDta
 
         End If
 
@@ -270,7 +270,7 @@ DoTheFileOpenErrNoDtaErr:
 
         DoErrorsNoReturn(Msg, "CRITICAL" & vbTab & InCntWorkingOn & vbTab & vbTab & vbTab & Msg)
 
-        Exit Function
+        Resume DoTheFileOpenDone
 
 DoTheFileOpenErr:
 
@@ -334,6 +334,7 @@ DoTheFileOpenErr:
             Exit Function
 
         End If
+        GetTransType = True
     End Function
 
     Public Function SetTaxStuff(pWhere As String, Optional ByRef pOutReason As String = "") As Boolean
