@@ -329,7 +329,7 @@ Partial Class frmMain
         Me._lblLastOrder_4.Cursor = System.Windows.Forms.Cursors.Default
         Me._lblLastOrder_4.Font = New System.Drawing.Font("Arial", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me._lblLastOrder_4.ForeColor = System.Drawing.SystemColors.ControlText
-        Me._lblLastOrder_4.Location = New System.Drawing.Point(8, 424)
+        Me._lblLastOrder_4.Location = New System.Drawing.Point(8, 440)
         Me._lblLastOrder_4.Name = "_lblLastOrder_4"
         Me._lblLastOrder_4.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me._lblLastOrder_4.Size = New System.Drawing.Size(193, 17)
