@@ -464,12 +464,11 @@ Partial Friend Class frmMain
 
                                 ' If the existing date is not a valid date, JunkDate stays at
                                 ' OADate 0, so the dates never match. If TheDate itself is not
-                                ' a date, CDate raises an exception and the Catch block ends
-                                ' the import.
+                                ' a date, the order is not treated as a true duplicate.
                                 Dim JunkDate As Date = Date.FromOADate(0)
                                 If IsDate(t) Then JunkDate = CDate(t)
 
-                                If UCase(s) = UCase(CommonM.TheName) AndAlso JunkDate = CDate(CommonM.TheDate) Then
+                                If UCase(s) = UCase(CommonM.TheName) AndAlso IsDate(CommonM.TheDate) AndAlso JunkDate = CDate(CommonM.TheDate) Then
                                     CommonM.Msg = "Skipping Duplicate Order # " & DocNumWithPrefix & " for cust=" & CommonM.TheName & ", Date=" & CommonM.TheDate & ", Type=" & SaveOrderType
                                     If ErrorLogHandling.WriteLogFormated(CommonM.TheName, DocNumWithPrefix, CommonM.InCntWorkingOn, CommonM.Msg, aaaBase.DoingTrnsFull, "INFO", "", "", "", False) Then i = i
                                     ' Setting SkipOrder to this raw document number makes
@@ -774,11 +773,11 @@ Partial Friend Class frmMain
                     ElseIf optOrderNoSplitLast.Checked Then
                         If i2 > 0 Then UseDocNum = CommonM.sAR(i2)
                     ElseIf optOrderNoSplitUse.Checked Then
-                        If CDbl(txtOrderNoField.Text) >= i2 Then
+                        If CDbl(txtOrderNoField.Text) > i2 + 1 Then
                             CommonM.Msg = "Order No Field " & txtOrderNoField.Text & " > number of fields " & (i2 + 1)
                             ErrorLogHandling.DoErrorsNoReturn(CommonM.Msg, "WARNING" & vbTab & CommonM.InCntWorkingOn & vbTab & CommonM.Msg, "Click YES to continue, NO to terminate", MsgBoxStyle.YesNo, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
                         End If
-                        If i2 > 0 Then UseDocNum = CommonM.sAR(CInt(Val(txtOrderNoField.Text) - 1))
+                        If i2 > 0 AndAlso Val(txtOrderNoField.Text) <= i2 + 1 Then UseDocNum = CommonM.sAR(CInt(Val(txtOrderNoField.Text) - 1))
                     End If
                     If UseDocNum <> tDocNum Then PutFldIfThere(UseDocNum, pgmFDocNum, 0)
                 End If
@@ -913,9 +912,9 @@ HaveCust:
                                 QBPhonesAR(1) = QBPhone
                             ElseIf optQBPOSNamePhone2.Checked Then
                                 QBPhonesAR(2) = QBPhone
-                            ElseIf optQBPOSNamePhone1.Checked Then
+                            ElseIf optQBPOSNamePhone3.Checked Then
                                 QBPhonesAR(3) = QBPhone
-                            ElseIf optQBPOSNamePhone1.Checked Then
+                            ElseIf optQBPOSNamePhone4.Checked Then
                                 QBPhonesAR(4) = QBPhone
                             ElseIf optQBPOSNamePhoneAny.Checked Then
                                 QBPhonesAR = Nothing
@@ -1128,18 +1127,19 @@ HaveCust:
                                             End If
 NextCust:
                                             CommonM.WhereAT = "PI - Next Cust M "
+                                            CustDescNdx += 1
                                         Next
 
                                         ' With no deciding match, the use-first option takes
                                         ' MyCust(1), since a Collection starts at 1. The ask
-                                        ' option shows the candidates. That path always ends
-                                        ' the import through Done, returning True only when
-                                        ' retB is 0 or 1.
+                                        ' option shows the candidates. Unless one is picked,
+                                        ' that path ends the import through Done, returning
+                                        ' True only when retB is 0 or 1.
                                         If Not bFound Then
                                             If optQBPOSNameIfDupUse1st.Checked Then
                                                 FoundCustRet = MyCust(1)
-                                            ElseIf optQBPOSNameIfDupUse1st.Checked Then
-                                                i = CustomerCollection.Count
+                                            ElseIf optQBPOSNameIfDupUseLast.Checked Then
+                                                i = MyCust.Count
                                                 FoundCustRet = MyCust(i)
                                             ElseIf optQBPOSNameIfDupAsk.Checked Then
                                                 CommonM.Msg = "Customer query resulting in multiple hits - do not know which to use for" & vbCrLf & vbCrLf & mUseCustNm & vbCrLf & vbCrLf & "Pick from list?, Row=" & CommonM.InCntWorkingOn
@@ -1149,20 +1149,22 @@ NextCust:
                                                     i2 = 1
                                                     For i = 0 To CustDescNdx - 1
                                                         s = Trim(CustDescAR(i))
-                                                        If s <> "" Then CommonM.Msg = (i + 1) & " " & s
+                                                        If s <> "" Then CommonM.Msg &= vbCrLf & (i + 1) & " " & s
                                                     Next
                                                     ErrorLogHandling.WriteLog(CommonM.Msg, False, "", "", "", "", "", "")
                                                     s = ""
-                                                    Do While Not (IsNumeric(s) AndAlso Val(s) > 0 AndAlso Val(s) < CustDescNdx)
+                                                    Do While Not (IsNumeric(s) AndAlso Val(s) > 0 AndAlso Val(s) <= CustDescNdx)
                                                         s = InputBox(CommonM.Msg, "", "1", -1, -1)
                                                         If s = "" Then Exit Do
-                                                        FoundCustRet = MyCust(Val(s) + 1)
+                                                        If IsNumeric(s) AndAlso Val(s) > 0 AndAlso Val(s) <= CustDescNdx Then FoundCustRet = MyCust(CInt(Val(s)))
                                                     Loop
                                                 End If
-                                                If CommonM.retB = 2 Then lblMsg.Text = "Cancelled (PIT04171B) " & CommonM.Msg
-                                                ReturnTrue = CommonM.retB = 0 OrElse CommonM.retB = 1
-                                                pOutReason = CommonM.Msg
-                                                GoTo Done
+                                                If Not (CommonM.retB = 6 AndAlso s <> "") Then
+                                                    If CommonM.retB = 2 Then lblMsg.Text = "Cancelled (PIT04171B) " & CommonM.Msg
+                                                    ReturnTrue = CommonM.retB = 0 OrElse CommonM.retB = 1
+                                                    pOutReason = CommonM.Msg
+                                                    GoTo Done
+                                                End If
                                             End If
                                         Else
                                             ' After Exit For, the For Each variable CustomerRet
@@ -1224,20 +1226,19 @@ NextCust:
                 If pOutReason <> "" Then CommonM.fnDebug("PIT, Is it done for Interface returned " & pOutReason, 5, False, True, True, False, False, 100000, 10000000)
 
                 If Not optTempPurchaseOrder.Checked Then
-                    ' When the ListID is known, the tax category is read from CustomerRet.
-                    ' That record must already be set by one of the lookups above; if it is
-                    ' Nothing, an exception ends the import in the Catch block.
+                    ' When the ListID is known, the tax category is read from CustomerRet,
+                    ' when that record has been set by one of the lookups above.
                     If aaaBase.ThisCustomerListID <> "" Then
                         CommonM.WhereAT = "PI - Next Cust M 555555555555 "
                         If optCust1Name(aaaBase.ThisStoreNdx).Checked Then
                             CustomerRet = Cust1Ret
-                            If CustomerListIDAR(i) <> "" Then
-                                Cust1ListID = CustomerListIDAR(i)
+                            If ThisCustomerNdx > -1 AndAlso CustomerListIDAR(ThisCustomerNdx) <> "" Then
+                                Cust1ListID = CustomerListIDAR(ThisCustomerNdx)
                             ElseIf CustomerRet IsNot Nothing Then
                                 aaaBase.ThisCustomerListID = CustomerRet.ListID.GetValue()
                             End If
                         End If
-                        QBPOSGetVal(CustomerRet.TaxCategory, CustTaxCategory, False, False)
+                        If CustomerRet IsNot Nothing Then QBPOSGetVal(CustomerRet.TaxCategory, CustTaxCategory, False, False)
                         Taxes.useCustTaxCategory = CustTaxCategory
                     Else
                         CommonM.WhereAT = "PI - Next Cust M 7777777777 "
@@ -1415,14 +1416,13 @@ AfterCust:
                     End If
                 End If
 
-                ' Each of the three Another amount columns is added to dTotalAnother, and the
-                ' running total is multiplied by ThisXRateToBaseDbl after each column.
+                ' Each of the three Another amount columns is multiplied by
+                ' ThisXRateToBaseDbl and added to dTotalAnother.
                 ' Example, with a rate of 1: "5" and "2.50" give 7.50.
                 For i = pgmFAnotherAmt To pgmFAnotherAmt + 3 - 1
                     s = CommonM.GetAmt(i, Nothing, 0, False, 0, "", "")
-                    If Len(s) > 0 Then dTotalAnother += CommonM.FixVal(s, False, True)
+                    If Len(s) > 0 Then dTotalAnother += CommonM.FixVal(s, False, True) * MultiCurrency.ThisXRateToBaseDbl
                     If dTotalAnother <> 0 Then sAnotherAmt = Format(dTotalAnother, "0.00")
-                    dTotalAnother *= MultiCurrency.ThisXRateToBaseDbl
                 Next
                 sLineAnotherAmt = Format(dTotalAnother, aaaBase.FormatAmt)
                 ' The Another total is also counted in the transaction's tender amount,
