@@ -68,6 +68,8 @@ Partial Friend Class frmMain
         If pOutReason <> "" Then ErrorLogHandling.DoErrorsNoReturn(pOutReason, "ERROR" & vbTab & InCntWorkingOn & vbTab & vbTab & pOutReason _
                 , "Click YES to continue, NO to terminate", MsgBoxStyle.YesNo, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
 
+        ProcessItVendorName = (pOutReason = "")
+
         fnDebug("Process It Vendor Name exit " & ProcessItVendorName & " " & pOutReason, 5, False, True, True, False, False, 100000, 10000000L)
 
     End Function
