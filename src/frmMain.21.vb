@@ -471,11 +471,10 @@ Partial Friend Class frmMain
                         LineAmtDbl = Val(LineAmtStr)
                     End If
 
-                    ' From here LineAmtStr holds the value returned by GetCostAmt. The refund
-                    ' test, price fallback and totals below all read that value.
+                    ' The cost and cost amount are read here. LineAmtStr keeps the line
+                    ' amount, which the refund test, price fallback and totals below read.
                     QBPOSCommon.CostStr = GetCost(LinesHorizontalOffset)
                     QBPOSCommon.CostAmtStr = GetCostAmt(LinesHorizontalOffset)
-                    LineAmtStr = QBPOSCommon.CostAmtStr
                     bIsRefund = False
 
                     ' This covers returns and refund deposits found through a sales-receipt
@@ -696,7 +695,6 @@ Partial Friend Class frmMain
                         End If
                         sTemp2 = txtCartDiscountID(ThisStoreNdx).Text
 
-                        sTemp1 = ItemType
                         Ndx = Len(sTemp1)
                         TNdx = Len(sTemp2)
                         ' Discount-ID matching ignores case unless match-case is ticked.
@@ -766,7 +764,7 @@ NotTheIsDiscount:
                         If ThisItemListID <> "" Then
                             If cboItemNameIf(0).Text.StartsWith("--") = False Then
                                 Item = cboItemNameIf(0).Text
-                                ThisItemListID = ThisItemListID(0)
+                                ThisItemListID = ItemNameIfListID(0)
                             Else
                                 If cboItemNameIf(0).Text.Contains("ALU") Then
                                     GetFldIfThere(sTemp1, pgmFALU, False, LinesHorizontalOffset)
@@ -997,10 +995,11 @@ NotTheIsDiscount:
                     End If
 
                     ' An unknown item is replaced when an unknown-name substitute is
-                    ' configured. It gets the unknown-name index, and the upper-cased name in
+                    ' configured. It gets the unknown-name index, and the substitute name in
                     ' sTemp1 is written to the item field with the extra item fields emptied.
                     ' The substitution is logged as INFO.
                     If cboItemNameIf(1).Text <> "" AndAlso ThisItemNdx < 0 Then
+                        sTemp1 = cboItemNameIf(1).Text
                         ThisItemNdx = ItemIndex4UnknownName
                         PutFldIfThere(sTemp1, pgmFInvItem, LinesHorizontalOffset)
                         For Ndx = pgmFInvItem2 To pgmFInvItemF
@@ -1115,8 +1114,8 @@ NotTheIsDiscount:
                         Next
                         sTotalDiscount = Format(dTotalDiscount, "0.00")
                     Else
-                        ' Separate line discounts reduce the order total, and any non-zero
-                        ' slot sets bHasLineDisc. The discount lines themselves are posted
+                        ' Any non-zero separate line discount slot sets bHasLineDisc. The
+                        ' discount lines themselves, which reduce the order total, are posted
                         ' after the item line, further down.
                         For Ndx = 0 To UBound(LineDiscountAmtStrAR)
                             sTemp1 = LineDiscountAmtStrAR(Ndx)
@@ -1127,7 +1126,6 @@ NotTheIsDiscount:
                             If (sTemp4 = "%" OrElse Strings.Right(sTemp1, 1) = "%") AndAlso sTemp1 <> "" Then
                                 D = Math.Round(Val(CStr(LineAmtDbl)) * Val(Replace(sTemp1, "%", "")) * 0.01, 2)
                             End If
-                            dTotalOrderAmt -= D
                             If Val(sTemp1) <> 0 Then
                                 sDiscItem = cboLineDiscountItem.Text
                                 TNdx = ThisItemNdx
@@ -1301,7 +1299,7 @@ NextpCnt:
                 LinesHorizontalCnt += 1
             Loop While LinesHorizontalCnt <= 999
 
-            ' With store option 5, each item-option field OP1 through OP16 is posted as its
+            ' With store option 5, each non-empty item-option field OP1 through OP16 is posted as its
             ' own zero-priced line, looked up by name in the line's department. A missing
             ' option prompts the user, and a cancel ends the call. The quantity is QtyStr from
             ' the last line processed.
@@ -1310,6 +1308,7 @@ NextpCnt:
                 AlreadyAcc = False
                 For Ndx = 0 To (pgmFItemOP16 - pgmFItemOP1)
                     GetFldIfThere(sTemp1, CShort(Ndx + pgmFItemOP1))
+                    If sTemp1 = "" Then Continue For
                     sTemp2 = "0"
                     ThisItemListID = GetItemNdxAndListIDItemQuery(sTemp1, DepartmentListID)
                     If ThisItemListID = "" Then
