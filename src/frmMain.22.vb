@@ -261,9 +261,9 @@ ErrorHandler:
                                     s1C = UCase(s1C)
                                     sX = UCase(sX)
                                 End If
-                                ' The left-most test compares the start of the text with the row's
-                                ' whole find text, not with the single split alternative.
-                                Dim s2 As String = .txtReplaceFnd.Item(i).text
+                                ' The left-most test compares the start of the text with the
+                                ' current split alternative, with "~" already turned into a space.
+                                Dim s2 As String = s1
                                 If MatchCase = False Then
                                     s2 = UCase(s2)
                                 End If
@@ -297,7 +297,7 @@ ErrorHandler:
                                         End If
                                         ' Replace swaps every occurrence in the running text, not
                                         ' just the first one found.
-                                        y = Trim(Replace(sU, s1, s2))
+                                        y = Trim(Replace(sU, s1, s2, 1, -1, If(MatchCase, CompareMethod.Binary, CompareMethod.Text)))
                                         sX = y
                                         sU = y
                                     End If
@@ -410,8 +410,8 @@ ErrorHandler:
                                 s1 = UCase(s1)
                                 sX = UCase(sX)
                             End If
-                            ' As in DoReplace, the left-most test uses the row's full find text,
-                            ' case-folded unless match case is checked.
+                            ' The left-most test uses the row's full find text, case-folded unless
+                            ' match case is checked.
                             Dim s2 As String = .txtGiftReplaceFnd.Item(i).Text
                             If MatchCase = False Then
                                 s2 = UCase(s2)
@@ -439,7 +439,7 @@ ErrorHandler:
                                         s2 = Replace(s2, "{LF}", vbLf)
                                         s2 = Replace(s2, "{NL}", vbNewLine)
                                     End If
-                                    y = Replace(sN, s1, s2)
+                                    y = Replace(sN, s1, s2, 1, -1, If(MatchCase, CompareMethod.Binary, CompareMethod.Text))
                                     sX = y
                                     sX1 = y
                                     sN = y
