@@ -172,14 +172,16 @@ Partial Friend Class frmMain
                                     Dim bOKQB As Boolean
                                     bOKQB = True
                                     ' The separator is the option text with each "~" turned into a
-                                    ' space. Split always returns at least one segment, so in
-                                    ' location-suffix mode bOKQB is always cleared and the SKU
-                                    ' change stays in the cache only.
+                                    ' space. In location-suffix mode bOKQB is cleared only when the
+                                    ' last segment is a known item suffix, and then the SKU change
+                                    ' stays in the cache only.
                                     If aaaBase.FormSettings.cboItemNameCustomization.Text = aaaBase.ItemCustomizationLocationSuffixCon Then
                                         aaaBase.ItemCustomizationSplitValue = Replace(aaaBase.FormSettings.txtItemCustomizationOpt1.Text, "~", " ")
                                         sAR3 = Split(QBPOSCommon.Item, aaaBase.ItemCustomizationSplitValue)
                                         If sAR3.Length > 0 Then
-                                            bOKQB = False
+                                            If Array.IndexOf(aaaBase.ItemCustomizationItemSuffixesAR, sAR3(sAR3.Length - 1)) > 0 Then
+                                                bOKQB = False
+                                            End If
                                         End If
                                     End If
                                     If bOKQB Then
