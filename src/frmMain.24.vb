@@ -104,9 +104,9 @@ Partial Friend Class frmMain
             ' Desc1 is refreshed only when the pgmFDesc column is mapped (index greater than -1).
             If TheNdxAR(pgmFDesc) > -1 Then ItemXDesc1AR(pIIndx) = Flds(TheNdxAR(pgmFDesc))
 
-            ItemXPriceAR(pIIndx) = FixAmt(qAmtSell, False, True)
+            If qAmtSell <> "" Then ItemXPriceAR(pIIndx) = FixAmt(qAmtSell, False, True)
 
-            ItemXOrderCostAR(pIIndx) = FixAmt(tCOGS, False, True) 'insure it is there
+            If tCOGS <> "" Then ItemXOrderCostAR(pIIndx) = FixAmt(tCOGS, False, True) 'insure it is there
 
             ' Zero amounts are cached as blank; for example, a cost of "0.00" gives Val 0 and the
             ' cache stores "".
@@ -170,6 +170,7 @@ VbErr:
         Dim lp As Int32  'for lp's
         Dim CFNm As String
         Dim DelCF As String
+        Dim OldCF As String
         Dim bWasOK As Boolean
         Dim PeekN As Integer
 
@@ -227,10 +228,9 @@ VbErr:
                     End If
                     ' Becomes True as soon as any field is written.
                     DoItemCFModify = True
-                    ' The old value in the message comes from the cache before it is overwritten
-                    ' below.
-                    Msg = Msg & vbTab & CustomFldNames4ItemsCboAR(lp) & vbTab & ItemXCustomFldValuesAR(lp, ThisItemNdx) &
-                            vbTab & " to " & vbTab & CustomFldValues4ItemsCboAR(lp) & vbTab
+                    ' The old value in the message comes from the matched cache slot before it is
+                    ' overwritten below.
+                    OldCF = ""
                     WhereAT = "DICM Loop2 Ent " & lp
 
                     ' The cache slot is found by matching the field name against CustFld4ItemsAR;
@@ -241,12 +241,15 @@ VbErr:
                         CFNm = CustFld4ItemsAR(i)
 
                         If CFNm = CustomFldNames4ItemsCboAR(lp) Then
+                            OldCF = ItemXCustomFldValuesAR(i, ThisItemNdx)
                             ItemXCustomFldValuesAR(i, ThisItemNdx) = CustomFldValues4ItemsCboAR(lp)
                             ItemXCustomFldNamesAR(i, ThisItemNdx) = CustomFldNames4ItemsCboAR(lp)
                             Exit For
                         End If
                     Next
 
+                    Msg = Msg & vbTab & CustomFldNames4ItemsCboAR(lp) & vbTab & OldCF &
+                            vbTab & " to " & vbTab & CustomFldValues4ItemsCboAR(lp) & vbTab
                     WhereAT = "DICM Loop2 Exit " & lp & "/" & i
                 End If
             Next
