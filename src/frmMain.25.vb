@@ -140,7 +140,7 @@ Partial Friend Class frmMain
 					Cost = DepartmentRet.DepartmentName.GetValue.ToUpper
 					If Cost = ItemU Then
 						DepListID = DepartmentRet.ListID.GetValue
-						DepartmentListID = DepartmentListID
+						DepartmentListID = DepListID
 						Exit For
 					End If
 				Next 
@@ -151,7 +151,7 @@ Partial Friend Class frmMain
 			If optItemNameLookupItemNo.Checked Then
 				Msg = "New item to be added but item number (" & x & ") cannot be used (Not supported by QBPOS), item=" & x & ",Rec#=" & CStr(InCntWorkingOn)
 				DoErrorsNoReturnCancelStop(Msg, "WARNING")
-				Item = ItemU
+				Item = x
 				If retB = MsgBoxResult.Cancel Then
 					Exit Function
 				End If
