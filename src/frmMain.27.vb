@@ -557,7 +557,7 @@ GetCustMod:
                         If Not optCustFLNamePhone(ThisStoreNdx).Checked AndAlso Not optCustLFNamePhone(ThisStoreNdx).Checked Then
                             NameRet = NameReverse(useCustNm, "")
                             fnDebug("Do The Break, doing name reverse was " & useCustNm & " now " & NameRet, 5, False, True, True, False, False, 100000, 10000000)
-                            If NameRet <> useCustNm AndAlso NameRet <> "" AndAlso Not ThisCustomerQueriedBol Then
+                            If NameRet <> useCustNm AndAlso NameRet <> "" AndAlso Not GetRet Then
                                 ThisCustomerQueriedBol = True
                                 If NameRet = "" AndAlso QBPOSCommon.CustomerNewName = "" AndAlso CustomerFirstNameNew = "" Then
                                     fnDebug("DTB  7888, Names blank ", 5, False, True, True, False, False, 100000, 10000000)
@@ -642,9 +642,11 @@ CneverDoCustomerOnSRs:
                 End If
             End If
 
-            ' PaymentAmtDbl is read again from UsePaymentAmtStr, so that string decides the
-            ' amount used from here on.
-            PaymentAmtDbl = FixVal(UsePaymentAmtStr, False, True)
+            ' Unless the pgmFPayAmt field supplied the amount, PaymentAmtDbl is read again from
+            ' UsePaymentAmtStr, so that string decides the amount used from here on.
+            If UsePaymentAmtStr <> "" OrElse PaymentAmtStr = "" Then
+                PaymentAmtDbl = FixVal(UsePaymentAmtStr, False, True)
+            End If
             bDoAuto = False
             CommonM.WhereAT = "DTB - 44444"
             ' Payment-only path: for any template other than sales receipt or purchase order,
