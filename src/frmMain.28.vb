@@ -41,6 +41,7 @@ Partial Friend Class frmMain
         ' Running total of percentage-derived amounts across all slots, so each later slot sees
         ' the sum of every earlier one.
         Dim dTotalDiscPC As Double
+        Dim dSlotDiscount As Double
 
         ' Cleared so that a successful run hands back an empty reason.
         pOutReason = ""
@@ -89,22 +90,25 @@ Partial Friend Class frmMain
                     ' Percentage of the order total rounded to cents, e.g. dTotalOrderAmt 200 and
                     ' D 10 adds 20.00.
                     dTotalDiscPC = dTotalDiscPC + System.Math.Round(dTotalOrderAmt * D / 100, 2)
-                    ' sDiscV becomes the running percentage total and flows into the amount block
+                    ' sDiscV becomes this slot's percentage amount and flows into the amount block
                     ' below.
-                    sDiscV = VB6.Format(dTotalDiscPC, "0.00")
+                    sDiscV = VB6.Format(System.Math.Round(dTotalOrderAmt * D / 100, 2), "0.00")
                 ElseIf FormStoresAdvanced.optDiscArePCLetQBCalcSubtotal(ThisStoreNdx).Checked = True OrElse
                         FormStoresAdvanced.optDiscArePCLetQBCalcSubtotal(ThisStoreNdx).Checked = True Then
+                    sSave = sDiscV
                     dTotalDiscPC = dTotalDiscPC + FixVal(sDiscV, B, True)
-                    ' pOutReason is empty on entry, so this differs from the fixed text unless
-                    ' that exact reason was set earlier; the differing case shows the message and
-                    ' asks the user to continue or stop.
-                    If pOutReason <> "Discount Amount #" & ThisDiscCode & " (" & sSave & " ) is not numeric " Then
+                    ' When the text is not numeric the message is shown and the user is asked to
+                    ' continue or stop.
+                    If B = False Then
+                        pOutReason = "Discount Amount #" & ThisDiscCode & " (" & sSave & " ) is not numeric "
                         lblMsg.Text = pOutReason
                         lblMsg.Text &= " row=" & InCntWorkingOn & " name=" & TheName
                         DoErrorsNoReturnCancelStop(lblMsg.Text, "ERROR" & vbTab & InCntWorkingOn & vbTab & TheName & Chr(9) & Chr(9) & lblMsg.Text,
                                          "Hit Yes to continue, ignoring discount and you can enter manually, No to terminate, Cancel to stop import",
                                          MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
 
+                        If retB = 2 Then GoTo ExitFunction
+                        sDiscV = ""
                     Else
                         ' Passed back to the caller through the ByRef parameter as a two-decimal
                         ' string.
@@ -134,6 +138,7 @@ Partial Friend Class frmMain
                         If retB = 2 Then GoTo ExitFunction
                     End If
 
+                    dSlotDiscount = dTotalDiscount
                     If Len(sDiscV) > 0 Then
                         ' dTotalDiscount is not reset in this function, so it keeps growing across
                         ' slots and keeps any value it held on entry.
@@ -148,14 +153,14 @@ Partial Friend Class frmMain
                     sTotalDiscount = Format(dTotalDiscount, "0.00")
                     TCnt = TCnt
 
-                    ' Refunds and returns raise the tender by the signed total; other receipt
-                    ' types lower it by the absolute value, so a total of -5 still lowers the
+                    ' Refunds and returns raise the tender by this slot's signed amount; other receipt
+                    ' types lower it by the absolute value, so an amount of -5 still lowers the
                     ' tender by 5.
                     If UseSalesReceiptType = ENSalesReceiptType.srtRefund OrElse
                         UseSalesReceiptType = ENSalesReceiptType.srtReturn Then
-                        TotalTransTenderAmt += dTotalDiscount
+                        TotalTransTenderAmt += dTotalDiscount - dSlotDiscount
                     Else
-                        TotalTransTenderAmt -= Math.Abs(dTotalDiscount)
+                        TotalTransTenderAmt -= Math.Abs(dTotalDiscount - dSlotDiscount)
                     End If
                 End If
                 TotalTransTenderAmt = TotalTransTenderAmt - DiscountUseItemAmtDbl
@@ -320,9 +325,9 @@ ErrorHandler:
                             GoTo ExitFunction
                         End If
                     Else
-                        ' Only a positive total is posted, so negated return shipping on this path
-                        ' adds no line.
-                        If chkCombineShippingCharges.Checked = True AndAlso CDbl(dTotalShip) > 0 Then
+                        ' Any nonzero total is posted, so negated return shipping on this path
+                        ' also adds a line.
+                        If chkCombineShippingCharges.Checked = True AndAlso CDbl(dTotalShip) <> 0 Then
                             ' In this branch cboItemShipping.Text is not empty, so the tender flag
                             ' passed to LineAdd below always evaluates to False.
                             ThisItemListID = TheShippingItemListID
