@@ -60,7 +60,7 @@ Partial Class frmMain
             '9/10/03 Air water etc are referenced by the tax 1 as set up. These taxes are ignored for goods-on-line
             CommonHeadingsM.GetFldIfThere(sTmp, CommonHeadingsM.pgmFSalesTax)
             sTmp = CommonM.GetAmt(CommonHeadingsM.pgmFSalesTax)
-            ' bGoodAll is cleared only from this first field's FixVal check. The check at the
+            ' bGoodAll is cleared by any of the three fields' FixVal checks. The check at the
             ' validation step below relies on that flag.
             dTotalTaxSetIn4Line += CommonM.FixVal(sTmp, bGood)
             If Not bGood Then bGoodAll = False
@@ -68,10 +68,12 @@ Partial Class frmMain
             CommonHeadingsM.GetFldIfThere(sTmp2, CommonHeadingsM.pgmFSalesTax2)
             sTmp2 = CommonM.GetAmt(CommonHeadingsM.pgmFSalesTax2)
             dTotalTaxSetIn4Line += CommonM.FixVal(sTmp2, bGood, False)
+            If Not bGood Then bGoodAll = False
 
             CommonHeadingsM.GetFldIfThere(sTmp3, CommonHeadingsM.pgmFSalesTax3)
             sTmp3 = CommonM.GetAmt(CommonHeadingsM.pgmFSalesTax3)
             dTotalTaxSetIn4Line += CommonM.FixVal(sTmp3, bGood)
+            If Not bGood Then bGoodAll = False
             ' A failed numeric check shows the prompt, then always leaves with False, whatever the
             ' user answers.
             If Not bGoodAll Then
