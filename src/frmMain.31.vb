@@ -57,6 +57,7 @@ Partial Friend Class frmMain
         dQBRetTxnTaxTotal = dQBRetTxnTax1Total + dQBRetTxnTax2Total
         sQBRetTxnTaxTotal = Format(dQBRetTxnTaxTotal, "0.00")
         dQBRetTxnTaxTotal = Val(sQBRetTxnTaxTotal)
+        D2 = 0 : D = 0
         QBPOSGetVal(pRet.shippinginformation.shipping, D2, False, False)
         QBPOSGetVal(pRet.Discount, D, False, False)
         ' Grand total is subtotal plus tax plus shipping minus discount. For example, 100.00 +
@@ -223,7 +224,7 @@ DoErr1:
         cInx = InStr(pTyp, "Line", CompareMethod.Binary)
         ' pOutT must be set before any DataExtModTxnSub call, because it tells each write
         ' which transaction type owns the field.
-        GetTypesFromObj(pObjRet, pOutT, pOutN)
+        If Not GetTypesFromObj(pObjRet, pOutT, pOutN) Then Return UpdateAllTrnsCFs
         cTxnID = pObjRet.TxnId.getValue
         ' The order ID field is written only when thisPV is 7 or more and the store's order-ID
         ' combo names a field. A blank name skips this step.
@@ -294,6 +295,7 @@ DoErr1:
             End If
         Next cInx
 
+        UpdateAllTrnsCFs = True
         Exit Function
 
 DoErr1:
