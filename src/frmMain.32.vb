@@ -171,7 +171,7 @@ ErrHandler:
 
             B = False
 
-            dt = ""
+            If Not chkUseTrnsRefAsPayRef.Checked Then dt = ""
 
             ' Sends the normalized date, the customer ListID, the payment method, the amount
             ' string, the deposit-only choice, the sales-order-deposit checkbox and the
