@@ -134,12 +134,12 @@ Partial Friend Class frmMain
                                         D2Dsc = Trim(Strings.Left(x, Sp1 - 1)) & " " & Trim(Mid(x, Sp2 + 1))
                                     ElseIf Strings.Left(LCase(x), Len("federal express ")) = "federal express " Then 'added 6/26/20
                                         t = x
-                                        Sp2 = InStr(x, "total items: ")
+                                        Sp2 = InStr(LCase(x), "total items: ")
                                         If Sp2 > 0 Then
                                             ' Takes the text after "total items: ". The item count
                                             ' w is whatever comes before "pcs.", so "4 pcs.; total
                                             ' weight: 15.00 lbs." gives "4".
-                                            t = Trim(Mid(x, Sp2 + Len("total items: ")))
+                                            t = LCase(Trim(Mid(x, Sp2 + Len("total items: "))))
                                             SpLen = InStr(t, "pcs.")
                                             If SpLen > 0 Then
                                                 w = Trim(Strings.Left(t, SpLen - 1))
@@ -191,7 +191,7 @@ Partial Friend Class frmMain
                                 x = DscValueX(dx1)
                                 ' The absolute value is taken, so a discount written as a negative
                                 ' number is stored as a positive one.
-                                dTotalDiscount = Math.Abs(FixAmt(x, bRet, True))
+                                dTotalDiscount += Math.Abs(FixAmt(x, bRet, True))
                                 If Not bRet Then
                                     Msg = "Invalid numeric in Discount Totals " & x & ", rec#=" & InCnt
                                     DoErrorsNoReturn(Msg, "ERROR" & vbTab & InCntWorkingOn & vbTab & Msg, "Click YES to continue, NO to terminate", MsgBoxStyle.YesNo, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
@@ -220,12 +220,13 @@ Partial Friend Class frmMain
                                         If sDsc = "" Then Continue For
                                         fnDebug("DO OESC Order Total Classes=" & DscTitle(dx1) & ", value=" & DscValueX(dx1), 9, False, True, True, False, False, 100000, 10000000)
                                         'target uses * wildcards (not LIKE which uses % as 'anything'
-                                        If UCase(DscClass(dx1)) Like UCase(osCOTOtherClass1AR(ThisStoreNdx)) Then
+                                        If UCase(DscClass(dx1)) Like UCase(sDsc) Then
                                             If frmStoresAdvanced.optStoreOTClassExtraOtherDisc1(ThisStoreNdx).Checked = True Then
                                                 dTotalDiscount += Math.Round(Math.Abs(D2), 2)
                                             ElseIf frmStoresAdvanced.optStoreOTClassExtraOtherChg1(ThisStoreNdx).Checked = True Then
                                                 dTotalOther += Math.Round(Math.Abs(D2), 2)
                                             End If
+                                            Exit For
                                         End If
                                     Next
 
@@ -237,12 +238,13 @@ Partial Friend Class frmMain
                                         sDsc = osCOTOtherClass2AR(dx2)
                                         If sDsc = "" Then Continue For
                                         'target uses * wildcards (not LIKE which uses % as 'anything'
-                                        If UCase(DscClass(dx1)) Like UCase(osCOTOtherClass2AR(ThisStoreNdx)) Then
+                                        If UCase(DscClass(dx1)) Like UCase(sDsc) Then
                                             If frmStoresAdvanced.optStoreOTClassExtraOtherDisc2(ThisStoreNdx).Checked = True Then
                                                 dTotalDiscount += Math.Round(Math.Abs(D2), 2)
                                             ElseIf frmStoresAdvanced.optStoreOTClassExtraOtherChg2(ThisStoreNdx).Checked = True Then
                                                 dTotalOther += Math.Round(Math.Abs(D2), 2)
                                             End If
+                                            Exit For
                                         End If
                                     Next
 
