@@ -165,9 +165,9 @@ Zlbl:
                 End If
             ElseIf UseSalesReceiptType = -888 Then 'pmt on account
                 Dim doTaxX As Boolean = True
-                ' Item is set from the ListID settings box, while the query below searches by the
-                ' payment item number from settings.
-                Item = FormSettings.txtPaymentOnAccntListID.Text
+                ' Item is set from the payment item name in settings, while the query below
+                ' searches by the payment item number from settings.
+                Item = FormSettings.txtItemPaymentOnAccount.Text
                 Desc = FormSettings.txtItemPaymentOnAccount.Text
                 PaymentListID = FormSettings.txtPaymentOnAccntListID.Text
                 ' A ListID typed into settings is used directly, so the number query runs only
@@ -246,7 +246,7 @@ Zlbl:
                                 If FormStores.cboCart(k).Text.StartsWith("Amazon") Then Exit While
                                 k = k - 1
                             End While
-                            If k <= 0 Then
+                            If k < 0 Then
                                 pOutReason = "Could not find previous Amazon store for order=" & OrderIDStr
                             Else
                                 ThisStoreRelatedToNdx = k
