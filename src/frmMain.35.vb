@@ -275,7 +275,7 @@ DoErr1:
         If chkUseCartsOrderNo.Checked = False Then
             ' Without cart order numbers, an empty next-number box or a thisPV below 7 means no
             ' number is assigned, and NewNumStr is cleared to match.
-            If txtNextNo(DoingTrnsNdx).Text = "" OrElse thisPV < 7 Then
+            If (DoingTrnsNdx > -1 AndAlso txtNextNo(DoingTrnsNdx).Text = "") OrElse thisPV < 7 Then
                 NewNumStr = ""
                 Return ""
             End If
@@ -321,8 +321,8 @@ DoErr1:
         End If
 
 
-        ' Execution reaches this point when cart order numbers are in use and the box path did not
-        ' return. The value returned is sLastOrder as it was before it is advanced.
+        ' Execution reaches this point when cart order numbers are in use or no transaction index is
+        ' set, and the box path did not return. The value returned is sLastOrder before it is advanced.
         NewNumStr = sLastOrder
         NewNumLng = -9198
         If IsNumeric(NewNumStr) Then NewNumLng = Val(NewNumStr)
