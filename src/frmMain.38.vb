@@ -591,7 +591,7 @@ CheckDesignerStudBegin:
         ' 20140113 Move slow loaders down here.
 
         If (cboPaymentItem.SelectedIndex < 0) Then ' 20170328
-            If Not cboPaymentItem.Items.Count < 0 Then
+            If cboPaymentItem.Items.Count > 0 Then
                 cboPaymentItem.SelectedIndex = 0
             End If
         End If
