@@ -41,16 +41,20 @@ Partial Friend Class frmMain
         ' rather than appending to them.
         ItemXndx = 0
 
-        ' These lists and the cboItemNameIf lists are not cleared here, unlike the shipping,
+        ' These lists and the cboItemNameIf lists are cleared here, like the shipping,
         ' other, subtotal and fees lists below.
+        cboItemsParent.Items.Clear()
         cboItemsParent.Items.Add("")  'At top of list, so when subtotal taken it doesnt come out of main items
+        cboItemsParentShipping.Items.Clear()
         cboItemsParentShipping.Items.Add("")  'At top of list, so when subtotal taken it doesnt come out of main items
 
+        cboItemNameIf(0).Items.Clear()
         cboItemNameIf(0).Items.Add("")
         ' The first list offers the fixed choices "--USE ALU--" and "NoName" ahead of the real
         ' items. The second list starts with only a blank.
         cboItemNameIf(0).Items.Add("--USE ALU--")
         cboItemNameIf(0).Items.Add("NoName")
+        cboItemNameIf(1).Items.Clear()
         cboItemNameIf(1).Items.Add("")
 
 
@@ -64,7 +68,9 @@ Partial Friend Class frmMain
 
         cboItemShipping.Items.Add("")
         cboItemDonations.Items.Add("")
+        cboItemHandling.Items.Clear()
         cboItemHandling.Items.Add("")
+        cboDiscountItem.Items.Clear()
         cboDiscountItem.Items.Add("")
         cboItemFees.Items.Clear()
         cboItemFees.Items.Add("")
@@ -134,6 +140,8 @@ Partial Friend Class frmMain
             QBPOSGetVal(ItemInventoryRet.ALU, Item, False, False)
 
             QBPOSGetVal(ItemInventoryRet.Desc1, Desc, False, False)
+            Desc2 = ""
+            QBPOSGetVal(ItemInventoryRet.Desc2, Desc2, False, False)
 
             If Len(UPC) = 12 Then If IsNumeric(UPC) Then UPC = "0" & UPC  'Add leading zero
             QBPOSGetVal(ItemInventoryRet.UPC, UPC, False, False)
@@ -157,6 +165,7 @@ Partial Friend Class frmMain
             ItemXNoAR(ItemXndx) = ItemInventoryRet.ItemNumber.GetValue
             ItemXNameAR(ItemXndx) = Item
             ItemXFNAR(ItemXndx) = Item
+            ItemXALUAR(ItemXndx) = Item
             ItemXListIDAR(ItemXndx) = ItemInventoryRet.ListID.GetValue
 
             ItemXTypeAR(ItemXndx) = ItemInventoryRet.ItemType.GetValue
