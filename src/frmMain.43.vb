@@ -62,7 +62,7 @@ sParseExit:
             ElseIf IsNumeric(sTxt) Then
                 ' Assigning Val's Double to a Short rounds it, so "20.4" becomes 20 and passes,
                 ' while "20.6" becomes 21 and is rejected.
-                NDigitsInPhone = Val(sTxt)
+                NDigitsInPhone = If(Math.Abs(Val(sTxt)) < 32767, Val(sTxt), 0)
                 If NDigitsInPhone < 1 OrElse NDigitsInPhone > 20 Then
                     MyMsgBox("Phone digits must be between 1 and 20", Nothing, "", Nothing, Nothing, Nothing)
                     Cancel = True
@@ -462,8 +462,8 @@ sNextCartFileName:
             '** Do the file
             '*****************
             If Len(FileToImport) > 0 Then
-                ' Unlike the first branch, retB is tested here only when PreDoIt returns True.
-                If PreDoIt(FileToImport, "") Then
+                ' As in the first branch, retB is tested here only when PreDoIt returns False.
+                If Not PreDoIt(FileToImport, "") Then
                     If retB = vbCancel Then
                         Exit Function
                     End If
