@@ -11,7 +11,7 @@ Partial Friend Class frmMain
 	''' <summary>
 	''' Branches on the cart name shown in cboCart(ThisStoreNdx). pPattern overrides txtPattern, and
 	''' pFn skips the list selection. Returns True when a branch finishes, and False when no file is
-	''' selected, YahooMergeMain fails or the error handler runs.
+	''' selected, a file fails to parse, a missing file is canceled, YahooMergeMain fails or the error handler runs.
 	''' </summary>
 	Public Function DoMergeDownloadedFilesOld(Optional ByRef pPattern As String = "", Optional ByRef pFn As String = "", Optional ByVal pPath As String = "") As Boolean
 
@@ -46,7 +46,9 @@ Partial Friend Class frmMain
 				MappingHouseKeeper(ProdPath & cboCart(ThisStoreNdx).Text & ".map", False)
 
 				If Len(pFn) > 0 Then
-					DoEISstuff(pFn, FileToImport)
+					If Not DoEISstuff(pFn, FileToImport) Then
+						Return False
+					End If
 				Else
 					Dim FileSelected As Boolean = False
 					' Each selected file is parsed in turn. Every successful DoEISstuff call
@@ -56,7 +58,9 @@ Partial Friend Class frmMain
 						If filXLS.GetSelected(Loopi) Then
 							' select which ever 1 or more files is in the Settings input folder
 							FileSelected = True
-							DoEISstuff(filXLS.Path & "\" & filXLS.Items(Loopi), FileToImport)
+							If Not DoEISstuff(filXLS.Path & "\" & filXLS.Items(Loopi), FileToImport) Then
+								Return False
+							End If
 						End If
 					Next
 					If Not FileSelected Then
@@ -91,6 +95,7 @@ Partial Friend Class frmMain
 					DoErrorsNoReturnCancelStop(Msg, "ERROR" & vbTab & vbTab & vbTab & vbTab & Msg)
 					If retB = MsgBoxResult.Cancel Then
 						lblMsg.Text = "Operation Canceled (DMDF10509):exit function"
+						Return False
 					End If
 				End If
 				WkStr5 = "LorveTor" & WkStr2 & ".csv"
@@ -203,6 +208,7 @@ DoMergeErr:
 		' setup for output
 		If Not FillNameFldNdxArray(OthNdxAR, MapMax, Flds, othMapNmAR, OthNamesAR, OthNamesCntAR) Then
 			FileClose(1)
+			FileClose(5)
 			Exit Function
 		End If
 
@@ -250,6 +256,7 @@ DoMergeErr:
 				' header+"Item Qty", record1+"ABC 2", record2+"XYZ 1".
 				For LoopJ = 0 To UBound(LinesAR)
 					If ItemCnt > 0 AndAlso IF2cnt = 0 AndAlso LoopJ = 0 Then
+						If UBound(LinesAR) = 0 Then Exit For
 						LoopJ = 1
 						IF2cnt = 1
 					End If
@@ -302,6 +309,8 @@ DoEISerr:
 			Resume
 		End If
 
+		FileClose(1)
+		FileClose(5)
 		' After the error is reported, the function falls through and returns its default False.
 		DoErrorsNoReturn(Msg, "ERROR" & vbTab & vbTab & vbTab & vbTab & Msg, _
 		  "Click YES to continue, NO to terminate")
@@ -316,7 +325,7 @@ DoEISerr:
 		If Not MainComplete Then Exit Sub
 		txtResumeRecNo.Text = Trim(txtResumeRecNo.Text)
 		If txtResumeRecNo.Text = "" Then Exit Sub
-		Dim WkInt As Short
+		Dim WkInt As Double
 		If Not IsNumeric(txtResumeRecNo.Text) Then
 			MyMsgBox("Not numeric")
 			eventArgs.Cancel = True
@@ -364,15 +373,19 @@ DoEISerr:
 			If My.Computer.FileSystem.FileExists(TheFFN) Then
 				Msg = TheFFN & vbCrLf & "Log file exists in destination folder, replace it? "
 				retB = MyMsgBox(Msg, MsgBoxStyle.YesNoCancel)
-				' No asks for a new name, and an empty reply keeps the original name. Yes deletes
-				' the existing file. Cancel leaves the target unchanged.
+				' No asks for a new name, and an empty reply leaves the log unmoved. Yes deletes
+				' the existing file. Cancel leaves the log unmoved.
 				If retB = MsgBoxResult.No Then
 					WkStr2 = InputBox("Enter new name", , TheErrFN)
 					If Len(WkStr2) > 0 Then
 						TheFFN = Pth & WkStr2
+					Else
+						Exit Function
 					End If
 				ElseIf retB = MsgBoxResult.Yes Then
 					Kill(TheFFN)
+				Else
+					Exit Function
 				End If
 			End If
 			fnDebug("moving " & TheErrFFN & " to " & TheFFN)
