@@ -411,8 +411,8 @@ DoErr:
                 WhereAT = "Update Last Fields - Web Downlaod 2A, s=" & FromDate & ", ss= " & FromTime
                 ' The current store's tab is selected so that its per-store controls are the ones
                 ' being written.
-                .ssTabWebs.SelectTab(ThisStoreNdx)
                 On Error Resume Next
+                .ssTabWebs.SelectTab(ThisStoreNdx)
                 Ern = Err.Number
                 Erd = Err.Description
                 On Error GoTo Err1
@@ -420,6 +420,7 @@ DoErr:
                 ' and the method goes on.
                 If Ern Then     'ignore if tab not ready yet, 
                     On Error Resume Next
+                    .ssTabWebs.SelectTab(ThisStoreNdx)
                     Ern = Err.Number
                     Erd = Err.Description
                     On Error GoTo Err1
@@ -438,9 +439,9 @@ DoErr:
                 WhereAT = "Update Last Fields - Web Downlaod 2AAAAA, s=" & FromDate & ", ss= " & FromTime
                 ' Only the time of day matters to this picker, so a fixed date is joined to
                 ' FromTime. Example: "3:23:51 PM" becomes "1/1/1900 3:23:51 PM".
+                On Error Resume Next
                 .dtpFromLastTime(ThisStoreNdx).Value = "1/1/1900 " & FromTime
 
-                On Error Resume Next
                 Ern = Err.Number
                 Erd = Err.Description
                 On Error GoTo Err1
@@ -468,11 +469,13 @@ DoErr:
                         WhereAT = "Update Last Fields - Web Downlaod 2D"
                         ' The request carries action=UpdateCtl plus the two keyword pairs for the
                         ' last imported order ID and the last order number.
+                        LastOrderID = OrderIDStr
+                        LastOrder = OrderNoStr
                         origFromDate = txtBaseURL(ThisStoreNdx).Text & txtCartPath(ThisStoreNdx).Text & "?action=UpdateCtl&" & DBLastImportedOrderIDKW & "=" & LastOrderID & "&" & DBLastImportedOrderKW & "=" & LastOrder
                         WhereAT = "Update Last Fields - Do Web SQL Exec"
                         ' The result of WebSQLExec is ignored, so a failed web update never stops
                         ' the local update.
-                        If Not WebSQLExec(theURL, s, i, FromTime) Then   'ignore return
+                        If Not WebSQLExec(origFromDate, s, i, FromTime) Then   'ignore return
                         End If
                     End If
                 End If
