@@ -68,6 +68,11 @@ Partial Friend Class frmMain
                 ern = Err.Number
                 erd = Err.Description
                 On Error GoTo ErrorHandler
+                If ern <> 0 Then
+                    Msg = "Company window not found " & QBCompanyName & " " & erd & vbCrLf & "Print commands not executed"
+                    Call DoErrorsNoReturn(Msg, "INFO" & vbTab & vbTab & vbTab & vbTab & Msg, "Click YES to continue, NO to terminate", MsgBoxStyle.YesNo, MsgBoxResult.No, True, False, True, MsgBoxResult.Ok, True, Nothing)
+                    GoTo NormalExit
+                End If
 
                 ' In SendKeys "%f" is Alt+F. The one-second pauses give each menu time to open
                 ' before the next key arrives.
@@ -283,7 +288,7 @@ ErrorHandler:
                     End If
 
 NextI:
-                    sx = VB6.GetItemString(cboStoreCurrent, I)
+                    If I < cboStoreCurrent.Items.Count Then sx = VB6.GetItemString(cboStoreCurrent, I)
                     If wcI = 0 And txtStoreName(I).Text = "" Then
                         If I < cboStoreCurrent.Items.Count Then
                             sURL = GetServerFromStr(cboStoreCurrent.Items.Item(I).ToString(), cboCart(I).Text)
@@ -295,7 +300,8 @@ NextI:
                                     sURL = sAR(xI - 1)
                                 End If
                                 If sURL <> "" Then
-                                    sStoreName = SSTab1.TabPages(I + TabWebEn).Text = Strings.Left(sURL, 20)
+                                    SSTab1.TabPages(I + TabWebEn).Text = Strings.Left(sURL, 20)
+                                    sStoreName = SSTab1.TabPages(I + TabWebEn).Text
                                 End If
                             End If
                         End If
