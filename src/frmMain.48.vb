@@ -54,7 +54,7 @@ Partial Friend Class frmMain
             ' cart is blank. One failure stops the remaining channels as well.
             If Not CartSetup(cboCart(ThisStoreNdx).Text, False, pOutReason) Then
                 fnDebug("Do Cmd All Downloads - Cart Setup Failed " & pOutReason, 5, False, True, True, False, False, 100000, 10000000)
-                Exit Function
+                GoTo DoCmdAllDownloadsOK
             End If
             If cboStoreCurrent.Items(ThisStoreNdx) <> "" Then
                 If cboCart(ThisStoreNdx).Text <> "" Then
@@ -114,6 +114,9 @@ DoCmdAllDownloadsERR:
         End If
         fnDebug(Msg, 5, False, True, True, False, False, 100000, 10000000)
         lblMsg.Text = Msg
+        bDoingAllDownloads = False
+        cmdAllDownloads.Enabled = True
+        cboStoreCurrent.SelectedIndex = X 'back to the real store
     End Function
 
     ''' <summary>
@@ -316,9 +319,15 @@ cmdDownloadExit:
         ReDim TheCountsAR(50)
         ReDim TheAmtsAR(5)
         If Not MainComplete Then
+            bDownloadItemsOnly = False
+            useMapName = ""
+            cmdDownloadItems.Enabled = True
             Exit Sub
         End If
         If Not SetUpOptTempFromOpts() Then
+            bDownloadItemsOnly = False
+            useMapName = ""
+            cmdDownloadItems.Enabled = True
             Exit Sub
         End If
         ThisCartNdx = cboCart(ThisStoreNdx).SelectedIndex
