@@ -252,6 +252,7 @@ ReturnNow:
         If ndx = 0 Then
             Msg = "invalid pattern"
             Cancel = True
+            eventArgs.Cancel = Cancel
             fnDebug(Msg)
             Exit Sub
         End If
