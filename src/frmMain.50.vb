@@ -32,7 +32,7 @@ Partial Friend Class frmMain
         Dim s2 As String 'Secondary name
 
         ' The last backslash piece is the file name. Splitting it on "." gives Fn as the part
-        ' before the first dot and s2 as the next part with its dot, so "C:\In\orders.xls" gives
+        ' before the last dot and s2 as the last part with its dot, so "C:\In\orders.xls" gives
         ' Fn "orders" and s2 ".xls".
         sAR = Split(pFFn, "\", -1, CompareMethod.Binary)
         sarCnt = CShort(UBound(sAR))
@@ -43,8 +43,8 @@ Partial Friend Class frmMain
 
         sAR2 = Split(sAR(sarCnt), ".", -1, CompareMethod.Binary)
         sar2Cnt = CShort(UBound(sAR2))
-        If sar2Cnt > 0 Then s2 = "." & sAR2(1)
-        Fn = sAR2(0)
+        If sar2Cnt > 0 Then s2 = "." & sAR2(sar2Cnt)
+        Fn = VB.Left(sAR(sarCnt), Len(sAR(sarCnt)) - Len(s2))
         p1 = Fn
 
         With FormSettings
@@ -89,7 +89,7 @@ Partial Friend Class frmMain
                     ' A file already at the target is removed first so that the move can complete.
                     If My.Computer.FileSystem.FileExists(s7) Then
                         Msg = s7 & " exists, replace it?"
-                        DoErrorsNoReturn(Msg, "INFO" & vbTab & vbTab & Msg, "", MsgBoxStyle.AbortRetryIgnore, CType(-1, MsgBoxResult), False, False, True, MsgBoxResult.Ok, True, Nothing)
+                        DoErrorsNoReturn(Msg, "INFO" & vbTab & vbTab & Msg, "", MsgBoxStyle.YesNo, CType(-1, MsgBoxResult), False, False, True, MsgBoxResult.Ok, True, Nothing)
                         If retB = vbNo Then
                             Exit Function
                         End If
@@ -123,7 +123,7 @@ Partial Friend Class frmMain
                 s7 = Pth & prefix & p1 & s2
                 If My.Computer.FileSystem.FileExists(s7) Then
                     Msg = s7 & " exists, replace it?"
-                    DoErrorsNoReturn(Msg, "INFO" & vbTab & vbTab & Msg, "", MsgBoxStyle.AbortRetryIgnore, CType(-1, MsgBoxResult), False, False, True, MsgBoxResult.Ok, True, Nothing)
+                    DoErrorsNoReturn(Msg, "INFO" & vbTab & vbTab & Msg, "", MsgBoxStyle.YesNo, CType(-1, MsgBoxResult), False, False, True, MsgBoxResult.Ok, True, Nothing)
                     ' Declining leaves both the existing target and the input file untouched.
                     If retB = vbNo Then Exit Function 'Cancels
                     fnDebug("Killing " & s7, 5, False, True, True, False, False, 100000, 10000000L)
