@@ -337,7 +337,7 @@ SysErr:
 
         LocNdx = ThisStoreNdx + 1
         cmdTest.Enabled = False
-        Debugger.Break()
+        If MyTesting Then Debugger.Break()
         Item = "XKURSION-5274"
         Item = "LorveTorKit1"
 
