@@ -87,7 +87,7 @@ Partial Friend Class frmMain
                                RepItemOptionsAR, RepItemOptionsNdx, 0, RepItemOptionsOptsAR)
         Else
             RepItemOptionsNdx = 0
-            RepItemOptionsFndAR = New String(0) {} : RepItemOptionsAR = New String(0) {} : RepItemOptionsAR = New String(0) {}
+            RepItemOptionsFndAR = New String(0) {} : RepItemOptionsAR = New String(0) {} : RepItemOptionsOptsAR = New String(0) {}
         End If
 
     End Sub
@@ -264,7 +264,7 @@ Err_Renamed:
             If ChannelAdvisorRequestAccess(TheAuth2, pProfileID) = False Then
                 Ern1 = Ern1
                 FormStores.lblMsg.Text = "Request failed " & TheAuth2
-                MsgBox(Me.lblMsg.Text)
+                MsgBox(FormStores.lblMsg.Text)
             Else
                 Ern1 = Ern1
             End If
