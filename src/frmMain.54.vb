@@ -64,12 +64,12 @@ Partial Friend Class frmMain
         ' stops the scan at the first match.
         For HorCnt = InCnt To InCnt + 3
             Dim LinkedParent As String
-            GetIfThere(LinkedParent, TheNdxAR, pgmFProductParentID, sAR, False, LinesHorizontalOffset, True, False, True)
 
             If HorCnt > UBound(RecsAllOrdersAR) Then Exit For
             ' The leading tab leaves element 0 empty, so field indexes into sAR start at 1.
             sAR = Split(vbTab & RecsAllOrdersAR(HorCnt), vbTab)
             sarCnt = UBound(sAR)
+            GetIfThere(LinkedParent, TheNdxAR, pgmFProductParentID, sAR, False, LinesHorizontalOffset, True, False, True)
             ' A non-blank pgmFLinePriceIfNotBlank takes precedence over pgmFLinePrice, both here
             ' and for the line's own price below.
             GetIfThere(D25, TheNdxAR, pgmFLinePriceIfNotBlank, sAR, False, LinesHorizontalOffset, True, False, True)
@@ -83,7 +83,7 @@ Partial Friend Class frmMain
                     If LinkedParent = ThisDBProductID Then
                         LinkDisc = -D2
                         CommonM.fnDebug("Get Prices, have a Negative discount, Disc=" & D25 & "Row=" & InCntWorkingOn, 5, False, True, True, False, False, 100000, 10000000)
-                        RecsAllOrdersAR(HorCnt) = Join(sAR, " ")
+                        RecsAllOrdersAR(HorCnt) = Mid(Join(sAR, vbTab), 2)
                         GetIfThere("!!!SKIP!!!", TheNdxAR, pgmFInvItem, Flds, False, LinesHorizontalOffset, True, False, True)
                         Exit For
                     End If
@@ -170,7 +170,7 @@ Partial Friend Class frmMain
                 If D2 <> 0 Then
                     D = LineAmtDbl / D2
                 End If
-                If LineAmtStr <> "" AndAlso PriceStr <> "" Then
+                If LineAmtStr <> "" Then
                     PriceStr = Format(D, FormatPrice)
                     PutFldIfThere(PriceStr, pgmFLinePrice, LinesHorizontalOffset)
                     PutFldIfThere("", pgmFLinePriceIfNotBlank, LinesHorizontalOffset)
