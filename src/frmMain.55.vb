@@ -306,7 +306,7 @@ Err_Renamed:
             PriceGroupAr = New String(0) {}
         Else
             ' The text is split on CR LF, so lines ending with a bare LF stay joined together.
-            PriceGroupAr = Split(My.Computer.FileSystem.OpenTextFileReader(TheFFN).ReadToEnd, vbNewLine)
+            PriceGroupAr = Split(My.Computer.FileSystem.ReadAllText(TheFFN), vbNewLine)
         End If
 
         ' Each combo is reset with a leading blank entry and then given every non-blank trimmed
@@ -490,7 +490,8 @@ CheckIPNumberDone:
             retB = CommonM.ShellExecute(0, Nothing, FFN, Nothing, OSCommon.AaaTeXEXEPath, SW_SHOWNORMAL)
         Else
             'if no local data path for VelmeLor was file there?
-            RetB = MsgBox(RepFFN & " not available. Try downloading from our web site?")
+            RetB = MsgBox(RepFFN & " not available. Try downloading from our web site?", MsgBoxStyle.YesNo)
+            If RetB <> MsgBoxResult.Yes Then Exit Sub
             RepFFN = "https://www.LorveTor.com/Doc/VelmeLor/" & RepFFN
 
             retB = CommonM.ShellExecute(0, vbNullString, RepFFN, vbNullString, OSCommon.AaaTeXEXEPath, SW_SHOWNORMAL)
