@@ -53,9 +53,9 @@ Partial Friend Class frmMain
             ' FormWebDownload, FormStores or FormMain go through their own names and are not
             ' covered by this With.
             With frmWebDownLoad
-                ' CartProfile has not been recomputed yet at this point. This check therefore
-                ' sees the profile left by the previous call, not the cart now selected.
-                If CartProfile = "Hikashop" Then
+                ' CartProfile has not been recomputed yet at this point, so the base profile
+                ' name is taken here from the cart now selected.
+                If Trim(Me.cboCart(ThisStoreNdx).Text.Split("{"c)(0)) = "Hikashop" Then
                     If Me.txtPattern.Text = "*.*" Then
                         chkReplaceShipMethod.Checked = True
                     End If
@@ -311,7 +311,7 @@ Partial Friend Class frmMain
                         .optOrderRange(ThisStoreNdx).Enabled = False
                         FormWebUpload.chkUploadAddItemsActive.Checked = False
                         FormWebUpload.chkUpdateAutoActiveItems(ThisStoreNdx).Checked = True
-                        FormWebUpload.chkUpdateAutoActiveItems(ThisStoreNdx).Checked = True '#2187
+                        FormWebUpload.chkUpdateQtyOnly(ThisStoreNdx).Checked = True '#2187
                         FormWebDownload.optOrderRange(ThisStoreNdx).Enabled = False
                         FormWebDownload.optDateRange(ThisStoreNdx).Enabled = False
                     End If
