@@ -114,7 +114,7 @@ Partial Friend Class frmMain
         End If
         WhereAT = "Check Req, 111111 "
         ' The resume-order field gets the same numeric test, sign test and confirmation as the
-        ' record number. It reuses NdxColon as scratch space.
+        ' record number. Its sign test reads Val(t) directly.
         t = txtResumeOrder.Text
         If t <> "" Then
             If Not IsNumeric(t) Then
@@ -122,8 +122,7 @@ Partial Friend Class frmMain
                 Call MyMsgBox(lblMsg.Text)
                 GoTo ExitHere
             End If
-            NdxColon = CShort(Val(t))
-            If NdxColon < 0 Then
+            If Val(t) < 0 Then
                 lblMsg.Text = "Resume Rec# must be positive"
                 Call MyMsgBox(lblMsg.Text)
                 GoTo ExitHere
@@ -487,7 +486,7 @@ Partial Friend Class frmMain
                 NdxColon = 1
                 ' NdxColon is set to 1 so that the UPC retries write into ListID(1). Unlike the
                 ' first name-if item, any failure that remains after the retries stops the run.
-                bResult = QBPOSItemQuerySub(, , , , , , , , , , , , , , , , , oJunk, oItemOr, oItemType, QBPOSCommon.ItemNameIfListID(1), cJunk, , , , True, t, , , , , , , , , , , , , , , , , , , pOutReason)
+                bResult = QBPOSItemQuerySub(, , , , , , , , , , , , , , , , , oJunk, oItemOr, oItemType, QBPOSCommon.ItemNameIfListID(1), cJunk, , , , True, t, , , , , , , , , , CodeStr, , , , , , , , , pOutReason)
                 If bResult = False Then
                     If CodeStr = "UPC" Then
                         bResult = QBPOSItemQuerySub(, t, , , , , , , , , , , , , , , , oJunk, oItemOr, oItemType, QBPOSCommon.ItemNameIfListID(NdxColon), cJunk, , , , False, , , , , , , , , , , CodeStr, , , , , , , , , pOutReason)
@@ -613,7 +612,7 @@ Partial Friend Class frmMain
         ' fill.
         If cboItemShortage.Text <> "" Or cboItemOverage.Text <> "" Then
             If cboItemShortage.Text = "" OrElse cboItemOverage.Text = "" Then
-                Msg = "Both Item Shortage and Item Overage must be specified if either is used"
+                Report = Report & "Both Item Shortage and Item Overage must be specified if either is used" & vbCrLf
             End If
             If cboItemShortage.Text <> "" Then
                 If ItemShortageListID = "" Then
@@ -704,7 +703,7 @@ Partial Friend Class frmMain
             MsgBox(Msg)
             On Error Resume Next
             mnuViews(TabAccntEN).Checked = True
-            SSTab1.SelectedTab.TabIndex = TabAccntEN
+            SSTab1.SelectedIndex = TabAccntEN
             cboItemsParent.Focus()
             On Error GoTo ErrorHandler
             GoTo ExitHere
@@ -718,6 +717,7 @@ Partial Friend Class frmMain
                     OrElse ParentItemGlobalListID = "" Then
                 ParentItemGlobal = cboItemsParent.Text
                 t = UCase(cboItemsParent.Text)
+                ParentItemGlobalItemXPtr = -1
                 For NdxColon = 0 To CType(QBPOSCommon.ItemXndx - 1, Short)
                     If t = UCase(QBPOSCommon.ItemXFNAR(NdxColon)) Then
                         ParentItemGlobalItemXPtr = NdxColon
@@ -734,16 +734,18 @@ Partial Friend Class frmMain
                     End If
                 Next
                 ' The query looks the parent up through the second argument with the flag False,
-                ' filling the Ret, OR object and type. A miss only sets the message and focuses
-                ' the combo, and the run continues.
+                ' filling the Ret, OR object and type. A miss shows the message, focuses the
+                ' combo and stops the run.
                 bErr = QBPOSItemQuerySub(, ParentItemGlobal, , , , , , , , , , , , , , , , oParentItemRet, oParentOrObj, ParentItemGlobalOrType, , cJunk, , , , False)
                 If bErr = False Then
                     Msg = "Item Parent from drop down not found in QuickBooks Point Of Sale®"
+                    MsgBox(Msg)
                     On Error Resume Next
                     mnuViews(TabAccntEN).Checked = True
-                    SSTab1.SelectedTab.TabIndex = TabAccntEN
+                    SSTab1.SelectedIndex = TabAccntEN
                     cboItemsParent.Focus()
                     On Error GoTo ErrorHandler
+                    GoTo ExitHere
                 Else
                     ' On success, the type string is rebuilt from the OR type. A parent not yet in
                     ' the arrays is added through AddItemToARandCollection.
@@ -751,8 +753,9 @@ Partial Friend Class frmMain
                     If ParentItemGlobalItemXPtr < 0 Then
                         AddItemToARandCollection(ParentItemGlobal, oParentItemRet, ParentItemGlobalOrType, -4, True)
                         ParentItemGlobalItemXPtr = QBPOSCommon.ItemXndx - 1
+                    Else
+                        ParentItemGlobalItemXPtr = NdxColon
                     End If
-                    ParentItemGlobalItemXPtr = NdxColon
 
                     ' Marking the entry confirmed lets a later check take the HaveItemParent
                     ' shortcut without querying again.
@@ -813,6 +816,7 @@ HaveItemParent:
                         sarCnt = UBound(sAR)
                         ' The first slot of each status array is cleared so filters from an
                         ' earlier run do not carry over.
+                        ShopifyStatusAR(0) = ""
                         ShopifyShippingStatusAR(0) = ""
                         ShopifyPaymentStatusAR(0) = ""
                         ShopifyCheckOutStatusAR(0) = ""
