@@ -32,7 +32,7 @@ Partial Class frmMain
             GetIfThere(FullDesc, TheNdxAR, i, Flds, False, pOffSet, True, False, True)
             If Not Strings.Left(frmSpecial.txtDescCrLf.Text, 1) = "<" Then
                 If Len(frmSpecial.txtDescCrLf.Text) > 0 Then
-                    DescTemp = Replace(DescTemp, frmSpecial.txtDescCrLf.Text, vbCrLf)
+                    FullDesc = Replace(FullDesc, frmSpecial.txtDescCrLf.Text, vbCrLf)
                 End If
             End If
             If Len("~crlf~") > 0 Then
@@ -73,7 +73,7 @@ Partial Class frmMain
                     PutFldIfThere("", i, pOffSet)
                 Next
 
-                If ThisItemNdx < 0 Then 'desc is now doing related logic but didn't have item getting logic, added like the getstkdeschere
+                If ThisItemNdx <> 0 Then 'desc is now doing related logic but didn't have item getting logic, added like the getstkdeschere
                     'need to look somewhere .. itemxfnar
                     For i = 0 To ItemXndx - 1
                         ' This is a case-insensitive match of Item against ItemXFNAR. On a match,
@@ -83,7 +83,7 @@ Partial Class frmMain
                         End If
                     Next
                 End If
-                If ThisItemNdx > 0 Then
+                If ThisItemNdx <> 0 AndAlso i < ItemXndx Then
                     ' The index i from the search above picks the stored first description, which
                     ' is then written back into the first column.
                     Desc = ItemXDesc1AR(i)
@@ -143,7 +143,7 @@ True, Item, 0, 2, DescOfItem, ID, -4, "", "", "0", "", "", "", "", "", "",
                 For i = pgmFDesc2 To pgmFDesc29
                     PutFldIfThere("", i, pOffSet)
                 Next
-                If ThisItemNdx < 0 Then 'desc is now doing related logic but didn't have item getting logic, added like the getstkdeschere
+                If ThisItemNdx <> 0 Then 'desc is now doing related logic but didn't have item getting logic, added like the getstkdeschere
                     'need to look somewhere .. itemxfnar
                     For i = 0 To ItemXndx - 1
                         If UCase(Item) = UCase(ItemXFNAR(i)) Then
@@ -151,7 +151,7 @@ True, Item, 0, 2, DescOfItem, ID, -4, "", "", "0", "", "", "", "", "", "",
                         End If
                     Next
                 End If
-                If ThisItemNdx > 0 Then
+                If ThisItemNdx <> 0 AndAlso i < ItemXndx Then
                     ' This mirrors the first description, but takes the second stored description
                     ' from ItemXDesc2AR at index i.
                     Desc2 = ItemXDesc2AR(i)
