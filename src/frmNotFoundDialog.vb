@@ -128,7 +128,7 @@ cboItem_Err:
             ' Under Option Strict Off the CheckState is converted to Boolean, so only Unchecked
             ' gives False.
             .chkItemIsNotTaxable.Checked = chkItemIsNotTaxableThis.CheckState
-            .chkItemSale4Cust.Checked = .chkItemSale4Cust.Checked
+            .chkItemSale4Cust.Checked = chkItemSale4CustThis.Checked
             ItemDepthStr = UCase(cboItem.Text)
             If ItemDepthStr <> "" Then
 
@@ -182,13 +182,18 @@ cmdAddAll_Err:
 		
 		retB = MsgBox("Add " & txtItemNotFound.Text & " as sub to " & cboItem.Text & " in QuickBooks Point Of Sale®", MsgBoxStyle.YesNo)
 		If retB = vbNo Then Exit Sub
-		' SelectedIndex is used directly to index ItemXTypeAR.
-		SndxCB = cboItem.SelectedIndex
+		' The selected name is looked up in ItemXFNAR to get the index into ItemXTypeAR.
+		SndxCB = -1
+		For ct = 0 To ItemXndx - 1
+			If cboItem.Text = ItemXFNAR(ct) Then SndxCB = ct : Exit For
+		Next
 		Dim sParItemTypeStr As String
 		' The parent's type becomes a one-letter code so the sub-item is created with the same
 		' type. When no branch matches, the string stays Nothing, which VB treats as equal to "",
 		' so AddItem2QB falls back to the option buttons.
-		If ItemXTypeAR(SndxCB) = ENItemType.itInventory Then
+		If SndxCB < 0 Then
+			'NA
+		ElseIf ItemXTypeAR(SndxCB) = ENItemType.itInventory Then
 			sParItemTypeStr = "I"
 		ElseIf ItemXTypeAR(SndxCB) = ENItemType.itNonInventory Then 
 			sParItemTypeStr = "N"
