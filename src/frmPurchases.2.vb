@@ -65,7 +65,6 @@ Partial Friend Class frmPurchases
 			' until this point
 			populateListOFs()
 			CommonM.CreateCtlCollection(Me, -3)
-			iniRead = True
 		End If
 		lblCopyRight.Text = My.Application.Info.Copyright
 		dtpPO.Item(ThisPO2BIndex).Value = Today
