@@ -490,7 +490,7 @@ Partial Class frmSettings
 		Me._cboReplaceWith_0.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me._cboReplaceWith_0.ForeColor = System.Drawing.SystemColors.WindowText
 		Me.cboReplaceWith.SetIndex(Me._cboReplaceWith_0, CType(0, Short))
-		Me._cboReplaceWith_0.Items.AddRange(New Object(){" {TAB}", "{LF}", "{CR}", "{NL}"})
+		Me._cboReplaceWith_0.Items.AddRange(New Object(){"{TAB}", "{LF}", "{CR}", "{NL}"})
 		Me._cboReplaceWith_0.Location = New System.Drawing.Point(128, 32)
 		Me._cboReplaceWith_0.Name = "_cboReplaceWith_0"
 		Me._cboReplaceWith_0.RightToLeft = System.Windows.Forms.RightToLeft.No
