@@ -288,7 +288,7 @@ Partial Class frmSettings
 			Me._cboSpecTemplate_1.Tag = "cboSpecTemplate"
 		Me._fraPayDate_1.BackColor = System.Drawing.SystemColors.Control
 			Me._fraPayDate_1.Controls.Add(Me._optSpecialProcessingIncrDateDay_1)
-			Me._fraPayDate_1.Controls.Add(Me._optSpecialProcessingIncrDateWk_0)
+			Me._fraPayDate_1.Controls.Add(Me._optSpecialProcessingIncrDateWk_1)
 			Me._fraPayDate_1.Controls.Add(Me._txtSpecialProcessingIncr_1)
 			Me._fraPayDate_1.Controls.Add(Me._optSpecialProcessingIncrDateMo_1)
 			Me._fraPayDate_1.Controls.Add(Me._optSpecialProcessingIncrNone_1)
@@ -727,7 +727,7 @@ Partial Class frmSettings
 			Me._fraPayDate_0.Controls.Add(Me._optSpecialProcessingIncrNone_0)
 			Me._fraPayDate_0.Controls.Add(Me._optSpecialProcessingIncrDateMo_0)
 			Me._fraPayDate_0.Controls.Add(Me._txtSpecialProcessingIncr_0)
-			Me._fraPayDate_0.Controls.Add(Me._optSpecialProcessingIncrDateWk_1)
+			Me._fraPayDate_0.Controls.Add(Me._optSpecialProcessingIncrDateWk_0)
 			Me._fraPayDate_0.Controls.Add(Me._optSpecialProcessingIncrDateDay_0)
 			Me._fraPayDate_0.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 			Me._fraPayDate_0.ForeColor = System.Drawing.SystemColors.ControlText
