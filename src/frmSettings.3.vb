@@ -30,14 +30,17 @@ Partial Friend Class frmSettings
         If Not frmMain.CheckNumerics(txtPickFldEndPos(Index).Text, 0, 99, False, False, True, ErrMsg) Then
             MsgBox("Not valid - must be numeric and between 0 - 99 , Error=" & ErrMsg)
             Cancel = True
+            eventArgs.Cancel = Cancel
         End If
     End Sub
 
     ''' <summary>
     ''' Builds one message with a CRLF-terminated line for each bad field; an empty result means
     ''' every field passed. A field whose start or end is filled while the other is blank gets the
-    ''' "end position is blank" line. In the fixed-width branch, start "12" with end "5" gives Val
-    ''' 12 &gt; 5, so "&lt;label&gt; start &lt; end position" is added.
+    ''' "end position is blank" line; in the delimited or Excel branch a blank end counts only for
+    ''' Desc. In the fixed-width branch, start "12" with end "5" gives Val 12 &gt; 5, so
+    ''' "&lt;label&gt; start &lt; end position" is added. The delimited branch compares the end with
+    ''' itself and adds nothing, as Desc's end box there is a length (PickTicketsWrite), not a column.
     ''' </summary>
     Private Function PickCheckFldsValidate() As String
         Dim i As Short
@@ -62,7 +65,7 @@ Partial Friend Class frmSettings
             ' Delimited or Excel layout (options 1 and 2), where the end box is hidden for all but
             ' the Desc field.
             For i = 0 To txtPickFldEndPos.Count - 1
-                If txtPickFldOrder(i).Text <> "" And txtPickFldEndPos(i).Text = "" Then
+                If lblPickFldOrder(i).Text = "Desc" And txtPickFldOrder(i).Text <> "" And txtPickFldEndPos(i).Text = "" Then
                     PickCheckFldsValidate = PickCheckFldsValidate & lblPickFldOrder(i).Text & " end position is blank " & vbCrLf
                 ElseIf txtPickFldOrder(i).Text = "" And txtPickFldEndPos(i).Text <> "" Then
                     PickCheckFldsValidate = PickCheckFldsValidate & lblPickFldOrder(i).Text & " end position is blank " & vbCrLf
@@ -142,6 +145,7 @@ PickCheckFldsValidateErr:
         If Not My.Computer.FileSystem.DirectoryExists(txtPickFolder.Text) Then
             MsgBox("Folder not found")
             Cancel = True
+            eventArgs.Cancel = Cancel
         End If
         ' Adds the trailing backslash even when the folder was not found, so "C:\Pick" becomes
         ' "C:\Pick\".
@@ -178,6 +182,7 @@ PickCheckFldsValidateErr:
             MsgBox("Not valid - must be numeric and between 0 - 99 for text files, 0 - 9 for others " & vbCrLf &
                    ", Error=" & ErrMsg)
             Cancel = True
+            eventArgs.Cancel = Cancel
         End If
     End Sub
     Private Sub txtSpecialProcessingIncr_Validating(eventSender As Object, eventArgs As System.ComponentModel.CancelEventArgs) Handles txtSpecialProcessingIncr.Validating
@@ -199,6 +204,7 @@ PickCheckFldsValidateErr:
         If Not IsNumeric(txtSpecialProcessingIncr(Index).Text) Then
             MsgBox("Invalid value")
             Cancel = True
+            eventArgs.Cancel = Cancel
         End If
     End Sub
 
@@ -293,9 +299,9 @@ PickCheckFldsValidateErr:
                     Case "-- Blank --"
                         QBPOSCommon.UseDocNumPrefix = ""
                     Case "-- Use Default --"
-                        QBPOSCommon.UseDocNumPrefix = C
+                        QBPOSCommon.UseDocNumPrefix = frmMain.txtTrnsNoPrefix(aaaBase.ThisStoreNdx).Text
                     Case Else
-                        Msg = "Invalid Parameter for Trans Prefix " & C
+                        Msg = "Invalid Parameter for Trans Prefix " & txtPayPlanTrnsNoPrefix(aaaBase.ThisSpecNdx).Text
                         DoErrorsNoReturnStdCancel(Msg, "WARNING", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
                         If retB = 2 Then ' Cancel
                             frmMain.lblMsg.Text = "Operation Canceled (DSPBD0375)"
