@@ -18,8 +18,8 @@ Partial Friend Class frmSettings
             Exit Function
         End If
         On Error Resume Next
-        ' An upper bound of 0 leaves without setting the result, so the caller gets False.
-        If UBound(RequestMsgSetAR) = 0 Then ' THIS IS NOT RIGHT
+        ' An unallocated request array leaves without setting the result, so the caller gets False.
+        If RequestMsgSetAR Is Nothing Then ' THIS IS NOT RIGHT
             Ern = Err.Number
             Erd = Err.Description
             On Error GoTo vbErrHandler
@@ -176,7 +176,7 @@ vbErrHandler:
                     For i = Len(Tmp) To FirstSig Step -1
                         If Mid(Tmp, i, 1) <> "0" Then Exit For
                     Next
-                    Tmp = Strings.Left(Tmp, i)
+                    Tmp = Strings.Left(Tmp, If(i = FirstSig, i - 1, i))
                     If piLine = 0 Then
                         If iNoOfTrans > -1 Then QBPOSSetVal(TheLineAdd.ORRatePriceLevel.Rate, Tmp)
                     Else
