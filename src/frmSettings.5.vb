@@ -60,7 +60,7 @@ Partial Friend Class frmSettings
                 'ptr to itemx as well
 
                 If optPickSortItemDesc.Checked Then
-                    sKey = PicksItemThisOrderAR(LoopCtrA) & vbTab & LoopCtrA
+                    sKey = ItemXDesc1AR(PFOP) & vbTab & LoopCtrA
 
                 ElseIf optPickSortQty.Checked Then
                     ' The quantity is zero-padded to seven digits so that text order matches
@@ -115,7 +115,7 @@ Partial Friend Class frmSettings
                             sAR = Split(sWork, ".")
                             sarCnt = UBound(sAR)
                             If sarCnt > -1 Then
-                                sAR(sarCnt - 1) = sAR(sarCnt - 1) & "_" & sTemp
+                                sAR(Math.Max(sarCnt - 1, 0)) = sAR(Math.Max(sarCnt - 1, 0)) & "_" & sTemp
                                 sWork = Join(sAR, ".")
                             End If
                         End If
@@ -149,7 +149,7 @@ Partial Friend Class frmSettings
                             ' A heading longer than its column width is cut. For example, a width
                             ' of 3 turns DESC into DES.
                             If Len(sTemp) > LineLng Then
-                                sTemp = Strings.Left(sTemp, LineLng)
+                                sTemp = Strings.Left(sTemp, Math.Max(LineLng, 0))
                             Else
                                 'do nothing
                             End If
@@ -163,7 +163,7 @@ Partial Friend Class frmSettings
                             LineLng = Val(txtPickFldEndPos(iii).Text) - FldPFOP + 1
                             sTemp = "NAME"
                             If Len(sTemp) > LineLng Then
-                                sTemp = Strings.Left(sTemp, LineLng)
+                                sTemp = Strings.Left(sTemp, Math.Max(LineLng, 0))
                             Else
                                 'do nothing
                             End If
@@ -177,7 +177,7 @@ Partial Friend Class frmSettings
                             LineLng = Val(txtPickFldEndPos(iii).Text) - FldPFOP + 1
                             sTemp = "FULLNAME"
                             If Len(sTemp) > LineLng Then
-                                sTemp = Strings.Left(sTemp, LineLng)
+                                sTemp = Strings.Left(sTemp, Math.Max(LineLng, 0))
                             Else
                                 'do nothing
                             End If
@@ -231,7 +231,7 @@ Partial Friend Class frmSettings
                         LineLng = Val(txtPickFldEndPos(iii).Text) - FldPFOP + 1
                         sTemp = ItemXDesc1AR(PFOP)
                         If Len(sTemp) > LineLng Then
-                            sTemp = Strings.Left(sTemp, LineLng)
+                            sTemp = Strings.Left(sTemp, Math.Max(LineLng, 0))
                         Else
                             'do nothing
                         End If
@@ -245,7 +245,7 @@ Partial Friend Class frmSettings
                         LineLng = Val(txtPickFldEndPos(iii).Text) - FldPFOP + 1
                         sTemp = ItemXNameAR(PFOP)
                         If Len(sTemp) > LineLng Then
-                            sTemp = Strings.Left(sTemp, LineLng)
+                            sTemp = Strings.Left(sTemp, Math.Max(LineLng, 0))
                         Else
                             'do nothing
                         End If
@@ -259,7 +259,7 @@ Partial Friend Class frmSettings
                         LineLng = Val(txtPickFldEndPos(iii).Text) - FldPFOP + 1
                         sTemp = ItemXFNAR(PFOP)
                         If Len(sTemp) > LineLng Then
-                            sTemp = Strings.Left(sTemp, LineLng)
+                            sTemp = Strings.Left(sTemp, Math.Max(LineLng, 0))
                         Else
                             'do nothing
                         End If
@@ -344,6 +344,7 @@ ErrorHandler:
                 Resume
             End If
         End If
+        If PickTicketFilnum > 0 Then FileClose(PickTicketFilnum)
         DoErrorsNoReturn(Msg, "WARNING" & vbTab & vbTab & vbTab & Msg, "Click YES to continue, NO to terminate", vbYesNo, vbNo, False, False, True, vbOK, True, Nothing)
     End Function
     ''' <summary>
@@ -624,11 +625,12 @@ ErrorHandler:
         If txtCAItemsPerBlock.Text = "" Then
             'clear the value
         Else
-            ' A True result from CheckNumerics is treated as a failure. Setting Cancel then keeps
+            ' A False result from CheckNumerics is a failure. Setting Cancel then keeps
             ' focus in the box until the value passes.
-            If frmMain.CheckNumerics(sMsg, lmin, lmax, False, False, True, sErr) Then
+            sMsg = txtCAItemsPerBlock.Text
+            If Not frmMain.CheckNumerics(sMsg, lmin, lmax, False, False, True, sErr) Then
                 e.Cancel = True
-                MsgBox("Invalid must be a positive number from 1 to " & txtCAItemsPerBlock.Text & " " & sErr)
+                MsgBox("Invalid must be a positive number from 1 to " & lmax & " " & sErr)
             Else
 
             End If
