@@ -136,7 +136,7 @@ Partial Friend Class frmSettings
                     For ThisStoreNdx = 0 To FormMain.cboStoreCurrent.Items.Count - 1
                         If FormStores.cboCart(ThisStoreNdx).Text = "ChannelAdvisors" Then
                             CAResults &= FormStores.txtStoreName(ThisStoreNdx).Text & " Local/Profile ID="
-                            If FormStores.txtStoreName(ThisStoreNdx).Text = "" Then
+                            If FormStores.txtPW(ThisStoreNdx).Text = "" Then
                                 CAResults &= "BLANK - Cannot Test"
                             Else
                                 LblMsgUpdate(lblMsg, "Check Profile/Local IDs in Channel Advisor for Account=" & FormStores.txtStoreName(ThisStoreNdx).Text, "")
@@ -483,7 +483,7 @@ L2:
                     ' On success, the shared index and ListID are pointed at the matched item and
                     ' the method exits.
                     If B Then
-                        ItemNameCustomizationByLocationSuffix = SC & SplitValue & Fld
+                        ItemNameCustomizationByLocationSuffix = SC
                         TheValue = QIR.ListID.GetValue()
                         ThisItemNdx = GetThisItemNdx("", "", "", False, False, Nothing, TheValue, True, -4, pOutReason)
                         ThisItemListID = TheValue
