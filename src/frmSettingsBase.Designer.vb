@@ -804,7 +804,7 @@ Partial Class frmSettingsBase
 		'
 		'dtpDoneCtlCleanup
 		'
-		Me.dtpDoneCtlCleanup.CustomFormat = "yyyy-DD-mm HH:mm:ss"
+		Me.dtpDoneCtlCleanup.CustomFormat = "yyyy-MM-dd HH:mm:ss"
 		Me.dtpDoneCtlCleanup.Format = System.Windows.Forms.DateTimePickerFormat.Custom
 		Me.dtpDoneCtlCleanup.Location = New System.Drawing.Point(64, 46)
 		Me.dtpDoneCtlCleanup.Name = "dtpDoneCtlCleanup"
