@@ -106,7 +106,7 @@ Friend Class frmSettingsBase
 
         ' A valid entry also moves dtpCacheTransDaysBack at once, so typing 30 shows the date 30
         ' days ago.
-        If Not success Then MsgBox("Invalid format must be " & LowNumber & " - " & HighNumber & ", Error=" & FldErrMsg) : Cancel = True Else dtpCacheTransDaysBack.Value = Date.FromOADate(Today.ToOADate - Val(txtCacheTransDaysBack.Text))
+        If Not success Then MsgBox("Invalid format must be " & LowNumber & " - " & HighNumber & ", Error=" & FldErrMsg) : eventArgs.Cancel = True Else dtpCacheTransDaysBack.Value = Date.FromOADate(Today.ToOADate - Val(txtCacheTransDaysBack.Text))
 
     End Sub
 
@@ -121,7 +121,7 @@ Friend Class frmSettingsBase
         If Not MainComplete Then Exit Sub
         If Not IsNumeric(txtDeleteDays.Text) Then
             MsgBox("Invalid value - must be numeric")
-            Cancel = True
+            eventArgs.Cancel = True
         End If
 
     End Sub
@@ -133,7 +133,7 @@ Friend Class frmSettingsBase
         If Not MainComplete Then Exit Sub
         If Not IsNumeric(txtDeleteDaysDebugErr.Text) Then
             MsgBox("Invalid value - must be numeric")
-            Cancel = True
+            eventArgs.Cancel = True
         End If
 
     End Sub
@@ -145,7 +145,7 @@ Friend Class frmSettingsBase
         If Not MainComplete Then Exit Sub
         If Not IsNumeric(txtDeleteDaysErrLog.Text) Then
             MsgBox("Invalid value - must be numeric")
-            Cancel = True
+            eventArgs.Cancel = True
         End If
 
     End Sub
@@ -167,7 +167,7 @@ Friend Class frmSettingsBase
 
             MsgBox("Invalid must be numeric between " & LowNumber & " - " & HighNumber & " , Error=" & FldErrMsg)
 
-            Cancel = True
+            eventArgs.Cancel = True
 
         End If
 
@@ -216,10 +216,10 @@ Friend Class frmSettingsBase
         LowNumber = 0 : HighNumber = 32000
         txtLastDateTimeNowLessSecs.Text = Trim(txtLastDateTimeNowLessSecs.Text)
         If txtLastDateTimeNowLessSecs.Text = "" Or Not MainComplete Then Exit Sub
-        success = frmMain.CheckNumerics(txtLastDateTimeNowLessSecs.Text, HighNumber, 99999, False, True, True, FldErrMsg)
+        success = frmMain.CheckNumerics(txtLastDateTimeNowLessSecs.Text, LowNumber, HighNumber, False, True, True, FldErrMsg)
 
 
-        If Not success Then MsgBox("Invalid must be a positive number of seconds less than " & HighNumber & ", Error=" & FldErrMsg) : Cancel = True
+        If Not success Then MsgBox("Invalid must be a positive number of seconds less than " & HighNumber & ", Error=" & FldErrMsg) : eventArgs.Cancel = True
 
     End Sub
 
@@ -241,7 +241,7 @@ Friend Class frmSettingsBase
         ' The value must be a whole number of hours from 1 to 23, and a blank is skipped.
         success = frmMain.CheckNumerics(txtTimeDiff(Index).Text, LowNumber, HighNumber, False, True, True, FldErrMsg)
 
-        If Not success Then MsgBox("Invalid must be 1 - 23, Error=" & FldErrMsg) : Cancel = True
+        If Not success Then MsgBox("Invalid must be 1 - 23, Error=" & FldErrMsg) : eventArgs.Cancel = True
     End Sub
 
     ''' <summary>
@@ -252,7 +252,7 @@ Friend Class frmSettingsBase
         Dim oldcursor As System.Windows.Forms.Cursor
         Dim newcursor As System.Windows.Forms.Cursor
         oldcursor = System.Windows.Forms.Cursors.WaitCursor
-        newcursor = System.Windows.Forms.Cursors.WaitCursor
+        newcursor = System.Windows.Forms.Cursors.Default
         cmdCacheTransRptWrite.Enabled = pTF
         cmdCacheTransRtpLoadFromFile.Enabled = pTF
         If pTF Then
