@@ -1889,6 +1889,7 @@ Partial Class frmSpecial
         Me.fraWebSpecs.Controls.Add(Me.txtDescCrLf)
         Me.fraWebSpecs.Controls.Add(Me.txtCartMore)
         Me.fraWebSpecs.Controls.Add(Me.txtCartCrLf)
+        Me.fraWebSpecs.Controls.Add(Me.txtTab)
         Me.fraWebSpecs.Controls.Add(Me._lbl_2)
         Me.fraWebSpecs.Controls.Add(Me._lbl_21)
         Me.fraWebSpecs.Controls.Add(Me._lbl_23)
