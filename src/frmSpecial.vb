@@ -94,10 +94,12 @@ Partial Friend Class frmSpecial
 	
 	Private Sub frmSpecial_FormClosing( sender As Object,  e As FormClosingEventArgs) Handles Me.FormClosing
 		
-		' Every close request is cancelled, whatever its reason, so the form is never disposed
-		' here. The title-bar close therefore acts like the return button and saves nothing.
-		e.Cancel = True
-        Me.Hide()
+		' A close requested by the user is cancelled, so the form is not disposed then. The
+		' title-bar close therefore acts like the return button and saves nothing.
+		If e.CloseReason = CloseReason.UserClosing Then
+			e.Cancel = True
+			Me.Hide()
+		End If
 		
 	End Sub
 	
