@@ -12,12 +12,14 @@ Partial Friend Class frmStoreControls
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Closing is always cancelled and the form is hidden instead, so the same instance and its
+    ''' Closing by the user is cancelled and the form is hidden instead, so the same instance and its
     ''' trimmed tab set stay in place for the next time it is shown.
     ''' </summary>
     Private Sub frmStoreControls_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        e.Cancel = True
-        Hide()
+        If e.CloseReason = System.Windows.Forms.CloseReason.UserClosing Then
+            e.Cancel = True
+            Hide()
+        End If
 
     End Sub
 
@@ -194,9 +196,9 @@ Error_Renamed:
             ' With no verb, the file opens in the program associated with its type, using the
             ' integrator's folder as the working directory and a normal window.
             retB = ShellExecute(0, Nothing, mapName, Nothing, OSCommon.AaaTeXEXEPath, 1)
-            ' Only a zero result switches to opening the map in Notepad, which is started without
-            ' waiting for it to finish.
-            If retB = 0 Then
+            ' A result of 32 or less is an error and switches to opening the map in Notepad, which
+            ' is started without waiting for it to finish.
+            If retB <= 32 Then
                 Cmd = "NotePad " + mapName
                 retB = Shell(Cmd, AppWinStyle.NormalFocus, False, -1)
                 lblMsg.Text = "Map best viewed with a spreadsheet program like Excel since it is a tab delimited file but notepad used here "
