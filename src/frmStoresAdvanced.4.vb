@@ -355,7 +355,7 @@ lstOptsStoresJobOrderRev_Error:
 		' The work happens when item 9 is selected or the list is store 10. A checked item loads
 		' that store's done array; an unchecked one calls CheckDoneBounds with fixed bounds
 		' instead.
-		If Selected = 9 Or Index = 10 Then
+		If Selected >= 0 AndAlso (Selected = 9 Or Index = 10) Then
 			Dim b As Boolean
 			b = eventSender.getitemchecked(Selected)
 			If b Then
