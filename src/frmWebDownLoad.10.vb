@@ -122,7 +122,11 @@ Partial Friend Class frmWebDownLoad
 218:            Return Int(False)
 219:        End If
 220:        Dim objDataOut As Byte() = System.Text.Encoding.ASCII.GetBytes(pPostDataNotCvt)
-222:        .Navigate(New Uri(sFName))
+            If objDataOut.Length > 0 Then
+                .Navigate(New Uri(sFName), "", objDataOut, "Content-Type: application/x-www-form-urlencoded" & vbCrLf)
+            Else
+222:            .Navigate(New Uri(sFName))
+            End If
             ' Navigate returns before the page loads, so the wait happens in the polling loop that
             ' follows.
             CommonM.fnDebug("Get Web - Back from Navigate " & sFName)
