@@ -62,8 +62,9 @@ Partial Class frmWebDownLoad
             End If
 380:        If ndx > 0 Then
 390:            ndx = ndx + ndx3
-392:            If ndx2 = 0 Then ndx2 = Len(MsgText)
-410:            FName = Mid(MsgText, ndx, ndx2 - 1)
+392:            ndx2 = InStr(ndx, MsgText, ",")
+                If ndx2 = 0 Then ndx2 = Len(MsgText) + 1
+410:            FName = Mid(MsgText, ndx, ndx2 - ndx)
 420:            If My.Computer.FileSystem.FileExists(FName) Then
 430:                If LorveTorOpenExePath <> "" Then
 440:                    retB = Shell(LorveTorOpenExePath & " " & FName, AppWinStyle.MinimizedFocus)
@@ -89,7 +90,7 @@ Partial Class frmWebDownLoad
         Me.Visible = True
         Me.Visible = MyVis
         ' Stop breaks into the debugger when one is attached; Exit Sub then ends the click.
-        Stop
+        If System.Diagnostics.Debugger.IsAttached Then Stop
         Exit Sub
 
         ThisStoreNdx = 0
