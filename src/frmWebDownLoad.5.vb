@@ -28,6 +28,7 @@ Partial Friend Class frmWebDownLoad
         Dim PSt As String
 
         Dim MainFrm As frmMain = frmMain
+        On Error GoTo err_Renamed
         SQL = ""
 
         fnDebug("Add Parms to SQL entered " & SQL, 5, False, True, True, False, False, 100000, 10000000)
@@ -81,8 +82,11 @@ Partial Friend Class frmWebDownLoad
                 End If
             End If
         End If
-        ' Whichever of the order ID and order number names is known is copied into the empty one,
-        ' so either option family can use it.
+        ' The order ID name looked up above is used when found. Then whichever of the order ID and
+        ' order number names is known is copied into the empty one, so either option family can use it.
+        If DBNameOrderIDNm <> "" Then
+            DBNameOrderID = DBNameOrderIDNm
+        End If
         If DBNameOrderID = "" Then
             DBNameOrderID = DBNameOrderNo
         End If
@@ -241,7 +245,7 @@ Partial Friend Class frmWebDownLoad
             WhereAT = "aptosql, Last ORder Date "
             ' The date from one picker and the time from another are joined as text and parsed
             ' back with CDate, so the condition is strictly later than that moment.
-            x = dtpFromLast(ThisStoreNdx).Value & " " & Format(dtpFromLastTime(ThisStoreNdx).Value, "HH:mm:ss")
+            x = dtpFromLast(ThisStoreNdx).Value.ToShortDateString() & " " & Format(dtpFromLastTime(ThisStoreNdx).Value, "HH:mm:ss")
             t = ConvertToStoreDateTime(CDate(x), "", "", True)
             SQL = SQL & pSep & PSt & " > " & DB & t & StE
             pSep = " AND "
