@@ -633,7 +633,7 @@ NoDoPass:
                                 sAR2(loopcnt + 1) = ""
                                 sAR(loopcnt + 2) = ""
                                 sAR2(loopcnt + 2) = ""
-                                If sAR(loopcnt + 3) = "AND" Then
+                                If loopcnt + 3 <= sarCnt AndAlso sAR(loopcnt + 3) = "AND" Then
                                     sAR(loopcnt + 3) = "WHERE"
                                     sAR2(loopcnt + 3) = sAR(loopcnt + 3)
                                 End If
@@ -855,7 +855,7 @@ skipssh:
                     If Len(frmSpecial.txtCartMore.Text) > 0 Then
                         Flds = Split(sOut, vbTab)
                         iFlds = UBound(Flds)
-                        If iFlds > -1 Then
+                        If iFlds > 0 Then
                             If Flds(0) = frmSpecial.txtCartMore.Text Then
                                 sRH = "frm Web Download cmd Go bMore Data set on iMoreCnt=" & iMoreCnt
                                 fnDebug(sRH, 5, False, True, True, False, False, 100000, 10000000L)
