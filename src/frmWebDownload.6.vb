@@ -61,7 +61,7 @@ Partial Friend Class frmWebDownLoad
                     End If
                     If Len(txtToOrder(ThisStoreNdx).Text) > 0 Then
                         X = X & pSep & DBToOrderKW & "=" & txtToOrder(ThisStoreNdx).Text
-                        TString = Replace(CStr(TString), "%ToOrder%", txtLastOrder(ThisStoreNdx).Text)
+                        TString = Replace(CStr(TString), "%ToOrder%", txtToOrder(ThisStoreNdx).Text)
                     End If
                 Else
                     If optDateRange(ThisStoreNdx).Checked Then
@@ -84,6 +84,7 @@ Partial Friend Class frmWebDownLoad
                     X = X & pSep & DBToOrderIDKW & "=" & txtToOrderID(ThisStoreNdx).Text
                 End If
             End If
+            pTheSQL = TString
             If X <> vbNullString Then
                 If InStr(UCase(pTheSQL), " WHERE ") = 0 Then
                     X = " WHERE " & X
