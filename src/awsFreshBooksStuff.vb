@@ -226,7 +226,7 @@ Const FndMarker As String = "~" 'in sImportExprtFile
     ''' </summary>
     Const FBKWfname As String = "%fname%" 'KeyWord
     Const FBKWlname As String = "%lname%"
-    Const FBKWorg As String = "%org%"
+    Const FBKWorg As String = "%company%"
     Const FBKWemail As String = "%email%"
     Const FBKWuser As String = "%user%"
     Const FBKWpswd As String = "%pswd%"
@@ -234,8 +234,8 @@ Const FndMarker As String = "~" 'in sImportExprtFile
     Const FBKWBaddr3 As String = "%baddr3%"
     Const FBKWBcity As String = "%bcity%"
     Const FBKWBState As String = "%bstate%"
-    Const FBKWBzip As String = "%pzip%"
-    Const FBKWBcountry As String = "%pcountry%"
+    Const FBKWBzip As String = "%bzip%"
+    Const FBKWBcountry As String = "%bcountry%"
     Const FBKWSaddr2 As String = "%saddr2%"
     Const FBKWSaddr3 As String = "%saddr3%"
     Const FBKWScity As String = "%scity%"
@@ -268,7 +268,7 @@ Const FndMarker As String = "~" 'in sImportExprtFile
                                   & "<mobile>%phonem%</mobile>" _
                                   & "<fax>%fax%</fax>" _
                                   & "<notes>%custnotes%</notes>" _
-                                  & "<p_street1>%saddr2%</p_street1>" _
+                                  & "<p_street1>%baddr2%</p_street1>" _
                                   & "<p_street2>%baddr3%</p_street2>" _
                                   & "<p_city>%bcity%</p_city>" _
                                   & "<p_state>%bstate%</p_state>" _
@@ -289,8 +289,8 @@ Const FndMarker As String = "~" 'in sImportExprtFile
     Dim FBTransactionFun As String
     Const FBKWItemDesc As String = "%desc%"
     Const FBKWItemPrice As String = "%price%"
-    Const FBKWItemQty As String = "%qtyoh%"
-    Const FBKWItemInventory As String = "%inventory%"
+    Const FBKWItemQty As String = "%qty%"
+    Const FBKWItemInventory As String = "%iteminventory%"
     ''' <summary>
     ''' A full item request whose method is item.%itemfunction%. It wraps one item's name,
     ''' description, unit cost, quantity and inventory.
