@@ -266,6 +266,23 @@ Public Class RestCartTests
         Assert.Equal({"SD-BOWL 1"}, ReceiptLines("Knox"))
     End Sub
 
+    ''' <summary>A reversed order id range stops the download; it does not fetch every order instead.</summary>
+    <Fact>
+    Public Sub SureDoneReversedIdRangeDownloadsNothing()
+        CartServerRun.Write("orders", "SureDone", JArray.Parse("[{""oid"": 8101, ""order"": ""SD-8101"", ""date"": ""2026-12-15 10:00:00"", ""shipdate"": ""0000-00-00"",
+            ""item"": [{""sku"": ""SD-CUP"", ""guid"": ""SD-CUP"", ""title"": ""Cup"", ""order_qty"": 2, ""order_price"": ""4.00""}]}]"))
+        SetUpInterface("SureDone{API}", "SDone", SureDoneOrders, "sduser", "sdtoken")
+        Dim file As String = ""
+        InDownloadDialog(Sub(d)
+                             d.optIDRange(0).Checked = True
+                             d.txtFromOrderID(0).Text = "8102"
+                             d.txtToOrderID(0).Text = "8101"
+                             d.cmdGoAndImport.PerformClick()
+                             file = aaaBase.FileToImport
+                         End Sub)
+        Assert.False(IO.File.Exists(file), file)
+    End Sub
+
     ''' <summary>The stock edit goes to the API's own host (api.suredone.com), whatever the base URL.</summary>
     <Fact>
     Public Sub SureDoneUploadSendsTheItemsQuantity()
