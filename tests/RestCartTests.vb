@@ -335,6 +335,28 @@ Public Class RestCartTests
         Assert.Equal({"VO-RUG 1"}, ReceiptLines("Pratt"))
     End Sub
 
+    ''' <summary>An order id range with only its from id asks for the ids from there on.</summary>
+    <Fact>
+    Public Sub VolusionIdRangeWithOnlyItsFromIdDownloadsFromThatId()
+        CartServerRun.Write("orders", "Volusion", JArray.Parse("[
+            {""OrderID"": 8301, ""OrderDate"": ""12/15/2026 10:00:00 AM"", ""OrderStatus"": ""New"", ""EmailAddress"": ""lu@example.com"", ""BillingFirstName"": ""Lu"", ""BillingLastName"": ""Ortiz"",
+             ""BillingAddress1"": ""11 Lake Dr"", ""BillingCity"": ""Gary"", ""BillingState"": ""IN"", ""BillingPostalCode"": ""46402"", ""BillingCountry"": ""United States"", ""BillingPhoneNumber"": ""5550601"",
+             ""TotalShippingCost"": ""0.00"", ""SalesTax1"": ""0.00"", ""PaymentAmount"": ""12.00"",
+             ""OrderDetails"": [{""ProductCode"": ""VO-FAN"", ""ProductName"": ""Fan"", ""Quantity"": 3, ""ProductPrice"": ""4.00""}]}]"))
+        ProgramRun.AddItems("VO-FAN=0")
+        SetUpInterface("Volusion{API}", "Volu", CartServerRun.BaseUrl & "net/WebService.aspx", "vouser",
+                       cartPath:="?Login=%user%&EncryptedPassword=%pswd%&API_Name=Generic\Orders&SELECT_Columns=*,o.OrderID")
+        Dim file As String = ""
+        InDownloadDialog(Sub(d)
+                             d.optIDRange(0).Checked = True
+                             d.txtFromOrderID(0).Text = "8301"
+                             d.txtToOrderID(0).Text = ""
+                             d.cmdGoAndImport.PerformClick()
+                             file = aaaBase.FileToImport
+                         End Sub)
+        Assert.Equal(2, IO.File.ReadAllLines(file).Length)
+    End Sub
+
     ''' <summary>
     ''' Reset Database Flags with an order id range reopens the closed orders of the range (the download
     ''' takes open orders only), after the two prompts, answered Yes (reopen) and Yes (confirm).
