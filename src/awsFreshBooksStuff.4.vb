@@ -20,7 +20,7 @@ Partial Module awsFreshBooksStuff
     ''' False. pOutTransNoAR and pOutTransNoCnt are filled from the form as outputs, and a non-empty
     ''' pXML is sent instead of a built request.
     ''' </summary>
-    Private Function SetupXMLAndGetAllPerType(pType As String, pDetTagHdrNdx As Short, pDetTagHdrAR() As String, pDetTagDataAR(,) As String, ByRef pOutTransNoCnt As Integer, ByRef pOutTransNoAR() As String, pListTagNdx As Short, pListFndTagsAR() As String, pListTagDataAR(,) As String, pThisDetTagNdx As Short, pDetTagRows As Short, Optional pXML As String = "", Optional pDoingDownload As Boolean = True) As Boolean
+    Private Function SetupXMLAndGetAllPerType(pType As String, ByRef pDetTagHdrNdx As Short, ByRef pDetTagHdrAR() As String, ByRef pDetTagDataAR(,) As String, ByRef pOutTransNoCnt As Integer, ByRef pOutTransNoAR() As String, pListTagNdx As Short, pListFndTagsAR() As String, pListTagDataAR(,) As String, pThisDetTagNdx As Short, pDetTagRows As Short, Optional pXML As String = "", Optional pDoingDownload As Boolean = True) As Boolean
         Dim sWork As String
         Dim sExtra As String
         Dim fileNo As Short
