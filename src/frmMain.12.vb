@@ -212,8 +212,8 @@ L1:
         fnDebug("Process The File exit " & retV & " " & pOutReason, 5, False, True, True, False, False, 100000, 10000000L)
         Return retV
 ' Error 70 (permission denied) asks the user to free the file. No ends the program through
-' CloseEnd and Cancel returns at once, while Yes falls through to the general report and then to
-' L1. Under MyTesting, execution stops and Resume retries the failing line.
+' CloseEnd, Cancel returns at once and Yes retries the failing line. Under MyTesting, execution
+' stops and Resume retries the failing line.
 UnexpectedError:
         Ern = Err.Number
         Erd = Err.Description
@@ -226,6 +226,9 @@ UnexpectedError:
                 End If
                 If retB = MsgBoxResult.Cancel Then
                     Resume L1
+                End If
+                If retB = MsgBoxResult.Yes Then
+                    Resume
                 End If
             Case Else
         End Select
