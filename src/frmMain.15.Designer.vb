@@ -50,7 +50,7 @@ Partial Class frmMain
 		Me._lblLastOrder_1.Cursor = System.Windows.Forms.Cursors.Default
 		Me._lblLastOrder_1.Font = New System.Drawing.Font("Arial", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me._lblLastOrder_1.ForeColor = System.Drawing.SystemColors.ControlText
-		Me._lblLastOrder_1.Location = New System.Drawing.Point(8, 424)
+		Me._lblLastOrder_1.Location = New System.Drawing.Point(8, 440)
 		Me._lblLastOrder_1.Name = "_lblLastOrder_1"
 		Me._lblLastOrder_1.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me._lblLastOrder_1.Size = New System.Drawing.Size(193, 17)
