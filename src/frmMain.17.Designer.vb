@@ -241,7 +241,7 @@ Partial Class frmMain
 		Me._lblLastOrder_3.Cursor = System.Windows.Forms.Cursors.Default
 		Me._lblLastOrder_3.Font = New System.Drawing.Font("Arial", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me._lblLastOrder_3.ForeColor = System.Drawing.SystemColors.ControlText
-		Me._lblLastOrder_3.Location = New System.Drawing.Point(8, 424)
+		Me._lblLastOrder_3.Location = New System.Drawing.Point(8, 440)
 		Me._lblLastOrder_3.Name = "_lblLastOrder_3"
 		Me._lblLastOrder_3.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me._lblLastOrder_3.Size = New System.Drawing.Size(193, 17)
