@@ -524,7 +524,7 @@ Partial Class frmMain
 		Me._lblLastOrder_6.Cursor = System.Windows.Forms.Cursors.Default
 		Me._lblLastOrder_6.Font = New System.Drawing.Font("Arial", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me._lblLastOrder_6.ForeColor = System.Drawing.SystemColors.ControlText
-		Me._lblLastOrder_6.Location = New System.Drawing.Point(8, 424)
+		Me._lblLastOrder_6.Location = New System.Drawing.Point(8, 440)
 		Me._lblLastOrder_6.Name = "_lblLastOrder_6"
 		Me._lblLastOrder_6.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me._lblLastOrder_6.Size = New System.Drawing.Size(193, 17)
