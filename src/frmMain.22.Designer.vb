@@ -601,7 +601,7 @@ Partial Friend Class frmMain
 		_lblLastOrder_7.Cursor = System.Windows.Forms.Cursors.Default
 		_lblLastOrder_7.Font = New System.Drawing.Font("Arial", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		_lblLastOrder_7.ForeColor = System.Drawing.SystemColors.ControlText
-		_lblLastOrder_7.Location = New System.Drawing.Point(8, 424)
+		_lblLastOrder_7.Location = New System.Drawing.Point(8, 440)
 		_lblLastOrder_7.Name = "_lblLastOrder_7"
 		_lblLastOrder_7.RightToLeft = System.Windows.Forms.RightToLeft.No
 		_lblLastOrder_7.Size = New System.Drawing.Size(193, 17)
