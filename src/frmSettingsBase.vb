@@ -14,12 +14,14 @@ Friend Class frmSettingsBase
     Private iniRead As Boolean
 
     ''' <summary>
-    ''' Closing is cancelled and the form is only hidden. The instance and its control values
-    ''' survive for the next time it is shown.
+    ''' Closing by the user is cancelled and the form is only hidden. The instance and its control
+    ''' values survive for the next time it is shown.
     ''' </summary>
     Private Sub frmSettingsBase_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        e.Cancel = True
-        Me.Hide()
+        If e.CloseReason = CloseReason.UserClosing Then
+            e.Cancel = True
+            Me.Hide()
+        End If
     End Sub
 
     Private Sub frmSettingsBase_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
