@@ -114,10 +114,12 @@ CSCopyTheCtls_Error:
 	End Sub
 
 	Private Sub frmStoresAdvanced_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-		' Closing is cancelled and the form hidden, so the instance and its iniRead state survive.
-		' The next show reuses the controls already built instead of building them again.
-		e.Cancel = True
-		Me.Hide()
+		' Closing by the user is cancelled and the form hidden, so the instance and its iniRead state
+		' survive. The next show reuses the controls already built instead of building them again.
+		If e.CloseReason = CloseReason.UserClosing Then
+			e.Cancel = True
+			Me.Hide()
+		End If
 	End Sub
 	Private Sub frmStoresAdvanced_Load(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles MyBase.Load
 		Const THISPROCEDURE As String = "Frm Stores Advanced Load"
