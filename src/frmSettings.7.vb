@@ -46,10 +46,11 @@ Partial Friend Class frmSettings
     End Sub
 
     ''' <summary>
-    ''' Closing is cancelled and the form only hidden, so the instance and its values stay for the
-    ''' next showing, as Return does.
+    ''' Closing by the user is cancelled and the form only hidden, so the instance and its values
+    ''' stay for the next showing, as Return does.
     ''' </summary>
     Private Sub frmSettings_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        If e.CloseReason <> CloseReason.UserClosing Then Exit Sub
         e.Cancel = True
         Me.Hide()
     End Sub
