@@ -254,11 +254,12 @@ DoneLL:
     End Sub
 
     ''' <summary>
-    ''' Closing is always cancelled and the form only hidden, so the same instance and its control
-    ''' state are reused the next time it is shown.
+    ''' Closing by the user is cancelled and the form only hidden, so the same instance and its
+    ''' control state are reused the next time it is shown.
     ''' </summary>
     Private Sub frmWebUpload_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         fnDebug(Me.Name & " Closing ", 5, False, True, True, False, False, 100000, 10000000L)
+        If e.CloseReason <> CloseReason.UserClosing Then Exit Sub
         e.Cancel = True
         Me.Hide()
     End Sub
