@@ -71,6 +71,26 @@ Public Class SettingsFormsTests
     End Sub
 
     ''' <summary>
+    ''' A number box is refused only outside its range: the ChannelAdvisor block size (Xtra Settings) outside 1 to the
+    ''' label's maximum, and Settings Base's "seconds less than 32000" above 32000.
+    ''' </summary>
+    <Fact>
+    Public Sub NumberBoxesAreRefusedOnlyOutsideTheirRange()
+        ProgramRun.Start()
+        ProgramRun.OnUi(
+            Sub()
+                For Each entry In {"Block:0:True", "Block:abc:True", "Block:50:False", "Secs:40000:True", "Secs:2:False"}
+                    Dim part = entry.Split(":"c)
+                    Dim box = If(part(0) = "Block", aaaBase.FormSettings.txtCAItemsPerBlock, aaaBase.FormSettingsBase.txtLastDateTimeNowLessSecs)
+                    box.Text = part(1)
+                    Dim e As New CancelEventArgs()
+                    Raise(box, "Validating", e)
+                    Assert.Equal(entry, part(0) & ":" & box.Text & ":" & e.Cancel)
+                Next
+            End Sub)
+    End Sub
+
+    ''' <summary>
     ''' Return ends a dialog by hiding it: the main window is given back, and a tab chosen while the
     ''' form was hidden is the only page shown at its next showing. Closing the shown form only hides
     ''' it, as Return does.
