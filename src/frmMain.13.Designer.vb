@@ -747,7 +747,7 @@ Partial Class frmMain
         Me._lblLastOrder_0.Cursor = System.Windows.Forms.Cursors.Default
         Me._lblLastOrder_0.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me._lblLastOrder_0.ForeColor = System.Drawing.SystemColors.ControlText
-        Me._lblLastOrder_0.Location = New System.Drawing.Point(8, 424)
+        Me._lblLastOrder_0.Location = New System.Drawing.Point(8, 440)
         Me._lblLastOrder_0.Name = "_lblLastOrder_0"
         Me._lblLastOrder_0.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me._lblLastOrder_0.Size = New System.Drawing.Size(193, 17)
