@@ -38,9 +38,9 @@ Partial Friend Class frmPurchases
 		lblMsg.Text = "Settings Saved"
 	End Sub
 	Private Sub frmPurchases_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-		' Closing is always cancelled, so the form instance and its control values stay alive for
+		' Closing by the user is cancelled, so the form instance and its control values stay alive for
 		' later calls to Logical_Form_Load and DoPurchaseOrderBreak.
-		e.Cancel = True
+		If e.CloseReason = CloseReason.UserClosing Then e.Cancel = True
 	End Sub
 	Dim dg As Boolean
 
