@@ -307,15 +307,15 @@ EndOfFunction:
                 Call MappingHouseKeeper(OSCommon.ProdPath & FormStores.cboCart(ThisStoreNdx).Text & ".map", False, "")
                 ' An explicit file name is processed alone; otherwise every selected filXLS entry
                 ' is processed. If none is selected, the user is told and the function returns
-                ' False before DoTheFile runs.
+                ' False before DoTheFile runs; so does a file that fails to parse.
                 If Len(pFn) > 0 Then
-                    Call DoEISstuff(pFn, FileToImport)
+                    If Not DoEISstuff(pFn, FileToImport) Then Exit Function
                 Else
                     WillContinue = False
                     For Iso = 0 To filXLS.Items.Count - 1
                         If filXLS.GetSelected(Iso) Then
                             WillContinue = True
-                            Call DoEISstuff(filXLS.Path & "\" & filXLS.Items(Iso), FileToImport)
+                            If Not DoEISstuff(filXLS.Path & "\" & filXLS.Items(Iso), FileToImport) Then Exit Function
                         End If
                     Next
                     If Not WillContinue Then
