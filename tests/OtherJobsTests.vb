@@ -393,6 +393,19 @@ Public Class OtherJobsTests
                         End Sub)
     End Sub
 
+    ''' <summary>Opening QuickBooks again reloads the item pick lists without doubling them.</summary>
+    <Fact>
+    Public Sub OpenQuickBooksAgainKeepsEachItemListOnce()
+        ProgramRun.Start()
+        ProgramRun.OnUi(Sub()
+                            Dim f = aaaBase.FormMain
+                            Dim n = {f.cboItemHandling.Items.Count, f.cboItemsParent.Items.Count, f.cboItemNameIf(0).Items.Count}
+                            QBPOSCommon.QBPOSClose("")
+                            Click(f.mnuOpenQB)
+                            Assert.Equal(n, {f.cboItemHandling.Items.Count, f.cboItemsParent.Items.Count, f.cboItemNameIf(0).Items.Count})
+                        End Sub)
+    End Sub
+
     ''' <summary>
     ''' A generic interface downloads through the cart-side script in the embedded web browser, which has
     ''' no engine under Mono: the download times out after the time-out setting and says so.
