@@ -418,8 +418,8 @@ ErrHand:
         Erd = Err.Description
         Msg = "Channel Advisors SOAP Processing Err=" & Ern & " " & Erd
         ' VB error 70 is Permission denied. Resume re-runs the failing statement, so the user can
-        ' release the locked file and try again. If retB is not 6, controls are reset and file
-        ' number 5 is closed before the retry.
+        ' release the locked file and try again. If retB is not 6, controls are reset, file
+        ' number 5 is closed and the run ends through DoneNow.
         If Ern = 70 Then
             Msg = "Output file is being held by another process. Please free it then hit Yes." & x & Msg & x & TheFN & x
             DoErrorsNoReturn(Msg, "INFO" & vbTab & vbTab & Msg, "Click YES to continue, NO to terminate",
@@ -427,7 +427,7 @@ ErrHand:
             If retB = 6 Then Resume
             frmWebDownLoad.SetCtls(True)
             FileClose(5)
-            Resume
+            Resume DoneNow
         End If
         If MyTesting = True Then
             Stop : Resume
