@@ -274,6 +274,22 @@ Public Class SoapCartTests
         Assert.Equal({"CA-CUP 1"}, RestCartTests.ReceiptLines("Buyer4502"))
     End Sub
 
+    ''' <summary>Download of an order range, From 4501 To 4502: every order of the range is asked for, not only the From one.</summary>
+    <Fact>
+    Public Sub ChannelAdvisorDownloadOfAnOrderRangeAsksForEachOrder()
+        UseChannelAdvisor()
+        Dim Before = CartServerRun.Log().Length
+        InDownloadDialog(Sub(W)
+                             W.optOrderRange(0).Checked = True
+                             W.txtFromOrder(0).Text = "4501"
+                             W.txtToOrder(0).Text = "4502"
+                             Click(W.cmdGo)
+                         End Sub)
+        Dim Calls = CartServerRun.Log().Substring(Before)
+        Assert.Contains("<ord:int>4501</ord:int>", Calls)
+        Assert.Contains("<ord:int>4502</ord:int>", Calls)
+    End Sub
+
     ''' <summary>Reset Database Flags on an order range, answered "not to import": each order is marked exported.</summary>
     <Fact>
     Public Sub ChannelAdvisorResetMarksTheRangeExported()
