@@ -305,6 +305,21 @@ Public Class SoapCartTests
         Assert.Equal("Exported", ServerRecord("orders", "ChannelAdvisor", "OrderID", "4502")("ExportState").ToString)
     End Sub
 
+    ''' <summary>Reset Database Flags on one client order identifier that is no number: that order is marked exported.</summary>
+    <Fact>
+    Public Sub ChannelAdvisorResetMarksANonNumericClientOrderExported()
+        UseChannelAdvisor()
+        ServerRecords("orders", "ChannelAdvisor", "[{""OrderID"": 4601, ""ClientOrderIdentifier"": ""WEB-77"", ""ExportState"": ""NotExported""}]")
+        ProgramRun.Answers.Insert(0, New KeyValuePair(Of String, String)("Is this to RESET Exported flag", "No"))
+        InDownloadDialog(Sub(W)
+                             W.optOrderRange(0).Checked = True
+                             W.txtFromOrder(0).Text = "WEB-77"
+                             W.txtToOrder(0).Text = ""
+                             Click(W.cmdDataBaseReset)
+                         End Sub)
+        Assert.Equal("Exported", ServerRecord("orders", "ChannelAdvisor", "OrderID", "4601")("ExportState").ToString)
+    End Sub
+
     ''' <summary>Reset Database Flags with "FILE:" and a file of order IDs in the From box: each order of the file is marked exported.</summary>
     <Fact>
     Public Sub ChannelAdvisorResetFromAFileOfIdsMarksThemExported()
