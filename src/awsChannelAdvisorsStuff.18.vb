@@ -470,10 +470,10 @@ L3:
 
                         TempS = pXMLHTTPObj.responseText
 
-                        If Len(TempS) < 20000 Then
+                        If Len(TempS) >= 20000 Then
                             EE = EE
                         Else
-                            If TempS = "" Then        ' 04/01/2023:  seems nver executed. fall thru
+                            If TempS = "" Then
                                 pOutReason &= " no xml returned "
                                 GoTo L1
 
