@@ -173,7 +173,7 @@ Partial Module awsChannelAdvisorsStuff
         End If
 
         'Send the SOAP request
-        pXMLHTTPObj.open("POST", useURL)
+        pXMLHTTPObj.open("POST", useURL, Not pWaitFor OrElse WebDelay > 0)
         ' The Content-Type is text/xml, and the connection is closed after each exchange.
         pXMLHTTPObj.setRequestHeader("Content-Type", "text/xml")
         pXMLHTTPObj.setRequestHeader("Connection", "close")
@@ -249,7 +249,7 @@ Partial Module awsChannelAdvisorsStuff
         Else
             ' The loop polls up to 30 times and stops early at readyState 4. Each pass
             ' otherwise sleeps WebDelay*2 half-seconds, which is WebDelay seconds. WebDelay 3
-            ' allows about 90 seconds, while 0 spins through the 30 checks without sleeping.
+            ' allows about 90 seconds; with 0 the request was sent synchronously and is already complete.
             For i = 1 To 30
                 System.Windows.Forms.Application.DoEvents()
                 If pXMLHTTPObj.readyState = 4 Then
