@@ -290,6 +290,29 @@ Public Class SoapCartTests
         Assert.Contains("<ord:int>4502</ord:int>", Calls)
     End Sub
 
+    ''' <summary>The same download with the web delay set to 0: each reply is still awaited and read.</summary>
+    <Fact>
+    Public Sub ChannelAdvisorDownloadWithNoWebDelayImportsTheOrders()
+        UseChannelAdvisor()
+        ServerRecords("orders", "ChannelAdvisor", "[{""OrderID"": 4601, ""ClientOrderIdentifier"": ""4601"", ""OrderTimeGMT"": """ & Today.AddDays(-2).ToString("yyyy-MM-dd") & "T10:00:00"", ""LastUpdateDate"": """ & Today.AddDays(-2).ToString("yyyy-MM-dd") & "T10:00:00"",
+            ""OrderState"": ""Active"", ""ExportState"": ""NotExported"",
+            ""OrderStatus"": {""PaymentStatus"": ""Cleared"", ""CheckoutStatus"": ""Completed"", ""ShippingStatus"": ""Shipped""}, ""BuyerEmailAddress"": ""nodelay@example.com"",
+            ""BillingInfo"": {""FirstName"": ""Cy"", ""LastName"": ""NoDelay""}, ""ShoppingCart"": {""LineItemSKUList"": {""OrderLineItemItem"": [{""SKU"": ""CA-CUP"", ""Title"": ""Cup"", ""Quantity"": 3, ""UnitPrice"": 5.5}]}}}]")
+        ProgramRun.AddItems("CA-CUP=0")
+        Dim Delay = ProgramRun.OnUi(Function() aaaBase.FormSettings.txtWebDelay.Text)
+        ProgramRun.OnUi(Sub() aaaBase.FormSettings.txtWebDelay.Text = "0")
+        Try
+            InDownloadDialog(Sub(W)
+                                 W.optLastOrderDate(0).Checked = True
+                                 W.dtpFromLast(0).Value = Today.AddDays(-10)
+                                 Click(W.cmdGoAndImport)
+                             End Sub)
+        Finally
+            ProgramRun.OnUi(Sub() aaaBase.FormSettings.txtWebDelay.Text = Delay)
+        End Try
+        Assert.Equal({"CA-CUP 3"}, RestCartTests.ReceiptLines("NoDelay"))
+    End Sub
+
     ''' <summary>Reset Database Flags on an order range, answered "not to import": each order is marked exported.</summary>
     <Fact>
     Public Sub ChannelAdvisorResetMarksTheRangeExported()
