@@ -320,12 +320,12 @@ Err_Handler:
                 i = QBIndStoreNdx
                 ReDim sAR(i)
                 i = 0
-                If AttrNamesAR(ThisStoreNdx) <> "" Then
-                    sAR(i) = AttrNamesAR(ThisStoreNdx)
+                If AttrNamesAR(0) <> "" Then
+                    sAR(i) = AttrNamesAR(0)
                     i += 1
                 End If
-                If SizeNamesAR(ThisStoreNdx) <> "" Then
-                    sAR(i) = SizeNamesAR(ThisStoreNdx)
+                If SizeNamesAR(0) <> "" Then
+                    sAR(i) = SizeNamesAR(0)
                     i += 1
                 End If
                 For i2 = 0 To CAAttrsAR.Length - 1
