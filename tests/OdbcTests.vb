@@ -214,6 +214,27 @@ Public Class OdbcTests
         Assert.Equal(0L, CLng(Sql("SELECT COUNT(*) FROM orders WHERE lorvetor_qb_imported = ?", 1)))
     End Sub
 
+    ''' <summary>Reset Database Flags with the last order date option: the reset runs with the date condition.</summary>
+    <Fact>
+    Public Sub ResetWithLastOrderDateRunsWithTheDateCondition()
+        MakeCart("Odbcrsdta", "Odbcrsdtb")
+        IO.File.WriteAllText(Path.Combine(ProdFolder, "SQL", "OdbcShopReset.SQL"), "UPDATE orders SET %qbimportedflag% = %flag%" & vbLf)
+        SetUpInterface()
+        SyncLock ProgramRun.Messages
+            ProgramRun.Answers.Insert(0, New KeyValuePair(Of String, String)("RESET imported flag", "Yes"))
+            ProgramRun.Answers.Insert(0, New KeyValuePair(Of String, String)("confirm the database Reset", "Yes"))
+        End SyncLock
+        Dim msg = InDownloadDialog(Function() aaaBase.FormMain.cmdDownload, Function(d)
+                                                                               d.txtResetSQLFile(0).Text = "OdbcShopReset.SQL"
+                                                                               d.optLastOrderDate(0).Checked = True
+                                                                               d.dtpFromLast(0).Value = Today.AddDays(-10).AddHours(9)
+                                                                               d.cmdDataBaseReset.PerformClick()
+                                                                               Return d.lblMsg.Text
+                                                                           End Function)
+        Assert.Contains("completed", msg)
+        Assert.Contains(" date_purchased > '", msg)
+    End Sub
+
     ''' <summary>The trial reads 25 rows of the per-order statement (the order totals) and says so.</summary>
     <Fact>
     Public Sub TrialKeepsTwentyFiveTotalsOfAnOrder()
