@@ -180,12 +180,12 @@ Partial Module awsChannelAdvisorsStuff
                     NdxToUse = QBIndStoreNdx
                     ReDim sAR(NdxToUse)
                     NdxToUse = 0
-                    If AttrNamesAR(ThisStoreNdx) <> "" Then
-                        sAR(NdxToUse) = AttrNamesAR(ThisStoreNdx)
+                    If AttrNamesAR(0) <> "" Then
+                        sAR(NdxToUse) = AttrNamesAR(0)
                         NdxToUse = NdxToUse + 1
                     End If
-                    If SizeNamesAR(ThisStoreNdx) <> "" Then
-                        sAR(NdxToUse) = SizeNamesAR(ThisStoreNdx)
+                    If SizeNamesAR(0) <> "" Then
+                        sAR(NdxToUse) = SizeNamesAR(0)
                         NdxToUse = NdxToUse + 1
                     End If
 
