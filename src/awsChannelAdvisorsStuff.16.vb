@@ -50,7 +50,7 @@ Partial Module awsChannelAdvisorsStuff
             CAAccnt = CommonM.GetAuthCode(aaaBase.FormStores.txtAuthCode(aaaBase.ThisStoreNdx).Text, -2, -4, "")
         End If
         XMLRequest = "<soapenv:Envelope xmlns:soapenv = ""http://schemas.xmlsoap.org/soap/envelope/"" xmlns:web = ""http://api.channeladvisor.com/webservices/""> <soapenv:Header>  " & vbCrLf & "<web:APICredentials>  " & vbCrLf & "<web:DeveloperKey>%DevlKeyKW%</web:DeveloperKey>  <web:Password>%DevlPwdKW%</web:Password>  </web:APICredentials>  " & vbCrLf & "</soapenv:Header>" & vbCrLf & "<soapenv:Body><web:DoesSkuExistList><web:accountID>%AccntIdKW%</web:accountID>  <web:skuList>%skulist%</web:skuList></web:DoesSkuExistList></soapenv:Body></soapenv:Envelope>"
-        req = "<soapenv:Envelope xmlns:soapenv = ""http://schemas.xmlsoap.org/soap/envelope/"" xmlns:web = ""http://api.channeladvisor.com/webservices/""> <soapenv:Header>  " & vbCrLf & "<web:APICredentials>  " & vbCrLf & "<web:DeveloperKey>%DevlKeyKW%</web:DeveloperKey>  <web:Password>%DevlPwdKW%</web:Password>  </web:APICredentials>  " & vbCrLf & "</soapenv:Header>" & vbCrLf & "<soapenv:Body><web:DoesSkuExistList><web:accountID>%AccntIdKW%</web:accountID>  <web:skuList>%skulist%</web:skuList></web:DoesSkuExistList></soapenv:Body></soapenv:Envelope>"
+        req = "<soapenv:Envelope xmlns:soapenv = ""http://schemas.xmlsoap.org/soap/envelope/"" xmlns:web = ""http://api.channeladvisor.com/webservices/""> <soapenv:Header>  " & vbCrLf & "<web:APICredentials>  " & vbCrLf & "<web:DeveloperKey>%DevlKeyKW%</web:DeveloperKey>  <web:Password>%DevlPwdKW%</web:Password>  </web:APICredentials>  " & vbCrLf & "</soapenv:Header>" & vbCrLf & "<soapenv:Body><web:DoesSkuExistList><web:accountID>%AccntIdKW%</web:accountID>  <web:skuList>" & CASKUListCon & "</web:skuList></web:DoesSkuExistList></soapenv:Body></soapenv:Envelope>"
         reqTemplate = req
         ' Example with pSKUsNdx=7, pLimit=3, pExtraOne=0: the batches read indexes 0-2, then 3-5,
         ' and the third batch reads only index 6.
@@ -66,7 +66,7 @@ Partial Module awsChannelAdvisorsStuff
                 ' Empty entries are skipped and not counted, so a batch made only of blanks sends
                 ' no request.
                 If QBPOSCommon.Item <> "" Then
-                    req = Replace(req, CASKUListCon, CASKUListCon & CASKUListCon)
+                    req = Replace(req, CASKUListCon, "<web:string>%itemname%</web:string>" & CASKUListCon, 1, 1)
                     req = Replace(req, "%itemname%", QBPOSCommon.Item, 1, 1)
                     pOutSKUs += 1
                 End If
