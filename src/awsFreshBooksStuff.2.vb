@@ -394,16 +394,9 @@ L6:
         End If
         ' Other errors are reported; the function then ends without assigning a result, so it
         ' returns False.
-        CloseFileQuiet(102)
+        FileClose(102)
         DoErrorsNoReturn(Msg, "ERROR" & vbTab & Msg, "Click YES to continue, NO to terminate", vbYesNo)
     End Function
 #Enable Warning BC42105 ' Function 'FBXMLProcessing' doesn't return a value on all code paths. Are you missing a 'Return' statement?
-
-    Private Sub CloseFileQuiet(ByVal pFileNo As Integer)
-        Try
-            FileClose(pFileNo)
-        Catch
-        End Try
-    End Sub
 
 End Module
