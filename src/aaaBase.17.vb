@@ -22,8 +22,9 @@ Partial Module aaaBase
         Dim STimer2 As Integer = DateAndTime.Timer
         PSWD = frmMain.txtPW(ThisStoreNdx).Text
         ' Wraps the password in the last 4 digits of the first seconds-since-midnight count and
-        ' the last 5 of the second, e.g. "AB" at 43210 and 43211 becomes "3210AB43211".
-        frmMain.txtPW(ThisStoreNdx).Text = Right(STimer1, 4) & frmMain.txtPW(ThisStoreNdx).Text & Right(STimer2, 5)
+        ' the last 5 of the second, e.g. "AB" at 43210 and 43211 becomes "3210AB43211". Both are
+        ' zero-filled, so DecodePSWD finds the password in a box filled before 02:46:40 too.
+        frmMain.txtPW(ThisStoreNdx).Text = Right("000" & STimer1, 4) & frmMain.txtPW(ThisStoreNdx).Text & Right("0000" & STimer2, 5)
 
         Dim pswdInStoreTable As String = frmMain.txtPW(ThisStoreNdx).Text
         Dim UAsc As String
