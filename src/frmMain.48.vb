@@ -318,18 +318,8 @@ cmdDownloadExit:
         ' Clears the count and amount arrays for this run, leaving indexes 0 to 50 and 0 to 5.
         ReDim TheCountsAR(50)
         ReDim TheAmtsAR(5)
-        If Not MainComplete Then
-            bDownloadItemsOnly = False
-            useMapName = ""
-            cmdDownloadItems.Enabled = True
-            Exit Sub
-        End If
-        If Not SetUpOptTempFromOpts() Then
-            bDownloadItemsOnly = False
-            useMapName = ""
-            cmdDownloadItems.Enabled = True
-            Exit Sub
-        End If
+        If Not MainComplete Then GoTo DownloadItemsDone
+        If Not SetUpOptTempFromOpts() Then GoTo DownloadItemsDone
         ThisCartNdx = cboCart(ThisStoreNdx).SelectedIndex
 
         ' The download result is not acted on here; the flags and button are reset either way.
@@ -337,6 +327,7 @@ cmdDownloadExit:
             i = i
         End If
 
+DownloadItemsDone:
         bDownloadItemsOnly = False
         useMapName = ""
         cmdDownloadItems.Enabled = True
