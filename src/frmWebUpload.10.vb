@@ -76,10 +76,10 @@ Partial Public Class frmWebUpload
                 On Error Resume Next
                 TransAsString = pTransAddObj.type.getasstring
                 TransRefNumber = pTransAddObj.ToString
-                ' Both SalesR and SalesO types read SalesOrderNumber. Types matching none of these
-                ' prefixes leave TransDoc blank.
+                ' SalesR types read SalesReceiptNumber and SalesO types read SalesOrderNumber. Types
+                ' matching none of these prefixes leave TransDoc blank.
                 If TransAsString.StartsWith("SalesR") Then
-                    QBPOSGetVal(pTransAddObj.SalesOrderNumber, TransDoc, False, False)
+                    QBPOSGetVal(pTransAddObj.SalesReceiptNumber, TransDoc, False, False)
                 Else
                     If TransAsString.StartsWith("SalesO") Then
                         QBPOSGetVal(pTransAddObj.SalesOrderNumber, TransDoc, False, False)
