@@ -262,6 +262,8 @@ ErrorHandler:
                     For Each v In DepartmentNameLO
                         w = UCase(v.Trim)
                         If w = u Then
+                            i = DepartmentNameLO.IndexOf(v)
+                            Exit For
                         End If
                     Next
                 End If
