@@ -126,7 +126,7 @@ Partial Class frmWebUpload
         '
         Me._cboInventoryCriteriaOp_15.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me._cboInventoryCriteriaOp_15.FormattingEnabled = True
-        Me._cboInventoryCriteriaOp_15.Items.AddRange(New Object() {"EQ", "NE", "GT", "GE", "LT", "GE"})
+        Me._cboInventoryCriteriaOp_15.Items.AddRange(New Object() {"EQ", "NE", "GT", "GE", "LT", "LE"})
         Me._cboInventoryCriteriaOp_15.Location = New System.Drawing.Point(450, 7)
         Me._cboInventoryCriteriaOp_15.Name = "_cboInventoryCriteriaOp_15"
         Me._cboInventoryCriteriaOp_15.Size = New System.Drawing.Size(42, 21)
@@ -274,7 +274,7 @@ Partial Class frmWebUpload
         '
         Me._cboInventoryCriteriaOp_14.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me._cboInventoryCriteriaOp_14.FormattingEnabled = True
-        Me._cboInventoryCriteriaOp_14.Items.AddRange(New Object() {"EQ", "NE", "GT", "GE", "LT", "GE"})
+        Me._cboInventoryCriteriaOp_14.Items.AddRange(New Object() {"EQ", "NE", "GT", "GE", "LT", "LE"})
         Me._cboInventoryCriteriaOp_14.Location = New System.Drawing.Point(450, 8)
         Me._cboInventoryCriteriaOp_14.Name = "_cboInventoryCriteriaOp_14"
         Me._cboInventoryCriteriaOp_14.Size = New System.Drawing.Size(42, 21)
@@ -422,7 +422,7 @@ Partial Class frmWebUpload
         '
         Me._cboInventoryCriteriaOp_13.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me._cboInventoryCriteriaOp_13.FormattingEnabled = True
-        Me._cboInventoryCriteriaOp_13.Items.AddRange(New Object() {"EQ", "NE", "GT", "GE", "LT", "GE"})
+        Me._cboInventoryCriteriaOp_13.Items.AddRange(New Object() {"EQ", "NE", "GT", "GE", "LT", "LE"})
         Me._cboInventoryCriteriaOp_13.Location = New System.Drawing.Point(450, 7)
         Me._cboInventoryCriteriaOp_13.Name = "_cboInventoryCriteriaOp_13"
         Me._cboInventoryCriteriaOp_13.Size = New System.Drawing.Size(42, 21)
@@ -570,7 +570,7 @@ Partial Class frmWebUpload
         '
         Me._cboInventoryCriteriaOp_12.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me._cboInventoryCriteriaOp_12.FormattingEnabled = True
-        Me._cboInventoryCriteriaOp_12.Items.AddRange(New Object() {"EQ", "NE", "GT", "GE", "LT", "GE"})
+        Me._cboInventoryCriteriaOp_12.Items.AddRange(New Object() {"EQ", "NE", "GT", "GE", "LT", "LE"})
         Me._cboInventoryCriteriaOp_12.Location = New System.Drawing.Point(450, 7)
         Me._cboInventoryCriteriaOp_12.Name = "_cboInventoryCriteriaOp_12"
         Me._cboInventoryCriteriaOp_12.Size = New System.Drawing.Size(42, 21)
@@ -718,7 +718,7 @@ Partial Class frmWebUpload
         '
         Me._cboInventoryCriteriaOp_11.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me._cboInventoryCriteriaOp_11.FormattingEnabled = True
-        Me._cboInventoryCriteriaOp_11.Items.AddRange(New Object() {"EQ", "NE", "GT", "GE", "LT", "GE"})
+        Me._cboInventoryCriteriaOp_11.Items.AddRange(New Object() {"EQ", "NE", "GT", "GE", "LT", "LE"})
         Me._cboInventoryCriteriaOp_11.Location = New System.Drawing.Point(450, 7)
         Me._cboInventoryCriteriaOp_11.Name = "_cboInventoryCriteriaOp_11"
         Me._cboInventoryCriteriaOp_11.Size = New System.Drawing.Size(42, 21)
@@ -866,7 +866,7 @@ Partial Class frmWebUpload
         '
         Me._cboInventoryCriteriaOp_10.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me._cboInventoryCriteriaOp_10.FormattingEnabled = True
-        Me._cboInventoryCriteriaOp_10.Items.AddRange(New Object() {"EQ", "NE", "GT", "GE", "LT", "GE"})
+        Me._cboInventoryCriteriaOp_10.Items.AddRange(New Object() {"EQ", "NE", "GT", "GE", "LT", "LE"})
         Me._cboInventoryCriteriaOp_10.Location = New System.Drawing.Point(450, 7)
         Me._cboInventoryCriteriaOp_10.Name = "_cboInventoryCriteriaOp_10"
         Me._cboInventoryCriteriaOp_10.Size = New System.Drawing.Size(42, 21)
