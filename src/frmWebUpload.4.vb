@@ -88,6 +88,11 @@ DoneLF:
             SetCtls(True)
             Exit Sub
         Else
+            If Math.Round(Val(NoI)) > Integer.MaxValue Or Math.Round(Val(NoI)) < Integer.MinValue Then
+                MsgBox("Out of range " & NoI)
+                SetCtls(True)
+                Exit Sub
+            End If
             ' Val returns a Double that is narrowed to Integer with banker's rounding, so "12.7"
             ' gives 13 and "12.5" gives 12.
             NoIVal = Val(NoI)

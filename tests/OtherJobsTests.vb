@@ -263,6 +263,20 @@ Public Class OtherJobsTests
         End Try
     End Sub
 
+    ''' <summary>The upload form's resume number past the Integer range is refused with a message, and the form's buttons come back.</summary>
+    <Fact>
+    Public Sub UploadResumeNumberPastTheIntegersIsRefused()
+        ProgramRun.Start()
+        ProgramRun.Answers.Insert(0, New KeyValuePair(Of String, String)("Resume number", "=3000000000"))
+        ProgramRun.OnUi(Sub()
+                            Dim u = VelmeLor.My.MyProject.Forms.frmWebUpload
+                            Assert.True(u.Logical_Form_Load())
+                            Click(u.cmdUploadCont)
+                            Assert.True(u.cmdUpload.Enabled)
+                        End Sub)
+        Assert.Contains("Out of range 3000000000", ProgramRun.Messages)
+    End Sub
+
     <Fact>
     Public Sub ListIdLookupsFindEachEntityByListIdAndByName()
         ProgramRun.Start()
