@@ -124,16 +124,17 @@ Partial Public Class frmWebUpload
                         For i = 0 To ItemChangedNdx - 1
                             ItemNoQBPOS = aaaBase.ItemChangedItemNoAR(i)
                             If ItemNoQBPOS <> "" Then
+                                Ern = 0
+                                Erd = ""
                                 Try
                                     ItemNoPOSAR = ItemInventoryUpdateCol(i + 1).ItemNumber.getvalue
                                 Catch ex As Exception
                                     Ern = Err.Number
                                     Erd = ex.Message
+                                    ItemNoPOSAR = ""
                                 End Try
-                                ' Err is read after the Try block, so a failed collection read is
+                                ' The error is captured in the Catch block, so a failed collection read is
                                 ' logged with the array item number it was checked against.
-                                Ern = Err.Number
-                                Erd = Err.Description
                                 If Ern <> 0 Then
                                     pOutReason = "DUFAS, ERROR ItemNo=" & ItemNoQBPOS & " pItemChangedPtr >= ItemChangedItemNoAR.Length " & pItemChangedPtr &
                                             ">=" & aaaBase.ItemChangedItemNoAR.Length & Erd
@@ -196,7 +197,7 @@ Partial Public Class frmWebUpload
 
                             If i >= 0 Then
                                 WhereAT = "DUFAS, i>0 x " & pItemChangedPtr & "/" & ItemInventoryUpdateCol.Count & " itemNo=" & ItemChangedItemNoAR(pItemChangedPtr) & " item=" & ItemChangedNameAR(pItemChangedPtr)
-                                If pItemChangedPtr > ItemInventoryUpdateCol.Count Then
+                                If pItemChangedPtr >= ItemInventoryUpdateCol.Count Then
                                     pOutReason = "DUFAS, pItemChangedPtr >= ItemInventoryUpdateCol.Count " & pItemChangedPtr &
                                                         ">=" & ItemInventoryUpdateCol.Count & " itemNo=" & ItemChangedItemNoAR(pItemChangedPtr) & " item=" & ItemChangedNameAR(pItemChangedPtr)
                                     ErrorLogHandling.DoErrorsNoReturn(pOutReason, "ERROR" & vbTab & vbTab & vbTab & pOutReason,
@@ -496,11 +497,11 @@ Partial Public Class frmWebUpload
                                     If Not CACheckItemResults(Sect07, "", False, ItemNoPOSAR, False, XMLSoapM.ItemSyncXMLHTTPobjAR(i), Nothing, pOutReason) Then
                                         ItemNoQBPOS = "Item Sync Failed for item=" & XMLSoapM.ItemSyncSKUs111AR(i) & " Fault=" & ItemNoPOSAR &
                                                  " did not update qty to " & XMLSoapM.ItemSyncQtyNewAR(i) &
-                                                 " Center=" & theDistributionCenter & " for Interface=" & ItemNoQBPOS & " " & SaveStoreCurrentText
+                                                 " Center=" & theDistributionCenter & " for Interface=" & SaveStoreCurrentText
                                         ErrorLogHandling.WriteLog("WARNING" & vbTab & vbTab & XMLSoapM.ItemSyncSKUs111AR(i) & vbTab & ItemNoQBPOS, False, "", "", "", "", "", "")
                                     Else
                                         ItemNoQBPOS = "Item Sync succeeded for item=" & XMLSoapM.ItemSyncSKUs111AR(i) & " new qty=" & XMLSoapM.ItemSyncQtyNewAR(i) &
-                                                 " Center=" & theDistributionCenter & " for Interface=" & ItemNoQBPOS & " " & SaveStoreCurrentText
+                                                 " Center=" & theDistributionCenter & " for Interface=" & SaveStoreCurrentText
                                         ErrorLogHandling.WriteLog("INFO" & vbTab & vbTab & XMLSoapM.ItemSyncSKUs111AR(i) & vbTab & ItemNoQBPOS, False, "", "", "", "", "", "")
 
                                     End If
