@@ -120,12 +120,13 @@ Customized222:
             ' separator " - ".
             ItemCustomizationSplitValue = Replace(FormSettings.txtItemCustomizationOpt1.Text, "~", " ")
 RetryCust:
-            If FormSettings.txtItemCustomizationSuffixes Is Nothing OrElse FormSettings.txtItemCustomizationSuffixes.Count < 1 Then
+            If FormSettings.txtItemCustomizationSuffixes IsNot Nothing AndAlso FormSettings.txtItemCustomizationSuffixes.Count >= 1 Then
                 ReDim ItemCustomizationItemSuffixesAR(FormSettings.txtItemCustomizationSuffixes.Count - 1)
                 For Each TXT In FormSettings.txtItemCustomizationSuffixes
                     If TXT.Text = "" Then
                     Else
                         ItemCustomizationItemSuffixesAR(SuffixNdx) = TXT.Text.ToUpper
+                        SuffixNdx += 1
                     End If
                 Next
             End If
@@ -244,6 +245,7 @@ ErrorHandler:
         If retB = MsgBoxResult.Cancel Then
             lblMsg.Text = "Canceled (UpCUF00313)"
         End If
+        DoUploadQty = -9999
 
     End Function
     ''' <summary>
@@ -364,7 +366,7 @@ Top:
 
             If chkAvaiPlusPOs.Checked Then QtyAvailDbl += QtyOnPODbl
 
-            If IsNumeric(cboQtyIfNotPositive(ThisStoreNdx)) Then  ' t override anyNValue when qty not positive
+            If IsNumeric(cboQtyIfNotPositive(ThisStoreNdx).Text) Then  ' t override anyNValue when qty not positive
                 jj = jj
             ElseIf chkInventoryQtyNegIs0.Checked Then
                 ' This floor applies before the upload figure is picked, so both on-hand and
