@@ -267,7 +267,8 @@ Partial Public Class frmWebUpload
                     If IsItemFlaggedForWebUpdateByItem(ItemInventoryRet, "~~~~", pOutReason) Then
                         If DBUpDoItem(ItemInventoryRet, 1, False, -5, True, "") = False Then
                             If retB = 2 Then ' is Canceled
-                                Exit Try
+                                DoUploadAskIfAllAndQuery = False
+                                GoTo ExitFunctionBad
                             End If
                         End If
                     End If
