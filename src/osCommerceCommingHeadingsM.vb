@@ -19,6 +19,7 @@ Module osCommerceCommingHeadingsM
     ' True without reloading anything.
     Static DidOne As Boolean
     Dim Ndx, LastNdx, TheseFlds
+    Dim StatusFileOpen As Boolean
     On Error GoTo ErrorHandler
     If DidOne Then Return True
     DidOne = True
@@ -94,6 +95,7 @@ Module osCommerceCommingHeadingsM
     ReDim OrderStatusCodeAR(OSndx + 9)
     If My.Computer.FileSystem.FileExists(FileNameSs) Then
       FileOpen(1, FileNameSs, OpenMode.Input)
+      StatusFileOpen = True
       While Not EOF(1)
         FileNameSs = LineInput(1)
         ' Quotes are stripped before splitting on commas. Field 0 is the code and field 2 is the
@@ -108,6 +110,7 @@ Module osCommerceCommingHeadingsM
         OSndx += 1
       End While
       FileClose(1)
+      StatusFileOpen = False
     End If
 
     Return True
@@ -120,6 +123,10 @@ ErrorHandler:
     Msg = "os Commerce Mapping House Keeper err=" & Ern & " " & Erd
     If MyTesting Then
       Stop : Resume
+    End If
+    If StatusFileOpen Then
+      FileClose(1)
+      StatusFileOpen = False
     End If
     DoErrorsNoReturn(Msg, "ERROR" & vbTab & vbTab & vbTab & vbTab & Msg, "Click YES to continue, NO to terminate", MsgBoxStyle.YesNo, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
   End Function
