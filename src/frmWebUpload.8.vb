@@ -263,17 +263,19 @@ Partial Public Class frmWebUpload
             ' The shared QtyStr gets the adjusted quantity, not NewQtyForStore.
             QtyStr = pQtyToUpdateStr
             Dim Qty1St As String = ""
+            Dim Qty1StArg As String = ""
             ' Qty1St is used only in the message text. If the pointer is out of range, it holds a
             ' readable out-of-bounds note instead of a value.
             If pItemChangedPtr < pQtyToUpdate1StStrAR.Length Then
                 Qty1St = pQtyToUpdate1StStrAR.GetValue(pItemChangedPtr)
+                Qty1StArg = Qty1St
             Else
                 Qty1St = " Qty 1st Out of bounds " & pItemChangedPtr & "<" & pQtyToUpdate1StStrAR.Length
             End If
             ' The upload receives both the raw quantity (NewQtyForStore) and this item's entry
             ' from pQtyToUpdate1StStrAR, along with the on-hand and available strings. HowClicked
             ' and pOutReason come back from it.
-            If MagentoUpload1Item(TheXMLHTTP, ItemSyncXMLHTTPobjAR, ErrDescStr, pItemChangedPtr, pQtyToUpdate1StStrAR(pItemChangedPtr), pQtyOHStr,
+            If MagentoUpload1Item(TheXMLHTTP, ItemSyncXMLHTTPobjAR, ErrDescStr, pItemChangedPtr, Qty1StArg, pQtyOHStr,
                                   pQtyAvailStr, NewQtyForStore, Global.VelmeLor.QBPOSCommon.Item, TheID, TheSize, TheAttribute, "", pFirstTimePerIntegratorStore,
                                   ErrDescStr, ErrStatusStr, HowClicked, pOutReason) = False Then
                 If retB = 2 Then GoTo DoUploadFor1StoresBySystemCancel
