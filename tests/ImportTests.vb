@@ -2,7 +2,7 @@ Imports System.Xml.Linq
 Imports VelmeLor
 
 ''' <summary>
-''' Import File (issue 13): an order file in the main window's file list, through cmdGo, into the QuickBooks
+''' Import File: an order file in the main window's file list, through cmdGo, into the QuickBooks
 ''' POS stand-in, with the interface set up as a user sets it: a CustomCart{File} cart with the shipped map,
 ''' customers added, order flagging with the done-control file.
 ''' </summary>

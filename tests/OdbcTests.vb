@@ -5,7 +5,7 @@ Imports System.Xml.Linq
 Imports VelmeLor
 
 ''' <summary>
-''' The download and upload jobs of the cart-database interfaces (issue 16), through the program's own code
+''' The download and upload jobs of the cart-database interfaces, through the program's own code
 ''' against the MariaDB that tests/run.sh starts (VELMELOR_ODBC): an osCommerce{ODBC} interface whose base
 ''' URL is the connection string, with the shipped SQL\osCommerce.SQL, SQL\osCommerceItemUpdate.SQL and
 ''' MAPs\osCommerce.Map, and the cart tables and rows each test makes.

@@ -4,7 +4,7 @@ Imports Newtonsoft.Json.Linq
 Imports VelmeLor
 
 ''' <summary>
-''' The main window's other jobs (issue 17), each driven from its menu item or button in the running
+''' The main window's other jobs, each driven from its menu item or button in the running
 ''' program: Download All Channels, polling, Merge Downloaded Files, Write Pick Tickets File, the upload
 ''' form, ListID lookups, POS Stores to Sites, Clear Authorizations, the logs, Open QuickBooks POS and
 ''' change server, and the generic interfaces' script download.
