@@ -34,13 +34,13 @@ Partial Module CommonM
         ' FnDeBugsDT is the date time part of the debug file name, if blank when started then it is created
         ' MyAt is a message to tell where processing was at (last) for debugging
         On Error GoTo L6
-        Dim etlms As Long = 0
+        Dim MinutesSinceStop As Long = 0
         Dim pd As String = ""
 
-        ' Suspension ends after more than 10 minutes; a call 11 minutes after the stop gives etlms
+        ' Suspension ends after more than 10 minutes; a call 11 minutes after the stop gives MinutesSinceStop
         ' 11 and logs again.
-        etlms = DateDiff(DateInterval.Minute, FndebugStopLastDateTime, Now)
-        If FnDebugStopIt AndAlso etlms > 10 Then FnDebugStopIt = False
+        MinutesSinceStop = DateDiff(DateInterval.Minute, FndebugStopLastDateTime, Now)
+        If FnDebugStopIt AndAlso MinutesSinceStop > 10 Then FnDebugStopIt = False
         If FnDebugStopIt Then Return True
 
         ' ModName is set even when the level filter below drops the message.

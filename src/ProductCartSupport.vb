@@ -802,8 +802,8 @@ L2:
 
         ' The joined document is saved under the import file's name with "_Entire.xml" added.
         My.Computer.FileSystem.WriteAllText(FileToImport.Replace(".tdt", "") & "_Entire.xml", EntireXMLResponse, False)
-        Dim xmlToTransformm = New System.Xml.XmlDocument
-        Dim xltt = New System.Xml.Xsl.XslCompiledTransform
+        Dim XmlToTransform = New System.Xml.XmlDocument
+        Dim Xslt = New System.Xml.Xsl.XslCompiledTransform
 
         ' The style sheet is chosen by CartProfile from XMLPath. If it is missing, the run fails
         ' with no transform and retOK False.
@@ -824,12 +824,12 @@ L2:
         If EntireXMLResponse <> "" Then
             ' With no resolver, LoadXml does not fetch any external DTD or entity that the reply
             ' refers to.
-            xmlToTransformm.XmlResolver = Nothing
-            xmlToTransformm.LoadXml(EntireXMLResponse)
-            xltt.Load(TheFFN)
+            XmlToTransform.XmlResolver = Nothing
+            XmlToTransform.LoadXml(EntireXMLResponse)
+            Xslt.Load(TheFFN)
             ' Runs the style sheet with no arguments and writes its output straight into the
             ' import file.
-            xltt.Transform(xmlToTransformm, Nothing, outputFile)
+            Xslt.Transform(XmlToTransform, Nothing, outputFile)
             outputFile.Flush()
         End If
         outputFile.Close()

@@ -220,16 +220,16 @@ L1:
             Dim enRespType As ENResponseType = resp.Type.GetValue()
             Dim enObjType As ENObjectType = resp.Detail.Type.GetValue()
 
-            Dim pData4Ar As IDataExtDefRetList
+            Dim DefRetList As IDataExtDefRetList
             If enRespType = ENResponseType.ortDataExtDefQueryRs And enObjType = ENObjectType.otDataExtDefRet Then
-                pData4Ar = resp.Detail
+                DefRetList = resp.Detail
             Else
                 GoTo L0
             End If
 
             ' The counters reset and the arrays are reallocated before filling, so earlier
             ' definitions are discarded.
-            j = pData4Ar.Count
+            j = DefRetList.Count
             cfNdx = 0
             cf4Indx = 0
             cf4Cndx = 0
@@ -242,18 +242,18 @@ L1:
 
 
             For i = 0 To j - 1
-                Dim pData4Arrr = pData4Ar.GetAt(i)
-                If Not pData4Arrr Is Nothing Then
-                    Dim Rarrrr As String = ""
-                    If Not pData4Arrr.DataExtName Is Nothing Then
-                        CustFldAR(cfNdx) = pData4Arrr.DataExtName.GetValue()
+                Dim DefRet = DefRetList.GetAt(i)
+                If Not DefRet Is Nothing Then
+                    Dim DataExtTypes As String = ""
+                    If Not DefRet.DataExtName Is Nothing Then
+                        CustFldAR(cfNdx) = DefRet.DataExtName.GetValue()
                         cfNdx = cfNdx + 1
                     End If
-                    If Not pData4Arrr.DataExtType Is Nothing Then
-                        Rarrrr = Rarrrr & "  |  " & pData4Arrr.DataExtType.GetAsString() & "  |  "
+                    If Not DefRet.DataExtType Is Nothing Then
+                        DataExtTypes = DataExtTypes & "  |  " & DefRet.DataExtType.GetAsString() & "  |  "
                     End If
                     Dim pList As Interop.qbposfc4.IENAssignToObjectList
-                    pList = pData4Arrr.AssignToObjectList
+                    pList = DefRet.AssignToObjectList
                     ' The assignment text goes into the slot of the name most recently added, at
                     ' cfNdx-1.
                     CustFldUserAR(cfNdx - 1) = ""

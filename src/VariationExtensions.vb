@@ -18,8 +18,8 @@ Module VariationExtensions
         End If
 
         For Each oldAttribute As VariationAttribute In oldVariation.attributes
-            Dim newAttibute As VariationAttribute = newVariation.attributes.FirstOrDefault(Function(x) x.id = oldAttribute.id AndAlso x.name = oldAttribute.name)
-            If Not CustomVariationAttributeEquals(newAttibute, oldAttribute) Then
+            Dim newAttribute As VariationAttribute = newVariation.attributes.FirstOrDefault(Function(x) x.id = oldAttribute.id AndAlso x.name = oldAttribute.name)
+            If Not CustomVariationAttributeEquals(newAttribute, oldAttribute) Then
                 Return False
             End If
         Next
@@ -27,9 +27,9 @@ Module VariationExtensions
         ' The reverse pass catches what the first misses: old ids [1,1] and new ids [1,2] have
         ' equal counts and both old entries find new id 1, but new id 2 finds no old attribute and
         ' yields False.
-        For Each newAttibute As VariationAttribute In newVariation.attributes
-            Dim oldAttribute As VariationAttribute = oldVariation.attributes.FirstOrDefault(Function(x) x.id = newAttibute.id AndAlso x.name = newAttibute.name)
-            If Not CustomVariationAttributeEquals(oldAttribute, newAttibute) Then
+        For Each newAttribute As VariationAttribute In newVariation.attributes
+            Dim oldAttribute As VariationAttribute = oldVariation.attributes.FirstOrDefault(Function(x) x.id = newAttribute.id AndAlso x.name = newAttribute.name)
+            If Not CustomVariationAttributeEquals(oldAttribute, newAttribute) Then
                 Return False
             End If
         Next

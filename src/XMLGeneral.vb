@@ -828,12 +828,12 @@ DoErr1:
         Dim TempStr1 As String
         Dim tempstr2 As String
         Dim PrivBol As Boolean = False
-        Dim HTSS As String
+        Dim PasswordMaskedRequest As String
         Dim ModURL As String
         Dim XMLUser As String
         Dim XMLPSW As String
 
-        HTSS = ""
+        PasswordMaskedRequest = ""
         TempStr1 = pXMLRequest
         ' Masks only the logged copy, between the first ":accountID" and the next one.
         ' "<a:accountID>123</a:accountID>" logs as "<a:xxxxxxxx:accountID>". The password and
@@ -848,13 +848,13 @@ DoErr1:
                 If StartAt > 0 Then
                     EndAt = InStr(StartAt + 4, tempstr2, ":Password")
                     If EndAt > 0 Then
-                        HTSS = Left(tempstr2, StartAt) & "xxxxxxxx" & Mid(tempstr2, EndAt)
-                        TempStr1 = HTSS
-                        StartAt = InStr(HTSS, ":DeveloperKey")
+                        PasswordMaskedRequest = Left(tempstr2, StartAt) & "xxxxxxxx" & Mid(tempstr2, EndAt)
+                        TempStr1 = PasswordMaskedRequest
+                        StartAt = InStr(PasswordMaskedRequest, ":DeveloperKey")
                         If StartAt > 0 Then
-                            EndAt = InStr(StartAt + 4, HTSS, ":DeveloperKey")
+                            EndAt = InStr(StartAt + 4, PasswordMaskedRequest, ":DeveloperKey")
                             If EndAt > 0 Then
-                                TempStr1 = Left(HTSS, StartAt) & "xxxxxxxx" & Mid(HTSS, EndAt)
+                                TempStr1 = Left(PasswordMaskedRequest, StartAt) & "xxxxxxxx" & Mid(PasswordMaskedRequest, EndAt)
                             End If
                         End If
                     End If

@@ -54,7 +54,7 @@ Module YahooMergeM
         Dim rp As String = CommonM.Pth
         Dim cFiles() As String = Split("Orders,CustomFields,Options,Items,Products", ",")
         Dim tr As Short = 0
-        Dim shipzmd As String = ""
+        Dim MissingItemKeys As String = ""
         Dim Pflddta1, Pflddta2, Pflddta3, Pflddta4, Pflddta_shipzone As Short
         Dim Pth As String
         Dim ln As String
@@ -404,10 +404,10 @@ Module YahooMergeM
                 End If
             Next C
             ' Items that have no product row are counted in tr and their keys collected in
-            ' shipzmd, separated by commas. Tax, Shipping and Coupon lines are excluded, since
+            ' MissingItemKeys, separated by commas. Tax, Shipping and Coupon lines are excluded, since
             ' they are not expected in the product list.
             If War(1, 3) <> "Tax" And War(1, 3) <> "Shipping" And War(1, 3) <> "Coupon" Then
-                shipzmd = shipzmd & War(1, 3) & ","
+                MissingItemKeys = MissingItemKeys & War(1, 3) & ","
                 tr = tr + 1
             End If
 M3:         tr2 = CntAR(2) + 1 + CntAR(3) - 2 + CntAR(4)
@@ -466,7 +466,7 @@ M1:         tr2 = CntAR(2) + 1 + CntAR(3) - 2 + CntAR(4) + CntAR(0) - 1
         If tr > 0 Then
 
 
-            Msg = "There were " & tr & " items that were not found in the products file" & Chr(13) & Chr(10) & shipzmd & Chr(13) & Chr(10)
+            Msg = "There were " & tr & " items that were not found in the products file" & Chr(13) & Chr(10) & MissingItemKeys & Chr(13) & Chr(10)
             DoErrorsNoReturnCancelStop(Msg, "WARNING" & ControlChars.Tab & ControlChars.Tab & ControlChars.Tab & Msg, "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
             SkipSPLs = False
             AnyErrsThisTransBol = False

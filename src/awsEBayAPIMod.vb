@@ -370,7 +370,7 @@ L0:
 
         On Error GoTo L2
 
-        Dim Tmpge As String
+        Dim SignInNote As String
         Dim AckPos As Integer
 
 
@@ -391,12 +391,12 @@ L0:
                 If bClipBoardDisabled = False Then
                     My.Computer.Clipboard.Clear()
                     My.Computer.Clipboard.SetText(Url)
-                    Tmpge = "The URL has been put into the clipboard so you can paste it into your web browser address bar if it does not launch"
+                    SignInNote = "The URL has been put into the clipboard so you can paste it into your web browser address bar if it does not launch"
                 Else
-                    Tmpge = "There is a special URL to signin and is below & nl"
+                    SignInNote = "There is a special URL to signin and is below & nl"
                 End If
                 fnDebug("Do EBay Response Sign in URL" & vbCrLf & Url, 5)
-                retB = MsgBox("Please signin and authorize the program to use your eBay account then hit Yes" & vbNewLine & Tmpge & vbNewLine & vbNewLine & Url, MsgBoxStyle.YesNoCancel)
+                retB = MsgBox("Please signin and authorize the program to use your eBay account then hit Yes" & vbNewLine & SignInNote & vbNewLine & vbNewLine & Url, MsgBoxStyle.YesNoCancel)
 
                 If retB <> vbYes Then
                     pOutReason = "User Cancelled "

@@ -605,7 +605,7 @@ L0:
         Dim xx As Integer
         Dim LastSize As Integer
         Dim Notfirst As Boolean
-        Dim thmp As String
+        Dim DownloaderStatus As String
 
         On Error GoTo L8
 
@@ -1403,18 +1403,18 @@ L0:
             ' spaces, and ends the wait. Without a log, a watched file that has grown since
             ' the last look restarts the wait once. A second growth, no growth or no watched
             ' path ends it, leaving the "99,No Status log found" status.
-            thmp = "99,No Status log found"
+            DownloaderStatus = "99,No Status log found"
             j = -4
             If My.Computer.FileSystem.FileExists(FFN) Then
                 k = 0
                 fnDebug("eMonho Get Orders - Getting Status file " & FFN, 5, False, True, True, False, False, 100000, 10000000)
 
                 FileNamesNo = SysFileObj.GetFile(FFN).OpenAsTextStream(Scripting.IOMode.ForReading, Scripting.Tristate.TristateFalse)
-                thmp = Replace(FileNamesNo.ReadAll, vbCrLf, " ")
+                DownloaderStatus = Replace(FileNamesNo.ReadAll, vbCrLf, " ")
                 FileNamesNo.Close()
                 FileNamesNo = Nothing
 
-                fnDebug("eMonho Get Orders - have Status record " & thmp, 5, False, True, True, False, False, 100000, 10000000)
+                fnDebug("eMonho Get Orders - have Status record " & DownloaderStatus, 5, False, True, True, False, False, 100000, 10000000)
 
                 Exit Do
             Else
@@ -1443,17 +1443,17 @@ L0:
             End If
         Loop
 
-        fnDebug("weltaVio Generic Get Orders - status=" & thmp, 5, False, True, True, False, False, 100000, 10000000)
+        fnDebug("weltaVio Generic Get Orders - status=" & DownloaderStatus, 5, False, True, True, False, False, 100000, 10000000)
         ' The status is comma-separated. Success needs a first field that is numeric and equal
         ' to 0, plus at least a second field: "0,25 orders" succeeds, while "0" alone does
         ' not. On failure the second field picks the severity: 1 to 4 gives INFO, anything
         ' else gives ERROR ("No Status log found" has Val 0). Text containing "invalid key"
         ' adds advice about the authorization code.
-        sAR = Split(thmp, ",")
+        sAR = Split(DownloaderStatus, ",")
         sarCnt = UBound(sAR)
         If Not IsNumeric(sAR(0)) Or Not Val(sAR(0)) = 0 Or sarCnt < 1 Then
-            Msg = "Invalid/error status reported from downloader status=" & vbCrLf & thmp & vbCrLf
-            If InStr(UCase(thmp), "INVALID KEY") > 0 Then
+            Msg = "Invalid/error status reported from downloader status=" & vbCrLf & DownloaderStatus & vbCrLf
+            If InStr(UCase(DownloaderStatus), "INVALID KEY") > 0 Then
                 Msg = "Invalid key - please re-enter your Authorization Code on the store tab" & vbCrLf & "This must be the weltaVioGen API Key" & vbCrLf & vbCrLf & Msg
             End If
             If sarCnt > 0 Then j = Val(sAR(1))
@@ -1473,7 +1473,7 @@ L0:
                 GoTo L7
             End If
         Else
-            WebMsg.lblMsg.Text = "Converter completed " & thmp
+            WebMsg.lblMsg.Text = "Converter completed " & DownloaderStatus
             WebMsg.lblMsg.Refresh()
             weltaVioGetOrders = True
         End If
@@ -1652,7 +1652,7 @@ L1:
         Dim k As Integer
         Dim toDate As String
         Dim FFN As String
-        Dim thmp As String
+        Dim DebugMsg As String
         Dim ParmNm As String
         Dim s As String
         Dim WebMsg As frmWebDownLoad
@@ -1815,8 +1815,8 @@ L1:
                     i = InStr(XMLResponse, pRequiredTag)
                     If i = 0 Then
                         pOutReason = pOutReason & "weltaVio Get 1 no data order " & OrderIDStr
-                        thmp = "weltaVio Get 1 no data? " & XMLResponse
-                        fnDebug(thmp, 5, False, True, True, False, False, 100000, 10000000)
+                        DebugMsg = "weltaVio Get 1 no data? " & XMLResponse
+                        fnDebug(DebugMsg, 5, False, True, True, False, False, 100000, 10000000)
 
                         pOutXML = ""
                         weltaVioGet1Order = True
