@@ -34,7 +34,7 @@ Partial Friend Class frmBox
                 Btns(i).Tag = ButtonSets(SetNo)(i)
             End If
         Next
-        chkDontAskAgain.Visible = CBool(bolDoDontAskAgain)
+        chkDontAskAgain.Visible = bolDoDontAskAgain
         chkDontAskAgain.Checked = False
         ' A position is used only when one is given; otherwise the box is centred.
         If IsNumeric(gLft) AndAlso IsNumeric(gTp) AndAlso (Val(gLft) > 0 OrElse Val(gTp) > 0) Then

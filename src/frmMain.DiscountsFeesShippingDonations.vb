@@ -327,7 +327,7 @@ ErrorHandler:
                     Else
                         ' Any nonzero total is posted, so negated return shipping on this path
                         ' also adds a line.
-                        If chkCombineShippingCharges.Checked = True AndAlso CDbl(dTotalShip) <> 0 Then
+                        If chkCombineShippingCharges.Checked = True AndAlso dTotalShip <> 0 Then
                             ' In this branch cboItemShipping.Text is not empty, so the tender flag
                             ' passed to LineAdd below always evaluates to False.
                             ThisItemListID = TheShippingItemListID

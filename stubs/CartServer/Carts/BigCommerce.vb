@@ -85,8 +85,7 @@ Namespace CartServer
             Dim O As JObject = Find(pStore.Records("orders", Cart), "id", pReq.Group("id"))
             If O Is Nothing Then Return CartResponse.Text("Order not found", 404)
             Dim List As String = pReq.Group("list").ToLower
-            Dim Root As XElement = ToXml(If(List = "shipping_addresses", "addresses", List), If(O(List), New JArray), Style)
-            Return CartResponse.Xml(Root)
+            Return CartResponse.Xml(ToXml(If(List = "shipping_addresses", "addresses", List), If(O(List), New JArray), Style))
         End Function
     End Module
 End Namespace
