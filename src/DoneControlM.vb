@@ -568,7 +568,7 @@ localerr:
         ' For these two cart profiles the option check is bypassed and the file is written
         ' regardless.
         If CartProfile <> "FillZ" AndAlso CartProfile <> "FreshBooks" Then
-            If Not FormStoresAdvanced.lstOptsStore(TempStoreNdx).GetItemChecked(9) Then
+            If Not FormStoresAdvanced.lstOptsStore(TempStoreNdx).GetItemChecked(lstOptsStoreAdvUseDoneCtlEn) Then
                 If Not FormStoresAdvanced.lstOptsStore(TempStoreNdx).GetItemChecked(10) Then
                     pOutReason = "Not using "
                     WriteDoneArrayForThisStore = True
@@ -652,7 +652,7 @@ localerr:
         End If
         ' Marking goes on when either option 9 or option 10 is checked for the current store;
         ' otherwise the call reports success without recording anything.
-        If Not FormStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(9) Then
+        If Not FormStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(lstOptsStoreAdvUseDoneCtlEn) Then
             If Not FormStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(10) Then
                 MarkDoneForStore = True
                 pOutReason = "Not using done"
@@ -809,7 +809,7 @@ localerr:
 
         ' Unlike MarkDoneForStore, lookups need option 9 itself; with only option 10 checked,
         ' every lookup returns False.
-        If Not FormStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(9) Then
+        If Not FormStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(lstOptsStoreAdvUseDoneCtlEn) Then
             pOutReason = "Not Set "
             IsItDoneForStore = False
             GoTo IsItDoneForStoreX
@@ -954,7 +954,7 @@ localerr:
         End If
 
         If pWhich = "" Then
-            If Not FormStoresAdvanced.lstOptsStore(WhichStoreNdx).GetItemChecked(9) Then
+            If Not FormStoresAdvanced.lstOptsStore(WhichStoreNdx).GetItemChecked(lstOptsStoreAdvUseDoneCtlEn) Then
                 If Not FormStoresAdvanced.lstOptsStore(WhichStoreNdx).GetItemChecked(10) Then
                     pOutReason = "Not Using Done Ctl "
                     GoTo returnDGAFTFS

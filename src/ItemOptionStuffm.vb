@@ -154,7 +154,7 @@ Module ItemOptionStuffm
 			sarCnt = CShort(UBound(sAR))
 
 			If sarCnt >= 2 Then
-				If frmStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(8) = True Then
+				If frmStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(lstOptsStoresAdvReverseSAInOPTIONSEn) = True Then
 					If sarCnt > 0 Then
 						TheAttribute = sAR(sarCnt - 1)
 						tOrgItemOptions &= TheAttribute & " "
@@ -187,7 +187,7 @@ Module ItemOptionStuffm
 					tTheAttribute_IOV_Orginal_Clean = TheAttribute
 					TheAttribute = MakeReplace(TheAttribute, RepItemOptionsFndAR, RepItemOptionsAR, RepItemOptionsNdx, RepItemOptionsOptsAR, , , tItemOptionDidReplace)
 					tTheAttribute_Clean = TheAttribute
-					If frmStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(6) And Not tItemOptionDidReplace Then
+					If frmStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(lstOptsStoresAdvSAMustBeInRepEn) And Not tItemOptionDidReplace Then
 						TheAttribute = ""
 						tTheSize_IOV_Clean = ""
 						tTheSize_IOV_Orginal_Clean = ""
@@ -198,7 +198,7 @@ Module ItemOptionStuffm
 					tTheSize_IOV_Orginal_Clean = TheSize
 					TheSize = MakeReplace(TheSize, RepItemOptionsFndAR, RepItemOptionsAR, RepItemOptionsNdx, RepItemOptionsOptsAR, , , tItemOptionDidReplace)
 					tTheSize_IOV_Clean = TheSize
-					If frmStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(6) And Not tItemOptionDidReplace Then
+					If frmStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(lstOptsStoresAdvSAMustBeInRepEn) And Not tItemOptionDidReplace Then
 						TheSize = ""
 						tTheSize_IOV_Clean = ""
 						tTheSize_IOV_Orginal_Clean = ""
@@ -211,7 +211,7 @@ Module ItemOptionStuffm
 				tTheSize_IOV_Orginal_Clean = TheSize
 				TheSize = MakeReplace(TheSize, RepSizesFndAR, RepSizesAR, RepSizesNdx, RepSizesOptsAR, , , tItemOptionDidReplace)
 				tTheSize_IOV_Clean = TheSize
-				If frmStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(6) And Not tItemOptionDidReplace Then
+				If frmStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(lstOptsStoresAdvSAMustBeInRepEn) And Not tItemOptionDidReplace Then
 					TheSize = ""
 					tTheSize_IOV_Clean = ""
 					tTheSize_IOV_Orginal_Clean = ""
@@ -222,7 +222,7 @@ Module ItemOptionStuffm
 				tTheAttribute_IOV_Orginal_Clean = TheAttribute
 				TheAttribute = MakeReplace(TheAttribute, RepAttributesFndAR, RepAttributesAR, RepAttributesNdx, RepAttributesOptsAR, , , tItemOptionDidReplace)
 				tTheAttribute_Clean = TheAttribute
-				If frmStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(6) And Not tItemOptionDidReplace Then
+				If frmStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(lstOptsStoresAdvSAMustBeInRepEn) And Not tItemOptionDidReplace Then
 					TheAttribute = ""
 					tTheAttribute_Clean = ""
 					tTheAttribute_IOV_Orginal_Clean = ""
@@ -506,11 +506,11 @@ Module ItemOptionStuffm
 		If UseTheAttributeForItemSA = "" Then UseTheAttributeForItemSA = TheAttributeOrginalB4Repl
 		' Store option 3 forces the replaced slot values into the item name. Option 4 forces the
 		' unreplaced originals, and because it is checked second it wins when both are set.
-		If frmStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(3) = True Then
+		If frmStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(lstOptsStoreAdvUseReplaceSAInItemSAEn) = True Then
 			UseTheSizeForItemName = tTheSize_IOV_Clean
 			UseTheAttributeForItemName = tTheAttribute_Clean
 		End If
-		If frmStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(4) = True Then
+		If frmStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(lstOptsStoreAdvUseOrigSAInItemNmEn) = True Then
 			UseTheSizeForItemName = TheSizeOrginalB4Repl
 			UseTheAttributeForItemName = TheAttributeOrginalB4Repl
 		End If

@@ -196,11 +196,11 @@ Module ItemStuff
             TheOption = ""
             TempStr = ""
 
-            If FormStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(7) Then ' Replace Options
+            If FormStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(lstOptsStoresAdvReverseSAInITEMEn) Then ' Replace Options
                 Dim DoneS As Boolean = False
                 Dim DoneA As Boolean = False
                 If ItemALUVariations > 1 Then
-                    If FormStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(6) Then
+                    If FormStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(lstOptsStoresAdvSAMustBeInRepEn) Then
                         If FormMain.chkReplaceItemOptions.Checked Then
                             TheSize = ua(ItemALUVariations)
                             TheAttribute = ua(ItemALUVariations - 1)
@@ -342,7 +342,7 @@ Module ItemStuff
             If Not FormMain.optItemNameLookupItemNo.Checked Then
 
                 ' 2017/02/11 Change to check this for Store not main form being checked
-                If Not FormStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(5) And FormStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(0) Then
+                If Not FormStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(5) And FormStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(lstOptsStoresAdvAddOptionToItemEn) Then
                     ' Appends the first option field with the append separator. This is skipped
                     ' entirely when the separator choice is "--None--".
                     GetFldIfThere(ItemName, pgmFItemOP1, False, pOffSet)

@@ -258,7 +258,7 @@ L1:     Ern = Err.Number : Erd = Err.Description
             Else
                 ' When no mode is chosen and advanced option 9 is checked, this counts as an
                 ' error. Otherwise no switches are added and the wait value becomes 1000.
-                If frmStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(9) Then
+                If frmStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(lstOptsStoreAdvUseDoneCtlEn) Then
                     Msg = "Invalid paramaters for " & CartProfile : pOutReason = Msg : DoErrorsNoReturnCancelStop(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ")
                     If retB = MsgBoxResult.Cancel Then frmWebDownLoad.lblMsg.Text = "Cancelled (DISP000322) " & Msg
                     GoTo L3

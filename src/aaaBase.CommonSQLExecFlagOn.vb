@@ -41,7 +41,7 @@ Partial Module aaaBase
 
         ReturnStatusMsg = OrderIDStr       'OORef can be used if Item/Services is not desired', others in the function cause error
         TypeStr = "Invoice"
-        If FormStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(9) OrElse FormStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(10) Then
+        If FormStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(lstOptsStoreAdvUseDoneCtlEn) OrElse FormStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(10) Then
             If Not DoneControlM.MarkDoneForStore(ReturnStatusMsg, L3, 100, "", "-433", "--NONE--", TypeStr, "", "", pTxnID, pListID, pOutReason) Then
                 pOutReason = pOutReason & " Mark Done for Interface Failed "
                 GoTo ErrExit
@@ -121,7 +121,7 @@ Partial Module aaaBase
                     FirstTimePerStoreSyncBol = False
 
                 ElseIf CartProfile = InfusionSoft AndAlso
-                        My.Forms.frmStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(9) = False Then
+                        My.Forms.frmStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(lstOptsStoreAdvUseDoneCtlEn) = False Then
                 ElseIf FormStores.cboCart(ThisStoreNdx).Text = a3DCartAPI Then
                     If Not a3dCartChangeState(OrderIDStr, "", "", False) Then
                         Msg = "Unable to set the Export State for order=" & OrderIDStr

@@ -512,7 +512,7 @@ Err_Renamed:
         FoundOrderID = OrderIDStr
         ' Store-side marking needs a non-blank order ID, option 9 of the store's advanced options
         ' and MarkDoneINactiveBol off; otherwise the version-dependent SQL path below is used.
-        If OrderIDStr <> "" AndAlso frmStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(9) = True AndAlso MarkDoneINactiveBol = False Then
+        If OrderIDStr <> "" AndAlso frmStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(lstOptsStoreAdvUseDoneCtlEn) = True AndAlso MarkDoneINactiveBol = False Then
             TheIndex = TheIndex
             '  register the Financial Order as Done here - remember that multiple risk order will be a problem here
             TheRefNo = tDocNum

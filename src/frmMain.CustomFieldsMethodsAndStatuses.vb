@@ -283,7 +283,7 @@ NextRec:
                     tstr = DoingTrns
                     tstr2 = "True"
                 End If
-                If frmStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(9) Then 'DoneAs row>0 (false) table=true
+                If frmStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(lstOptsStoreAdvUseDoneCtlEn) Then 'DoneAs row>0 (false) table=true
                     ' A failed mark or flag is not reported; the order is still treated as
                     ' rejected.
                     If Not MarkDoneForStore(OrderIDStr, L3, 100, "", "-433", "--NONE--", tstr, tstr2, "", "", "", "") Then

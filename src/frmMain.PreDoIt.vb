@@ -50,17 +50,17 @@ Partial Friend Class frmMain
         AttrNamesAR = Split(FormStoresAdvanced.txtAttrNames(ThisStoreNdx).Text, ";")
         Ndx = UBound(AttrNamesAR)
 
-        B = frmStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(9)
+        B = frmStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(lstOptsStoreAdvUseDoneCtlEn)
         ' The done-control array is loaded only when the store's cart is one of the two named cart
         ' types or option 9 is checked in the store's advanced options, and MarkDoneINactiveBol is
         ' False. Every other case only writes a debug line.
-        If (FormStores.cboCart(ThisStoreNdx).Text = "FreshBooks" OrElse FormStores.cboCart(ThisStoreNdx).Text = "FillZAmazon{File}" OrElse frmStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(9)) _
+        If (FormStores.cboCart(ThisStoreNdx).Text = "FreshBooks" OrElse FormStores.cboCart(ThisStoreNdx).Text = "FillZAmazon{File}" OrElse frmStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(lstOptsStoreAdvUseDoneCtlEn)) _
             AndAlso MarkDoneINactiveBol = False Then
             If GetDoneArrayForThisStore(-4, "") = False Then ' orders
                 J = J
             End If
         Else
-            fnDebug("Do The File, not doing Done Ctl " & MarkDoneINactiveBol & " " & frmStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(9), 5, False, True, True, False, False, 100000, 10000000L)
+            fnDebug("Do The File, not doing Done Ctl " & MarkDoneINactiveBol & " " & frmStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(lstOptsStoreAdvUseDoneCtlEn), 5, False, True, True, False, False, 100000, 10000000L)
         End If
 
         ' TheFFN first holds the activation file path for the licensing check. It is replaced by

@@ -177,7 +177,7 @@ Partial Friend Class frmMain
 
                 ' Unless store option 1 is set, item options are gathered into ItemOption. An
                 ' empty result stops the call only when that step left a cancel in retB.
-                If Not FormStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(1) Then
+                If Not FormStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(lstOptsStoresAdvDontGetSizeAttributeEn) Then
                     If ItemOption = "" Then
                         ItemOption = GetItemOptions(ItemOptionsAR, " ", " ")
                     End If

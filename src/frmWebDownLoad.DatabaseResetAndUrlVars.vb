@@ -43,7 +43,7 @@ Partial Friend Class frmWebDownLoad
 
 
         If Not MarkDoneINactiveBol Then
-            If FormStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(9) OrElse FormStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(10) AndAlso (OrderDoneNdx < 1 OrElse OrderDoneCtlAR Is Nothing OrElse OrderDoneCtlAR.Length < 1) Then
+            If FormStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(lstOptsStoreAdvUseDoneCtlEn) OrElse FormStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(10) AndAlso (OrderDoneNdx < 1 OrElse OrderDoneCtlAR Is Nothing OrElse OrderDoneCtlAR.Length < 1) Then
                 If GetDoneArrayForThisStore(-4, "", DoneErr) Then
                 Else
                     DoneErr = "Failed to get done ctl " & DoneErr
@@ -54,7 +54,7 @@ Partial Friend Class frmWebDownLoad
             End If
         End If
 
-        If Not MarkDoneINactiveBol AndAlso (Not (CartProfile <> "FillZ" AndAlso CartProfile <> "FreshBooks") OrElse frmStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(9)) Then
+        If Not MarkDoneINactiveBol AndAlso (Not (CartProfile <> "FillZ" AndAlso CartProfile <> "FreshBooks") OrElse frmStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(lstOptsStoreAdvUseDoneCtlEn)) Then
 
             If DoneResetFromWebDownload("") Then
             Else
