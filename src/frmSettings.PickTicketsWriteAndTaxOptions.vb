@@ -612,7 +612,7 @@ ErrorHandler:
     ''' The box is trimmed before the MainComplete check, so the trim happens even while events are
     ''' otherwise ignored. An empty box is accepted.
     ''' </summary>
-    Private Sub txtCAMaxItemsPerSyncBlock_Validating(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtCAItemsPerBlock.Validating
+    Private Sub txtCAItemsPerBlock_Validating(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtCAItemsPerBlock.Validating
         Const lmin As Short = 1
         Dim sMsg As String = ""
         Dim sErr As String = ""
