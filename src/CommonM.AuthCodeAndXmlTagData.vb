@@ -2,11 +2,6 @@ Partial Module CommonM
 
 
     ''' <summary>
-    ''' NL is a carriage-return/line-feed pair, so removing it before vbCr and vbLf treats a Windows
-    ''' line end as one break.
-    ''' </summary>
-
-    ''' <summary>
     ''' Once set, a missing auth file stops in the debugger only the first time during testing.
     ''' </summary>
     Private bg As Boolean

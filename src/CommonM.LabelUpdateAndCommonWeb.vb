@@ -16,10 +16,6 @@ Imports System.Collections.Generic
 
 Partial Module CommonM
 
-    ''' <summary>
-    ''' NL is the two-character CR+LF pair, which XMLGetObjText relies on when it drops exactly two
-    ''' characters with Mid(s, 3); t is a tab and is shadowed by a local t inside IsEmailValid.
-    ''' </summary>
     '----------------------------------------------------------------------------------------------------------------
     Public Function ParmsARToURL(ByRef pKWAR() As String, ByRef pValAR() As String) As String
     ' Given to string arrays, one with the keywords and one with the values, build a url

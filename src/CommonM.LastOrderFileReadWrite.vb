@@ -1,10 +1,6 @@
 Imports VelmeLor.QBPOSCommon
 
 Partial Module CommonM
-    ''' <summary>
-    ''' Win32 Sleep blocks the calling thread for the given milliseconds; the writer uses it before
-    ''' retrying a locked file.
-    ''' </summary>
     Private CtlCount As Integer
     ''' <summary>
     ''' After Cancel is chosen at a repeated locked-file prompt, this is True and

@@ -5,14 +5,6 @@ Imports VelmeLor.CommonCharReplace
 Partial Module CommonM
 
     ''' <summary>
-    ''' Literal form of the "&amp;copy;" entry in SpecCharRepAR; it includes a trailing space.
-    ''' </summary>
-    ''' <summary>
-    ''' Literal form of the "&amp;reg;" entry in SpecCharRepAR; ReplaceSpecChars also rewrites it to
-    ''' "TM ".
-    ''' </summary>
-
-    ''' <summary>
     ''' Cleans product text in four steps, in order: fixed single-character mappings, an optional
     ''' blanket replacement of codes 129 to 255, pairs from ReplaceCharsAR, and then ampersand and
     ''' TM handling. Doing pDoEach before pAll lets the mapped characters become ASCII

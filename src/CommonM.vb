@@ -169,7 +169,14 @@ Partial Module CommonM
 
     Public IniAR() As String
     Public IniSkipNewBol As Boolean
+    ''' <summary>
+    ''' Literal form of the "&amp;copy;" entry in SpecCharRepAR; it includes a trailing space.
+    ''' </summary>
     Public Const CR As String = ChrW(169) & " " 'copy rights
+    ''' <summary>
+    ''' Literal form of the "&amp;reg;" entry in SpecCharRepAR; ReplaceSpecChars also rewrites it to
+    ''' "TM ".
+    ''' </summary>
     Public Const TM As String = "" & ChrW(174)
 
     Public SpecCharNdx As Integer           'Number of Special Characters to replace

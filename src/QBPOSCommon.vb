@@ -337,7 +337,6 @@ Module QBPOSCommon
     ''' This hold the type of the last request that was sent to QBPOS.
     ''' </summary>
     ''' <remarks></remarks>
-
     Public ResponseType As Short
 
     'Values set by reply

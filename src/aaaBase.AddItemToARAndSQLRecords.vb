@@ -1,9 +1,5 @@
 Partial Module aaaBase
     ''' <summary>
-    ''' Replaces the literal token %dbprefix% in the file-error script. No other substitution is
-    ''' applied to that script.
-    ''' </summary>
-    ''' <summary>
     ''' Copies one POS item into the slot ItemXndx of the parallel ItemX arrays and then moves
     ''' ItemXndx on by one. It returns True when the slot is written, or when the item query option
     ''' skips storing. On an error it returns False and ItemXndx stays unchanged.

@@ -3,16 +3,6 @@ Imports VB6 = Microsoft.VisualBasic.Compatibility.VB6
 Partial Module aaaBase
 
     ''' <summary>
-    ''' A month part equal to IndUseCon passes GetCCDate's non-numeric check without a log entry.
-    ''' TransactionMgr is matched against the store's cart combo to choose fixed-position expiry
-    ''' parsing.
-    ''' </summary>
-    ''' <summary>
-    ''' Set at the end of MakeCustNm from the final first and last names, after any shipping
-    ''' fallback.
-    ''' </summary>
-
-    ''' <summary>
     ''' Returns the card expiry as month plus two-digit year (MMYY) and fills pToMo and pToYYYYY by
     ''' reference. Strings the runtime reads as dates are parsed as dates. Other strings are parsed
     ''' by the store's cart type and checked against today's month. An expired card returns an empty

@@ -4,9 +4,6 @@ Partial Module aaaBase
     ' ==========================================================================
     '    Cart Types  (Prefixes)
     ' --------------------------------------------------------------------------
-    ''' <summary>
-    ''' Evaluates to "Kyozou{File}" and is compared with CartProfile, not with the combo text.
-    ''' </summary>
 
     '=====================================================================
     '   Standard Fields and Tables

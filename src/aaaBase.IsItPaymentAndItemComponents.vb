@@ -12,10 +12,6 @@ Imports Interop.QBPOSSDKLib
 
 Partial Module aaaBase
 
-    ''' <summary>
-    ''' An action setting that begins with this prefix is treated like a blank one by
-    ''' ItemComponentSetPrice.
-    ''' </summary>
     Private p As Boolean
 
 #Disable Warning BC42105 ' Function doesn't return a value on all code paths

@@ -46,6 +46,10 @@ Partial Module aaaBase
     Public DBNameOrderTableAlias As String = "", DBNameQBImportedFlag As String = ""
     Public DBNameOrderNo As String = "", DBNameOrderID As String = "", DBNameOrderDate As String = ""
     Public DBNameOrderIDNm As String = "", DBTabNameOrders As String = "", DBTabNameOrderDate As String = ""
+    ''' <summary>
+    ''' Replaces the literal token %dbprefix% in the file-error script. No other substitution is
+    ''' applied to that script.
+    ''' </summary>
     Public DBNameDocNum As String = "", DBNameOrderDateWithPrefix As String = "", DBNamePrefix As String = ""
     Public DBNameDateWithConvt As String = ""
     Public DBNameOrderIDWithPrefix As String = ""
@@ -66,6 +70,10 @@ Partial Module aaaBase
     Public TheSQLString As String = "", SQLString As String = ""
     Public TheSQLSelectOrdersAR() As String = Nothing
     Public FormatAmt As String = "0.00", FormatPrice As String = "0.00", FormatQty As String = "#0.0#"
+    ''' <summary>
+    ''' Set at the end of MakeCustNm from the final first and last names, after any shipping
+    ''' fallback.
+    ''' </summary>
     Public useCustFirstNm As String = "", useCustLastNm As String = ""
     Public lstOptCartDefAmzGetFBAWithOrdersEn As Short = 0
     Public ItemCustomizationItemSuffixesAR() As String = Nothing, ItemCustomizationSplitValue As String = ""

@@ -725,6 +725,10 @@ Partial Module aaaBase
     Public Const AllInd As String = "---ALL---"
     Public Const UsePreferedVendorInd As String = "--- Use Prefered Vendor --" '{did not fit}
     '   EditType; IndUse; UseCaptioned
+    ''' <summary>
+    ''' An action setting that begins with this prefix is treated like a blank one by
+    ''' ItemComponentSetPrice.
+    ''' </summary>
     Public Const IndUseCon As String = "--"
     Public Const IndUseInputData As String = "-- Use Input Data --"
     Public Const IndUseDefault As String = "-- Use Default --"
@@ -887,6 +891,9 @@ Partial Module aaaBase
     Public Const ECommerceTemplatesDownload As String = "ECommerceTemplates{Download}" 'cart'
     Public Const FileFTP As String = "File {FTP}" 'cart'
     Public Const Kyozou As String = "Kyozou" 'cart'
+    ''' <summary>
+    ''' Evaluates to "Kyozou{File}" and is compared with CartProfile, not with the combo text.
+    ''' </summary>
     Public Const KyozouFile As String = "Kyozou{File}" 'cart'
 
     Public Const Interspire As String = "Interspire" 'cart'
@@ -1076,6 +1083,11 @@ Partial Module aaaBase
     Public Const EnumEnd As Short = 20 ' this number should be one higher than the highest number for a cart'
 
     'LorveTorItems'
+    ''' <summary>
+    ''' A month part equal to IndUseCon passes GetCCDate's non-numeric check without a log entry.
+    ''' TransactionMgr is matched against the store's cart combo to choose fixed-position expiry
+    ''' parsing.
+    ''' </summary>
     Public Const TransactionMgr As String = "Transaction Manager" 'updatedContact -- Holder for ID number'
 
     ' Changes related to FillZ'

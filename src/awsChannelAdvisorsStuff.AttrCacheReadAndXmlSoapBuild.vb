@@ -1,46 +1,16 @@
 Partial Module awsChannelAdvisorsStuff
-   ''' <summary>
-   ''' XMLSoapHouseKeeper copies this key into CAMyAccnt.
-   ''' </summary>
 
    ''' <summary>
    ''' Closes the GetOrderList element that SoapChannelAdvisorGetOrderList1 leaves open. It is
    ''' appended only after the orderCriteria block is complete.
    ''' </summary>
    Public Const GetOrderListEndTag As String = "</web:GetOrderList>"
-   ''' <summary>
-   ''' Head of every request, up to and including accountID. XMLSoapBuildRequest replaces
-   ''' %DevlKeyKW%, %DevlPwdKW% and %AccntIdKW% with CAKey, CApswd and CAAccnt. The Body and
-   ''' GetOrderList elements stay open and are closed at the end of the build.
-   ''' </summary>
-   ''' <summary>
-   ''' Always the first element inside orderCriteria; %detailLevel% is replaced with CADetailLevel
-   ''' exactly as it stands.
-   ''' </summary>
-   ''' <summary>
-   ''' Creation-time window, used only when order IDs are not requested. Its markers are filled from
-   ''' XMLSoapTagsValsAR slots 11 and 12.
-   ''' </summary>
-   ''' <summary>
-   ''' Status-update window, filled from elements 0 and 1 of the caller's pStatusUpdateDatesAR.
-   ''' </summary>
 
    ''' <summary>
    ''' Each order number becomes "&lt;ord:int&gt;n&lt;/ord:int&gt;" on its own line.
    ''' </summary>
    Public Const SoapGetOrderNoStartTag As String = "<ord:int>"
-   ''' <summary>
-   ''' The "%%" marker is replaced with the joined int elements, and the closing OrderIDList tag is
-   ''' appended separately.
-   ''' </summary>
-   ''' <summary>
-   ''' Page number and page size arrive as strings and are substituted without conversion.
-   ''' </summary>
 
-   ''' <summary>
-   ''' The order state is fixed at Active. The three status markers are the CA...StatusKW constants
-   ''' below, which XMLSoapBuildRequest replaces with the chosen statuses.
-   ''' </summary>
    ''' <summary>
    ''' Every filter element sits between this start tag and its matching end tag.
    ''' </summary>

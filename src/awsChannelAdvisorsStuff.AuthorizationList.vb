@@ -8,20 +8,6 @@ Partial Module awsChannelAdvisorsStuff
     ''' </summary>
     Public Const ChannelAdvVersionKW As String = "%caver%"
     Const CAGetAuthListAction As String = "http://api.channeladvisor.com/webservices/GetAuthorizationList"
-    ''' <summary>
-    ''' SOAP envelope opening and credentials header only, with no Body and no closing tag. It must
-    ''' be followed by CAGetAuthList, which closes the envelope. The credential placeholders are
-    ''' filled later by CAReplaceKWs.
-    ''' </summary>
-
-    ''' <summary>
-    ''' Complete single-string request used by ChannelAdvisorGetAuthListByProfileID; its %profileid%
-    ''' keyword is not replaced locally but left for CAReplaceKWs.
-    ''' </summary>
-
-    ''' <summary>
-    ''' Body half of the request, appended to CAHeaderCon after %localid% is replaced.
-    ''' </summary>
 
     ''' <summary>
     ''' Requests the authorisation list for a local ID and succeeds only when the returned

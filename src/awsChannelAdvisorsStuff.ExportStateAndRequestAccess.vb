@@ -18,28 +18,6 @@ Partial Module awsChannelAdvisorsStuff
     ''' </summary>
     Private Const CAReqAccessAction As String = "http://api.channeladvisor.com/webservices/RequestAccess"
 
-    ''' <summary>
-    ''' Taken out of a built request by an exact text match. If any character differs from the same
-    ''' part of CAV7TOKCon, placeholders included, the removal silently changes nothing.
-    ''' </summary>
-    ''' <summary>
-    ''' Covers both the order-ID list and the client identifier list. It is removed before
-    ''' CAV7TOKClientIdentiferXMLCon, so when both lists are still intact they go out as one block.
-    ''' </summary>
-    ''' <summary>
-    ''' Envelope used when the version number is 7 or more. Its single %OrderID% slot sits in a
-    ''' web:int element, and the ID loop fills it with the first non-empty order ID.
-    ''' </summary>
-    ''' <summary>
-    ''' Envelope used for versions below 7. Before each fill, the ID loop doubles its web:string
-    ''' slot. For "A" and "B" the list becomes A,%OrderID%, then A,B,%OrderID%, and the spare slot
-    ''' left at the end is stripped after the loop.
-    ''' </summary>
-
-    ''' <summary>
-    ''' Access request envelope. Its body carries only a localID slot and no account ID.
-    ''' </summary>
-
 
     ''' <summary>
     ''' Builds a SetOrdersExportStatus envelope for the tab-separated IDs in OrderIDStr. It then

@@ -1,9 +1,6 @@
 Imports MSXML2
 
 Partial Module awsChannelAdvisorsStuff
-    ''' <summary>
-    ''' CRLF separator used to split the whole exported file into lines.
-    ''' </summary>
 
     Public Function GetCAInventoryData(ByRef pFFN As String, Optional ByRef pOutReason As String = "") As Boolean
         Dim SKUsAlreadyReadInThisFile As Integer

@@ -23,10 +23,6 @@ Partial Module awsChannelAdvisorsStuff
     'CA const strings, converted from Export
 
     ''' <summary>
-    ''' CAReplaceKWs consults a store's order-flag-ignore checkbox only when ThisStoreNdx is below
-    ''' this index.
-    ''' </summary>
-    ''' <summary>
     ''' Replaced in CAReplaceKWs by the text chosen in cboCAQtyUpdateType.
     ''' </summary>
     Const KWCAQtyUpdateType As String = "%QtyUpdateType%"
@@ -35,22 +31,8 @@ Partial Module awsChannelAdvisorsStuff
     ''' survived substitution or was filled with an empty value.
     ''' </summary>
     Const CAItemAndPriceDistCenterKW As String = "<web:DistributionCenterCode>%distcenter%</web:DistributionCenterCode>"
-    ''' <summary>
-    ''' One SKU's quantity entry. CAReplaceKWs fills it from Item, theDistributionCenter, the update
-    ''' type and QtyStr. Before sending, the raw template is also deleted from the request, so only
-    ''' filled entries reach the service.
-    ''' </summary>
-
-    ''' <summary>
-    ''' CAReplaceKWs removes this whole element for stores whose order-flag-ignore box is checked;
-    ''' otherwise its keyword takes CAExportState.
-    ''' </summary>
 
     'transient below
-    ''' <summary>
-    ''' Filled item entries collected for the current block until MyDoSendXML asks for it to be
-    ''' spliced into the request.
-    ''' </summary>
 
     ''' <summary>
     ''' Handles one SKU in one of three modes. In single mode every request is awaited and checked.

@@ -12,12 +12,6 @@ Partial Module awsChannelAdvisorsStuff
     Private Const txtSoapAction As String = "http://api.channeladvisor.com/webservices/GetOrderList"  'https://api.channeladvisor.com/ChannelAdvisorAPI/v3/OrderService.asmx?WSDL
 
     ''' <summary>
-    ''' Percent-wrapped keywords are filled by plain string replacement before sending. The template
-    ''' has no XML declaration, so one is prepended before it goes out, and the trailing %% sits
-    ''' where a list of order IDs goes when only selected orders are requested.
-    ''' </summary>
-
-    ''' <summary>
     ''' Base prefix put in front of a SOAPAction that does not already start with "http".
     ''' </summary>
     Private Const CAWebServicesURLCon As String = "http://api.channeladvisor.com/webservices/"

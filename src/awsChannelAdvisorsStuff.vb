@@ -37,6 +37,9 @@ Partial Module awsChannelAdvisorsStuff
     Public CAStatusUpdateTimeStart As String
     Public CAStatusUpdateTimeEnd As String
     Public Const CAKeyWELVANIX = "YOUR_CA_DEVELOPER_KEY_1"
+    ''' <summary>
+    ''' XMLSoapHouseKeeper copies this key into CAMyAccnt.
+    ''' </summary>
     Public Const CAKeyPOS = "YOUR_CA_DEVELOPER_KEY_2"
     Public CAMyAccnt As String
     Public CApswd As String
@@ -90,6 +93,9 @@ Partial Module awsChannelAdvisorsStuff
     ''' </summary>
     Public Const SoapGetOrderDateFilters = "<ord:OrderCreationFilterBeginTimeGMT>%createDateTimeBegin%</ord:OrderCreationFilterBeginTimeGMT>" + vbCrLf +
                                            "<ord:OrderCreationFilterEndTimeGMT>%createDateTimeEnd%</ord:OrderCreationFilterEndTimeGMT>" + vbCrLf
+    ''' <summary>
+    ''' Status-update window, filled from elements 0 and 1 of the caller's pStatusUpdateDatesAR.
+    ''' </summary>
     Public Const SoapGetStatusUpdateFilters = "<ord:StatusUpdateFilterBeginTimeGMT>%statusUpdateTimeBegin%</ord:StatusUpdateFilterBeginTimeGMT>" + vbCrLf +
                                               "<ord:StatusUpdateFilterEndTimeGMT>%statusUpdateTimeEnd%</ord:StatusUpdateFilterEndTimeGMT>" + vbCrLf
     ''' <summary>
@@ -209,6 +215,10 @@ Partial Module awsChannelAdvisorsStuff
     Dim CAAttrsAR() As String
 
     Public Const QBInd = "{QBPOS}"
+    ''' <summary>
+    ''' CAReplaceKWs consults a store's order-flag-ignore checkbox only when ThisStoreNdx is below
+    ''' this index.
+    ''' </summary>
     Public Const QBIndStoreNdx As Integer = 20
 
     'ChannelAdvisor functions for SOAP API
@@ -288,6 +298,11 @@ Partial Module awsChannelAdvisorsStuff
     Const CAPingAction = "http://api.channeladvisor.com/webservices/Ping"
 
     'ChannelAdvisor soap constants
+    ''' <summary>
+    ''' SOAP envelope opening and credentials header only, with no Body and no closing tag. It must
+    ''' be followed by CAGetAuthList, which closes the envelope. The credential placeholders are
+    ''' filled later by CAReplaceKWs.
+    ''' </summary>
     Public Const CAHeaderCon = "<soapenv:Envelope xmlns:soapenv = ""http://schemas.xmlsoap.org/soap/envelope/"" xmlns:web = ""http://api.channeladvisor.com/webservices/""> <soapenv:Header>  " + vbCrLf +
                                 "<web:APICredentials>  " + vbCrLf +
                                 "<web:DeveloperKey>%DevlKeyKW%</web:DeveloperKey>  <web:Password>%DevlPwdKW%</web:Password>  </web:APICredentials>  " + vbCrLf +
@@ -327,8 +342,16 @@ Partial Module awsChannelAdvisorsStuff
     ''' </summary>
     Const CAV7TOKOrderIDListXMLCon = "<web:orderIDList><web:int>%OrderID%</web:int>" + vbCrLf + "</web:orderIDList>" + vbCrLf
     Const CAV7KWClientOrderIDXMLCon = "<web.string>%ClientMarketPlaceOrderId%</web.string>" + vbCrLf
+    ''' <summary>
+    ''' Taken out of a built request by an exact text match. If any character differs from the same
+    ''' part of CAV7TOKCon, placeholders included, the removal silently changes nothing.
+    ''' </summary>
     Const CAV7TOKClientIdentiferXMLCon = "<web:clientOrderIdentifierList><web.string>%ClientMarketPlaceOrderId%</web.string>" + vbCrLf +
                                         "</web:clientOrderIdentifierList>" + vbCrLf
+    ''' <summary>
+    ''' Covers both the order-ID list and the client identifier list. It is removed before
+    ''' CAV7TOKClientIdentiferXMLCon, so when both lists are still intact they go out as one block.
+    ''' </summary>
     Const CAV7TOKOrderListXMLCon = "<web:orderIDList><web:int>%OrderID%</web:int>" + vbCrLf + "</web:orderIDList>" + vbCrLf +
                                    "<web:clientOrderIdentifierList><web.string>%ClientMarketPlaceOrderId%</web.string>" + vbCrLf +
                                    "</web:clientOrderIdentifierList>" + vbCrLf
@@ -353,6 +376,11 @@ Partial Module awsChannelAdvisorsStuff
                               "</soapenv:Body>" + vbCrLf +
                               "</soapenv:Envelope>"
     'for v4 reset
+    ''' <summary>
+    ''' Envelope used for versions below 7. Before each fill, the ID loop doubles its web:string
+    ''' slot. For "A" and "B" the list becomes A,%OrderID%, then A,B,%OrderID%, and the spare slot
+    ''' left at the end is stripped after the loop.
+    ''' </summary>
     Public Const CATOKCon = "<soapenv:Envelope xmlns:soapenv = ""http://schemas.xmlsoap.org/soap/envelope/"" xmlns:web = ""http://api.channeladvisor.com/webservices/""> <soapenv:Header>" + vbCrLf +
                               "<web:APICredentials>  " + vbCrLf +
                               "<web:DeveloperKey>%DevlKeyKW%</web:DeveloperKey><web:Password>%DevlPwdKW%</web:Password></web:APICredentials>" + vbCrLf +
@@ -458,6 +486,10 @@ Partial Module awsChannelAdvisorsStuff
     ''' Full requests with header and body; only the credentials and %profileid% need substituting.
     ''' </summary>
     Const CARequestAccessCon = "<?xml version=""1.0"" encoding=""utf-8""?><soapenv:Envelope xmlns:soapenv=""http://schemas.xmlsoap.org/soap/envelope/"" xmlns:web=""http://api.channeladvisor.com/webservices/""><soapenv:Header><web:APICredentials><web:DeveloperKey>%DevlKeyKW%</web:DeveloperKey><web:Password>%DevlPwdKW%</web:Password></web:APICredentials></soapenv:Header><soapenv:Body><web:RequestAccess><web:localID>%profileid%</web:localID></web:RequestAccess></soapenv:Body></soapenv:Envelope>"
+    ''' <summary>
+    ''' Complete single-string request used by ChannelAdvisorGetAuthListByProfileID; its %profileid%
+    ''' keyword is not replaced locally but left for CAReplaceKWs.
+    ''' </summary>
     Const CAGetAuthListCon = "<?xml version=""1.0"" encoding=""utf-8""?><soapenv:Envelope xmlns:soapenv=""http://schemas.xmlsoap.org/soap/envelope/"" xmlns:web=""http://api.channeladvisor.com/webservices/""><soapenv:Header><web:APICredentials><web:DeveloperKey>%DevlKeyKW%</web:DeveloperKey><web:Password>%DevlPwdKW%</web:Password></web:APICredentials></soapenv:Header><soapenv:Body><web:GetAuthorizationList><web:localID>%profileid%</web:localID></web:GetAuthorizationList></soapenv:Body></soapenv:Envelope>"
     Const kwxxx = "<web:string>%sku%</web:string>"
     Const kwSkuList = "<web:skuList>%skulist%</web:skuList>"

@@ -1,15 +1,6 @@
 Partial Module awsFreshBooksStuff
 
     ''' <summary>
-    ''' Fallback page size, used when the first ';' field of the store's limit box reads as zero.
-    ''' </summary>
-
-    ''' <summary>
-    ''' Built-in client request. It is used only when no CustomerAdd XML file is found on disk.
-    ''' Every %name% keyword must be replaced before sending.
-    ''' </summary>
-
-    ''' <summary>
     ''' Fills the shared keywords in a request template. pDoScan controls the scan that deletes
     ''' empty elements, and pRemoveBlankTags hands the result to RemoveNonXMLVars.
     ''' </summary>

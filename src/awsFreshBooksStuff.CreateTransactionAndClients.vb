@@ -4,17 +4,6 @@ Option Explicit On
 Partial Module awsFreshBooksStuff
 
     ''' <summary>
-    ''' Built-in invoice or estimate request. %translines% marks where the per-line XML goes, and
-    ''' one copy of the line template is inserted there for each transaction line.
-    ''' </summary>
-    ''' <summary>
-    ''' One transaction line, inserted at %translines% once per stored line record.
-    ''' </summary>
-    ''' <summary>
-    ''' Built-in payment request, used when the type code starts with "R". It has no lines section.
-    ''' </summary>
-
-    ''' <summary>
     ''' Builds one create request, picking the template by the first letter of pRetTransType. A
     ''' template file found on disk replaces the built-in one. The function then sends the request
     ''' and reads the status and new ID from the response. It returns the new transaction number, or

@@ -3,19 +3,10 @@ Imports VelmeLor.CommonM
 Partial Module awsFreshBooksStuff
     'Sub-system specific
 
-    ''' <summary>
-    ''' Used as the number of leading characters checked when skipping rows whose first ten columns
-    ''' are empty.
-    ''' </summary>
     Private Const XMLGenTagShippingStatusFilterEn As Integer = 23
 
     Private Const FBTransTypeKW As String = "%transtype%"
     Private Const FBEstimate As String = "estimate"
-    ''' <summary>
-    ''' After Replace with FBEstimate this becomes &lt;request method="estimate.get"&gt; with
-    ''' &lt;estimate_id&gt;%OrderID%&lt;/estimate_id&gt;; the %OrderID% placeholder is left in
-    ''' place.
-    ''' </summary>
 
     ''' <summary>
     ''' Returns True only when the fetch succeeded and rows were processed; any runtime error jumps

@@ -9,10 +9,6 @@ Imports VelmeLor.OSCommon
 Partial Module awsFreshBooksStuff
 
     Private Const FBInvoice As String = "invoice"
-    ''' <summary>
-    ''' Template for the list call; replacing %transtype% with pType gives a method of
-    ''' "invoice.list" or "estimate.list".
-    ''' </summary>
 
     ''' <summary>
     ''' Returns True only after the list request succeeds, the response parses into detail rows and

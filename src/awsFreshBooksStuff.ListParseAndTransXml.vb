@@ -14,16 +14,6 @@ Partial Module awsFreshBooksStuff
     ''' exactly this many names.
     ''' </summary>
     Private Const XMLGenTagDetailLevEn As Int32 = 10              'Must match listbox
-    ''' <summary>
-    ''' Also sets the starting PayIDsAR size: ReDim to 10 - 1 gives slots 0 to 9.
-    ''' </summary>
-    ''' <summary>
-    ''' Number of extra slots added each time PayIDsAR fills up.
-    ''' </summary>
-
-    ''' <summary>
-    ''' XML declaration that a request is compared against by prefix before keywords are replaced.
-    ''' </summary>
 
     Private Const FBPayment As String = "payment"
 

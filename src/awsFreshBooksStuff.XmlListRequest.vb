@@ -3,17 +3,6 @@ Imports MSXML2
 Partial Module awsFreshBooksStuff
 
     ''' <summary>
-    ''' XML declaration that both request builders put in front of any request text whose first five
-    ''' characters differ from it; the comparison is case-sensitive in DoXMLRequestAndParseList and
-    ''' case-insensitive in XMLBuildListRequest.
-    ''' </summary>
-    ''' <summary>
-    ''' List-request template: FBTransTypeKW is swapped for the record type (pType "invoice" gives
-    ''' method="invoice.list"), %pageNo% is filled once per page in the send loop, and the other
-    ''' %...% keywords are left for FBGenReplaceXMLKWs.
-    ''' </summary>
-
-    ''' <summary>
     ''' Sends the request once per result page, joins the pages' records into PageAllXMLStr, and
     ''' parses the joined text into pListTagDataAR through XMLGenListParse. It returns False on
     ''' missing auth or URL, on a service fault, on a user stop, on a parse failure or on a runtime

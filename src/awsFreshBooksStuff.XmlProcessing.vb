@@ -1,8 +1,4 @@
 Partial Module awsFreshBooksStuff
-    ''' <summary>
-    ''' Replacing %transtype% gives, for example, method "payment.get" and a payment_id element;
-    ''' %OrderID% stays in the template here.
-    ''' </summary>
 #Disable Warning BC42105 ' Function 'FBXMLProcessing' doesn't return a value on all code paths. Are you missing a 'Return' statement?
     ''' <summary>
     ''' Returns SetupOK after downloading payments and invoices, merging them and writing the .tdt

@@ -138,9 +138,15 @@ Const FndMarker As String = "~" 'in sImportExprtFile
     Const XMLGenTagDevKeyEn As Integer = 0 'These can be used as indexs into an array for the datafields that can be retrieved from the use interface.
     Const XMLGenTagPswdEn As Integer = 1
     Const XMLGenTagAccntEn As Integer = 2
+    ''' <summary>
+    ''' Also sets the starting PayIDsAR size: ReDim to 10 - 1 gives slots 0 to 9.
+    ''' </summary>
     Const XMLGenTagCreateDateStartEn As Integer = 11
     Const XMLGenTagCreateDateEndEn As Integer = 12
     Const XMLGenTagStatusUpdateEn As Integer = 13
+    ''' <summary>
+    ''' Number of extra slots added each time PayIDsAR fills up.
+    ''' </summary>
     Const XMLGenTagOrderStatusFilterEn As Integer = 20
     Const XMLGenTagPaymentStatusFilterEn As Integer = 21
     Const XMLGenTagCheckoutStatusFilterEn As Integer = 22
@@ -254,6 +260,10 @@ Const FndMarker As String = "~" 'in sImportExprtFile
     'generate the CustDataAR so that if we get a response back from FreshBooks client.create
     'we can find the address and phone numbers in a FreshBooks response.
 
+    ''' <summary>
+    ''' Built-in client request. It is used only when no CustomerAdd XML file is found on disk.
+    ''' Every %name% keyword must be replaced before sending.
+    ''' </summary>
     Const FBClientCon As String = "<?xml version=""1.0"" encoding=""utf-8""?>" _
                                   & "<request method=""client.%clientfunction%"">" _
                                   & "<client>" _
@@ -307,6 +317,10 @@ Const FndMarker As String = "~" 'in sImportExprtFile
                               & "</request>"
     'For the next one we'll use "Create" because we want to just create a simple 
     'invoice and we won't start with details such as Notes, PO numbers etc.
+    ''' <summary>
+    ''' Built-in invoice or estimate request. %translines% marks where the per-line XML goes, and
+    ''' one copy of the line template is inserted there for each transaction line.
+    ''' </summary>
     Const FBTransCreateCon As String = "<request method=""%trnstype%.%transfunction%"">" _
                                   & "<%trnstype%>" _
                                   & "<client_id>%clientid%</client_id>" _

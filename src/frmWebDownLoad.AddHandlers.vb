@@ -17,10 +17,6 @@ Partial Friend Class frmWebDownLoad
     ''' wire. If it runs twice, each event reaches its handler twice, because AddHandler does not
     ''' check for an existing subscription.
     ''' </summary>
-    ''' <summary>
-    ''' These pickers are Friend rather than Public like the other controls, so code outside this
-    ''' assembly cannot reach them.
-    ''' </summary>
 
     ''' <summary>
     ''' Handlers are attached at runtime instead of through Handles clauses because the targets are

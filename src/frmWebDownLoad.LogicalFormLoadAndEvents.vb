@@ -15,14 +15,6 @@ Partial Friend Class frmWebDownLoad
     ''' persisting them. Closing by the user hides the form instead of disposing it, so its control
     ''' values survive to the next load.
     ''' </summary>
-    ''' <summary>
-    ''' Set to True while Logical_Form_Load fills the controls and cleared only at the end of its
-    ''' normal path.
-    ''' </summary>
-    ''' <summary>
-    ''' Captured the first time the caption is built, so repeated loads replace the " from ..."
-    ''' suffix instead of stacking it.
-    ''' </summary>
 
     ''' <summary>
     ''' Answering No (7) keeps the form open; any other answer closes through CloseEnd without

@@ -12,10 +12,6 @@ Partial Friend Class frmWebDownLoad
     ''' focus, using the two per-store tab counts. Both report errors through the shared dialogs,
     ''' using the Ern, Erd and Msg globals.
     ''' </summary>
-    ''' <summary>
-    ''' Tabs to the user field; the User2Pwd list counts tabs to the password field from the same
-    ''' starting point.
-    ''' </summary>
 
     Private Function DoWebLogin() As Boolean
         DoWebLogin = False

@@ -872,6 +872,10 @@ Partial Friend Class frmWebDownLoad
     Public txtToOrderID As List(Of System.Windows.Forms.TextBox)
     Public txtToOrder As List(Of System.Windows.Forms.TextBox)
     Public txtStoreLoginTabsUser2Pwd As List(Of System.Windows.Forms.TextBox)
+    ''' <summary>
+    ''' Tabs to the user field; the User2Pwd list counts tabs to the password field from the same
+    ''' starting point.
+    ''' </summary>
     Public txtStoreLoginTabs As List(Of System.Windows.Forms.TextBox)
     Public txtResetSQLFile As List(Of System.Windows.Forms.TextBox)
     Public txtLimitRecords As List(Of System.Windows.Forms.TextBox)
