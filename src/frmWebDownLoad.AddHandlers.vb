@@ -10,7 +10,7 @@ Partial Friend Class frmWebDownLoad
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Declares the controls for the store with index 9 and wires shared event handlers to every
+    ''' Wires shared event handlers to every
     ''' per-store control collection. AddHandlers loops over each collection and attaches one
     ''' handler per event, so a single validation or selection routine serves the matching control
     ''' of every store. It must run after the collections are filled, or the loops find nothing to
