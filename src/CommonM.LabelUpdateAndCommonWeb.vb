@@ -99,7 +99,7 @@ L6:  ' // E R R O R    H A N D L I N G
         Call DoErrorsNoReturnCancelStop(Msg, "ERROR", MsgYesNoCancelStop, MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
         ' On Cancel the main label shows the message; in every case Resume L0 returns Ar, which is
         ' Nothing if the error was raised before it was sized.
-        If retB = 2 Then
+        If retB = MsgBoxResult.Cancel Then
             frmMain.lblMsg.Text = "Operation Canceled " & Msg
         End If
         Resume L0

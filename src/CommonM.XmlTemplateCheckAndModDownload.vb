@@ -43,7 +43,7 @@ Partial Module CommonM
             If Not My.Computer.FileSystem.FileExists(TheFFN) Then
                 Msg = "Required Template file not found " & vbCrLf & TheFFN & NL2 & "Downloaded cannot be done " & pTemplateName
                 ErrorLogHandling.DoErrorsNoReturnCancelStop(Msg, "ERROR", MsgYesNoCancelStop, MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-                If retB = 2 Then frmWebDownLoad.lblMsg.Text = "Cancelled (WDCR 00628D) " & Msg
+                If retB = MsgBoxResult.Cancel Then frmWebDownLoad.lblMsg.Text = "Cancelled (WDCR 00628D) " & Msg
                 RetVal = False
                 Exit Do
             End If
@@ -166,14 +166,14 @@ Partial Module CommonM
                          & vbCrLf
                         ErrorLogHandling.DoErrorsNoReturnCancelStop(Msg, "WARNING" & t & Msg, "Click YES, to download, No to terminate, Cancel to cancel process", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
                         ' Cancel ends the check with False.
-                        If retB = 2 Then
+                        If retB = MsgBoxResult.Cancel Then
                             frmWebDownLoad.lblMsg.Text = "Cancelled by user (WDCR00752)" & Msg
                             RetVal = False
                             Exit Do
                         End If
                         ' Yes sends the user to download the template into XMLPath and then loops
                         ' back to read it again.
-                        If retB = 6 Then
+                        If retB = MsgBoxResult.Yes Then
                             Msg = "Click Yes after you have SAVED the xml file in our XML Folder" & vbCrLf _
                     & XMLPath & vbCrLf _
                     & "No to terminate, Cancel to ignore and continue"
@@ -246,10 +246,10 @@ L0:
         ' False before anything is downloaded.
         If pMsg <> "" Then
             ErrorLogHandling.DoErrorsNoReturnCancelStop(pMsg, "ERROR", MsgYesNoCancelStop, MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, False, Nothing)
-            If retB = 2 Then
+            If retB = MsgBoxResult.Cancel Then
                 frmWebDownLoad.lblMsg.Text = "Cancelled (WDCR 00628D) " & Msg
             End If
-            If retB <> 6 Then
+            If retB <> MsgBoxResult.Yes Then
                 Exit Function
             End If
         End If
@@ -276,7 +276,7 @@ L0:
             Msg = "Click Yes after the file has been saved, No to terminate. Must be saved in " & xPath & vbCrLf & vbCrLf _
         & "You may have to save it then copy and paste into the above folder. Please note some browsers may put a suffix after the module if it is already there. This must be removed."
             ErrorLogHandling.DoErrorsNoReturnCancelStop(Msg, "ERROR", "", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, False, Nothing)
-            If retB = 2 Then
+            If retB = MsgBoxResult.Cancel Then
                 Exit Function
             End If
         End If
@@ -437,10 +437,10 @@ L0:
             Tried = True
             ModName = "LorveTorSupportClasses.msi"
             retB = MsgBox("The LorveTor Support Classes seems not to be installed" & vbCrLf & "Download it now?" & vbCrLf & vbCrLf & "You will have to re-start the program AFTER it has been INSTALLED (not just downloaded", MsgBoxStyle.YesNoCancel)
-            If retB = 2 Then
+            If retB = MsgBoxResult.Cancel Then
                 Exit Function
             End If
-            If retB = 6 Then
+            If retB = MsgBoxResult.Yes Then
                 retB = ShellExecute(0, Nothing, "https://www.softwarevendor.example/downloads/" & ModName, Nothing, OSCommon.AaaTeXEXEPath, 1)
                 ErrorLogHandling.CloseWmsg("Closing per user - please re-start AFTER module has been INSTALLED")
                 CloseEnd()

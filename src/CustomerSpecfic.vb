@@ -151,10 +151,10 @@ ErrHand:
             Stop
             If Ern = 70 Then
                 retB = MsgBox("The file below is locked by another process. Please release the file then hit YES, no to terminate" & vbCrLf & TheFFN, MsgBoxStyle.YesNoCancel)
-                If retB = 2 Then
+                If retB = MsgBoxResult.Cancel Then
                     aaaBase.FormWebUpload.lblMsg.Text = "Canceled"
                 End If
-                If retB = 7 Then
+                If retB = MsgBoxResult.No Then
                     CloseEnd()
                 End If
                 Resume
@@ -169,10 +169,10 @@ ErrHand:
         ' retries the failing statement. Answering No (7) closes the program through CloseEnd.
         If Ern = 70 Then
             retB = MsgBox("The file below is locked by another process. Please release the file then hit YES, no to terminate" & vbCrLf & TheFFN, MsgBoxStyle.YesNoCancel)
-            If retB = 2 Then
+            If retB = MsgBoxResult.Cancel Then
                 aaaBase.FormWebUpload.lblMsg.Text = "Canceled"
             End If
-            If retB = 7 Then
+            If retB = MsgBoxResult.No Then
                 CloseEnd()
             End If
             Resume
@@ -187,7 +187,7 @@ ErrHand:
         DoUploadQtySpecialSuffixes = -2
         pOutReason = Msg
         DoErrorsNoReturnCancelStop(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-        If retB = 2 Then
+        If retB = MsgBoxResult.Cancel Then
             aaaBase.FormWebUpload.lblMsg.Text = "Canceled (UpCUF00313)"
         End If
         Resume DoneExit

@@ -397,14 +397,14 @@ SkipDetailReadNext:
                 Msg = "The following orders did not have any detail records " & vbCrLf & OrderMisssingItems
 
                 Call DoErrorsNoReturnCancelStop(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-                If retB = 2 Then frmMain.lblMsg.Text = "Canceled (M2F00178)" : GoTo Merge2FilesEnd
+                If retB = MsgBoxResult.Cancel Then frmMain.lblMsg.Text = "Canceled (M2F00178)" : GoTo Merge2FilesEnd
             End If
             ' Details whose IDs matched no order are reported the same way, and Cancel again skips
             ' the True result.
             If ItemsMissingOrders <> "" Then
                 Msg = "The following detail records did not have any order record " & vbCrLf & ItemsMissingOrders
                 Call DoErrorsNoReturnCancelStop(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-                If retB = 2 Then frmMain.lblMsg.Text = "Canceled (M2F00183)" : GoTo Merge2FilesEnd
+                If retB = MsgBoxResult.Cancel Then frmMain.lblMsg.Text = "Canceled (M2F00183)" : GoTo Merge2FilesEnd
             End If
 
             ' Reached only when neither report was canceled.
@@ -442,7 +442,7 @@ Herr:
         ' Both flags are cleared before the error path returns False.
         SkipSPLs = False : AnyErrsThisTransBol = False
 
-        If retB = 2 Then frmMain.lblMsg.Text = "Operation Canceled Web Download (LFL01759)"
+        If retB = MsgBoxResult.Cancel Then frmMain.lblMsg.Text = "Operation Canceled Web Download (LFL01759)"
 
         On Error Resume Next
         If nxtIdx > 0 Then FileClose(nxtIdx)

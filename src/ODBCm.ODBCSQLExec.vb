@@ -132,7 +132,7 @@ TheError:
         DoErrorsNoReturn(Msg & vbNewLine & pSQL, "ERROR" & vbTab & vbTab & vbTab & Msg, "Click YES to continue, NO to terminate, or Cancel to STOP download", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, False, Nothing)
         ' When retB is 2 the import is marked stopped and False is returned. Any other answer
         ' resumes at ErrExit with False.
-        If retB = 2 Then
+        If retB = MsgBoxResult.Cancel Then
             frmMain.lblMsg.Text = "Import Stopped (4)"
             Return False
         End If

@@ -350,7 +350,7 @@ Module OSCommon
             ' Public\Application Data. Both forms are also stored as LorveTorPublicDocumentsPath.
             If OsIsVista Then
                 LorveTorPublicPath = PublicPath & "Documents\LorveTor\"
-                If retB = 7 Then 'No
+                If retB = MsgBoxResult.No Then 'No
                     End
                 End If
 
@@ -749,7 +749,7 @@ Module OSCommon
                 End If
             Else
                 retB = MsgBox("OSC, invalid WF. Continue?", MsgBoxStyle.YesNo)
-                If retB <> 6 Then
+                If retB <> MsgBoxResult.Yes Then
                     End
                 End If
             End If
@@ -791,7 +791,7 @@ L_Err:
         ' Choosing Yes falls through to End Function, which returns False. Choosing No ends the
         ' program.
         retB = MsgBox(Msg & " " & TheFFN & " " & WhereAT & vbCrLf & vbCrLf & "Yes to continue, No to terminate", MsgBoxStyle.YesNo)
-        If retB = 7 Then
+        If retB = MsgBoxResult.No Then
             End
         End If
     End Function
@@ -936,7 +936,7 @@ L_Err:
                 End If
             Else
                 retB = MsgBox("OSC, invalid WF. Continue?", MsgBoxStyle.YesNo)
-                If retB <> 6 Then
+                If retB <> MsgBoxResult.Yes Then
                     End
                 End If
             End If
@@ -957,7 +957,7 @@ L_Err:
             Resume
         End If
         retB = MsgBox(Msg & " " & TheFFN & " " & WhereAT & vbCrLf & vbCrLf & "Yes to continue, No to terminate", MsgBoxStyle.YesNo)
-        If retB = 7 Then
+        If retB = MsgBoxResult.No Then
             End
         End If
     End Function

@@ -703,7 +703,7 @@ L2:
                 If qStr <> "0" Then
                     pOutReason = "Bad status code returned from " & CartProfile & " StatusCode=" & qStr & " StatusMessage=" & StatusMessageData
                     DoErrorsNoReturnNoTerm(pOutReason, "ERROR" & vbTab & vbTab & vbTab & pOutReason, "YES to continue and process, No to Terminate, Cancel to abort download/import", MsgBoxStyle.YesNoCancel, -8, False, False, True, 1, False)
-                    If retB = 2 Then
+                    If retB = MsgBoxResult.Cancel Then
                         GoTo Done
                     End If
                     Exit While
@@ -713,7 +713,7 @@ L2:
                 ' like the bad-status case.
                 pOutReason = "Error code returned from " & CartProfile & " ErrorCode=" & EC & " ErrorDesc=" & ED
                 DoErrorsNoReturnNoTerm(pOutReason, "ERROR" & vbTab & vbTab & vbTab & pOutReason, "YES to continue and process, No to Terminate, Cancel to abort download/import", MsgBoxStyle.YesNoCancel, -8, False, False, True, 1, False)
-                If retB = 2 Then
+                If retB = MsgBoxResult.Cancel Then
                     GoTo Done
                 End If
                 Exit While
@@ -722,7 +722,7 @@ L2:
                 ' way.
                 pOutReason = "Invalid response returned from " & CartProfile & " ErrorCode=" & EC & " ErrorDesc=" & ED
                 DoErrorsNoReturnNoTerm(pOutReason, "ERROR" & vbTab & vbTab & vbTab & pOutReason, "YES to continue and process, No to Terminate, Cancel to abort download/import", MsgBoxStyle.YesNoCancel, -8, False, False, True, 1, False)
-                If retB = 2 Then
+                If retB = MsgBoxResult.Cancel Then
                     GoTo Done
                 End If
                 Exit While
@@ -1619,7 +1619,7 @@ L1:
         ' retB is 2 (MsgBoxResult.Cancel), so the caller can go on after a handled error.
         pOutReason = pOutReason & vbCrLf & vbCrLf & "You may continue but output may be incorrect" & vbCrLf
         DoErrorsNoReturnCancelStop(pOutReason, "ERROR" & vbTab & vbTab & vbTab & pOutReason, "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-        If retB <> 2 Then
+        If retB <> MsgBoxResult.Cancel Then
             Ok = True
         End If
         Resume Done

@@ -161,7 +161,7 @@ E1:
         If Ern = 70 Then         'File is locked by another process
             Msg = "File is locked by another process. Click Yes AFTER the file is freed, no to terminate, Cancel to ignore cache" & vbNewLine & ItemsCacheFFn
             DoErrorsNoReturn(Msg, $"WARNING{vbTab}{vbTab}{vbTab}{vbTab}{Msg}", "", MsgBoxStyle.YesNoCancel)
-            If retB = 2 Then
+            If retB = MsgBoxResult.Cancel Then
                 frmMain.lblMsg.Text = "Items Cache disabled"
                 fnDebug($"BLAFC, {frmMain.lblMsg.Text}", 5, False)
                 Resume 10
@@ -271,7 +271,7 @@ E1:
         If Ern = 70 Then         'File is locked by another process
             Msg = "File is locked by another process. Click Yes AFTER the file is freed, no to terminate, Cancel to ignore cache" & vbNewLine & ItemsCacheFFn & vbNewLine & Msg
             DoErrorsNoReturn(Msg, $"WARNING{vbTab}{vbTab}{vbTab}{vbTab}{Msg}", "", MsgBoxStyle.YesNoCancel)
-            If retB = 2 Then
+            If retB = MsgBoxResult.Cancel Then
                 frmMain.lblMsg.Text = "Customers Cache disabled"
                 fnDebug($"BLAFC, {frmMain.lblMsg.Text}", 5, False)
                 Resume 10
@@ -372,7 +372,7 @@ E1:
         If Ern = 70 Then         'File is locked by another process
             Msg = "File is locked by another process. Click Yes AFTER the file is freed, no to terminate, Cancel to ignore cache" & vbNewLine & CustomersCacheFFn
             DoErrorsNoReturn(Msg, $"WARNING{vbTab}{vbTab}{vbTab}{vbTab}{Msg}", "", MsgBoxStyle.YesNoCancel)
-            If retB = 2 Then
+            If retB = MsgBoxResult.Cancel Then
                 frmMain.lblMsg.Text = "Customers Cache disabled"
                 fnDebug($"BLAFC, {frmMain.lblMsg.Text}", 5, False)
                 Exit Function
@@ -412,7 +412,7 @@ E1:
         If Ern = 70 Then         'File is locked by another process
             Msg = "File is locked by another process. Click Yes AFTER the file is freed, no to terminate, Cancel to ignore cache" & vbNewLine & ItemsCacheFFn
             DoErrorsNoReturn(Msg, $"WARNING{vbTab}{vbTab}{vbTab}{vbTab}{Msg}", "", MsgBoxStyle.YesNoCancel)
-            If retB = 2 Then
+            If retB = MsgBoxResult.Cancel Then
                 frmMain.lblMsg.Text = "Items Cache disabled"
                 fnDebug($"BLAFC, {frmMain.lblMsg.Text}", 5, False)
                 Exit Function
@@ -458,7 +458,7 @@ E1:
         If Ern = 70 Then         'File is locked by another process
             Msg = "File is locked by another process. Click Yes AFTER the file is freed, no to terminate, Cancel to ignore cache" & vbNewLine & ItemsCacheFFn
             DoErrorsNoReturn(Msg, $"WARNING{vbTab}{vbTab}{vbTab}{vbTab}{Msg}", "", MsgBoxStyle.YesNoCancel)
-            If retB = 2 Then
+            If retB = MsgBoxResult.Cancel Then
                 frmMain.lblMsg.Text = "Items Cache disabled"
                 fnDebug($"BLAFC, {frmMain.lblMsg.Text}", 5, False)
                 Exit Function

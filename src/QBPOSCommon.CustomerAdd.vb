@@ -324,7 +324,7 @@ Partial Module QBPOSCommon
             End If
         End If
 
-        retB = 6
+        retB = MsgBoxResult.Yes
 
         ' Status 0 is success, and any status above 1 is reported below. Status 1 takes neither
         ' branch, so the method returns False without a message.
@@ -377,13 +377,13 @@ Partial Module QBPOSCommon
                 ' retB holds the user's answer. 2 skips with a cancel message, 0 or 1 ends the
                 ' method, and 6 sends the same request again through label 21. Exit Function here
                 ' bypasses the exit log at label 1 and returns False.
-                If retB = 2 Then ' skip but let user intervene
+                If retB = MsgBoxResult.Cancel Then ' skip but let user intervene
                     frmMain.lblMsg.Text = "Operation cancelled (11192)"
                     Exit Function
 
                 ElseIf retB = 0 Or retB = 1 Then ' terminate or no 
                     Exit Function
-                ElseIf retB = 6 Then ' can resubmit
+                ElseIf retB = MsgBoxResult.Yes Then ' can resubmit
                     GoTo 21
                 End If
                 Exit Function
@@ -438,7 +438,7 @@ Partial Module QBPOSCommon
                 fnDebug(Msg, 5, False, True, True, False, False, 100000, 10000000L)
                 If pReportErr Then
                     DoErrorsNoReturn(Msg, "WARNING" & vbTab & t & vbTab & Msg, "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-                    If retB = 2 Then frmMain.lblMsg.Text = "Operation Aborted (QBD333)"
+                    If retB = MsgBoxResult.Cancel Then frmMain.lblMsg.Text = "Operation Aborted (QBD333)"
                 End If
                 GoTo 1
 
@@ -473,7 +473,7 @@ Partial Module QBPOSCommon
         If MyTesting Then Stop : Resume
         Msg = "Unable to complete Customer Add  " & vbNewLine & Msg
         DoErrorsNoReturnStd(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-        If retB = 2 Then
+        If retB = MsgBoxResult.Cancel Then
             frmMain.lblMsg.Text = "Operation aborted (CAAA38)"
         End If
         ' Resuming at label 1 clears the error state and returns bAdded, which is False unless the

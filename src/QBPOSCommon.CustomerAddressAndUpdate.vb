@@ -365,7 +365,7 @@ L0:
         Call ErrorLogHandling.DoErrorsNoReturnStd(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
         ' When retB is 2 after the prompt, the main form's message label shows that the operation
         ' was aborted.
-        If retB = 2 Then
+        If retB = MsgBoxResult.Cancel Then
             My.Forms.frmMain.lblMsg.Text = "Operation aborted (CAU38)"
         End If
 

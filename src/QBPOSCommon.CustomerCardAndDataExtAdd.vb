@@ -84,7 +84,7 @@ ErrHandler:
         Msg = "Unable to complete Customer Add/Upd " & vbCrLf & Msg
         DoErrorsNoReturnStd(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
         ' retB is checked after the prompt; a value of 2 shows the abort message.
-        If (retB = 2) Then
+        If (retB = MsgBoxResult.Cancel) Then
             frmMain.lblMsg.Text = "Operation aborted (CAU38)"
         End If
         Exit Function

@@ -39,7 +39,7 @@ Partial Module QBPOSCommon
 
             StatusCode = Response.StatusCode
             StatusMessage = Response.StatusMessage
-            retB = 6
+            retB = MsgBoxResult.Yes
             Msg = Response.Type.GetAsString & " Status: Code = " & Response.StatusCode & ", Message = " & Response.StatusMessage & ", Severity = " & Response.StatusSeverity & vbCrLf
             ' A status code of 1 matches neither branch, so it also reaches Return True.
             If StatusCode = 0 Or (DoingQBOE And StatusCode = -999999) Then
@@ -69,7 +69,7 @@ Partial Module QBPOSCommon
                 End If
                 Msg = "Customer (" & CFName & ") in  transaction " & "(" & TheRefNo & ")" & " could not be updated/added in " & AccntAP & ". Please correct and redo " & vbCrLf & "Continue? " & vbCrLf & Msg
                 Call ErrorLogHandling.DoErrorsNoReturn(Msg, "ERROR" & vbTab & InCntWorkingOn & vbTab & CFName & vbTab & Msg, "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-                If retB = 2 Then frmMain.lblMsg.Text = "Operation Aborted (CMSDH123)"
+                If retB = MsgBoxResult.Cancel Then frmMain.lblMsg.Text = "Operation Aborted (CMSDH123)"
                 ' Returns False after the error dialog, so the caller can go on to the next
                 ' transaction.
                 Exit Function 'continue
@@ -91,7 +91,7 @@ ERR1:
             Call ErrorLogHandling.DoErrorsNoReturnStd(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
             ' Once the handler has run, the function ends without Return True, so it returns
             ' False.
-            If retB = 2 Then frmMain.lblMsg.Text = "Operation aborted (CMD38)"
+            If retB = MsgBoxResult.Cancel Then frmMain.lblMsg.Text = "Operation aborted (CMD38)"
         End With
     End Function
 

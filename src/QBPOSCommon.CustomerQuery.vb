@@ -584,7 +584,7 @@ ErrorHandler:
         ' The user chooses among Yes, No and Cancel. A retB of 2 is treated as an abort, the same
         ' value the stop checks above set.
         DoErrorsNoReturnStd(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-        If retB = 2 Then
+        If retB = MsgBoxResult.Cancel Then
             My.Forms.frmMain.lblMsg.Text = "Operation aborted (CUQ38)"
         End If
         ' Resume clears the error state and sends control to the common exit, so the method

@@ -66,7 +66,7 @@ Partial Module QBPOSCommon
                 ' Case 2 is Cancel, which shows a message on the main form. Yes and No both fall
                 ' through, and every one of these answers returns False.
                 Select Case retB
-                    Case 2
+                    Case MsgBoxResult.Cancel
                         frmMain.lblMsg.Text = "Operation Canceled DEMTS8024)"
                         Exit Function
                     Case Else

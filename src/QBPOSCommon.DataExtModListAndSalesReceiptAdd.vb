@@ -231,7 +231,7 @@ ERH:
             Resume jExit
         End If
         DoErrorsNoReturnStdCancel(Msg, ErrorToString(), "Click YES to continue, NO to terminate, Cancel to STOP ")
-        If retB = 2 Then frmMain.lblMsg.Text = "Operation Cancled (SRASCH10134)"
+        If retB = MsgBoxResult.Cancel Then frmMain.lblMsg.Text = "Operation Cancled (SRASCH10134)"
         Resume jExit
 
     End Function

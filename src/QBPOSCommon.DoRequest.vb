@@ -322,7 +322,7 @@ ReDo:
                         ' the run is marked as cancelled on the main form.
                         DoErrorsNoReturnStdCancel(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ",
                                                   MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-                        If retB = 2 Then
+                        If retB = MsgBoxResult.Cancel Then
                             frmMain.lblMsg.Text = "Operation canceled (QDOREQ002263)"
                             GoTo Fini
                         End If

@@ -372,7 +372,7 @@ ErrHndlr:
         ' The dialog adds a Cancel choice. The function then ends without assigning a result, so
         ' it returns False.
         Call DoErrorsNoReturnStdCancel(Msg, TM, "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, TM = "ERROR", False, True, MsgBoxResult.Ok, True, Nothing)
-        If retB = 2 Then frmMain.lblMsg.Text = "Operation Canceled (QPDR0ERR0)"
+        If retB = MsgBoxResult.Cancel Then frmMain.lblMsg.Text = "Operation Canceled (QPDR0ERR0)"
 
     End Function
 

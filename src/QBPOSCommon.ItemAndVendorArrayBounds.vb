@@ -130,7 +130,7 @@ L1:
         DoErrorsNoReturnCancelStop(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
         ' A retB of 2 matches MsgBoxResult.Cancel; in that case the cancel text is also shown on
         ' the main form's label.
-        If retB = 2 Then
+        If retB = MsgBoxResult.Cancel Then
             frmMain.lblMsg.Text = "Operation Canceled " + Msg
         End If
         ' Resuming at L0 makes the function return True even after an error, so callers cannot

@@ -427,7 +427,7 @@ Err_Renamed:
         Call DoErrorsNoReturnStd(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
         ' A retB of 2 after the error dialog marks the operation as aborted in pOutReason, so
         ' callers can tell it apart from a plain miss.
-        If CommonM.retB = 2 Then pOutReason = "Operation aborted (FIBCF38) " & pOutReason
+        If CommonM.retB = MsgBoxResult.Cancel Then pOutReason = "Operation aborted (FIBCF38) " & pOutReason
         Resume SkipToReturn_Renamed
     End Function
 

@@ -96,7 +96,7 @@ UpdateItemXPrevsErr:
 
         ErrorLogHandling.DoErrorsNoReturnCancelStop(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", vbYesNoCancel, vbNo, False, False, True, vbOK, True, Nothing)
         ' A retB of 2 equals vbCancel. In that case the main form label shows the message.
-        If retB = 2 Then
+        If retB = MsgBoxResult.Cancel Then
             frmMain.lblMsg.Text = "Operation Canceled " & Msg
         End If
         ' Resume clears the error state and leaves through Exit_Function.
@@ -259,7 +259,7 @@ CheckItemChangedBoundsErr:
         End If
 
         ErrorLogHandling.DoErrorsNoReturnCancelStop(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", vbYesNoCancel, vbNo, False, False, True, vbOK, True, Nothing)
-        If retB = 2 Then
+        If retB = MsgBoxResult.Cancel Then
             frmMain.lblMsg.Text = "Operation Canceled " & Msg
         End If
         Resume Exit_Function
@@ -333,7 +333,7 @@ CheckItemPrevBoundsErr:
         End If
 
         ErrorLogHandling.DoErrorsNoReturnCancelStop(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", vbYesNoCancel, vbNo, False, False, True, vbOK, True, Nothing)
-        If retB = 2 Then
+        If retB = MsgBoxResult.Cancel Then
             frmMain.lblMsg.Text = "Operation Canceled " & Msg
         End If
         Resume Exit_Function

@@ -288,7 +288,7 @@ ErrorHandler:
         DoErrorsNoReturnStd(pOutReason, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ",
                             MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
         ' When retB is 2 after the prompt, the main form's status label reports the abort.
-        If retB = 2 Then frmMain.lblMsg.Text = "Operation aborted (SOA38)"
+        If retB = MsgBoxResult.Cancel Then frmMain.lblMsg.Text = "Operation aborted (SOA38)"
         ' Clears the error and leaves through ExitHere, so the exit is still logged.
         Resume ExitHere
 

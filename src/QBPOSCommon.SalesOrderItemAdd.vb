@@ -60,7 +60,7 @@ Partial Module QBPOSCommon
                 ' other answer leaves through OutaHereFalse unless MyTesting lets the line
                 ' continue.
                 DoErrorsNoReturnCancelStop(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", vbYesNoCancel, vbNo, False, False, True, vbOK, True, Nothing)
-                If retB = 2 Then
+                If retB = MsgBoxResult.Cancel Then
                     'cancel
                     frmMain.lblMsg.Text = "Cancelled (SOIASCH0064444)"
                     Return False

@@ -347,7 +347,7 @@ Err_Renamed:
         Msg = "An internal problem has prevented this order from being processed " & " (SOQS) " & vbCrLf & vbCrLf & Msg
         DoErrorsNoReturnStdCancel(Msg, sDate, "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, sDate = "ERROR", False, True, MsgBoxResult.Ok, True, Nothing)
         ' retB is checked again after the dialog, and a value of 2 shows the canceled message.
-        If retB = 2 Then frmMain.lblMsg.Text = "Operation Canceled (QPDR0ERR0)"
+        If retB = MsgBoxResult.Cancel Then frmMain.lblMsg.Text = "Operation Canceled (QPDR0ERR0)"
         pOutReason = Msg
         ' Resume clears the error and leaves through exit_me, so the function returns False with
         ' pOutReason set to the message.

@@ -207,7 +207,7 @@ TryAgain:
                 If Not FormMain.AddToTender(SalesReceiptAdd, AmtD, CType(2, ENTenderType), False, pOutReason) Then
                     pOutReason = "Unable to do tender on line for this order=" & OrderIDStr & " Name=" & TheName & " Record#=" & InCntWorkingOn
                     DoErrorsNoReturnCancelStop(pOutReason, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-                    If retB = 2 Then Return Nothing
+                    If retB = MsgBoxResult.Cancel Then Return Nothing
                     Return Nothing
                 End If
             End If
@@ -238,7 +238,7 @@ ErrorHandler:
         DoErrorsNoReturnStd(pOutReason, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
         ' When the dialog leaves retB at 2, the main form's status label shows the abort message;
         ' the function still returns False through ProcEnd.
-        If retB = 2 Then
+        If retB = MsgBoxResult.Cancel Then
             frmMain.lblMsg.Text = "Operation aborted (SOLA38)"
         End If
 

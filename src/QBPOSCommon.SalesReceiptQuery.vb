@@ -381,7 +381,7 @@ Err_:
         DoErrorsNoReturnStdCancel(myMsg, myPart2, myPart3, myStyle, myDefault, myStopDoing, myReThrow, myLogErr, myInstance, myLogTerm, Nothing)
         ' If retB is 2 after the error dialog, the label reports the cancellation. The function
         ' then ends without a Return and yields False.
-        If retB = 2 Then
+        If retB = MsgBoxResult.Cancel Then
             frmMain.lblMsg.Text = "Operation Canceled (QPDR0ERR0)"
         End If
     End Function

@@ -265,7 +265,7 @@ ErrorHandler:
         ' warning. The user's choice comes back through CommonM.retB, where 2 marks a cancel.
         ErrorLogHandling.DoErrorsNoReturnStdCancel(CommonM.Msg, StrDate, "Click YES to continue, NO to terminate, Cancel to STOP ", , , (StrDate = "ERROR"))
 
-        If CommonM.retB = 2 Then
+        If CommonM.retB = MsgBoxResult.Cancel Then
             frmMain.lblMsg.Text = "Operation Canceled (QPDR0ERR0)"
         End If
         Return False
@@ -346,7 +346,7 @@ ErrorHandler:
         End If
         ErrorLogHandling.DoErrorsNoReturnCancelStop(CommonM.Msg)
 
-        If CommonM.retB = 2 Then
+        If CommonM.retB = MsgBoxResult.Cancel Then
             frmMain.lblMsg.Text = "Operation Canceled " & CommonM.Msg
         End If
         Resume Exit_Sub
@@ -415,7 +415,7 @@ ErrorHandler:
         End If
         ErrorLogHandling.DoErrorsNoReturnCancelStop(CommonM.Msg)
 
-        If CommonM.retB = 2 Then
+        If CommonM.retB = MsgBoxResult.Cancel Then
             frmMain.lblMsg.Text = "Operation Canceled " & CommonM.Msg
         End If
         ' After an error, bol is still False unless every assignment had already finished, so the

@@ -425,7 +425,7 @@ L2:
         DoErrorsNoReturnCancelStop(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", _
                                    MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, _
                                    MsgBoxResult.Ok, True, Nothing)
-        If retB = 2 Then
+        If retB = MsgBoxResult.Cancel Then
             FormWebUpload.lblMsg.Text = "Canceled (UpCUF00313Z)"
         End If
         Resume L1
@@ -487,7 +487,7 @@ L1:
         DoErrorsNoReturnCancelStop(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", _
                                    MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, _
                                    MsgBoxResult.Ok, True, Nothing)
-        If retB = 2 Then
+        If retB = MsgBoxResult.Cancel Then
             FormWebUpload.lblMsg.Text = "Canceled (UpCUF00313Z)"
         End If
         Resume L0
@@ -613,7 +613,7 @@ L1:
         DoErrorsNoReturnCancelStop(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", _
                                    MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, _
                                    MsgBoxResult.Ok, True, Nothing)
-        If retB = 2 Then
+        If retB = MsgBoxResult.Cancel Then
             FormWebUpload.lblMsg.Text = "Canceled (UpCUF00313Z)"
         End If
         Resume L0

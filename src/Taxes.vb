@@ -657,7 +657,7 @@ DoErr:
             Msg = "The tax code table is locked by another process. Please free this file then click on Yes, No to t, Cancel" & vbCrLf & TheFFN & vbCrLf & vbCrLf & Msg
             Call DoErrorsNoReturn(Msg, "CRITICAL", "Clist Yes to Return, No to Terminate",
                                   MsgBoxStyle.YesNo, MsgBoxResult.No, True, False, True, MsgBoxResult.Ok, False, Nothing)
-            If retB = 6 Then
+            If retB = MsgBoxResult.Yes Then
                 Resume
             End If
 

@@ -549,7 +549,7 @@ PagesDone:
                             Msg = FrmDL.lblMsg.Text
                             DoErrorsNoReturnCancelStop(Msg & "Continue? ", "ERROR", "Hit Yes to continue waiting, No to terminate, Cancel to stop waiting", _
                                 MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True)
-                            If retB = 2 Then
+                            If retB = MsgBoxResult.Cancel Then
                                 FileToImport = ""
                                 GoTo DoneGetOrders
                             End If
@@ -633,7 +633,7 @@ PagesDone:
                     FrmDL.lblMsg.Refresh()
                     DoErrorsNoReturnCancelStop(Msg, TempX, "Click YES to continue, NO to terminate, Cancel to STOP ", _
                         MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True)
-                    If retB = 2 Then
+                    If retB = MsgBoxResult.Cancel Then
                         frmWebDownLoad.lblMsg.Text = "Canceled (DISS00112) " & Msg
                         frmMain.lblMsg.Text = frmWebDownLoad.lblMsg.Text
                         GoTo DoneGetOrders

@@ -319,8 +319,8 @@ TryXMLSoapAgain:
 
                             ' An answer of 6 (Yes) reruns the converter from the label, and 2
                             ' (Cancel) only changes the status text before giving up.
-                            If retB = 6 Then GoTo TryXMLSoapAgain
-                            If retB = 2 Then
+                            If retB = MsgBoxResult.Yes Then GoTo TryXMLSoapAgain
+                            If retB = MsgBoxResult.Cancel Then
                                 frmWebDownLoad.lblMsg.Text = "Download canceled " & "(XMLSOAP12A) "
                                 frmMain.lblMsg.Text = frmWebDownLoad.lblMsg.Text
                             End If
@@ -348,7 +348,7 @@ TryXMLSoapAgain:
                             Msg = "XML Soap Status Found not found - The XML Soap Converter must have failed" & Fn & "File " & LogFFn
                             DoErrorsNoReturn(Msg, "ERROR" & vbTab & vbTab & vbTab & vbTab & Msg, "Hit Yes to retry, No To Terminate, Cancel to Cancel", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
 
-                            If retB = 6 Then GoTo TryXMLSoapAgain
+                            If retB = MsgBoxResult.Yes Then GoTo TryXMLSoapAgain
 
                             GoTo EndTrailer
                         End If
@@ -384,8 +384,8 @@ OpenTDT:
 
                             Msg = "Soap TDT file not found " & sPth & vbCrLf & vbCrLf & "Look Again?"
                             DoErrorsNoReturnCancelStop(Msg, "ERROR" & vbTab & vbTab & vbTab & vbTab & Msg, "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-                            If retB = 2 OrElse retB = 7 Then GoTo EndTrailer
-                            If retB = 6 Then GoTo OpenTDT ' Try again
+                            If retB = MsgBoxResult.Cancel OrElse retB = MsgBoxResult.No Then GoTo EndTrailer
+                            If retB = MsgBoxResult.Yes Then GoTo OpenTDT ' Try again
                         End If
 
                         fnDebug("XML Soap 2 tdt exit " & sPth, 5, False, True, True, False, False, 100000, 10000000L)
@@ -431,7 +431,7 @@ ErrHandler:
         If Ern = 70 Then ' File in use
             Msg = "Output file is being held by another process. Please free it then hit Yes." & vbCrLf & Msg & vbCrLf & Fn & vbCrLf
             DoErrorsNoReturn(Msg, "INFO" & vbTab & vbTab & Msg, "Click YES to continue, NO to terminate", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, True, False, True, MsgBoxResult.Ok, True, Nothing)
-            If retB = 6 Then ' retry
+            If retB = MsgBoxResult.Yes Then ' retry
                 Resume
             End If
         Else

@@ -470,7 +470,7 @@ M1:         tr2 = CntAR(2) + 1 + CntAR(3) - 2 + CntAR(4) + CntAR(0) - 1
             DoErrorsNoReturnCancelStop(Msg, "WARNING" & ControlChars.Tab & ControlChars.Tab & ControlChars.Tab & Msg, "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
             SkipSPLs = False
             AnyErrsThisTransBol = False
-            If retB = 2 Then
+            If retB = MsgBoxResult.Cancel Then
                 frmMain.lblMsg.Text = "Operation canceled (YMHK00338)"
                 pOutReason = frmMain.lblMsg.Text
                 GoTo Ed
@@ -498,7 +498,7 @@ Err_:
             Msg = "File " & rp & "YahooCombined" & tf & ".txt is locked by another process. Retry?"
             Call fnDebug(Msg)
             retB = MyMsgBox(Msg, MsgBoxStyle.YesNo, "VelmeLor")
-            If retB = 7 Then Call CloseEnd()
+            If retB = MsgBoxResult.No Then Call CloseEnd()
             Resume
         End If
         ' In testing mode execution breaks into the debugger and then retries the failing

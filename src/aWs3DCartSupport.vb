@@ -1089,7 +1089,7 @@ ErrHand:
         ' retB 2 is Cancel and 6 is Yes. Yes offers the not-imported status as the default text,
         ' and No offers the imported status.
         retB = MsgBox("Is this to set to Import (YES), not (NO) or CANCEL?", MsgBoxStyle.YesNoCancel)
-        If retB = 2 Then
+        If retB = MsgBoxResult.Cancel Then
             pOutReason = "User Cancelled "
             GoTo StdExit
         End If
@@ -1098,7 +1098,7 @@ ErrHand:
                 GoTo StdExit
             End If
         End If
-        If retB = 6 Then
+        If retB = MsgBoxResult.Yes Then
             sNew = InputBox("Enter the New Status (Folder) ", , a3dCartStatusNotImported)
         Else
             sNew = InputBox("Enter the New Status (Folder) ", , a3dCartStatusImported)

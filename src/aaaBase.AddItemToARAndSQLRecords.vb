@@ -212,7 +212,7 @@ ErrorHandler:
                 .Show()
                 ' The value 2 is MsgBoxResult.Cancel. Cancel returns False with a status message,
                 ' and the other answers return False after focusing the file box.
-                If retB = 2 Then
+                If retB = MsgBoxResult.Cancel Then
                     frmWebDownLoad.lblMsg.Text = "Operation Canceled (GRSR1618)"
                     Exit Function
                 End If
@@ -273,7 +273,7 @@ ErrorHandler:
                     .Show()
                     ' Cancel and the other answers both end the function with False. Cancel just
                     ' skips focusing the file box.
-                    If retB = 2 Then GoTo CleanReturn
+                    If retB = MsgBoxResult.Cancel Then GoTo CleanReturn
                     .txtTrnsOKSQLStringFFN(ThisStoreNdx).Focus()
                     GoTo CleanReturn
                 End If
@@ -408,7 +408,7 @@ ErrorHandler:
         DoErrorsNoReturn(Msg, "ERROR" & vbTab & vbTab & vbTab & vbTab & Msg, "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
         ' Cancel on an error writes a status message to the main form. The function still returns
         ' False through CleanReturn.
-        If retB = 2 Then frmMain.lblMsg.Text = "Operation Canceled (GSR 2323)"
+        If retB = MsgBoxResult.Cancel Then frmMain.lblMsg.Text = "Operation Canceled (GSR 2323)"
         Resume CleanReturn
     End Function
 End Module

@@ -43,7 +43,7 @@ Partial Module aaaBase
                         Call DoErrorsNoReturn(Msg, "WARNING" & vbTab & InCntWorkingOn & vbTab & vbTab & Msg, "Click YES to continue, NO to terminate, Cancel to STOP ", 3, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
                         ' retB = 2 is the Cancel answer; the labels change and the remaining
                         ' statements are not run.
-                        If retB = 2 Then
+                        If retB = MsgBoxResult.Cancel Then
                             frmMain.lblMsg.Text = "Import Stopped (5)"
                             frmWebUpload.lblMsg.Text = frmMain.lblMsg.Text
                             Exit Function
@@ -112,7 +112,7 @@ ERH:
             Msg = "Failure trying to connect" & vbCrLf & Msg
             Call DoErrorsNoReturnStdCancel(Msg, "WARNING" & vbTab & InCntWorkingOn & vbTab & vbTab & Msg, "Click YES to continue, NO to terminate, Cancel to STOP ", 3, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
             ' Cancel and other answers both return False; Cancel only also sets the status label.
-            If retB = 2 Then
+            If retB = MsgBoxResult.Cancel Then
                 frmMain.lblMsg.Text = "Operation Canceled (DQCNO0272)"
                 Return False
             End If
@@ -354,7 +354,7 @@ ERH:
         If MyTesting = True Then Stop : Resume : Resume Next
         Msg = "An internal problem has prevented this order from being processed  (GPIFPT)" & vbCrLf & vbCrLf & Msg
         Call DoErrorsNoReturnStdCancel(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", 3, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-        If retB = 2 Then
+        If retB = MsgBoxResult.Cancel Then
             frmMain.lblMsg.Text = "Operation Canceled (XXXXX00000)"
             Return False
         End If

@@ -66,7 +66,7 @@ Partial Module aaaBase
             Msg = "Order ID is blank - cannot update order on remote database (DCQE1)"
             pOutReason = Msg
             Call DoErrorsNoReturnStd(Msg, "WARNING", "Click YES to continue, NO to terminate, Cancel to STOP ", vbYesNoCancel, vbNo, False, False, True, vbOK, True, Nothing)
-            If retB = 2 Then  'Cancel command - 1 Yes - 2 No
+            If retB = MsgBoxResult.Cancel Then  'Cancel command - 1 Yes - 2 No
                 My.Forms.frmMain.lblMsg.Text = "Operation canceled (DCSE 1001)"
             End If
         Else
@@ -106,7 +106,7 @@ Partial Module aaaBase
                         Msg = "Unable to set the Export State for order=" & OrderIDStr
                         pOutReason = pOutReason & Msg
                         Call DoErrorsNoReturnStdCancel(Msg, "WARNING", "Click YES to continue, NO to terminate, Cancel to STOP ", vbYesNoCancel, vbNo, False, False, True, vbOK, True, Nothing)
-                        If retB = 2 Then
+                        If retB = MsgBoxResult.Cancel Then
                             My.Forms.frmMain.lblMsg.Text = "Operation canceled (DCSE 1001 CA)"
                             GoTo ErrExit
                         End If
@@ -126,7 +126,7 @@ Partial Module aaaBase
                     If Not a3dCartChangeState(OrderIDStr, "", "", False) Then
                         Msg = "Unable to set the Export State for order=" & OrderIDStr
                         Call DoErrorsNoReturnStdCancel(Msg, "WARNING", "Click YES to continue, NO to terminate, Cancel to STOP ", vbYesNoCancel, vbNo, False, False, True, vbOK, True, Nothing)
-                        If retB = 2 Then
+                        If retB = MsgBoxResult.Cancel Then
                             My.Forms.frmMain.lblMsg.Text = "Operation canceled (DCSE 1001 CA)"
                             GoTo ErrExit
                         End If
@@ -146,7 +146,7 @@ Partial Module aaaBase
                         End If
                         Msg = "Unable to flag order=" & OrderIDStr & " order may be downloaded again on the next cycle " & sSql
                         Call DoErrorsNoReturnStdCancel(Msg, "WARNING", "Click YES to continue, NO to terminate, Cancel to STOP ", vbYesNoCancel, vbNo, False, False, True, vbOK, True, Nothing)
-                        If retB = 2 Then
+                        If retB = MsgBoxResult.Cancel Then
                             My.Forms.frmMain.lblMsg.Text = "Operation canceled (spSE 1001B BP)"
                             GoTo ErrExit
                         End If
@@ -159,7 +159,7 @@ Partial Module aaaBase
                         End If
                         Msg = "Unable to flag order=" & OrderIDStr & " order may be downloaded again on the next cycle " & sSql
                         Call DoErrorsNoReturnStdCancel(Msg, "WARNING", "Click YES to continue, NO to terminate, Cancel to STOP ", vbYesNoCancel, vbNo, False, False, True, vbOK, True, Nothing)
-                        If retB = 2 Then
+                        If retB = MsgBoxResult.Cancel Then
                             FormMain.lblMsg.Text = "Operation canceled (spSE 1001B BP)"
                             GoTo ErrExit
                         End If
@@ -177,7 +177,7 @@ Partial Module aaaBase
                             Msg = "Order ID is blank - cannot update order on remote database (DCSE)"
                             pOutReason = Msg
                             Call DoErrorsNoReturnStd(Msg, "WARNING", "Click YES to continue, NO to terminate, Cancel to STOP ", vbYesNoCancel, vbNo, False, False, True, vbOK, True, Nothing)
-                            If retB = 2 Then  'Cancel command - 1 Yes - 2 No
+                            If retB = MsgBoxResult.Cancel Then  'Cancel command - 1 Yes - 2 No
                                 My.Forms.frmMain.lblMsg.Text = "Operation canceled (DCSE 111)"
                             End If
                             GoTo ErrExit
@@ -187,7 +187,7 @@ Partial Module aaaBase
                             Msg = "SqlTransOK string is blank:"
                             pOutReason = Msg
                             Call DoErrorsNoReturnStdCancel(Msg, "WARNING", "Click YES to continue, NO to terminate, Cancel to STOP ", vbYesNoCancel, vbNo, False, False, True, vbOK, True, Nothing)
-                            If retB = 2 Then  'Cancel command - 1 Yes - 2 No
+                            If retB = MsgBoxResult.Cancel Then  'Cancel command - 1 Yes - 2 No
                                 My.Forms.frmMain.lblMsg.Text = "Process terminated (DCSE2043)"
                                 GoTo ErrExit
                             End If
@@ -223,7 +223,7 @@ Partial Module aaaBase
                                 End If
                                 pOutReason = Msg
                                 Call DoErrorsNoReturn(Msg, "WARNING" & vbTab & InCntWorkingOn & vbTab & OrderIDStr & vbTab & Msg, "Click YES to continue, NO to terminate, Cancel to STOP ", vbYesNoCancel, vbNo, False, False, True, vbOK, True, Nothing)
-                                If retB = 2 Then
+                                If retB = MsgBoxResult.Cancel Then
                                     'Cancel command - 1 Yes - 2 No'
                                     My.Forms.frmMain.lblMsg.Text = "Operation Canceled DCQE(2003)"
                                     GoTo ErrExit
@@ -233,7 +233,7 @@ Partial Module aaaBase
                                 Msg = "More that 1 affected row on OrderID (" & OrderIDStr & ") Affected Rows =" & ODBCm.iAffectedRows
                                 pOutReason = Msg
                                 Call DoErrorsNoReturn(Msg, "WARNING" & vbTab & InCntWorkingOn & vbTab & OrderIDStr & vbTab & Msg, "Click YES to continue, NO to terminate, Cancel to STOP ", vbYesNoCancel, vbNo, False, False, True, vbOK, True, Nothing)
-                                If retB = 2 Then
+                                If retB = MsgBoxResult.Cancel Then
                                     'Cancel command - 1 Yes - 2 No'
                                     My.Forms.frmMain.lblMsg.Text = "Operation Canceled DCQE(2006)"
                                     GoTo ErrExit
@@ -281,7 +281,7 @@ Partial Module aaaBase
                                 Msg = "OrderIDStr Id is blank"
                                 pOutReason = Msg
                                 Call DoErrorsNoReturnStd(Msg, "WARNING", "Click YES to continue, NO to terminate, Cancel to STOP ", vbYesNoCancel, vbNo, False, False, True, vbOK, True, Nothing)
-                                If retB = 2 Then    'Cancel command - 1 Yes - 2 No'
+                                If retB = MsgBoxResult.Cancel Then    'Cancel command - 1 Yes - 2 No'
                                     My.Forms.frmMain.lblMsg.Text = "Operation Canceled (DCSE 123):"
                                 End If
                                 GoTo ErrExit

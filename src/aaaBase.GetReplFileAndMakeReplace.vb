@@ -133,7 +133,7 @@ Partial Module aaaBase
 
         ' Yes and No both leave retB at 0, so they return True, while Cancel (2) returns False and
         ' the caller can stop.
-        GetReplFile = (retB = 6 Or retB = 1 Or retB = 0)
+        GetReplFile = (retB = MsgBoxResult.Yes Or retB = 1 Or retB = 0)
 ' Every path out of the function passes through this exit, which logs the result and row count.
 NextOne:
 79:     fnDebug("Get Repl File Exit " & pFtype & " " & GetReplFile & " cnt=" & pNdx, 5, False, True, True, False, False, 100000, 10000000L)

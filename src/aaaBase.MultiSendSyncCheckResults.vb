@@ -176,7 +176,7 @@ Partial Module aaaBase
                                                     vbYesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
                     ' A retB of 2 after the prompt ends the routine with False and shows a
                     ' shortened message in the main form's label.
-                    If retB = 2 Then
+                    If retB = MsgBoxResult.Cancel Then
                         My.Forms.frmMain.lblMsg.Text = "Cancelled (PIT TOM) " & Microsoft.VisualBasic.Left(Msg, 30)
                         Exit Function
                     End If
@@ -186,7 +186,7 @@ Partial Module aaaBase
 
                     Call DoErrorsNoReturnCancelStop(Msg, "WARNING" & vbTab & Msg, "Click YES to continue, NO to terminate, Cancel to STOP ",
                                                     vbYesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-                    If retB = 2 Then
+                    If retB = MsgBoxResult.Cancel Then
                         My.Forms.frmMain.lblMsg.Text = "Cancelled (PIT FMS) " & Microsoft.VisualBasic.Left(Msg, 30)
                         Exit Function            'cancel stop
                     End If

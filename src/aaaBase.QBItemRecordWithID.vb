@@ -236,7 +236,7 @@ NextL:
             If ItemNote <> "" Then
                 Msg = "These SKUs have timed out but have been imported trying to do an item upload Interface=" & FormStores.cboStoreCurrent.Text & ItemNote
                 DoErrorsNoReturnCancelStop(Msg, "WARNING" & vbTab & Msg, "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No)
-                If retB = 2 Then
+                If retB = MsgBoxResult.Cancel Then
                     frmMain.lblMsg.Text = "Cancelled (PIT TOM) " & Left(Msg, 30)
                     Exit Function
                 End If
@@ -244,7 +244,7 @@ NextL:
             If ItemFail <> "" Then
                 Msg = "The SKUs have failed trying to do an item upload Interface=" & FormStores.cboStoreCurrent.Text & ItemFail
                 DoErrorsNoReturnCancelStop(Msg, "INFO" & vbTab & Msg, "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No)
-                If retB = 2 Then
+                If retB = MsgBoxResult.Cancel Then
                     frmMain.lblMsg.Text = "Cancelled (PIT FMS) " & Left(Msg, 30)
                     Exit Function
                 End If
@@ -252,7 +252,7 @@ NextL:
             If ItemSkuFail <> "" Then
                 Msg = "The Orders have failed trying to do the Order Flagging  but have been imported Interface=" & FormStores.cboStoreCurrent.Text & ItemSkuFail
                 DoErrorsNoReturnCancelStop(Msg, "INFO" & vbTab & Msg, "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No)
-                If retB = 2 Then
+                If retB = MsgBoxResult.Cancel Then
                     frmMain.lblMsg.Text = "Cancelled (PIT FMS) " & Left(Msg, 30)
                     Exit Function
                 End If

@@ -106,8 +106,8 @@ fnDebug("Web SQL Exec Entered " & pURLSQL)
       If RegPage = "" Then
         Msg = "SQL UPDATE Error (Response Blank) " & vbCrLf & RegPage & vbCrLf & pURLSQL
         DoErrorsNoReturn(Msg, "WARNING" & vbTab & InCntWorkingOn & vbTab & TheName & vbTab & TheRefNo & vbTab & Msg, "Hit yes to continue, No to TERMINATE, cancel to end import", 3, 7, , , True, 1, True)
-        If retB = 6 Then pURLSQL = ""
-        If retB = 2 Then Exit Function
+        If retB = MsgBoxResult.Yes Then pURLSQL = ""
+        If retB = MsgBoxResult.Cancel Then Exit Function
         WebSQLExec = True
       End If
       ' Success needs the "Done!" text and no stop marker. Only then is the row count looked for.
@@ -128,7 +128,7 @@ fnDebug("Web SQL Exec Entered " & pURLSQL)
             DoErrorsNoReturn(Msg, "WARNING" & vbTab & InCntWorkingOn & vbTab & TheName & vbTab & TheRefNo & vbTab & Msg, "Hit yes to continue, No to TERMINATE, cancel to end import", 3, 7, , , True, 1, True)
             ' Cancel returns False. Any other answer lets the update count as handled even though
             ' no row changed.
-            If retB = 2 Then Exit Function ' answered No
+            If retB = MsgBoxResult.Cancel Then Exit Function ' answered No
             WebSQLExec = True
           Else
             WebSQLExec = True
@@ -145,15 +145,15 @@ fnDebug("Web SQL Exec Entered " & pURLSQL)
           ' comes first.
           Msg = "SQL UPDATE Error Tep Stop" & vbCrLf & Mid(RegPage, TepStartPos) & vbCrLf & pURLSQL
           DoErrorsNoReturn(Msg, "WARNING" & vbTab & InCntWorkingOn & vbTab & TheName & vbTab & TheRefNo & vbTab & Msg, "Hit yes to continue, No to TERMINATE, cancel to end import", 3, 7, , , True, 1, True)
-          If retB = 6 Then pURLSQL = ""
-          If retB = 2 Then Exit Function
+          If retB = MsgBoxResult.Yes Then pURLSQL = ""
+          If retB = MsgBoxResult.Cancel Then Exit Function
           WebSQLExec = True
         Else
           fnDebug("Web SQL Exec (2)" & vbCrLf & RegPage)
           Msg = "SQL UPDATE Error (2) " & vbCrLf & RegPage & vbCrLf & pURLSQL
           DoErrorsNoReturn(Msg, "WARNING" & vbTab & InCntWorkingOn & vbTab & TheName & vbTab & TheRefNo & vbTab & Msg, "Hit yes to continue, No to TERMINATE, cancel to end import", 3, 7, , , True, 1, True)
-          If retB = 6 Then pURLSQL = ""
-          If retB = 2 Then Exit Function
+          If retB = MsgBoxResult.Yes Then pURLSQL = ""
+          If retB = MsgBoxResult.Cancel Then Exit Function
           WebSQLExec = True
         End If
       End If
@@ -177,10 +177,10 @@ WebSQLExecErr:
     Msg = "Failed to update SQL" & vbCrLf & Msg
     If Ern = 384 Then Resume Next
     DoErrorsNoReturn(Msg, "CRITICAL" & vbTab & InCntWorkingOn & vbTab & TheName & vbTab & TheRefNo & vbTab & Msg, "Hit yes to continue, No to TERMINATE, cancel to end import", 3, 7, , , True, 1, True)
-    If retB = 6 Then
+    If retB = MsgBoxResult.Yes Then
       Resume
     End If
-    If retB = 2 Then Exit Function
+    If retB = MsgBoxResult.Cancel Then Exit Function
     WebSQLExec = True
   End Function
 
@@ -225,8 +225,8 @@ DoWebLoginErr:
     ' Error 384 skips the failing statement. Yes in the dialog retries it.
     If Ern = 384 Then Resume Next
     DoErrorsNoReturn(Msg, "WARNING" & vbTab & InCntWorkingOn & vbTab & TheName & vbTab & TheRefNo & vbTab & Msg, "Hit yes to continue, No to TERMINATE, cancel to end import", 3, 7, , , True, 1, True)
-    If retB = 6 Then Resume
-    If retB = 2 Then
+    If retB = MsgBoxResult.Yes Then Resume
+    If retB = MsgBoxResult.Cancel Then
     End If
   End Function
 

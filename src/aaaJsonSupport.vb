@@ -189,7 +189,7 @@ ErrorHandler:
         pOutReason = Msg
         Call DoErrorsNoReturnStd(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
         ' A retB of 2, the value of MsgBoxResult.Cancel, shows a cancel notice on the main form.
-        If retB = 2 Then My.Forms.frmMain.lblMsg.Text = "Operation Canceled (aJSON1231)"
+        If retB = MsgBoxResult.Cancel Then My.Forms.frmMain.lblMsg.Text = "Operation Canceled (aJSON1231)"
         Resume ExitHere
     End Function
 

@@ -168,7 +168,7 @@ Err_Renamed:
         pOutReason = Msg
         ' retB 2 is the Cancel reply (vbCancel), so the status label records that the user
         ' cancelled.
-        If retB = 2 Then frmMain.lblMsg.Text = "Operation Canceled Web Download (AMAMHF01759)"
+        If retB = MsgBoxResult.Cancel Then frmMain.lblMsg.Text = "Operation Canceled Web Download (AMAMHF01759)"
         ' Resume StandardEx clears the error state, so the common exit code runs even after a
         ' failure.
         Resume StandardEx
@@ -648,7 +648,7 @@ Err_Renamed:
                                    False, False, True, vbOK, True)
         SkipSPLs = False : bAnyTransErrs = False
         pOutReason = Msg
-        If retB = 2 Then frmMain.lblMsg.Text = "Operation Canceled Web Download (AMAMHF01759)"
+        If retB = MsgBoxResult.Cancel Then frmMain.lblMsg.Text = "Operation Canceled Web Download (AMAMHF01759)"
         Resume StandardEx
     End Function
 
@@ -727,7 +727,7 @@ RetryFile:
             pOutReason = "Input file not found " & TheFFN
             DoErrorsNoReturnCancelStop(pOutReason, "ERROR", "Hit Yes to retry, No to terminate, Cancel to cancel operation", 3, vbNo,
                                        False, False, True, vbOK, True)
-            If retB = 6 Then
+            If retB = MsgBoxResult.Yes Then
                 GoTo RetryFile
             End If
             GoTo StandardEx
@@ -778,7 +778,7 @@ Err_Renamed:
         DoErrorsNoReturnCancelStop(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", 3, vbNo, False, False, True, vbOK, True)
         SkipSPLs = False : bAnyTransErrs = False
         pOutReason = Msg
-        If retB = 2 Then frmMain.lblMsg.Text = "Operation Canceled Amazon New Settlement Process (AMAMHF01759)"
+        If retB = MsgBoxResult.Cancel Then frmMain.lblMsg.Text = "Operation Canceled Amazon New Settlement Process (AMAMHF01759)"
         Resume StandardEx
 StandardEx:
     End Function
@@ -1163,7 +1163,7 @@ Err_Renamed:
                                    False, False, True, vbOK, True)
         SkipSPLs = False : bAnyTransErrs = False
         pOutReason = Msg
-        If retB = 2 Then frmMain.lblMsg.Text = "Operation Canceled Amazon New Settlement Process Set Mixed (AMAMHF01759)"
+        If retB = MsgBoxResult.Cancel Then frmMain.lblMsg.Text = "Operation Canceled Amazon New Settlement Process Set Mixed (AMAMHF01759)"
         Resume StandardEx
 ' SuccessEx and StandardEx share one exit, so the result is whatever was set before the jump.
 SuccessEx:
@@ -1197,7 +1197,7 @@ Err_Renamed:
         DoErrorsNoReturnCancelStop(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", 3, vbNo, False, False, True, vbOK, True)
         SkipSPLs = False : bAnyTransErrs = False
         pOutReason = Msg
-        If retB = 2 Then frmMain.lblMsg.Text = "Operation Canceled Amazon New Settlement Process (AMAMHF01759)"
+        If retB = MsgBoxResult.Cancel Then frmMain.lblMsg.Text = "Operation Canceled Amazon New Settlement Process (AMAMHF01759)"
         Resume StandardEx
 StandardEx:
         fnDebug("Amazon New Settlement Process Exit " & AmazonNewSettlementProcessSetMixedOld & " " & pOutReason & " Cnt=" & StoreFeesNdx)
@@ -1228,7 +1228,7 @@ Err_Renamed:
         DoErrorsNoReturnCancelStop(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", 3, vbNo, False, False, True, vbOK, True)
         SkipSPLs = False : bAnyTransErrs = False
         pOutReason = Msg
-        If retB = 2 Then frmMain.lblMsg.Text = "Operation Canceled Amazon New Settlement Process Set Only (AMAMHF01759)"
+        If retB = MsgBoxResult.Cancel Then frmMain.lblMsg.Text = "Operation Canceled Amazon New Settlement Process Set Only (AMAMHF01759)"
         Resume StandardEx
 StandardEx:
         fnDebug("Amazon New Settlement Process Set Only Exit " & AmazonNewSettlementProcessSetOnly & " " & pOutReason & " Cnt=" & StoreFeesNdx)
@@ -1327,7 +1327,7 @@ Err_Renamed:
         SkipSPLs = False : bAnyTransErrs = False
 
         pOutReason = Msg
-        If retB = 2 Then frmMain.lblMsg.Text = "Operation Canceled Web Download (AMAMHF01759)"
+        If retB = MsgBoxResult.Cancel Then frmMain.lblMsg.Text = "Operation Canceled Web Download (AMAMHF01759)"
         Resume StandardEx
     End Function
 
@@ -1422,8 +1422,8 @@ Err_Renamed:
             ' Cancel ends with False. On Yes (6), any older .BAK is deleted, the module in the
             ' program folder is renamed to .BAK, the installed module is copied in with overwrite,
             ' and its version is read again.
-            If retB = 2 Then GoTo StandardEx
-            If retB = 6 Then
+            If retB = MsgBoxResult.Cancel Then GoTo StandardEx
+            If retB = MsgBoxResult.Yes Then
                 SourceAmazon = TargetAmazon
                 UserAmazoNm = "LorveTorAmazonSupportClass.dll.BAK"
                 If My.Computer.FileSystem.FileExists(OSCommon.LorveTorProdExePath & UserAmazoNm) Then
@@ -1471,12 +1471,12 @@ Err_Renamed:
             ' On No (7), the user is told to uninstall the older module, the address is opened
             ' with ShellExecute, and the code waits three seconds. Yes carries on, and Cancel
             ' exits with False.
-            If retB = 7 Then
+            If retB = MsgBoxResult.No Then
                 MsgBox("You will need to uninstall LorveTor Amazon Support from the Windows Control Panel ")
                 L = ShellExecute(0, vbNullString, SourceAmazon, vbNullString, OSCommon.AaaTeXEXEPath, 1)
                 Sleep(3000)
             End If
-            If retB = 2 Then GoTo StandardEx
+            If retB = MsgBoxResult.Cancel Then GoTo StandardEx
         End If
 
         AmazonAPIHouseKeeper = True
@@ -1813,7 +1813,7 @@ Err_Renamed:
             Msg = "Output file is being held by another process. Please free it then hit Yes." & vbCrLf & Msg & vbCrLf & TheFN & vbCrLf
             DoErrorsNoReturn(Msg, "INFO" & vbTab & vbTab & Msg, "Click YES to continue, NO to terminate",
                              3, vbNo, True, False, True, vbOK, True)
-            If retB = 6 Then
+            If retB = MsgBoxResult.Yes Then
                 Resume 'Retry here
             End If
             Resume StandardEx
@@ -1826,7 +1826,7 @@ Err_Renamed:
             fnDebug("Web Download Reg Page" & RegPage)
             DoErrorsNoReturn(Msg, "INFO" & vbTab & vbTab & Msg, "Click YES to continue, NO to terminate",
                              4, vbNo, True, False, True, vbOK, True)
-            If retB = 6 Then
+            If retB = MsgBoxResult.Yes Then
                 Resume 'Retry here
             End If
             If MyTesting Then Stop : Resume

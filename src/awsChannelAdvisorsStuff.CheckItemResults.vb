@@ -233,7 +233,7 @@ Partial Module awsChannelAdvisorsStuff
                     If pReportErr = True Then
                         DoErrorsNoReturnCancelStop(Msg, "ERROR" & vbTab & Msg, "Click YES to continue, NO to terminate, Cancel to STOP ",
                            MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True)
-                        If retB = 2 Then
+                        If retB = MsgBoxResult.Cancel Then
                             frmWebDownLoad.lblMsg.Text = "Cancelled (XMLDO00343) " & Msg
                             GoTo wrapup
                         End If
@@ -251,7 +251,7 @@ Partial Module awsChannelAdvisorsStuff
                     If pReportErr = True Then
                         DoErrorsNoReturnCancelStop(Msg, "ERROR" & vbTab & Msg, "Click YES to continue, NO to terminate, Cancel to STOP ",
                            MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True)
-                        If retB = 2 Then
+                        If retB = MsgBoxResult.Cancel Then
                             frmWebDownLoad.lblMsg.Text = "Cancelled (XMLDO00343E) " & Msg : GoTo wrapup
                         End If
                     Else

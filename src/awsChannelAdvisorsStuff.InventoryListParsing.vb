@@ -85,7 +85,7 @@ Partial Module awsChannelAdvisorsStuff
                     ' A Cancel answer sets retB to 2 and stops the run. Any other answer logs the
                     ' failure and returns -2 through ErrorOut.
                     DoErrorsNoReturnCancelStop(FormMain.lblMsg.Text, "ERROR" & vbTab & FormMain.lblMsg.Text, "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-                    If retB = 2 Then
+                    If retB = MsgBoxResult.Cancel Then
                         frmMain.lblMsg.Text = "Cancelled (GCAID001620) " & Msg
                         FormWebDownload.lblMsg.Text = FormMain.lblMsg.Text
                         poutreason = FormMain.lblMsg.Text & " " & poutreason
@@ -344,7 +344,7 @@ L4:
         If Ern = 70 Then
             Msg = "Output file is being held by another process. Please free it then hit Yes." & vbCrLf & Msg & x & Fn & x
             DoErrorsNoReturn(Msg, "INFO" & vbTab & vbTab & Msg, "Click YES to continue, NO to terminate", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, True, False, True, MsgBoxResult.Ok, True, Nothing)
-            If retB = 6 Then Resume
+            If retB = MsgBoxResult.Yes Then Resume
             Exit Function
         End If
         If MyTesting Then

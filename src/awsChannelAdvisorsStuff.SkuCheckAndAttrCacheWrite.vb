@@ -106,7 +106,7 @@ Partial Module awsChannelAdvisorsStuff
                     ErrorLogHandling.DoErrorsNoReturnCancelStop(My.Forms.frmMain.lblMsg.Text, "ERROR" & vbTab & My.Forms.frmMain.lblMsg.Text, "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
                     ' Only a retB of 2 (Cancel) ends the whole check with the result still False;
                     ' any other answer moves on to the next batch.
-                    If CommonM.retB = 2 Then
+                    If CommonM.retB = MsgBoxResult.Cancel Then
                         My.Forms.frmMain.lblMsg.Text = "Cancelled (GCAID001620A) " & CommonM.Msg
                         pOutReason = aaaBase.FormMain.lblMsg.Text
                         GoTo ExitFunc
@@ -262,7 +262,7 @@ ErrHandler:
             ErrorLogHandling.DoErrorsNoReturnCancelStop(CommonM.Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, False, Nothing)
             ' A Yes answer (6) resumes at the failing statement, for example reopening the file
             ' once the other program has released it.
-            If CommonM.retB = 6 Then
+            If CommonM.retB = MsgBoxResult.Yes Then
                 Resume
             End If
         End If

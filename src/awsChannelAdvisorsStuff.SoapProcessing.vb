@@ -244,7 +244,7 @@ ReTryThis:
                         frmMain.lblMsg.Text = .lblMsg.Text
                         frmMain.lblMsg.Refresh()
                         If retriedCnt < 4 Then
-                            retB = 6
+                            retB = MsgBoxResult.Yes
                             fnDebug(Msg, 5, False, True, True, False, False, 100000, 10000000)
                             Sleep(5000)
 
@@ -254,8 +254,8 @@ ReTryThis:
                         End If
                         ' The prompt's outcome is read from retB: 6 retries, 2 stops, and anything
                         ' else leaves the page loop for this batch.
-                        If retB = 6 Then GoTo ReTryThis
-                        If retB = 2 Then GoTo DoneNow
+                        If retB = MsgBoxResult.Yes Then GoTo ReTryThis
+                        If retB = MsgBoxResult.Cancel Then GoTo DoneNow
                         Exit For
                     End If
                     ' A reply with no ResultData ends the Do loop on the next test, because Ndx =
@@ -393,7 +393,7 @@ EndSubRoutine:
                                      MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
                     ' A stop here only resets both forms' controls and shows the message, and
                     ' RetBool stays False.
-                    If retB = 2 Then  'user elected to stop processing but is ok
+                    If retB = MsgBoxResult.Cancel Then  'user elected to stop processing but is ok
                         .lblMsg.Text = FileControlCard
                         frmWebDownLoad.SetCtls(True)
                         frmMain.SetCtls(True)
@@ -424,7 +424,7 @@ ErrHand:
             Msg = "Output file is being held by another process. Please free it then hit Yes." & x & Msg & x & TheFN & x
             DoErrorsNoReturn(Msg, "INFO" & vbTab & vbTab & Msg, "Click YES to continue, NO to terminate",
                              MsgBoxStyle.YesNoCancel, MsgBoxResult.No, True, False, True, MsgBoxResult.Ok, True, Nothing)
-            If retB = 6 Then Resume
+            If retB = MsgBoxResult.Yes Then Resume
             frmWebDownLoad.SetCtls(True)
             FileClose(5)
             Resume DoneNow
@@ -439,7 +439,7 @@ ErrHand:
             fnDebug("Channel Advisors SOAP Processing " & RegPage, 5, False, True, True, False, False, 100000, 10000000)
             DoErrorsNoReturn(Msg, "INFO" & vbTab & vbTab & Msg, "Click YES to continue, NO to terminate",
                              MsgBoxStyle.YesNo, MsgBoxResult.No, True, False, True, MsgBoxResult.Ok, True, Nothing)
-            If retB = 6 Then Resume
+            If retB = MsgBoxResult.Yes Then Resume
         End If
         ' Only the OLE Automation date form of error 5 is skipped, by going to the next statement.
         ' Every other error ends the run through DoneNow with RetBool unchanged.

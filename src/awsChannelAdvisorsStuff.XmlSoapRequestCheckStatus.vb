@@ -106,7 +106,7 @@ Partial Module awsChannelAdvisorsStuff
                         ' retB is the shared answer from the dialog. The value 2
                         ' (MsgBoxResult.Cancel) stops processing, with the function still
                         ' returning False.
-                        If retB = 2 Then
+                        If retB = MsgBoxResult.Cancel Then
                             frmWebDownLoad.lblMsg.Text = "Cancelled (XMLDO00343) " & Msg
                             GoTo QuickExit1
                         End If
@@ -121,7 +121,7 @@ Partial Module awsChannelAdvisorsStuff
                     Msg = "Error in communications. For Interface " & frmMain.txtStoreName(MyStoreNdx).Text
                     If pReportErr Then
                         DoErrorsNoReturnCancelStop(Msg, "ERROR" & vbTab & Msg, "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-                        If retB = 2 Then
+                        If retB = MsgBoxResult.Cancel Then
                             frmWebDownLoad.lblMsg.Text = "Cancelled (XMLDO00343E) " & Msg
                             GoTo QuickExit1
                         End If

@@ -358,7 +358,7 @@ L6:
         If CommonM.Ern = 70 Then
             CommonM.Msg = "Output file is being held by another process. Please free it then hit Yes." & vbCrLf & CommonM.Msg & vbCrLf & CommonM.TheFN & vbCrLf
             ErrorLogHandling.DoErrorsNoReturn(CommonM.Msg, "INFO" & vbTab & vbTab & CommonM.Msg, "Click YES to continue, NO to terminate", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, True, False, True, MsgBoxResult.Ok, True, Nothing)
-            If CommonM.retB = 6 Then
+            If CommonM.retB = MsgBoxResult.Yes Then
                 Resume
             End If
             My.Forms.frmWebDownLoad.SetCtls(True)
@@ -376,7 +376,7 @@ L6:
             CommonM.Msg = "File processing error - script may not have worked." & vbCrLf & CommonM.Msg & vbCrLf & CommonM.TheFN & vbCrLf
             CommonM.fnDebug("XML Processing " & CommonWeb.RegPage, 5, False, True, True, False, False, 100000, 10000000)
             ErrorLogHandling.DoErrorsNoReturn(CommonM.Msg, "INFO" & vbTab & vbTab & CommonM.Msg, "Click YES to continue, NO to terminate", MsgBoxStyle.YesNo, MsgBoxResult.No, True, False, True, MsgBoxResult.Ok, True, Nothing)
-            If CommonM.retB = 6 Then
+            If CommonM.retB = MsgBoxResult.Yes Then
                 Resume
             End If
         End If

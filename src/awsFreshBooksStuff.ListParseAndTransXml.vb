@@ -390,7 +390,7 @@ XMLPrsTransErr:
             If pListTagNdx < 1 Then
                 Msg = "No " & DoingType & " data has come in for specified paramaters "
                 DoErrorsNoReturnCancelStop(Msg, "INFO", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel)
-                If retB = 2 Then
+                If retB = MsgBoxResult.Cancel Then
                     .lblMsg.Text = "Canceled (FB-GTXXML001424) " & Msg
                     Return False
                 Else

@@ -1359,7 +1359,7 @@ L0:
                     WebMsg.lblMsg.Refresh()
                     Msg = WebMsg.lblMsg.Text
                     DoErrorsNoReturnCancelStop(Msg & "Continue? ", "ERROR", "Hit Yes to continue waiting, No to terminate, Cancel to stop waiting", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-                    If retB = 2 Then
+                    If retB = MsgBoxResult.Cancel Then
                         FileToImport = ""
                         GoTo L7
                     End If
@@ -1467,7 +1467,7 @@ L0:
 
             DoErrorsNoReturnCancelStop(Msg, s, "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
 
-            If retB = 2 Then
+            If retB = MsgBoxResult.Cancel Then
                 My.Forms.frmWebDownLoad.lblMsg.Text = "Canceled (DISS00112) " & Msg
                 My.Forms.frmMain.lblMsg.Text = My.Forms.frmWebDownLoad.lblMsg.Text
                 GoTo L7

@@ -148,7 +148,7 @@ Partial Friend Class frmMain
                 CommonM.Msg = "Process it - bad Orir Type=" & Orir
                 ErrorLogHandling.DoErrorsNoReturnStd(CommonM.Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
                 ' An answer stored as 2 in retB is shown on the form as a cancelled operation.
-                If CommonM.retB = 2 Then lblMsg.Text = "Operation canceled (AITC 120)"
+                If CommonM.retB = MsgBoxResult.Cancel Then lblMsg.Text = "Operation canceled (AITC 120)"
                 pOutReason = CommonM.Msg
                 GoTo PrError
             End If

@@ -669,7 +669,7 @@ ErrorHandler:
                         ErrorLogHandling.DoErrorsNoReturn(Msg, "WARNING" & vbTab & InCntWorkingOn & vbTab & CustNm & vbTab & Msg, "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
                         ' With retB at 2, controls are re-enabled and the method returns False
                         ' with no item set.
-                        If retB = 2 Then
+                        If retB = MsgBoxResult.Cancel Then
                             lblMsg.Text = "Operation Canceled (AA33D)"
                             SetCtls(True)
                             Exit Function

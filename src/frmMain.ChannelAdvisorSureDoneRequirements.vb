@@ -47,7 +47,7 @@ Partial Friend Class frmMain
             ErrorLogHandling.DoErrorsNoReturnCancelStop(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", vbYesNoCancel, MsgBoxResult.No)
             ' retB holds the dialog answer, and 2 is the Cancel value, which also writes the
             ' message into lblMsg; Yes and No both still exit with False.
-            If retB = 2 Then
+            If retB = MsgBoxResult.Cancel Then
                 lblMsg.Text = "Cancelled (WDCR 00628D) " & Msg
             End If
             Exit Function
@@ -137,7 +137,7 @@ Partial Friend Class frmMain
                                     ' the text box so the entry can be corrected, then exits with
                                     ' False. ArNdx is reused as the tab index, and the GoTo leaves
                                     ' the loop right after.
-                                    If retB <> 6 Then
+                                    If retB <> MsgBoxResult.Yes Then
                                         ArNdx = TabWebEn + ThisStoreNdx
                                         SSTab1.TabPages(ArNdx).Visible = True
                                         mnuViews.Item(ArNdx).Checked = True
@@ -166,7 +166,7 @@ Partial Friend Class frmMain
                                 Case Else
                                     Msg = "Invalid Payment Status value=" & KeyVal & " use it anyway"
                                     ErrorLogHandling.DoErrorsNoReturn(Msg, "WARNING" & vbTab & vbTab & vbTab & vbTab & Msg, "Hit Yes to use the value, No return", vbYesNo, CType(-99, MsgBoxResult))
-                                    If retB <> 6 Then
+                                    If retB <> MsgBoxResult.Yes Then
                                         ArNdx = TabWebEn + ThisStoreNdx
                                         SSTab1.TabPages(ArNdx).Visible = True
                                         mnuViews.Item(ArNdx).Checked = True
@@ -196,7 +196,7 @@ Partial Friend Class frmMain
                                 Case Else
                                     Msg = "Invalid CheckOut Status value=" & KeyVal & " use it anyway"
                                     ErrorLogHandling.DoErrorsNoReturn(Msg, "WARNING" & vbTab & vbTab & vbTab & vbTab & Msg, "Hit Yes to use the value, No return", vbYesNo, CType(-99, MsgBoxResult))
-                                    If retB <> 6 Then
+                                    If retB <> MsgBoxResult.Yes Then
                                         ArNdx = TabWebEn + ThisStoreNdx
                                         SSTab1.TabPages(ArNdx).Visible = True
                                         mnuViews.Item(ArNdx).Checked = True
@@ -339,7 +339,7 @@ E1:
         ErrorLogHandling.DoErrorsNoReturnCancelStop(Msg, "ERROR" & vbTab & vbTab & vbTab & vbTab & Msg, "Click YES to continue, NO to terminate, Cancel to STOP ", vbYesNoCancel, MsgBoxResult.No)
         ' Any answer other than Cancel (2) turns the error into success, with pOutReason carrying
         ' the message; Cancel leaves the result False, so the exit block reports the failure.
-        If retB <> 2 Then
+        If retB <> MsgBoxResult.Cancel Then
             CheckRequirementsSureDone = True
         End If
         Resume CheckRequirementsSureDoneExit

@@ -104,7 +104,7 @@ Partial Friend Class frmMain
             ' The user confirms the resume point. A retB of 2 ends the check, and No clears the
             ' field so no resume record is used. Any other answer keeps the value.
             DoErrorsNoReturn(Msg, "INFO" & vbTab & Msg, "Hit Yes to accept, No to ignore, or Cancel to Cancel", 3, -99, True, False, True, 1)
-            If retB = 2 Then
+            If retB = MsgBoxResult.Cancel Then
                 lblMsg.Text = "Import Stopped (CR)"
                 GoTo ExitHere
             End If
@@ -129,7 +129,7 @@ Partial Friend Class frmMain
             End If
             Msg = "Resume at record no " & t
             DoErrorsNoReturn(Msg, "INFO" & vbTab & Msg, "Hit Yes to accept, No to ignore, or Cancel to Cancel", 3, -99, True, False, True, 1)
-            If retB = 2 Then
+            If retB = MsgBoxResult.Cancel Then
                 lblMsg.Text = "Import Stopped (CR)"
                 GoTo ExitHere
             End If
@@ -433,7 +433,7 @@ Partial Friend Class frmMain
                     Msg = "Template Type (" & WorkStr & ") not the same as transaction type (" & DoingTrns & "), Template=" & Template & vbCrLf & "Ok to not use template?"
                     DoErrorsNoReturn(Msg, "ERROR" & vbTab & vbTab & vbTab & Msg, "Hit Yes to use no template, No to terminate, Cancel to cancel Import" & vbCrLf, 3, 7, False, False, True, 1)
                     lblMsg.Text = Msg
-                    If retB = 2 Then
+                    If retB = MsgBoxResult.Cancel Then
                         GoTo ExitHere
                     Else
                         Template = ""
@@ -862,7 +862,7 @@ CheckNPFile:
                                 If retB = MsgBoxResult.Cancel Then
                                     lblMsg.Text = "Cancelled (WDCR 00628D) " & Msg
                                 End If
-                                If retB = 6 Then
+                                If retB = MsgBoxResult.Yes Then
                                     If DownloadNewMod("XMLSoap2tdtNP.exe", True, True) = False Then
                                         GoTo ExitHere
                                     End If
@@ -871,7 +871,7 @@ CheckNPFile:
                                     If retB = MsgBoxResult.Cancel Then
                                         GoTo ExitHere
                                     End If
-                                    If retB = 6 Then
+                                    If retB = MsgBoxResult.Yes Then
                                         GoTo CheckNPFile
                                     End If
                                 End If
@@ -898,7 +898,7 @@ CheckNPFile:
                                     End If
                                     Msg = "XMLSoap2tdtNP.exe is backleveled, Build=" & WorkStr & " expected=1.0.0.22" & vbCrLf & "Some functions may not work properly with this version " & vbCrLf & "You can download the latest from www.LorveTor.example/downloads/XMLSoap2tdtNP.exe" & vbCrLf & vbCrLf & "or Download it now? Then save in our program files folder. DO NOT RUN IT! " & My.Application.Info.DirectoryPath
                                     DoErrorsNoReturnCancelStop(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", 3, 7, False, False, True, 1, False)
-                                    If retB = 6 Then
+                                    If retB = MsgBoxResult.Yes Then
                                         If DownloadNewMod("XMLSoap2tdtNP.exe", True, True) = False Then
                                             GoTo ExitHere
                                         End If
@@ -907,7 +907,7 @@ CheckNPFile:
                                         If retB = MsgBoxResult.Cancel Then
                                             GoTo ExitHere
                                         End If
-                                        If retB = 6 Then
+                                        If retB = MsgBoxResult.Yes Then
                                             GoTo CheckNPFile
                                         End If
                                     End If

@@ -448,10 +448,10 @@ Err_Renamed:
                     ' MsgBoxResult values: 2 is Cancel, which puts the combo back on its first
                     ' entry and stops. 7 is No, which keeps the choice without restarting and goes
                     ' on to the defaults prompt. Yes falls through to save and restart.
-                    If retB = 2 Then
+                    If retB = MsgBoxResult.Cancel Then
                         cboCart(ThisStoreNdx).SelectedIndex = 0
                         Exit Sub
-                    ElseIf retB = 7 Then
+                    ElseIf retB = MsgBoxResult.No Then
                         GoTo MsgSkip
                     End If
                     DefaultCart = cboCart(ThisStoreNdx).Text

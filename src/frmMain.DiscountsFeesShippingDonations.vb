@@ -107,7 +107,7 @@ Partial Friend Class frmMain
                                          "Hit Yes to continue, ignoring discount and you can enter manually, No to terminate, Cancel to stop import",
                                          MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
 
-                        If retB = 2 Then GoTo ExitFunction
+                        If retB = MsgBoxResult.Cancel Then GoTo ExitFunction
                         sDiscV = ""
                     Else
                         ' Passed back to the caller through the ByRef parameter as a two-decimal
@@ -135,7 +135,7 @@ Partial Friend Class frmMain
                         DoErrorsNoReturnCancelStop(lblMsg.Text, "ERROR" & vbTab & InCntWorkingOn & vbTab & TheName & Chr(9) & Chr(9) & lblMsg.Text,
                                         "Hit Yes to continue, ignoring discount and you can enter manually, No to terminate, Cancel to stop import",
                                         MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-                        If retB = 2 Then GoTo ExitFunction
+                        If retB = MsgBoxResult.Cancel Then GoTo ExitFunction
                     End If
 
                     dSlotDiscount = dTotalDiscount

@@ -202,7 +202,7 @@ Partial Friend Class frmMain
             Msg = Msg & vbNewLine & "You may try to continue without it but the orders will probably get errors"
             Cursor.Current = Cursors.Default
             DoErrorsNoReturn(Msg, "ERROR" & vbTab & vbTab & Msg, "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, , True)
-            If retB = 2 Then
+            If retB = MsgBoxResult.Cancel Then
                 pOutReason = pOutReason & Msg
                 GoTo NormExit
             End If
@@ -262,7 +262,7 @@ Partial Friend Class frmMain
                     pOutReason = "Discount item is blank for store=" & cboStoreCurrent.Text & " Continue?"
                     'Do you want to continue
                     DoErrorsNoReturn(pOutReason, "WARNING" & vbTab & vbTab & vbTab & pOutReason, "Yes - to continue, No to stop", MsgBoxStyle.YesNo, -MsgBoxResult.Retry, True)
-                    If retB = 7 Then
+                    If retB = MsgBoxResult.No Then
                         GoTo NormExit
                     End If
                 End If
@@ -274,7 +274,7 @@ Partial Friend Class frmMain
                         pOutReason = pOutReason & " first store is blank "
                     End If
                     DoErrorsNoReturn(pOutReason, "WARNING" & vbTab & vbTab & vbTab & pOutReason, "Yes - to continue, No to stop", MsgBoxStyle.YesNo, -MsgBoxResult.Retry, True)
-                    If retB = 7 Then
+                    If retB = MsgBoxResult.No Then
                         GoTo NormExit
                     End If
                 End If
@@ -414,7 +414,7 @@ NormExit:
             Msg = "The foundings orders were not found in the download" & vbNewLine & NotFoundStr
 
             DoErrorsNoReturn(Msg, "ERROR" & vbTab & vbTab & Msg, "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel)
-            If retB = 2 Then
+            If retB = MsgBoxResult.Cancel Then
                 lblMsg.Text = "Importation terminated (CA232)"
                 SetCtls(True)
                 pOutReason = pOutReason & lblMsg.Text
@@ -425,7 +425,7 @@ NormExit:
             Msg = "The foundings orders were not imported successfully from the download" & vbNewLine & NotImportedStr
 
             DoErrorsNoReturn(Msg, "ERROR" & vbTab & vbTab & Msg, "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel)
-            If retB = 2 Then
+            If retB = MsgBoxResult.Cancel Then
                 lblMsg.Text = "Importation terminated (CA232B)"
                 SetCtls(True)
                 pOutReason = pOutReason & lblMsg.Text

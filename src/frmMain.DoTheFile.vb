@@ -296,13 +296,13 @@ L2:
         ' Cancel (2) leaves the function with retB = 2. Yes (6) retries the failing line.
         If Ern = 70 Then
             retB = (MyMsgBox(TheFFN & " File is locked by another process, please free it then hit yes, No to terminate", vbYesNoCancel, "", Nothing, Nothing, Nothing))
-            If retB = 7 Then
+            If retB = MsgBoxResult.No Then
                 CloseEnd()
             End If
-            If retB = 2 Then
+            If retB = MsgBoxResult.Cancel Then
                 Exit Function
             End If
-            If retB = 6 Then
+            If retB = MsgBoxResult.Yes Then
                 Resume
             End If
         End If

@@ -340,7 +340,7 @@ Err_Renamed:
         Msg = "Unable to complete SO Line Add " & vbCrLf & Msg
         DoErrorsNoReturnStd(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
         ' A retB of 2, which is the Cancel result, puts an abort notice in lblMsg.
-        If retB = 2 Then lblMsg.Text = "Operation aborted (SOLA38)"
+        If retB = MsgBoxResult.Cancel Then lblMsg.Text = "Operation aborted (SOLA38)"
         pOutReason = Msg
         Resume ByPassItemAdd
 

@@ -24,7 +24,7 @@ Partial Friend Class frmMain
                 ErrorLogHandling.DoErrorsNoReturn(msg, ("WARNING" & Chr(9) & InCntWorkingOn & Chr(9) & msg), "Click YES to continue, NO to terminate", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
                 ' When retB is 2 after the warning, the method returns False so the caller can
                 ' stop; any other value goes on with the handling charge dropped.
-                If retB = 2 Then
+                If retB = MsgBoxResult.Cancel Then
                     Return False
                 End If
             Else
@@ -62,7 +62,7 @@ TheEnd:
                 msg = "No Other Item but there is a Other charge - Other ignored rec#=" & InCnt - 1
                 fnDebug(("Do it " & msg), 5, False, True, True, False, False, 100000, 10000000)
                 ErrorLogHandling.DoErrorsNoReturn(msg, ("WARNING" & Chr(9) & InCntWorkingOn & Chr(9) & msg), "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-                If retB = 2 Then
+                If retB = MsgBoxResult.Cancel Then
                     ' The abort path sets the status label and calls SetCtls(True), then returns
                     ' False.
                     lblMsg.Text = "Operation aborted (838)"
@@ -99,7 +99,7 @@ TheEnd:
                 msg = "No Another Item but there is a Another charge - Another ignored rec#=" & InCnt - 1
                 fnDebug(("Do it " & msg), 5, False, True, True, False, False, 100000, 10000000)
                 ErrorLogHandling.DoErrorsNoReturn(msg, ("WARNING" & Chr(9) & InCntWorkingOn & Chr(9) & msg), "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-                If retB = 2 Then
+                If retB = MsgBoxResult.Cancel Then
                     lblMsg.Text = "Operation aborted (838)"
                     SetCtls(True)
                     GoTo TheEnd

@@ -100,13 +100,13 @@ Zlbl:
                                 Clipboard.SetText(Item)
                             End If
                             DoErrorsNoReturnStdCancel(Msg, "ERROR", "", vbYesNoCancel, , False, False, True, vbOK, True, Nothing)
-                            If retB = 2 Then
+                            If retB = MsgBoxResult.Cancel Then
                                 lblMsg.Text = "Canceled (LACH08470)"
                             End If
                             ' Example: failures 1, 2 and 3 with Yes re-query; failure 4 falls
                             ' through to skip the order. No, Cancel, or Yes after three retries
                             ' all mark the order skipped.
-                            If retB = 6 AndAlso RetryCnt < 4 Then
+                            If retB = MsgBoxResult.Yes AndAlso RetryCnt < 4 Then
                                 GoTo Zlbl
                             End If
 
@@ -151,7 +151,7 @@ Zlbl:
                         Else
                             Msg = "Item (" & Item & ") not found in QuickBooks Point Of Sale®"
                             DoErrorsNoReturnStdCancel(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", vbYesNoCancel, vbNo, False, False, True, vbOK, True, Nothing)
-                            If retB = 2 Then
+                            If retB = MsgBoxResult.Cancel Then
                                 lblMsg.Text = "Canceled (LACH08470)"
                             End If
                             pOutReason = pOutReason & Msg
@@ -189,7 +189,7 @@ Zlbl:
                         Else
                             Msg = "Item (" & Item & ") not found in QuickBooks Point Of Sale®"
                             DoErrorsNoReturnStdCancel(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", vbYesNoCancel, vbNo, False, False, True, vbOK, True, Nothing)
-                            If retB = 2 Then
+                            If retB = MsgBoxResult.Cancel Then
                                 lblMsg.Text = "Canceled (LACH08470P)"
                             End If
                             Exit Function

@@ -391,7 +391,7 @@ DoStoreCreditExit:
             DoErrorsNoReturnCancelStop(pOutReason, "WARNING" & vbTab & InCnt & vbTab & TheName & vbTab & pOutReason,
                                        "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel,
                                        MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-            If retB = 2 Then bRet = False
+            If retB = MsgBoxResult.Cancel Then bRet = False
         End If
 
 DoStoreCreditLog:

@@ -56,7 +56,7 @@ Partial Friend Class frmMain
         If pNo = "" Then
             Msg = "Order Query for refno = nil is not allowed"
             DoErrorsNoReturnStd(Msg, "INFO", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-            If retB = 2 Then
+            If retB = MsgBoxResult.Cancel Then
                 lblMsg.Text = "Operation Terminated (OOS1293)"
             End If
             Exit Function
@@ -313,7 +313,7 @@ DoErr1:
                 cc = True
                 Msg = "There was no transaction index set for the Transaction number " & DoingTrnsNdx
                 DoErrorsNoReturnCancelStop(Msg, "WARNING" & vbTab & vbTab & vbTab & vbTab & Msg, "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-                If retB = 2 Then
+                If retB = MsgBoxResult.Cancel Then
                     lblMsg.Text = "Operation Canceled (GDN08819)"
                     Exit Function
                 End If

@@ -110,7 +110,7 @@ Partial Friend Class frmMain
                     ' which returns False at once and leaves the remaining polling undone.
                     If ern = 0 Then
                         retB = MyMsgBox("Please take care of warning message then this Yes to continue, No to Skip Printing", MsgBoxStyle.YesNo, "", Nothing, Nothing, Nothing)
-                        If retB = 7 Then
+                        If retB = MsgBoxResult.No Then
                             Exit Function
                         End If
                     End If

@@ -483,14 +483,14 @@ Partial Friend Class frmMain
                             ErrorLogHandling.DoErrorsNoReturnStd(CommonM.Msg, s, "Click YES to continue, NO to terminate, Cancel to Stop Import",
                                     MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
 
-                            If CommonM.retB = 2 Then
+                            If CommonM.retB = MsgBoxResult.Cancel Then
                                 lblMsg.Text = "Import Stopped (PIT3350)"
                                 GoTo Done
                             End If
                             ' Only for ERROR severity: any answer other than Yes (6) skips the
                             ' whole order and sets iErrLvl to 9. For WARNING and INFO the
                             ' order goes on to be imported.
-                            If s = "ERROR" AndAlso Not CommonM.retB = 6 Then aaaBase.SkipSPLs = True : aaaBase.AnyErrsThisTransBol = True : aaaBase.SkipOrder = tDocNumRaw : aaaBase.iErrLvl = 9 : GoTo Skip3Rec
+                            If s = "ERROR" AndAlso Not CommonM.retB = MsgBoxResult.Yes Then aaaBase.SkipSPLs = True : aaaBase.AnyErrsThisTransBol = True : aaaBase.SkipOrder = tDocNumRaw : aaaBase.iErrLvl = 9 : GoTo Skip3Rec
                         ElseIf CommonM.retB = 2 Then
                             GoTo Done
                         End If
@@ -654,7 +654,7 @@ Partial Friend Class frmMain
                         If UCase(aaaBase.DoingTrns) <> sWork AndAlso sWork <> "" Then
                             CommonM.Msg = "Template Type (" & sWork & ") not the same as transaction type (" & aaaBase.DoingTrns & "), Template=" & Template & vbCrLf & "Ok to not use template?"
                             ErrorLogHandling.DoErrorsNoReturn(CommonM.Msg, "ERROR" & vbTab & vbTab & vbTab & CommonM.Msg, "Hit Yes to use no template, No to terminate, Cancel to cancel Import" & vbCrLf, MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-                            If CommonM.retB = 2 Then GoTo Done
+                            If CommonM.retB = MsgBoxResult.Cancel Then GoTo Done
                             Template = ""
                             ProcessItTemplatErr = True
                         End If
@@ -807,7 +807,7 @@ Partial Friend Class frmMain
                     If Not IsDate(s) Then
                         CommonM.Msg = "Ship Date (" & s & ") is invalid. Continue ignoring Ship Date?"
                         ErrorLogHandling.DoErrorsNoReturnStdCancel(CommonM.Msg, "WARNING", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-                        If CommonM.retB = 2 Then
+                        If CommonM.retB = MsgBoxResult.Cancel Then
                             lblMsg.Text = "Operation Canceled (PI3422)"
                             GoTo Done
                         End If
@@ -876,7 +876,7 @@ HaveCust:
                 If mUseCustNm = "" AndAlso aaaBase.DoingTrns.Replace(" ", "") <> "SalesReceipt" AndAlso aaaBase.ThisCustomerListID = "" Then
                     CommonM.Msg = "Name is blank rec#=" & CommonM.InCntWorkingOn & ", Order/DocNum=" & tOrderID & "/" & tDocNumRaw
                     ErrorLogHandling.DoErrorsNoReturn(CommonM.Msg, "ERROR" & vbTab & CommonM.Msg, "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-                    If CommonM.retB = 2 Then
+                    If CommonM.retB = MsgBoxResult.Cancel Then
                         lblMsg.Text = "Operation Stopped (91900)"
                         SetCtls(True)
                         GoTo Done
@@ -984,7 +984,7 @@ HaveCust:
                                     pOutReason = "No Customer name to query orderid=" & aaaBase.OrderIDStr & " Record#=" & CommonM.InCntWorkingOn & " Interface=" & aaaBase.FormMain.cboStoreCurrent.Text
                                     lblMsg.Text = pOutReason
                                     ErrorLogHandling.DoErrorsNoReturnCancelStop(lblMsg.Text, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-                                    If CommonM.retB = 2 Then GoTo Done
+                                    If CommonM.retB = MsgBoxResult.Cancel Then GoTo Done
                                     aaaBase.SkipOrder = aaaBase.OrderIDStr
                                     GoTo NextRec
                                 End If
@@ -1019,11 +1019,11 @@ HaveCust:
                                     End If
                                     ' In the AmazonSettlement prompt, Yes (6) skips the order
                                     ' and No (7) stops the import.
-                                    If CommonM.retB = 6 Then
+                                    If CommonM.retB = MsgBoxResult.Yes Then
                                         aaaBase.SkipOrder = aaaBase.OrderIDStr
                                         GoTo NextRec
                                     End If
-                                    If CommonM.retB = 7 Then GoTo Done
+                                    If CommonM.retB = MsgBoxResult.No Then GoTo Done
                                     ' When adding customers is turned off, a missing customer
                                     ' stops the import whatever the answer to the prompt. When
                                     ' it is on, the flow goes on and the customer is added
@@ -1032,7 +1032,7 @@ HaveCust:
                                         CommonM.Msg = "Customer Not Defined in QBPOS and settings are not set to add customers " & vbCrLf & mUseCustNm & ", Row=" & CommonM.InCntWorkingOn
                                         pOutReason = pOutReason & CommonM.Msg
                                         ErrorLogHandling.DoErrorsNoReturnStdCancel(CommonM.Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-                                        If CommonM.retB = 2 Then lblMsg.Text = "Cancelled (PIT04171) " & CommonM.Msg
+                                        If CommonM.retB = MsgBoxResult.Cancel Then lblMsg.Text = "Cancelled (PIT04171) " & CommonM.Msg
                                         GoTo Done
                                     End If
                                     CommonM.fnDebug("PI - Will be adding the customer ", 5, False, True, True, False, False, 100000, 10000000)
@@ -1144,7 +1144,7 @@ NextCust:
                                             ElseIf optQBPOSNameIfDupAsk.Checked Then
                                                 CommonM.Msg = "Customer query resulting in multiple hits - do not know which to use for" & vbCrLf & vbCrLf & mUseCustNm & vbCrLf & vbCrLf & "Pick from list?, Row=" & CommonM.InCntWorkingOn
                                                 ErrorLogHandling.DoErrorsNoReturnStdCancel(CommonM.Msg, "ERROR", "", MsgBoxStyle.YesNoCancel, CType(-99, MsgBoxResult), False, False, True, MsgBoxResult.Ok, True, Nothing)
-                                                If CommonM.retB = 6 Then
+                                                If CommonM.retB = MsgBoxResult.Yes Then
                                                     CommonM.Msg = "Multiple " & mUseCustNm & " found in QBPOS. Please select the one to use, Row=" & CommonM.InCntWorkingOn
                                                     i2 = 1
                                                     For i = 0 To CustDescNdx - 1
@@ -1159,8 +1159,8 @@ NextCust:
                                                         If IsNumeric(s) AndAlso Val(s) > 0 AndAlso Val(s) <= CustDescNdx Then FoundCustRet = MyCust(CInt(Val(s)))
                                                     Loop
                                                 End If
-                                                If Not (CommonM.retB = 6 AndAlso s <> "") Then
-                                                    If CommonM.retB = 2 Then lblMsg.Text = "Cancelled (PIT04171B) " & CommonM.Msg
+                                                If Not (CommonM.retB = MsgBoxResult.Yes AndAlso s <> "") Then
+                                                    If CommonM.retB = MsgBoxResult.Cancel Then lblMsg.Text = "Cancelled (PIT04171B) " & CommonM.Msg
                                                     ReturnTrue = CommonM.retB = 0 OrElse CommonM.retB = 1
                                                     pOutReason = CommonM.Msg
                                                     GoTo Done
@@ -1194,7 +1194,7 @@ NextCust:
                             pOutReason = "No Customer to query orderid=" & aaaBase.OrderIDStr & " Record#=" & CommonM.InCntWorkingOn & " Interface=" & aaaBase.FormMain.cboStoreCurrent.Text
                             lblMsg.Text = pOutReason
                             ErrorLogHandling.DoErrorsNoReturnCancelStop(lblMsg.Text, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-                            If CommonM.retB = 2 Then GoTo Done
+                            If CommonM.retB = MsgBoxResult.Cancel Then GoTo Done
                             aaaBase.SkipOrder = aaaBase.OrderIDStr
                             GoTo NextRec
                         End If
@@ -1388,7 +1388,7 @@ AfterCust:
                             CommonM.Msg = "No Handling Item for Handling charge - Handling ignored rec#=" & (CommonM.InCnt - 1)
                             CommonM.fnDebug("Do it " & CommonM.Msg, 5, False, True, True, False, False, 100000, 10000000)
                             ErrorLogHandling.DoErrorsNoReturn(CommonM.Msg, "WARNING" & vbTab & CommonM.InCntWorkingOn & vbTab & CommonM.Msg, "Click YES to continue, NO to terminate", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-                            If CommonM.retB = 2 Then GoTo Done
+                            If CommonM.retB = MsgBoxResult.Cancel Then GoTo Done
                         Else
                             If Not chkCombineHandlingCharges.Checked AndAlso Val(sLineHandlingAmt) > 0 Then
                                 If Not LineAdd(mUseCustNm, "", cboItemHandling.Text, "", "", sLineHandlingAmt, "", True, ShipMethod, Template, Associate, aaaBase.UseClass, "", aaaBase.mMarkPending, False, "", "", sMemo, aaaBase.ARAccnt, "", DocNumWithPrefix, "", aaaBase.FormMain.chkTendorForEachItem.Checked, pOutReason) Then GoTo Done
@@ -1433,7 +1433,7 @@ AfterCust:
                         CommonM.Msg = "No Another Item specified but there is Another charge - Another ignored rec#=" & (CommonM.InCnt - 1) & " amount=" & Format(dTotalAnother, aaaBase.FormatAmt)
                         CommonM.fnDebug("Do it " & CommonM.Msg, 5, False, True, True, False, False, 100000, 10000000)
                         ErrorLogHandling.DoErrorsNoReturnCancelStop(CommonM.Msg, "WARNING" & vbTab & CommonM.InCntWorkingOn & vbTab & CommonM.Msg, "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-                        If CommonM.retB = 2 Then GoTo Done
+                        If CommonM.retB = MsgBoxResult.Cancel Then GoTo Done
                     Else
                         QBPOSGetVal(TheItemAnotherRet.Desc2, sWork, False, False)
                         If Not aaaBase.FormQBCompany.chkCombineAnotherCharges.Checked AndAlso Val(sLineAnotherAmt) > 0 Then
@@ -1460,7 +1460,7 @@ Skip3Rec:
                     If SkippingSubOrder OrElse TestStr = "" AndAlso EofSwt Then GoTo NextRec
                     CommonM.Msg = "There is no DocNum and no name but not a blank line "
                     ErrorLogHandling.DoErrorsNoReturnStd(CommonM.Msg, "WARNING", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-                    If CommonM.retB = 2 Then
+                    If CommonM.retB = MsgBoxResult.Cancel Then
                         lblMsg.Text = "Opreration Canceled (PI3140)"
                         GoTo Done
                     End If
@@ -1593,14 +1593,14 @@ SkipGoto:
                     lblMsg.Text = "Doing Order=" & aaaBase.sLastOrder & ", Rec=" & CommonM.InCntWorkingOn & ", Added Sales Trns=" & CommonM.TheCountsAR(12) & ", Errs=" & CommonM.TheCountsAR(0) & ", Receive Payments=" & CommonM.TheCountsAR(17) & ", Items added=" & CommonM.TheCountsAR(5) & ", Changed Items=" & CommonM.TheCountsAR(6) & ", Customers Added=" & CommonM.TheCountsAR(10) & ", Changed Customers=" & CommonM.TheCountsAR(11) & ", Terms Added=" & CommonM.TheCountsAR(21) & ", ShipMethods Added=" & CommonM.TheCountsAR(22) & ", PaymentMethods Added=" & CommonM.TheCountsAR(23) & ", POs Added=" & CommonM.TheCountsAR(19) & ", Total Orders Amt=" & Format(CommonM.dTotalOrderAmtThisRun, "$#,##0.00")
                     If chkStepThru.Checked Then
                         CommonM.retB = MessageBox.Show(Me, "Order Stepping (i.e. Test Mode). Continue Stepping? Cancel to Terminate import " & vbCrLf & vbCrLf & "Stopped on orderId=" & aaaBase.OrderIDStr & "/" & CommonM.TheRefNo & " MarketPlaceId=" & aaaBase.ClientMarketPlaceOrderId & " row=" & CommonM.InCntWorkingOn & vbCrLf, "VelmeLor", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
-                        If CommonM.retB = 2 Then
+                        If CommonM.retB = MsgBoxResult.Cancel Then
                             lblMsg.Text = "Canceled - from Stepping "
                             txtResumeRecNo.Text = CStr(CommonM.InCntWorkingOn - 1)
                             pOutReason = "PIT Step Cancel"
                             CommonM.fnDebug(pOutReason, 5, False, True, True, False, False, 100000, 10000000)
                             Exit Do
                         End If
-                        If CommonM.retB = 7 Then chkStepThru.Checked = False
+                        If CommonM.retB = MsgBoxResult.No Then chkStepThru.Checked = False
                     End If
                 End If
                 ' The loop ends once the input is exhausted and the current row is blank.

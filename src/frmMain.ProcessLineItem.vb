@@ -745,7 +745,7 @@ NotTheIsDiscount:
                         End If
                         Msg = "Non-numeric QtyStr"
                         DoErrorsNoReturnStd(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-                        If retB = 2 Then
+                        If retB = MsgBoxResult.Cancel Then
                             SetCtls(True)
                             lblMsg.Text = "Operation Stopped (Inv Qty)"
                             RetVal = -9999
@@ -1148,7 +1148,7 @@ NotTheIsDiscount:
                                 If cboItemFees.Text = "" Then
                                     Msg = "There are fees but no fee item"
                                     DoErrorsNoReturnStd(Msg, "WARNING", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-                                    If retB = 2 Then
+                                    If retB = MsgBoxResult.Cancel Then
                                         lblMsg.Text = "Operation canceled (PLI3990)"
                                         RetVal = -3991
                                         GoTo ExitProcessLineItem
@@ -1314,7 +1314,7 @@ NextpCnt:
                     If ThisItemListID = "" Then
                         Msg = "Item Option " & sTemp1 & " was not found "
                         DoErrorsNoReturnStdCancel(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-                        If retB = 2 Then
+                        If retB = MsgBoxResult.Cancel Then
                             lblMsg.Text = "Canceled (PLI05048)"
                             GoTo ExitProcessLineItem
                         End If

@@ -129,7 +129,7 @@ DoErr1:
                 ' When retB is 2 after the prompt, the status label shows the abort and the
                 ' function returns False. Any other answer returns True even though pOutT is
                 ' still -99.
-                If retB = 2 Then
+                If retB = MsgBoxResult.Cancel Then
                     lblMsg.Text = "Operation Aborted (GTFO6861)"
                     Exit Function
                 Else

@@ -44,10 +44,10 @@ Friend Class frmProductUpdate
                 rOutReason = ""
                 If ProductUpdateCheckIfThereIsUpdate(Ver3, rOutReason) Then
                     retB = MyMsgBox("There is an update availble (" & Ver3 & "). Do you want to download it?", MsgBoxStyle.YesNo)
-                    If retB = 6 Then
+                    If retB = MsgBoxResult.Yes Then
                         retB = MyMsgBox("You must close down this program before running the update. Close now?" & vbCrLf & vbCrLf & "Restart program after update is completely installed", MsgBoxStyle.YesNoCancel)
-                        LOK = (retB = 6)
-                        If retB = 2 Then
+                        LOK = (retB = MsgBoxResult.Yes)
+                        If retB = MsgBoxResult.Cancel Then
                             Exit Sub
                         End If
                         rOutReason = ""
@@ -119,10 +119,10 @@ Friend Class frmProductUpdate
                     retB = MyMsgBox("There is no update available - this is the latest version " & AppVer)
                 Else
                     retB = MyMsgBox("There is an update available (" & Ver3 & "). Do you want to download it?", MsgBoxStyle.YesNo)
-                    If retB = 6 Then
+                    If retB = MsgBoxResult.Yes Then
                         retB = MyMsgBox("You must close down this program before running the update. Close now?" & vbCrLf & vbCrLf & "Restart program after update is completely installed", MsgBoxStyle.YesNoCancel)
-                        LOK = (retB = 6)
-                        If retB = 2 Then
+                        LOK = (retB = MsgBoxResult.Yes)
+                        If retB = MsgBoxResult.Cancel Then
                             Exit Function
                         End If
                         rOutReason = ""

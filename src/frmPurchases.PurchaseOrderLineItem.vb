@@ -90,7 +90,7 @@ Partial Friend Class frmPurchases
             ' When the scan finds nothing, the user is asked how to continue. retB = 2 aborts with
             ' False; any other answer returns True, so the run goes on without a PO for this line.
             DoErrorsNoReturnStd(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-            If retB = 2 Then
+            If retB = MsgBoxResult.Cancel Then
                 frmMain.lblMsg.Text = "Operation Aborted (DPO0176)"
                 Exit Function
             End If
@@ -304,7 +304,7 @@ DoCreatePO:
                     Msg = "Purchase order line customer is not the same Cust=" & t & " / " & useCustNm
                     DoErrorsNoReturnStdCancel(Msg, "WARNING", "Click YES to continue, NO to terminate, Cancel to STOP ",
                         MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, False, Nothing)
-                    If (retB = 2) Then
+                    If (retB = MsgBoxResult.Cancel) Then
                         frmMain.lblMsg.Text = "Operation Canceled (IDOOLI284)"
                         Exit Function
                     End If

@@ -256,7 +256,7 @@ PickCheckFldsValidateErr:
                             ' When retB is 2 (Cancel), the function returns False and reports on
                             ' frmMain.lblMsg. Any other answer clears the terms and processing
                             ' continues.
-                            If retB = 2 Then ' Cancel
+                            If retB = MsgBoxResult.Cancel Then ' Cancel
                                 frmMain.lblMsg.Text = "Operation Canceled (DSPBD0373)"
                                 Exit Function
                             End If
@@ -281,7 +281,7 @@ PickCheckFldsValidateErr:
                         Case Else
                             Msg = "Invalid Parameter for Customer terms " & C
                             DoErrorsNoReturnStdCancel(Msg, "WARNING", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-                            If retB = 2 Then ' Cancel
+                            If retB = MsgBoxResult.Cancel Then ' Cancel
                                 frmMain.lblMsg.Text = "Operation Canceled (DSPBD0375)"
                                 Exit Function
                             End If
@@ -303,7 +303,7 @@ PickCheckFldsValidateErr:
                     Case Else
                         Msg = "Invalid Parameter for Trans Prefix " & txtPayPlanTrnsNoPrefix(aaaBase.ThisSpecNdx).Text
                         DoErrorsNoReturnStdCancel(Msg, "WARNING", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-                        If retB = 2 Then ' Cancel
+                        If retB = MsgBoxResult.Cancel Then ' Cancel
                             frmMain.lblMsg.Text = "Operation Canceled (DSPBD0375)"
                             Exit Function
                         End If
@@ -326,7 +326,7 @@ MainErr:
         If MyTesting Then Stop : Resume
         Msg = "The Special Process has failed" & vbCrLf & vbCrLf & Msg
         DoErrorsNoReturnStd(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-        If retB = 2 Then ' Cancel
+        If retB = MsgBoxResult.Cancel Then ' Cancel
             frmMain.lblMsg.Text = "Operation Canceled (DSP2275)"
         End If
     End Function
@@ -370,7 +370,7 @@ MainErr:
         If MyTesting Then Stop : Resume
         Msg = "The Special Process has failed" & vbCrLf & vbCrLf & Msg
         DoErrorsNoReturnStd(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-        If retB = 2 Then ' Cancel
+        If retB = MsgBoxResult.Cancel Then ' Cancel
             frmMain.lblMsg.Text = "Operation Canceled (DSP2275)"
         End If
     End Function
@@ -427,7 +427,7 @@ MainErr:
         If MyTesting Then Stop : Resume
         Msg = "The Special Process has failed" & vbCrLf & vbCrLf & Msg
         DoErrorsNoReturnStd(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-        If retB = 2 Then ' Cancel
+        If retB = MsgBoxResult.Cancel Then ' Cancel
             frmMain.lblMsg.Text = "Operation Canceled (DSP2275)"
         End If
     End Function

@@ -74,7 +74,7 @@ Partial Friend Class frmWebDownLoad
                 DoErrorsNoReturnCancelStop(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", vbYesNoCancel, vbNo, False, False, True, vbOK, True)
                 ' retB = 2 is the Cancel answer (vbCancel). Whatever the answer, the function then
                 ' returns False.
-                If retB = 2 Then
+                If retB = MsgBoxResult.Cancel Then
                     lblMsg.Text = "Cancelled (WDCR 00628D) " & Msg
                 End If
                 Exit Function
@@ -87,7 +87,7 @@ Partial Friend Class frmWebDownLoad
             If Not My.Computer.FileSystem.FileExists(Tx) Then
                 Msg = "Required Template file not found " & vbCrLf & Tx & vbCrLf & vbCrLf & "Downloaded cannot be done ChannelAdvisorsTemplate.xml"
                 DoErrorsNoReturnCancelStop(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", vbYesNoCancel, vbNo, False, False, True, vbOK, True)
-                If retB = 2 Then
+                If retB = MsgBoxResult.Cancel Then
                     lblMsg.Text = "Cancelled (WDCR 00628D) " & Msg
                 End If
                 Exit Function
@@ -110,7 +110,7 @@ Partial Friend Class frmWebDownLoad
                 If Not My.Computer.FileSystem.FileExists(Tx) Then
                     Msg = "Required exe not found " & vbCrLf & Tx & vbCrLf & vbCrLf & "Downloaded cannot be done "
                     DoErrorsNoReturnCancelStop(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", vbYesNoCancel, vbNo, False, False, True, vbOK, True)
-                    If retB = 2 Then
+                    If retB = MsgBoxResult.Cancel Then
                         lblMsg.Text = "Cancelled (WDCR 00628D) " & Msg
                     End If
                     Exit Function
@@ -122,7 +122,7 @@ Partial Friend Class frmWebDownLoad
                 If Not My.Computer.FileSystem.FileExists(Tx) Then
                     Msg = "Required Template file not found " & vbCrLf & Tx & vbCrLf & vbCrLf & "Downloaded cannot be done ProStoresTemplate.xml"
                     DoErrorsNoReturnCancelStop(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", vbYesNoCancel, vbNo, False, False, True, vbOK, True)
-                    If retB = 2 Then
+                    If retB = MsgBoxResult.Cancel Then
                         lblMsg.Text = "Cancelled (WDCR 00628D) " & Msg
                     End If
                     Exit Function
@@ -139,7 +139,7 @@ Partial Friend Class frmWebDownLoad
                 If Not My.Computer.FileSystem.FileExists(Tx) Then
                     Msg = "Required exe not found " & vbCrLf & Tx & vbCrLf & vbCrLf & "Downloaded cannot be done "
                     DoErrorsNoReturnCancelStop(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", vbYesNoCancel, vbNo, False, False, True, vbOK, True)
-                    If retB = 2 Then
+                    If retB = MsgBoxResult.Cancel Then
                         lblMsg.Text = "Cancelled (WDCR 00628PX) " & Msg
                     End If
                     Exit Function
@@ -152,7 +152,7 @@ Partial Friend Class frmWebDownLoad
                 If Not My.Computer.FileSystem.FileExists(Tx) Then
                     Msg = "Required Template file not found " & vbCrLf & Tx & vbCrLf & vbCrLf & "Downloaded cannot be done " & vbCrLf & Tx
                     DoErrorsNoReturnCancelStop(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", vbYesNoCancel, vbNo, False, False, True, vbOK, True)
-                    If retB = 2 Then
+                    If retB = MsgBoxResult.Cancel Then
                         lblMsg.Text = "Cancelled (WDCR 00628PX) " & Msg
                     End If
                     Exit Function
@@ -191,9 +191,9 @@ Partial Friend Class frmWebDownLoad
                 ' The prompt text also goes into pOutReason for the caller.
                 pOutReason = "Required exe for " & CartProfile & " was not found " & vbCrLf & Tx & vbCrLf & vbCrLf & "Downloaded cannot be done for " & FormStores.cboCart(ThisStoreNdx).Text & vbCrLf & vbCrLf & "Download module from our site? "
                 DoErrorsNoReturnCancelStop(pOutReason, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", vbYesNoCancel, vbNo, False, False, True, vbOK, True)
-                If retB = 2 Then 'Cancel
+                If retB = MsgBoxResult.Cancel Then 'Cancel
                     Exit Function
-                ElseIf retB = 6 Then
+                ElseIf retB = MsgBoxResult.Yes Then
                     If Not DownloadNewModNewWay(Tx, , True, "downloads", , , , pOutReason) Then
                         If retB = 2 Then Exit Function
                     End If
@@ -213,8 +213,8 @@ Partial Friend Class frmWebDownLoad
                 DoErrorsNoReturnCancelStop(pOutReason, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", vbYesNoCancel, vbNo, False, False, True, vbOK, True)
                 ' Cancel or a failed download ends with False. Otherwise the code goes on toward
                 ' True.
-                If retB = 2 Then Exit Function
-                If retB = 6 Then
+                If retB = MsgBoxResult.Cancel Then Exit Function
+                If retB = MsgBoxResult.Yes Then
                     If Not DownloadNewModNewWay(XSLTFn, , True, "XMLs", , XMLPath, , pOutReason) Then
                         If retB = 2 Then Exit Function
                         Exit Function
@@ -237,7 +237,7 @@ ErrorHandler:
         If Ern = 70 Then
             Msg = "Output file is being held by another process. Please free it then hit Yes." & vbCrLf & Msg & vbCrLf & TheFN & vbCrLf
             DoErrorsNoReturn(Msg, "INFO" & vbTab & vbTab & Msg, "Click YES to continue, NO to terminate", vbYesNoCancel, vbNo, True, False, True, vbOK, True)
-            If retB = 6 Then Resume
+            If retB = MsgBoxResult.Yes Then Resume
             SetCtls()
             FileClose(5)
         Else

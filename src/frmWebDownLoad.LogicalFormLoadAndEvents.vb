@@ -27,7 +27,7 @@ Partial Friend Class frmWebDownLoad
         WB.Visible = False
 
         retB = MyMsgBox("Are you sure you want to Quit and not save the settings", MsgBoxStyle.YesNo, "", Nothing, Nothing, Nothing)
-        If retB = 7 Then
+        If retB = MsgBoxResult.No Then
             Exit Sub
         End If
 
@@ -307,7 +307,7 @@ eFormLoad:
         Msg = "frm Web Download Logical Form Load Err=" & Ern & " hex(" & Hex(Ern) & ") " & Erd & " " & WhereAT
         If MyTesting Then Stop : Resume
         DoErrorsNoReturnCancelStop(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-        If retB = 2 Then
+        If retB = MsgBoxResult.Cancel Then
             lblMsg.Text = "Canceled (FWDLFL0602)"
             frmMain.lblMsg.Text = lblMsg.Text
         End If
@@ -376,7 +376,7 @@ eCommValidE:
         If MyTesting Then Stop : Resume
         If Ern = 5 And InStr(LCase(Erd), "not a legal oleaut date") > 0 Then Resume Next
         DoErrorsNoReturnCancelStop(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-        If retB = 2 Then
+        If retB = MsgBoxResult.Cancel Then
             lblMsg.Text = "Canceled (FWDLFL0602)"
             frmMain.lblMsg.Text = lblMsg.Text
         End If
@@ -427,7 +427,7 @@ eCommValidE:
 
 
         retB = MyMsgBox("Confirm Stop", MsgBoxStyle.YesNo, "", Nothing, Nothing, Nothing)
-        If retB = 7 Then
+        If retB = MsgBoxResult.No Then
             Exit Sub
         End If
 

@@ -98,7 +98,7 @@ Daily_Exit:
         If Ern = 5 And InStr(LCase(Erd), "not a legal oleaut date") > 0 Then Resume Next
         Call DoErrorsNoReturnCancelStop(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", vbYesNoCancel, vbNo, False, False, True, vbOK, True, Nothing)
         ' A retB of 2 equals vbCancel; the function returns False whichever button was chosen.
-        If retB = 2 Then
+        If retB = MsgBoxResult.Cancel Then
             Me.lblMsg.Text = "Canceled (FWDLFLX0602)"
             frmMain.lblMsg.Text = Me.lblMsg.Text
         End If

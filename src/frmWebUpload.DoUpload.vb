@@ -520,7 +520,7 @@ SkipQuery:
                 lblMsg.Text = "There are no items to upload"
                 If aaaBase.DoingPollNowBol = False Then
                     ErrorLogHandling.DoErrorsNoReturnCancelStop(lblMsg.Text, "INFO", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-                    If CommonM.retB = 2 Then
+                    If CommonM.retB = MsgBoxResult.Cancel Then
                         lblMsg.Text = "Canceled" & " (DOU00294)"
                         GoTo Done1
                     End If

@@ -71,7 +71,7 @@ ErrHand:
         ' through the shared retB.
         Call DoErrorsNoReturnCancelStop(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
         ' A retB of 2 matches MsgBoxResult.Cancel. The status label then shows a cancel message.
-        If retB = 2 Then lblMsg.Text = "Canceled (UpIIFFWU001533)"
+        If retB = MsgBoxResult.Cancel Then lblMsg.Text = "Canceled (UpIIFFWU001533)"
         ' Resuming at NotEligible keeps the result as set so far, False unless True was already
         ' assigned, and still writes the trace.
         Resume NotEligible
@@ -132,7 +132,7 @@ ErrHand:
         If MyTesting Then Stop : If Ern = 438 Or Ern = -2147220725 Then Resume Next Else Resume
         If Ern = 438 Or Ern = -2147220725 Then Resume Next
         Call DoErrorsNoReturnCancelStop(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-        If retB = 2 Then lblMsg.Text = "Canceled (UpIIFFWU001533)"
+        If retB = MsgBoxResult.Cancel Then lblMsg.Text = "Canceled (UpIIFFWU001533)"
         Resume NotEligible
     End Function
 
@@ -270,7 +270,7 @@ ErrHand:
 ErrHand2:
         If Ern = 438 Or Ern = -2147220725 Then Resume Next
         Call DoErrorsNoReturnCancelStop(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-        If retB = 2 Then lblMsg.Text = "Canceled (UpIIFFWU001533)"
+        If retB = MsgBoxResult.Cancel Then lblMsg.Text = "Canceled (UpIIFFWU001533)"
         ' After the prompt, control goes to ExitFunc, so the result stays as it was when the error
         ' occurred.
         Resume ExitFunc

@@ -53,7 +53,7 @@ DoneLF:
             If Ern = 438 Or Ern = -2147220725 Then Resume Next
             DoErrorsNoReturnCancelStop(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
             ' A retB of 2 is the Cancel result of the Yes/No/Cancel prompt.
-            If retB = 2 Then
+            If retB = MsgBoxResult.Cancel Then
                 lblMsg.Text = "Canceled (UpCUF00313)"
             End If
         Else
@@ -233,8 +233,8 @@ DoneLL:
             Stop
             If Ern = 70 Then
                 retB = MsgBox("The file below is locked by another process. Please release the file then hit YES, no to terminate" & vbNewLine & TheFFN, vbYesNoCancel)
-                If retB = 2 Then lblMsg.Text = "Canceled"
-                If retB = 7 Then CloseEnd()
+                If retB = MsgBoxResult.Cancel Then lblMsg.Text = "Canceled"
+                If retB = MsgBoxResult.No Then CloseEnd()
                 Resume
             End If
             If Ern = 438 Or Ern = -2147220725 Then Resume Next
@@ -242,13 +242,13 @@ DoneLL:
         End If
         If Ern = 70 Then
             retB = MsgBox("The file below is locked by another process. Please release the file then hit YES, no to terminate" & vbNewLine & TheFFN, vbYesNoCancel)
-            If retB = 2 Then lblMsg.Text = "Canceled"
-            If retB = 7 Then CloseEnd()
+            If retB = MsgBoxResult.Cancel Then lblMsg.Text = "Canceled"
+            If retB = MsgBoxResult.No Then CloseEnd()
             Resume
         End If
         If Ern = 438 Or Ern = -2147220725 Then Resume Next
         DoErrorsNoReturnCancelStop(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-        If retB = 2 Then
+        If retB = MsgBoxResult.Cancel Then
             lblMsg.Text = "Canceled (WUpLF00313)"
         End If
         Return False

@@ -566,7 +566,7 @@ DoUploadFor1StoresBySystemERR:
         ' at the normal exit, so the function returns True even after an error.
         pOutReason = Msg
         Call DoErrorsNoReturnCancelStop(Msg, "ERROR", "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
-        If retB = 2 Then lblMsg.Text = "Canceled (UpCUF00313)"
+        If retB = MsgBoxResult.Cancel Then lblMsg.Text = "Canceled (UpCUF00313)"
         Resume DoUploadFor1StoresBySystemExit
         Resume
     End Function

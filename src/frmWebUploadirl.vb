@@ -141,7 +141,7 @@ Partial Public Class frmWebUpload
                     DoErrorsNoReturnCancelStop(lblMsg.Text, "WARNING", "Hit YES to Continue, No to Terminate or cancel to cancel", _
                                                    MsgBoxStyle.YesNoCancel, MsgBoxResult.No, _
                                                    False, False, True, MsgBoxResult.Ok, True)
-                    If retB = 2 Then
+                    If retB = MsgBoxResult.Cancel Then
                         lblMsg.Text = "Canceled (WebUDU00253)"
                         frmMain.Text = lblMsg.Text
                         pOutReason = lblMsg.Text
