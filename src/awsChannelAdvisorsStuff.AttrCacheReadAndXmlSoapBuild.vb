@@ -63,11 +63,11 @@ Partial Module awsChannelAdvisorsStuff
       End If
       ' The size and attribute name lists load for the store being read, splitting the text on ";". Only element
       ' 0 of each list is matched below.
-      SizeNamesAR = Split(FormStoresAdvanced.txtSizeNames(If(pStoreNdx < 0, ThisStoreNdx, pStoreNdx)).Text, ";")
-      AttrNamesAR = Split(FormStoresAdvanced.txtAttrNames(If(pStoreNdx < 0, ThisStoreNdx, pStoreNdx)).Text, ";")
-      FF = FreeFile()
       Dim xIx As Integer = pStoreNdx
       If xIx < 0 Then xIx = ThisStoreNdx 'this store
+      SizeNamesAR = Split(FormStoresAdvanced.txtSizeNames(xIx).Text, ";")
+      AttrNamesAR = Split(FormStoresAdvanced.txtAttrNames(xIx).Text, ";")
+      FF = FreeFile()
       Dim InpRecCnt As Integer
       Dim ArCol As Integer
       Dim FlNmCol As String
