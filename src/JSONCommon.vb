@@ -236,12 +236,10 @@ lExit:
     Private Function JsonToXml(ByVal jsonString As String) As XDocument
         Try
             ' Convert JSON to XML.
-            Using ms As New MemoryStream(Encoding.ASCII.GetBytes(jsonString))
+            Using ms As New MemoryStream(Encoding.UTF8.GetBytes(jsonString))
                 ' With these quota settings, input that exceeds the reader's size or depth limits
                 ' throws. That exception lands in the catch below.
                 Dim quotas As New XmlDictionaryReaderQuotas()
-                ' The bytes come from ASCII encoding, so any non-ASCII character reaches the
-                ' reader as a question mark.
                 Return XDocument.Load(JsonReaderWriterFactory.CreateJsonReader(ms, quotas))
             End Using
         Catch ex As Exception

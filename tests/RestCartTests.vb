@@ -266,6 +266,16 @@ Public Class RestCartTests
         Assert.Equal({"SD-BOWL 1"}, ReceiptLines("Knox"))
     End Sub
 
+    ''' <summary>Accented letters of the orders reach the downloaded file as they are.</summary>
+    <Fact>
+    Public Sub SureDoneDownloadKeepsAccentedLetters()
+        CartServerRun.Write("orders", "SureDone", JArray.Parse("[{""oid"": 8103, ""order"": ""SD-8103"", ""date"": ""2026-12-17 09:00:00"", ""shipdate"": ""0000-00-00"",
+            ""billinglastname"": ""Müller"", ""item"": [{""sku"": ""SD-CUP"", ""guid"": ""SD-CUP"", ""title"": ""Cup"", ""order_qty"": 1, ""order_price"": ""4.00""}]}]"))
+        SetUpInterface("SureDone{API}", "SDone", SureDoneOrders, "sduser", "sdtoken")
+        Dim text = IO.File.ReadAllText(DownloadAndImport())
+        Assert.Contains("Müller", text)
+    End Sub
+
     ''' <summary>A reversed order id range stops the download; it does not fetch every order instead.</summary>
     <Fact>
     Public Sub SureDoneReversedIdRangeDownloadsNothing()
