@@ -954,7 +954,7 @@ DoErr1:
     ''' at "&lt;/tag&gt;". Inside each block it takes the first value of every name in pFndTagsAR
     ''' and puts it in pTagDataAR at that name's index and the block's row.
     ''' </summary>
-    Private Function XMLGenParseTS(ByVal pXML As String, ByVal pFndTagsAR() As String, ByVal pTagDataAR(,) As String, ByVal pXMLGenTagNdx As Int16 _
+    Private Function XMLGenParseTS(ByVal pXML As String, ByVal pFndTagsAR() As String, ByRef pTagDataAR(,) As String, ByRef pXMLGenTagNdx As Int16 _
                                   , Optional ByVal pTransDetTag As String = "invoice") As Boolean
         'Collects the values of the wanted tags for every transaction block into the data array
 
