@@ -678,7 +678,7 @@ ErrHandler:
     ''' <summary>
     ''' Posts one GetOrder request for the order ID in the shared OrderIDStr and rejects non-XML or
     ''' bad-tag replies. It strips the response to its body and appends it to the ByRef pOutXML. It
-    ''' returns True only on the path where pFFN is empty and the body has been appended.
+    ''' returns True once the body has been appended and, when pFFN is given, the reply saved there.
     ''' </summary>
     Public Function XMLGenericGet1Order(ByVal pXML As String, ByVal pOrderID As String, ByVal pGoodTagsAR() As String, ByVal pBadTagsAR() As String, _
                                         Optional ByVal pFFN As String = "", Optional ByRef pOutXML As String = "", Optional ByVal pOrderIDKW As String = "", Optional ByVal pLastIDKW As String = "", _
@@ -749,6 +749,7 @@ ErrHandler:
             .lblMsg.Text = CartProfile & " Download Starting "
             .lblMsg.Refresh()
             ReDim ExtraPosiblePage(30)
+            PageNo = 1
             DoEvents()
             If bStop Then
                 bStop = False : retB = 2 : pOutReason = "User Cancelled (XGN000315)" : GoTo donetoo
@@ -837,8 +838,10 @@ ErrHandler:
 
             TheFFN = pFFN
             ExtraPosiblePage(PageNo - 1) = TheFFN
+            FileOpen(FileNoLLong, DataPath & "LorveTorDownload" & FormStores.cboStoreCurrent.Text & "Names.dat", OpenMode.Output)
             PrintLine(FileNoLLong, TheFFN)
 
+            RetCode = FreeFile()
             FileOpen(RetCode, TheFFN, OpenMode.Output)
             PrintLine(RetCode, XMLResponse)
             FileClose(RetCode)
@@ -877,9 +880,10 @@ ErrHandler:
             ReDim Preserve ExtraPosiblePage(I)
 
             .lblMsg.Text = "Download complete for 1 order " & LastIDTxt : .lblMsg.Refresh()
+            XMLGenNoShell = True
         End With
-' Shared exit: logs the result and returns XMLGenNoShell, which is False on every path except the
-' empty-pFFN one.
+' Shared exit: logs the result and returns XMLGenNoShell, which is True only when the order was
+' appended and, with a pFFN, saved.
 donetoo:
         fnDebug("XM Generic Get Orders Exit " & XMLGenNoShell & " " & pOutReason, 5)
         XMLGenericGet1Order = XMLGenNoShell
