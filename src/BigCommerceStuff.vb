@@ -279,6 +279,7 @@ Module BigCommerceStuff
         web_request = HttpWebRequest.Create(pURL)
         web_request.Method = pMethod
         web_request.Headers.Add("AuthenticationType", "Global HTPP Settings")
+        web_request.Headers.Add("Authorization", "Basic " & Convert.ToBase64String(Encoding.ASCII.GetBytes(APIUser & ":" & APIKey)))
         ' A GET carries no body.
         If pMethod <> "GET" Then
             web_request.ContentLength = postArray.Length

@@ -99,8 +99,12 @@ Public Class RestCartTests
             ""variants"": [{""id"": 3011, ""product_id"": 301, ""sku"": ""BC-LAMP""}]}]"))
         ProgramRun.AddItems("BC-LAMP=7")
         SetUpInterface("BigCommerce{API}", "BigC", CartServerRun.BaseUrl & "api/v2/", "bcuser", "bctoken")
+        Dim Before = CartServerRun.Log().Length
         Dim msg = Upload()
         Assert.True(CInt(CartServerRun.Records("items", "BigCommerce")(0)("inventory_level")) = 7, msg)
+        ' The product list is asked for with the store's user and key, as the order download is.
+        Dim Listing = CartServerRun.Log().Substring(Before).Split({"catalog/products"}, StringSplitOptions.None)(1)
+        Assert.Contains("Authorization: Basic " & Convert.ToBase64String(Text.Encoding.ASCII.GetBytes("bcuser:bctoken")), Listing.Split({" -> "}, StringSplitOptions.None)(1))
     End Sub
 
     ''' <summary>
