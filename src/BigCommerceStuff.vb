@@ -1613,7 +1613,7 @@ L2:
 
     End Function
     ''' <summary>
-    ''' Requests the '/catalog/products/{id}' path through BigCommerceSendSimpleRequest and, on
+    ''' Requests the base URL plus '/catalog/products/{id}' through BigCommerceSendSimpleRequest and, on
     ''' success, records pOutSKU as the caller supplied it against pProductId in the cache. Returns
     ''' False for a blank id, a failed request or an exception; Dictionary.Add throws for a SKU
     ''' already cached, which the Catch turns into a reason and a False result.
@@ -1631,7 +1631,7 @@ L2:
             GoTo L2
         End If
 
-        pURL = "/catalog/products/" & pProductId
+        pURL = FormStores.txtBaseURL(ThisStoreNdx).Text & "/catalog/products/" & pProductId
         Try
             If BigCommerceSendSimpleRequest("", pURL, "GET", MyResponse, pOutReason) = False Then
 
