@@ -467,6 +467,7 @@ Partial Module ODBCm
         Hdr = ""
         ConfigAmtDbl = 0
         ReDim iBadFldsAR(1)
+        iBadNdx = 0
         ReDim ConfigColAR(11)
         ConfigMaxCols = 11
         ConfigID = ""
@@ -764,8 +765,8 @@ Partial Module ODBCm
 
                 'see if it is one of the bad positions 
                 For n = 0 To iBadNdx - 1
-                    ' A recorded index of 0 is skipped, so column 0 is never masked.
-                    If iBadFldsAR(n) > 0 Then
+                    ' Every recorded index is masked, column 0 too.
+                    If iBadFldsAR(n) >= 0 Then
                         If iFldNdx = iBadFldsAR(n) Then
                             C = "***masked***"
                         End If

@@ -157,6 +157,19 @@ Public Class OdbcTests
         Assert.Equal("ODBCA-2 1 7.25 = 7.25", Receipt("Odbcordb"))
     End Sub
 
+    ''' <summary>A column to mask that comes first in the query (orders_id) is masked in the order file.</summary>
+    <Fact>
+    Public Sub ColumnToMaskFirstInTheQueryIsMasked()
+        MakeCart("Odbcmaska", "Odbcmaskb")
+        SetUpInterface()
+        ProgramRun.OnUi(Sub() aaaBase.FormSettings.txtODBCFldsToMask(3).Text = "orders_id")
+        Try
+            Assert.StartsWith("***masked***" & vbTab & "Ann" & vbTab, DownloadOnly()(1))
+        Finally
+            ProgramRun.OnUi(Sub() aaaBase.FormSettings.txtODBCFldsToMask(3).Text = "")
+        End Try
+    End Sub
+
     ''' <summary>The download window's date range takes the orders from its From date to its To date.</summary>
     <Fact>
     Public Sub DateRangeDownloadsTheOrdersFromTheFromDate()
