@@ -78,6 +78,7 @@ Partial Friend Class frmMain
             iDocNum = -9
             PhoneSplitChar = ""
             HdrRowStr = ""
+            HdrRow = 0
             ChangeIdx = 0
             TotalMapsI = MapKeyMax - 1
 

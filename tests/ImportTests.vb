@@ -124,6 +124,15 @@ Public Class ImportTests
         Assert.NotEmpty(If(receipt.Element("Memo")?.Value, ""))
     End Sub
 
+    ''' <summary>A map without a HdrRow line, after a map with HdrRow=2, takes the first row for the headings, as on a first load.</summary>
+    <Fact>
+    Public Sub MapWithoutHdrRowAfterOneWithItReadsTheFirstRow()
+        Dim map = IO.File.ReadAllText(Path.Combine(ProgramRun.DataDir, "Documents", "LorveTor", "VelmeLor", "MAPs", "CustomCart.Map"))
+        Dim row = "12/03/2026,Hal,Hdrrow,hal@example.com,555-0591,9 Row Rd,Ithaca,NY,14850,IMP-CUP,Cup,1,6.00,0.00,,0.00,0.00,6.00,Visa,"
+        Assert.Contains("Orders=1,", WithOwnMap(map.Replace("HdrRow=1", "HdrRow=2"), Function() Import("imp5751.csv", "Export" & vbCrLf & Heading & vbCrLf & "5751," & row & vbCrLf)))
+        Assert.Contains("Orders=1,", WithOwnMap(map.Replace("HdrRow=1", ""), Function() Import("imp5752.csv", Heading & vbCrLf & "5752," & row & vbCrLf)))
+    End Sub
+
     ''' <summary>A line total in the file's first column is the line's amount, not price times quantity.</summary>
     <Fact>
     Public Sub LineTotalInFirstColumnIsTheLinesAmount()
