@@ -418,12 +418,12 @@ errorhandler:
         Erd = Err.Description
         Msg = "Do Download Err=" & Ern & " " & Erd & " " & WhereAT
 
-        ' Outside testing the handler shows nothing, and the function ends returning False.
+        ' Outside testing the error is reported, and the function ends returning False.
         If MyTesting Then
             Stop
             Resume
-            DoErrorsNoReturnCancelStop(Msg, "CRITICAL" & vbTab & Msg, "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
         End If
+        DoErrorsNoReturnCancelStop(Msg, "CRITICAL" & vbTab & Msg, "Click YES to continue, NO to terminate, Cancel to STOP ", MsgBoxStyle.YesNoCancel, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
 
     End Function
 
