@@ -50,8 +50,8 @@ Module QBCache
     ''' </summary>
     Public cCustPtr As Integer
     ''' <summary>
-    ''' DoItemBuildIIF compares this array with CustFld4ItemsAR slot by slot, so a label is only
-    ''' used when it sits at the same index as the matching custom-field name.
+    ''' DoItemBuildIIF takes the label of column CUSTFLDn from index n-1 and looks for it among the
+    ''' custom-field names in CustFld4ItemsAR.
     ''' </summary>
     Dim IIFCFNamesAR$() 'I would have used CustFldNames but the case NAMES created IIF confuses that index with invalid/missing name
 
@@ -240,7 +240,7 @@ E1:
                 If Value$ = "" Then Continue For
                 For J = 0 To UBound(CustFld4ItemsAR)
                     K = UCase(CustFld4ItemsAR(J))
-                    L = UCase(IIFCFNamesAR(J))
+                    L = UCase(IIFCFNamesAR(idx - CommonHeaderIIFM.fCUSTFLD1))
                     If K = L Then
                         ItemXCustomFldValuesAR(J, QBPOSCommon.ItemXndx) = Value$
                         On Error Resume Next

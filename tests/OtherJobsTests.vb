@@ -420,6 +420,32 @@ Public Class OtherJobsTests
                         End Sub)
     End Sub
 
+    ''' <summary>With the interface's map read, the items cache's custom fields go each to the slot of its own label.</summary>
+    <Fact>
+    Public Sub ItemsCacheKeepsEachCustomFieldInItsSlot()
+        ProgramRun.Start()
+        Interfaces("Cache Shop|CustomCart{File}|")
+        Dim T = vbTab
+        ProgramRun.OnUi(Sub()
+                            Dim names = QBPOSCommon.CustFld4ItemsAR
+                            Dim cache = (OSCommon.ProdPath & "Cache\").Replace("\", "/")
+                            Directory.CreateDirectory(cache)
+                            IO.File.WriteAllText(cache & QBPOSCommon.QBCompFile & QBCache.ItemsCacheFN, String.Join(vbCrLf, {"!CUSTITEMDICT" & T & "INDEX" & T & "LABEL" & T & "INUSE", "CUSTITEMDICT" & T & "0" & T & "Color" & T & "Y", "CUSTITEMDICT" & T & "1" & T & "Size" & T & "Y",
+                                "!INVITEM" & T & "NAME" & T & "LISTID" & T & "PRICE" & T & "CUSTFLD1" & T & "CUSTFLD2", "INVITEM" & T & "CF-1" & T & "9001" & T & "1.00" & T & "Red" & T & "Large"}) & vbCrLf)
+                            Try
+                                Assert.True(aaaBase.FormMain.DoMapHouse())
+                                QBPOSCommon.CustFld4ItemsAR = {"Color", "Size", ""}
+                                Assert.True(QBCache.BuildListARsFromCache())
+                                Assert.Equal({"Red", "Large"}, {QBPOSCommon.ItemXCustomFldValuesAR(0, 0), QBPOSCommon.ItemXCustomFldValuesAR(1, 0)})
+                            Finally
+                                QBPOSCommon.CustFld4ItemsAR = names
+                                IO.File.Delete(cache & QBPOSCommon.QBCompFile & QBCache.ItemsCacheFN)
+                                aaaBase.FormMain.GetItems()
+                                aaaBase.FormMain.DoMapHouse()
+                            End Try
+                        End Sub)
+    End Sub
+
     ''' <summary>
     ''' A generic interface downloads through the cart-side script in the embedded web browser, which has
     ''' no engine under Mono: the download times out after the time-out setting and says so.
