@@ -20,7 +20,7 @@ Partial Module QBPOSCommon
     ''' pColItems (one entry per item line). Both collections are cleared first and must not be
     ''' Nothing, because the first Add on Nothing raises an error and goes to ErrHndlr. pTxnID takes
     ''' priority over pRefNo, and either one skips the date filters. The result is True once every
-    ''' page has been read, and False from ErrHndlr.
+    ''' page has been read, and False on an error status, a stop or from ErrHndlr.
     ''' </summary>
     Public Function InventoryQtyAdjustmentQuerySub(Optional ByVal pName As String = "",
                                       Optional ByVal pRefNo As String = "",
@@ -96,8 +96,9 @@ Partial Module QBPOSCommon
                 IS_ = False
             End If
             ' B_ does two jobs: it is the return value, and it switches off the per-record
-            ' progress label when iteration already reports progress per page. An exit through XIT
-            ' therefore returns True whenever the iteration path set it here.
+            ' progress label when iteration already reports progress per page. An error status or
+            ' a stop clears it before the exit through XIT; an empty page, the end of the records,
+            ' keeps it True.
             B_ = True
         Else
             B_ = False
@@ -211,6 +212,7 @@ aa:
                 If StatusCode <> 0 And StatusSeverity = "Error" Then
                     Msg = "Error Processing InventoryQtyAdjustment Query, " & vbNewLine & StatusCode & " " & StatusMessage
                     DoErrorsNoReturn(Msg, "ERROR" & vbTab & vbTab & vbTab & Msg, "Click YES to continue, NO to terminate", MsgBoxStyle.YesNo, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
+                    B_ = False
                     GoTo XIT
                 End If
 
@@ -233,6 +235,7 @@ aa:
                 If bStop Then
                     bStop = False
                     retB = 2
+                    B_ = False
                     GoTo XIT
                 End If
 
@@ -257,6 +260,7 @@ aa:
                         bStop = False
                         frmMain.lblMsg.Text = "Stopping in InventoryQtyAdjustments Query Sub "
                         retB = 2
+                        B_ = False
                         GoTo XIT
                     End If
 
@@ -288,6 +292,7 @@ aa:
                     If bStop Then
                         bStop = False
                         retB = 2
+                        B_ = False
                         GoTo XIT
                     End If
 

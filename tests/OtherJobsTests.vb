@@ -446,6 +446,25 @@ Public Class OtherJobsTests
                         End Sub)
     End Sub
 
+    ''' <summary>The upload's scan of inventory quantity adjustments, stopped between two pages, ends as stopped and not as read.</summary>
+    <Fact>
+    Public Sub InventoryAdjustmentScanStoppedBetweenPagesIsNotDone()
+        ProgramRun.Start()
+        For Each qty In {"4", "5"}
+            QBPOSRequest("<InventoryQtyAdjustmentAddRq><InventoryQtyAdjustmentAdd><InventoryQtyAdjustmentItemAdd><ListID>1</ListID><NewQuantity>" & qty & "</NewQuantity></InventoryQtyAdjustmentItemAdd></InventoryQtyAdjustmentAdd></InventoryQtyAdjustmentAddRq>")
+        Next
+        Dim stopper As EventHandler = Sub(s, e) CommonM.bStop = CommonM.bStop OrElse aaaBase.FormMain.lblMsg.Text.StartsWith("Doing InventoryQtyAdjustments Iteration Done")
+        ProgramRun.OnUi(Sub()
+                            AddHandler aaaBase.FormMain.lblMsg.TextChanged, stopper
+                            Try
+                                Assert.False(QBPOSCommon.InventoryQtyAdjustmentQuerySub(pColItems:=QBPOSCommon.InventoryQtyAdjustmentLineCollection, pIterationMax:=1))
+                                Assert.Equal(2, CommonM.retB)
+                            Finally
+                                RemoveHandler aaaBase.FormMain.lblMsg.TextChanged, stopper
+                            End Try
+                        End Sub)
+    End Sub
+
     ''' <summary>
     ''' A generic interface downloads through the cart-side script in the embedded web browser, which has
     ''' no engine under Mono: the download times out after the time-out setting and says so.
