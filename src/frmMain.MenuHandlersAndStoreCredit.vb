@@ -361,9 +361,10 @@ chkReplaceCashierErr:
 
         ' Worked case: available credit 50, requested 80, order total 30. The second branch warns
         ' and caps the credit to 50, the order-total check then caps it to 30, so 30 is tendered
-        ' and returned in pOutReduceTenderBy.
+        ' and returned in pOutReduceTenderBy. With no credit available the first branch warns and
+        ' leaves no credit to tender.
         If dCstmrCreditBalAmt <= 0.0 Then
-            sMsg = "Customer  (" & TheName & ") does not have a credit balance for Store Credit=" & dCreditAmt & " Customer Bal=" & dCstmrCreditBalAmt & " Order=" & OrderIDStr
+            sMsg = "Customer  (" & TheName & ") does not have a credit balance for Store Credit=" & dCreditAmt & " Customer Bal=" & dCstmrCreditBalAmt & " Order=" & OrderIDStr : dCreditAmt = 0.0
         ElseIf dCreditAmt > dCstmrCreditBalAmt Then
             sMsg = "Customer (" & TheName & ") does not have enough credit for store credit, Customer Bal=" & dCstmrCreditBalAmt & " Store Credit=" & dCreditAmt & " Order=" & OrderIDStr : dCreditAmt = dCstmrCreditBalAmt
         End If
