@@ -206,13 +206,13 @@ Partial Module awsChannelAdvisorsStuff
 
                         If DoThis > 0 Then
                             ' A "Record Not Found" failure lets the loop go on to the next batch.
-                            ' Any other failure ends the loop.
+                            ' Any other failure ends the method through `L1`, with a result of False.
                             If Not CASetExportState(DoSetFlag, Nothing, True, "", "", "", pOutReason) Then
                                 frmWebDownLoad.lblMsg.Text = "Exported State Reset failed reason=" & pOutReason & " on id " & DoThis
                                 If (InStr(pOutReason, "Record Not Found") > 0) Then
                                     DoThis = DoThis
                                 Else
-                                    Exit For
+                                    GoTo L1
                                 End If
                             End If
                             ' A stop request is cleared and the function returns at once. This
@@ -235,7 +235,8 @@ Partial Module awsChannelAdvisorsStuff
                     Next
                 Else
                     ' Range mode calls the service once per number from `sAR(0)` onward, and skips
-                    ' numbers that are not positive. The first failure ends the loop.
+                    ' numbers that are not positive. The first failure ends the method through `L1`,
+                    ' with a result of False.
                     For RangeNdx = 0 To i_
                         If IsNumeric(sAR(0)) Then
                             KKK = sAR(0) + RangeNdx
@@ -247,7 +248,7 @@ Partial Module awsChannelAdvisorsStuff
                             If Not CASetExportState(DoSetFlag, Nothing, True, "", "RESET", "", pOutReason) Then
                                 frmWebDownLoad.lblMsg.Text = "Exported State Reset failed (2) reason=" & pOutReason & " on id " & KKK
                                 If (retB = vbCancel) Then Exit Function
-                                Exit For
+                                GoTo L1
                             Else
                                 frmWebDownLoad.lblMsg.Text = "Reset Exported State " & KKK
                             End If

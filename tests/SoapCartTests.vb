@@ -328,6 +328,20 @@ Public Class SoapCartTests
         Assert.Equal("Exported", ServerRecord("orders", "ChannelAdvisor", "OrderID", "4502")("ExportState").ToString)
     End Sub
 
+    ''' <summary>Reset Database Flags on a range whose first order the store has not: the reset is not reported successful.</summary>
+    <Fact>
+    Public Sub ChannelAdvisorResetOfARangeWithAnUnknownOrderIsNotReportedSuccessful()
+        UseChannelAdvisor()
+        ProgramRun.Answers.Insert(0, New KeyValuePair(Of String, String)("Is this to RESET Exported flag", "No"))
+        InDownloadDialog(Sub(W)
+                             W.optOrderRange(0).Checked = True
+                             W.txtFromOrder(0).Text = "4500"
+                             W.txtToOrder(0).Text = "4502"
+                             Click(W.cmdDataBaseReset)
+                         End Sub)
+        Assert.DoesNotContain("successful", ProgramRun.OnUi(Function() aaaBase.FormWebDownload.lblMsg.Text))
+    End Sub
+
     ''' <summary>Reset Database Flags on one client order identifier that is no number: that order is marked exported.</summary>
     <Fact>
     Public Sub ChannelAdvisorResetMarksANonNumericClientOrderExported()
