@@ -84,7 +84,7 @@ Partial Module awsChannelAdvisorsStuff
     Public Const SoapGetOrderFilterCreateTimeEndStartTag = "<ord:OrderCreationFilterEndTimeGMT>"
     Public Const SoapGetOrderFilterCreateTimeEndEndTag = "</ord:OrderCreationFilterEndTimeGMT>"
     Public Const SoapGetOrderFilterStatusUpdateTimeBeingStartTag = "<ord:StatusUpdateFilterBeginTimeGMT>"
-    Public Const SoapGetOrderFilterStatusUpdateTimeBeginEndTag = "/<ord:StatusUpdateFilterBeginTimeGMT>"
+    Public Const SoapGetOrderFilterStatusUpdateTimeBeginEndTag = "</ord:StatusUpdateFilterBeginTimeGMT>"
     Public Const SoapGetOrderFilterStatusUpdateTimeEndStartTag = "<ord:StatusUpdateFilterEndTimeGMT>"
     Public Const SoapGetOrderFilterStatusUpdateTimeEndEndTag = "</ord:StatusUpdateFilterEndTimeGMT>"
     ''' <summary>
