@@ -69,7 +69,7 @@ DoCreate:
                 If InvPC > 0 Then
                     InvPC = InvPC + Len("</line>")
                     LinesS3 = Mid$(OutXMLFieldA, TransXFldsDefLayoutNdx - Len("<line>"), InvPC - TransXFldsDefLayoutNdx + Len("<line>"))
-                    OutXMLFieldA = Left$(OutXMLFieldA, TransXFldsDefLayoutNdx) & "%translines%" & Mid$(OutXMLFieldA, InvPC + Len("</line>"))
+                    OutXMLFieldA = Left$(OutXMLFieldA, TransXFldsDefLayoutNdx - Len("<line>") - 1) & "%translines%" & Mid$(OutXMLFieldA, InvPC)
                     FBTransTypes = OutXMLFieldA
                 End If
             End If
