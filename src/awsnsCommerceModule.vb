@@ -758,14 +758,10 @@ L0:
                     ArraySize = UBound(ValueArray)
                     NSFilterFld = "Status.OrderStatusId"
                     NSFilterOP = "NotEqual"
-                    If ArraySize > 0 Then
-                        NSOrClause = "true"
-                    End If
                     For Ndx = 0 To ArraySize
                         NSFilterVal = ValueArray(Ndx)
 
                         ValueHold = ValueHold & NSWhereRep(NSFilterCon)
-                        Exit For
                     Next
                 End If
                 If frmMain.txtOrderStatusCodesAccept(ThisStoreNdx).Text <> "" Then
@@ -783,7 +779,6 @@ L0:
                         NSFilterVal = ValueArray(Ndx)
                         ValueHold = ValueHold & NSWhereRep(NSFilterCon)
 
-                        Exit For
                     Next
                 End If
 

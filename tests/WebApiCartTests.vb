@@ -128,6 +128,38 @@ Public Class WebApiCartTests
         Assert.Equal({"NS-WIDGET 1", "NS-GADGET 3"}, OrderLines("1002"))
     End Sub
 
+    ''' <summary>
+    ''' Download of the orders of all statuses but the ignored ones (two, comma-separated), then of only
+    ''' the accepted ones (two): the file downloaded leaves out the orders of each listed status, then
+    ''' holds them.
+    ''' </summary>
+    <Fact>
+    Public Sub NsCommerceDownloadLeavesOutEachIgnoredStatusAndTakesEachAcceptedOne()
+        Dim Order = "{""OrderId"": 53%n%, ""OrderNumber"": 13%n%, ""CreateDate"": ""2026-01-08T10:00:00"", ""Status"": {""OrderStatusId"": %n%, ""Name"": ""S%n%""},
+             ""Customer"": {""FirstName"": ""Cal"", ""LastName"": ""Status%n%"", ""EmailAddress"": ""cal%n%@example.com""},
+             ""LineItemList"": [{""ProductId"": 7301, ""PartNumber"": ""NS-CUP"", ""Name"": ""Cup"", ""Qty"": 1, ""UnitPrice"": 3}]}"
+        ServerRecords("orders", "nsCommerce", "[" & String.Join(",", {"01", "02", "03"}.Select(Function(n) Order.Replace("%n%", n))) & "]")
+        ProgramRun.AddItems("NS-CUP")
+        UseStore("nsCommerce{API}", "NSStore", "http://127.0.0.1:" & Port & "/ns/SoapService.asmx", pAuthCode:="NSTOKEN1")
+        Dim Orders = Function() IO.File.ReadAllLines(ProdFile("LorveTorDownloadNSStorensCommerce.tdt")).Skip(1).Select(Function(l) l.Split(vbTab)(1)).ToArray()
+        Try
+            ProgramRun.OnUi(Sub() aaaBase.FormMain.txtOrderStatusCodesIgnore(0).Text = "2,3")
+            DownloadAndImport(Sub() aaaBase.FormWebDownload.optNoParms(0).Checked = True)
+            Assert.Equal({"1301"}, Orders())
+            ProgramRun.OnUi(Sub()
+                                aaaBase.FormMain.txtOrderStatusCodesIgnore(0).Text = ""
+                                aaaBase.FormMain.txtOrderStatusCodesAccept(0).Text = "2,3"
+                            End Sub)
+            DownloadAndImport(Sub() aaaBase.FormWebDownload.optNoParms(0).Checked = True)
+            Assert.Equal({"1302", "1303"}, Orders())
+        Finally
+            ProgramRun.OnUi(Sub()
+                                aaaBase.FormMain.txtOrderStatusCodesIgnore(0).Text = ""
+                                aaaBase.FormMain.txtOrderStatusCodesAccept(0).Text = ""
+                            End Sub)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub ProStoresDownloadsTwoInvoicesAndImportsThem()
         ServerRecords("orders", "ProStores", "[
