@@ -2250,8 +2250,8 @@ L0:
                 DateAR(1) = GetDateTimeDBFormat(DateEndRunning.Date, DateEndRunning.TimeOfDay.ToString()) & "Z"
 
                 DoMore = True
-                ' The inner loop repeats the same slice request while PPSendSoapRequest reports a
-                ' truncated search, and GetTransFromArray skips IDs fetched on an earlier pass.
+                ' The inner loop asks again for the rest of the slice while PPSendSoapRequest reports
+                ' a truncated search, and GetTransFromArray skips IDs fetched on an earlier pass.
                 While DoMore
 
 
@@ -2358,6 +2358,9 @@ L0:
                     End If
 
                     ResponseXML = DownloadRunningLastDateTime
+                    ' The next pass starts one second after the last row of this block.
+                    DNow = DateAdd(DateInterval.Second, 1, DownloadRunningLastDateTime)
+                    DateAR(0) = GetDateTimeDBFormat(DNow.Date, DNow.TimeOfDay.ToString()) & "Z"
 
                 End While
 

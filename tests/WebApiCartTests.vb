@@ -263,6 +263,28 @@ Public Class WebApiCartTests
         Assert.Equal({"PP-PEN 1", "PP-INK 2"}, OrderLines("5PP00002"))
     End Sub
 
+    ''' <summary>
+    ''' A 3-hour slice of more transactions than a search gives (100): the next search starts after the
+    ''' last one given, so the payment after them is fetched and imported too.
+    ''' </summary>
+    <Fact>
+    Public Sub PayPalTruncatedSearchGoesOnAfterItsLastTransaction()
+        Dim Row = "{""TransactionID"": ""7PP%n%"", ""Type"": ""%type%"", ""Timestamp"": ""%time%"", ""Status"": ""Completed"", ""GrossAmount"": 4,
+             ""PaymentTransactionDetails"": {""PayerInfo"": {""Payer"": ""p%n%@example.com"", ""PayerName"": {""FirstName"": ""Pat"", ""LastName"": ""Slice%n%""}},
+               ""PaymentInfo"": {""TransactionID"": ""7PP%n%"", ""PaymentDate"": ""%time%"", ""GrossAmount"": 4},
+               ""PaymentItemInfo"": {""PaymentItem"": [{""Name"": ""Clip"", ""Number"": ""PP-CLIP"", ""Quantity"": 1, ""Amount"": 4}]}}}"
+        ServerRecords("orders", "PayPal", "[" & String.Join(",", Enumerable.Range(0, 101).Select(Function(i) Row.Replace("%n%", i.ToString("000")).Replace("%type%", If(i = 0 OrElse i = 100, "Payment", "Transfer")).
+                                                                                   Replace("%time%", #6/12/2026 1:00:00 AM#.AddSeconds(i).ToString("yyyy-MM-dd'T'HH:mm:ss'Z'")))) & "]")
+        ProgramRun.AddItems("PP-CLIP")
+        UseStore("PayPal{XML}", "PPStore", "", pCartID:="seller@example.com", pCartPath:="api_user", pAuthCode:="SIGNATURE1", pPassword:="pppass")
+        DownloadAndImport(Sub()
+                              aaaBase.FormWebDownload.optDateRange(0).Checked = True
+                              aaaBase.FormWebDownload.dtpFrom(0).Value = #6/12/2026#
+                              aaaBase.FormWebDownload.dtpTo(0).Value = #6/12/2026#
+                          End Sub)
+        Assert.Equal({"PP-CLIP 1"}, OrderLines("7PP100"))
+    End Sub
+
     <Fact>
     Public Sub EBayTokenIsFetchedByDoubleClickingTheAuthorizationCode()
         UseStore("EBay{API}", "EBStore", "seller1")

@@ -9,12 +9,14 @@ Namespace CartServer
     ''' GetTransactionDetails gives back in PaymentTransactionDetails (PayerInfo, PaymentInfo with
     ''' PaymentDate, PaymentItemInfo with the list PaymentItem, ...). A search gives the transactions
     ''' whose Timestamp lies from StartDate to EndDate with the Status asked for (Success meaning
-    ''' Completed), at most 100, and says so in a "truncated" warning when there were more.
+    ''' Completed), at most 100, and says so in a "truncated" warning when there were more; each row's
+    ''' Timestamp carries its xsi:type, as PayPal's do.
     ''' </summary>
     Module PayPalCart
         Private Const Cart As String = "PayPal"
         Private Const MaxFound As Integer = 100
         Private ReadOnly Env As XNamespace = "http://schemas.xmlsoap.org/soap/envelope/"
+        Private ReadOnly Xsi As XNamespace = "http://www.w3.org/2001/XMLSchema-instance"
         Private ReadOnly Style As New XmlStyle With {.RepeatLists = True}
 
         Sub Register(pServer As Server)
@@ -51,7 +53,8 @@ Namespace CartServer
                         OrderBy(Function(t) Text(t("Timestamp"))).ToList
                     Dim Rows As New List(Of XElement)
                     For Each T As JObject In Found.Take(MaxFound)
-                        Rows.Add(New XElement("PaymentTransactions", T.Properties.Where(Function(p) Not p.Value.HasValues).Select(Function(p) New XElement(p.Name, Text(p.Value)))))
+                        Rows.Add(New XElement("PaymentTransactions", T.Properties.Where(Function(p) Not p.Value.HasValues).Select(Function(p) New XElement(p.Name,
+                            If(p.Name = "Timestamp", New XAttribute(Xsi + "type", "xs:dateTime"), Nothing), Text(p.Value)))))
                     Next
                     If Found.Count > MaxFound Then
                         Return Answer("TransactionSearchResponse", "SuccessWithWarning", New XElement("Errors", New XElement("ShortMessage", "Search warning"),
