@@ -245,7 +245,7 @@ Module ItemStuff
                         End If
 
                         ReDim Preserve ua(ItemALUVariations - 2)
-                        ItemName = Join(ua, "-")
+                        QBPOSCommon.Item = Join(ua, "-")
 
                         PutFldIfThere(QBPOSCommon.Item, pgmFInvItem, pOffSet)
                     ElseIf ItemALUVariations = 2 Then

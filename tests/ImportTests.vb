@@ -49,6 +49,31 @@ Public Class ImportTests
         End Try
     End Sub
 
+    ''' <summary>With Replace Options, an item name of more dashes whose size and attribute are both replaced loses them and finds the item.</summary>
+    <Fact>
+    Public Sub ItemNameOfMoreDashesLosesItsReplacedSizeAndAttribute()
+        Ready()
+        ProgramRun.AddItems("IMP-V-NECK")
+        Dim rep = Path.Combine(ProgramRun.DataDir, "Documents", "LorveTor", "VelmeLor", "TestShopItemOption.rep")
+        IO.File.WriteAllText(rep, "RED" & vbTab & "Red" & vbCrLf & "L" & vbTab & "Large" & vbCrLf)
+        ProgramRun.OnUi(Sub()
+                            aaaBase.FormStoresAdvanced.lstOptsStore(0).SetItemChecked(aaaBase.lstOptsStoresAdvSAMustBeInRepEn, True)
+                            aaaBase.FormStoresAdvanced.lstOptsStore(0).SetItemChecked(aaaBase.lstOptsStoresAdvReverseSAInITEMEn, True)
+                            aaaBase.FormMain.chkReplaceItemOptions.Checked = True
+                        End Sub)
+        Try
+            Assert.Contains("Orders=1,", Import("imp5061.csv", Heading & vbCrLf & "5061,12/03/2026,Val,Vneck,val@example.com,555-0506,6 Opt Rd,Albany,NY,12207,IMP-V-NECK-RED-L,Tee,1,9.00,0.00,,0.00,0.00,9.00,Visa," & vbCrLf))
+            Assert.Equal("IMP-V-NECK", ReceiptsOf("Vneck").Single().Element("SalesReceiptItemRet").Element("ALU").Value)
+        Finally
+            ProgramRun.OnUi(Sub()
+                                aaaBase.FormMain.chkReplaceItemOptions.Checked = False
+                                aaaBase.FormStoresAdvanced.lstOptsStore(0).SetItemChecked(aaaBase.lstOptsStoresAdvSAMustBeInRepEn, False)
+                                aaaBase.FormStoresAdvanced.lstOptsStore(0).SetItemChecked(aaaBase.lstOptsStoresAdvReverseSAInITEMEn, False)
+                            End Sub)
+            IO.File.Delete(rep)
+        End Try
+    End Sub
+
     ''' <summary>The done-control file flags an imported order, so a second import of the same file skips it.</summary>
     <Fact>
     Public Sub OrderImportedOnceIsSkippedTheSecondTime()
