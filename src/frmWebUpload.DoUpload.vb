@@ -634,10 +634,11 @@ SkipQuery:
                 Debugger.Break()
             End If
             ErrorLogHandling.DoErrorsNoReturn(pOutReason, "CRITICAL" & vbTab & CommonM.InCntWorkingOn & vbTab & CommonM.TheName & vbTab & pOutReason, "Click YES to continue, NO to terminate", MsgBoxStyle.YesNo, MsgBoxResult.No, False, False, True, MsgBoxResult.Ok, True, Nothing)
+            GoTo DoneBad
         End Try
 
-' Both the end of the Try block and the Catch fall through to this point. The last-order file is
-' written unless this was an upload-all run that started from a given item.
+' The end of the Try block falls through to this point; the Catch goes to DoneBad. The last-order
+' file is written unless this was an upload-all run that started from a given item.
 DoneGood:
         If optUpLoadAllItems.Checked = False OrElse txtItemAllStart.Text = "" Then
             ' dtMaxLastMod also holds the Now taken on entry.

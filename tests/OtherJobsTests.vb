@@ -277,6 +277,30 @@ Public Class OtherJobsTests
         Assert.Contains("Out of range 3000000000", ProgramRun.Messages)
     End Sub
 
+    ''' <summary>An upload by dates whose scan fails (an iteration limit past the Short range) reports the failure and keeps its From date.</summary>
+    <Fact>
+    Public Sub UploadWhoseScanFailsKeepsItsFromDate()
+        ProgramRun.Start()
+        ProgramRun.Answers.Insert(0, New KeyValuePair(Of String, String)("Do Upload Err", "Yes"))
+        Dim from = Today.AddDays(-1)
+        ProgramRun.OnUi(Sub()
+                            Dim u = VelmeLor.My.MyProject.Forms.frmWebUpload
+                            Assert.True(u.Logical_Form_Load())
+                            u.chkUploadAddItemsActive.Checked = False
+                            u.optUpLoadByDates.Checked = True
+                            u.dtpFromUpdateItems.Value = from
+                            u.chkScanSRs.Checked = True
+                            aaaBase.FormSettingsBase.txtIterationMax.Text = "40000"
+                            Try
+                                Assert.False(u.DoUpload(False, 0, -3, -3, ""))
+                            Finally
+                                aaaBase.FormSettingsBase.txtIterationMax.Text = ""
+                            End Try
+                            Assert.Equal(from, u.dtpFromUpdateItems.Value)
+                        End Sub)
+        Assert.Contains(ProgramRun.Messages, Function(m) m.Contains("Do Upload Err"))
+    End Sub
+
     <Fact>
     Public Sub ListIdLookupsFindEachEntityByListIdAndByName()
         ProgramRun.Start()
