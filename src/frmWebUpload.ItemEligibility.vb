@@ -238,7 +238,7 @@ ErrHand:
                         End If
                     End If
                 Next
-                If StoreCriteriaOpStr = "NE " Then
+                If StoreCriteriaOpStr = "NE" Then
                     IsItemFlaggedForWebUpdateByEComm = True
                 End If
                 ' The log line is written whenever the loop ends without a custom field match.

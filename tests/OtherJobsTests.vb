@@ -263,6 +263,38 @@ Public Class OtherJobsTests
         End Try
     End Sub
 
+    ''' <summary>With the interface's criterion Custom Field(Color) NE RED, the upload sends an item that has no such value.</summary>
+    <Fact>
+    Public Sub UploadWithANotEqualCriterionSendsTheItemNotMatched()
+        ProgramRun.Start()
+        Dim data = Path.Combine(ProgramRun.DataDir, "carts-ne")
+        Directory.CreateDirectory(data)
+        IO.File.WriteAllText(Path.Combine(data, "items.json"), "{""ProductCart"": [{""ItemCode"": ""UPN-1"", ""QtyOH"": 5}]}")
+        Dim carts = StartCarts(data)
+        Dim u = VelmeLor.My.MyProject.Forms.frmWebUpload
+        Try
+            QBPOSRequest("<ItemInventoryAddRq><ItemInventoryAdd><ItemType t=""ENItemType"">itInventory</ItemType><Desc1>UPN-1</Desc1><ALU>UPN-1</ALU><QuantityOnHand t=""Double"">7</QuantityOnHand></ItemInventoryAdd></ItemInventoryAddRq>")
+            Interfaces("Ne Shop|ProductCart{API}|http://127.0.0.1:" & CartPort & "/ne/gateway.asp")
+            ProgramRun.OnUi(Sub()
+                                Assert.True(u.Logical_Form_Load())
+                                u.chkUploadAddItemsActive.Checked = False
+                                u.optUpLoadAllItems.Checked = True
+                                u.chkUpdateAutoActiveItems(0).Checked = True
+                                u.cboInventoryCriteriaFld(0).Text = "Custom Field(Color)"
+                                u.cboInventoryCriteriaOp(0).Text = "NE"
+                                u.txtInventoryCriteriaVal(0).Text = "RED"
+                                Click(u.cmdDoUpdateThisStoreItems(0))
+                            End Sub)
+            Assert.Contains("UPN-1", Requests(data))
+        Finally
+            ProgramRun.OnUi(Sub()
+                                u.cboInventoryCriteriaFld(0).Text = ""
+                                u.txtInventoryCriteriaVal(0).Text = ""
+                            End Sub)
+            carts.Kill()
+        End Try
+    End Sub
+
     ''' <summary>The upload form's resume number past the Integer range is refused with a message, and the form's buttons come back.</summary>
     <Fact>
     Public Sub UploadResumeNumberPastTheIntegersIsRefused()
