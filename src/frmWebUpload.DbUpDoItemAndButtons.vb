@@ -536,11 +536,11 @@ ErrorHandler:
 
         TheDefaultCmd = "SQL"
 
-        ' Cart text ending in {XML} selects the XML command. Text ending in {ODBC} keeps the SQL
-        ' default, and so do the Amazon and PayPal profiles; any other text exits with an empty result.
+        ' Cart text ending in {XML} selects the XML command. Text ending in {ODBC} or {File} keeps the
+        ' SQL default, and so do the Amazon and PayPal profiles; any other text exits with an empty result.
         If Strings.Right(frmMain.cboCart.Item(ThisStoreNdx).Text, Len("{XML}")) = "{XML}" Then
             TheDefaultCmd = "XML"
-        ElseIf Strings.Right(frmMain.cboCart.Item(ThisStoreNdx).Text, Len("{ODBC}")) <> "{ODBC}" AndAlso CartProfile <> "Amazon" AndAlso CartProfile <> "PayPal" Then
+        ElseIf Strings.Right(frmMain.cboCart.Item(ThisStoreNdx).Text, Len("{ODBC}")) <> "{ODBC}" AndAlso Strings.Right(frmMain.cboCart.Item(ThisStoreNdx).Text, Len("{File}")) <> "{File}" AndAlso CartProfile <> "Amazon" AndAlso CartProfile <> "PayPal" Then
             Exit Function
         ElseIf CartProfile = "Yahoo" Then
             Exit Function
