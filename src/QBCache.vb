@@ -238,9 +238,9 @@ E1:
             For idx = CommonHeaderIIFM.fCUSTFLD1 To CommonHeaderIIFM.fCUSTFLD15
                 CommonHeadingsM.GetFldIfThere(Value$, idx)
                 If Value$ = "" Then Continue For
+                L = UCase(IIFCFNamesAR(idx - CommonHeaderIIFM.fCUSTFLD1))
                 For J = 0 To UBound(CustFld4ItemsAR)
                     K = UCase(CustFld4ItemsAR(J))
-                    L = UCase(IIFCFNamesAR(idx - CommonHeaderIIFM.fCUSTFLD1))
                     If K = L Then
                         ItemXCustomFldValuesAR(J, QBPOSCommon.ItemXndx) = Value$
                         On Error Resume Next
