@@ -401,7 +401,7 @@ Module ItemStuff
 
                     If QBPOSCommon.Item <> ReplacedName Then
                         QBPOSCommon.Item = ReplacedName
-                        PutFldIfThere(QBPOSCommon.Item, pgmFInvItem)
+                        PutFldIfThere(QBPOSCommon.Item, pgmFInvItem, pOffSet)
                         If Not RepItemQtyAR Is Nothing Then
                             ' A quantity multiplier applies only when a quantity list with more
                             ' than one entry exists and both the line quantity and the multiplier
