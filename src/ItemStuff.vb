@@ -531,8 +531,9 @@ CheckSize:
                             DoErrorsNoReturn(Msg, TheVal & vbTab & InCntWorkingOn & vbTab & Msg, "Hit Yes if to Truncate, No to TERMINATE, Cancel to terminate import", vbYesNoCancel, vbNo, False, False, True, vbOK, True)
 
                             ' On Cancel, the import is stopped through the form and the message is
-                            ' returned in pOutReason. Item already holds the truncated, rejoined
-                            ' name.
+                            ' returned in pOutReason. Otherwise Item, which already holds the
+                            ' truncated, rejoined name, is written back to the fields as in the
+                            ' warning branch.
                             If retB = vbCancel Then
                                 FormMain.lblMsg.Text = "Operation terminated (DD77D)"
                                 FormMain.SetCtls(True)
@@ -540,6 +541,10 @@ CheckSize:
                                 pOutReason = Msg
                                 Exit Try
                             End If
+                            PutFldIfThere(QBPOSCommon.Item, pgmFInvItem, pOffSet)
+                            For i = pgmFInvItem2 To pgmFInvItemF
+                                PutFldIfThere(ItemName, i, pOffSet)
+                            Next
                         Else
                             ' In the warning branch, the truncated name is written without
                             ' prompting and the message is only logged for debugging.
