@@ -322,7 +322,8 @@ Partial Module ODBCm
                 End If
                 WhereAT = "DOOGSP,After Pops"
                 ' SearchMaxLen is the largest gap, in characters, between GROUP BY and ORDER BY
-                ' for which the filter is placed before GROUP BY.
+                ' for which NdxOrdBy itself moves to GROUP BY; both splices below still place the
+                ' filter before a GROUP BY that comes first, at any gap.
                 SearchMaxLen = 120
                 If Len(strAddToSQL) > 0 Then
                     ' CR and LF are each replaced by one space, so the uppercased copy keeps the
@@ -384,11 +385,12 @@ Partial Module ODBCm
                     Else
                         AndOrWhere = AndCon
                         ' When a WHERE exists and an insertion point is known, AndCon and the
-                        ' condition go in before it. strAddToSQL is then cleared, so the final
-                        ' append adds only a space.
+                        ' condition go in before it, or before GROUP BY when that comes first.
+                        ' strAddToSQL is then cleared, so the final append adds only a space.
                         If NdxOrdBy = 0 Then
                             SQLString = SQLString & AndCon
                         Else
+                            If NdxGrp > 0 And NdxGrp < NdxOrdBy Then NdxOrdBy = NdxGrp
                             sFilePath = VB.Left(SQLString, NdxOrdBy - 1) & AndCon & strAddToSQL & Mid(SQLString, NdxOrdBy)
                             SQLString = sFilePath
                             strAddToSQL = ""

@@ -187,6 +187,24 @@ Public Class OdbcTests
         Assert.Equal({"7001", "7002"}, lines.Skip(1).Select(Function(l) l.Split(vbTab(0))(0)).ToArray())
     End Sub
 
+    ''' <summary>An interface's own SQL with a WHERE and a GROUP BY list of over 120 characters before ORDER BY, from a last order ID.</summary>
+    <Fact>
+    Public Sub LastIDGoesBeforeALongGroupBy()
+        MakeCart("Odbcgrpa", "Odbcgrpb")
+        Dim cols = "orders.orders_id, customers.customers_firstname, customers.customers_lastname, orders.customers_street_address, orders.customers_city, orders.customers_postcode"
+        IO.File.WriteAllText(Path.Combine(ProdFolder, "SQL", "Cart32.SQL"), "SELECT " & cols & " FROM orders, customers WHERE orders.customers_id = customers.customers_id GROUP BY " & cols & " ORDER BY orders.orders_id" & vbLf)
+        IO.File.WriteAllText(Path.Combine(ProdFolder, "MAPs", "Cart32.Map"), "HdrRow=1" & vbLf & "DocNum" & vbTab & "orders_id" & vbLf & "Fname" & vbTab & "customers_firstname" & vbLf & "Lname" & vbTab & "customers_lastname" & vbLf)
+        SetUpInterface("Cart32{ODBC}")
+        Dim file = InDownloadDialog(Function() aaaBase.FormMain.cmdDownload, Function(d)
+                                                                                d.optLastID(0).Checked = True
+                                                                                d.txtLastOrderID(0).Text = "7001"
+                                                                                d.cmdGo.PerformClick()
+                                                                                Return aaaBase.FileToImport
+                                                                            End Function)
+        Dim lines = IO.File.ReadAllLines(file).Where(Function(l) l <> "").ToArray()
+        Assert.Equal({"7002"}, lines.Skip(1).Select(Function(l) l.Split(vbTab(0))(0)).ToArray())
+    End Sub
+
     <Fact>
     Public Sub ImportedOrdersAreFlaggedAndNotSelectedAgain()
         MakeCart("Odbcflaga", "Odbcflagb")
