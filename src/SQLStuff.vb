@@ -188,8 +188,12 @@ ErrorHandler:
                 lsFldList = Trim(Mid(lsSQL, 8, liRtn - 7))
                 liRtn = liRtn + Len(" FROM ")
                 lsTableList = Trim(Mid(lsSQL, liRtn))
-                ' Split keeps surrounding spaces, so "a.x, b.y" gives "a.x" and " b.y"; anything
-                ' after the table list, such as a WHERE clause, stays part of the last table name.
+                ' The table list ends at a WHERE, GROUP BY or ORDER BY clause after it.
+                For Each s In {" WHERE ", " GROUP BY ", " ORDER BY "}
+                    liEnd = InStr(UCase(lsTableList), s)
+                    If liEnd > 0 Then lsTableList = Left(lsTableList, liEnd - 1)
+                Next
+                ' Split keeps surrounding spaces, so "a.x, b.y" gives "a.x" and " b.y".
                 pOutTablesAR = Split(lsTableList, ",")
                 pOutFldsAR = Split(lsFldList, ",")
                 ' Each table row is as wide as the whole field list so it can hold every field;
