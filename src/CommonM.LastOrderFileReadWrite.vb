@@ -90,8 +90,8 @@ Partial Module CommonM
                     If aaaBase.FormChannelAdvisorLinker.dtpTargetFrom(Ndx).Value <> DateNull And .dtpTargetFrom(Ndx).Value <> DateNull Then
                         ' The key carries the store name in parentheses. On read, a name is mapped
                         ' back to its combo-box position, "{QBPOS}" to 20, and empty parentheses
-                        ' to the store being read. The value written is the slot-20 date.
-                        Txt = .dtpTargetFrom(Ndx).Name & "(" & StoreNdxx & ")=" & .dtpTargetFrom(20).Value
+                        ' to the store being read. The value written is the store's own date.
+                        Txt = .dtpTargetFrom(Ndx).Name & "(" & StoreNdxx & ")=" & .dtpTargetFrom(Ndx).Value
                         fnDebug(Txt, 18, True, True, True, False, False, 100000, 10000000)
                         PrintLine(I, Txt)
                     End If
