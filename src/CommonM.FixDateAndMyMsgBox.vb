@@ -321,7 +321,7 @@ ErrorHandler:
                     ' When a form is given, the caption is always "VelmeLor" and Title is
                     ' ignored; pButtons is cast to MessageBoxButtons and shown with a question
                     ' icon.
-                    retB = MessageBox.Show(pForm, Prompt, "VelmeLor", CType(pButtons, MessageBoxButtons), MessageBoxIcon.Question)
+                    s1 = MessageBox.Show(pForm, Prompt, "VelmeLor", CType(pButtons, MessageBoxButtons), MessageBoxIcon.Question)
                 End If
             End If
         Else
