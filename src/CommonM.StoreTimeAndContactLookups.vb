@@ -340,9 +340,9 @@ CatchErr:
                     Exit For
                 End If
 
-                ' The offset field must also exist and lie within pEnd. With UBound 9 and offset
-                ' 1, the loop stops at I = 9, so the last element is never examined.
-                J = I + pFnd2OffSet  'offset for original, ord across etc, etc
+                ' Only field I itself is read below, so no offset applies here: with UBound 9 the
+                ' loop reaches I = 9 and the last element is examined too.
+                J = I
                 If J > UBound(pFlds) Then
                     pOutReason = "1 Found flds exceeded w offset "   'pointer exceeded this file
                     Exit For
