@@ -128,13 +128,13 @@ ErrorHandler:
             Resume Next
         End If
         ' Error 9 means the line has more fields than the array has slots; when resizing is
-        ' allowed, the array is grown by two slots once per call and the failing store is run
-        ' again, and any further overflow goes to the error dialog.
+        ' allowed, the array is grown once per call to hold every field of the line (one more
+        ' than its delimiters, from pStartNo) and the failing store is run again.
         If Ern = 9 Then ' subscript err
             If pOkToRedim = True Then
                 If Redimmed = False Then
                     Redimmed = True
-                    ReDim Preserve pFlds(UBound(pFlds) + 2)
+                    ReDim Preserve pFlds(pStartNo + UBound(Split(pS, pDLM)))
                     Resume
                 End If
             End If
