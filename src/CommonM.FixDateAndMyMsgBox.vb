@@ -244,6 +244,7 @@ Partial Module CommonM
                         Q2 = Year(d0)
                         If Len(Q2) = 2 Then Q2 = "20" & Q2
                         pTo = Format(Month(d0), "00") & "/" & Format(DateAndTime.Day(d0), "00") & "/" & Q2
+                        bOK = True
                         mX = mX
                     Else
                         'invalid format

@@ -207,6 +207,13 @@ Public Class ImportTests
         Assert.Equal("Ring bell; back door", ReceiptsOf("Phparray").Single().Element("Memo").Value)
     End Sub
 
+    ''' <summary>An order date given as seconds since 1970 (as some carts export it) dates the receipt on that day.</summary>
+    <Fact>
+    Public Sub OrderDateInSecondsSince1970DatesTheReceipt()
+        Assert.Contains("Orders=1,", Import("imp5941.csv", Heading & vbCrLf & "5941,1600300800,Eppie,Epoch,eppie@example.com,555-0594,4 Unix Rd,Albany,NY,12207,IMP-CUP,Cup,1,6.00,0.00,,0.00,0.00,6.00,Visa," & vbCrLf))
+        Assert.Equal("09/17/2020", ReceiptsOf("Epoch").Single().Element("TxnDate").Value)
+    End Sub
+
     ''' <summary>
     ''' Help > See Results while See Import Details shows the results window, and again once the user has closed it:
     ''' shown each time, not modal, with the main window usable (the click is posted, so a modal window can't hang the test).
