@@ -693,7 +693,7 @@ ErrHand:
 
             ElseIf .optDateRange(ThisStoreNdx).Checked Then
                 ReDim sSTGetOrdAR(1)
-                sSTGetOrdAR(0) = Format(.dtpTo(ThisStoreNdx).Value, "MM/dd/yyyy")
+                sSTGetOrdAR(0) = Format(.dtpFrom(ThisStoreNdx).Value, "MM/dd/yyyy")
                 sSTGetOrdAR(1) = Format(.dtpTo(ThisStoreNdx).Value, "MM/dd/yyyy")
 
             ' Order and ID ranges are refused for downloads. The function exits with WebHaveSome

@@ -151,6 +151,20 @@ Public Class SoapCartTests
         Assert.Equal({"3D-MUG 1", "3D-PEN 3"}, RestCartTests.ReceiptLines("Ray"))
     End Sub
 
+    ''' <summary>The date range option sends its From date as the start of the window.</summary>
+    <Fact>
+    Public Sub ThreeDCartDateRangeSendsItsFromDate()
+        Use3DCart()
+        Dim Before = CartServerRun.Log().Length
+        InDownloadDialog(Sub(W)
+                             W.optDateRange(0).Checked = True
+                             W.dtpFrom(0).Value = Today.AddDays(-3)
+                             W.dtpTo(0).Value = Today.AddDays(-2)
+                             Click(W.cmdGoAndImport)
+                         End Sub)
+        Assert.Contains("<dateFrom>" & Today.AddDays(-3).ToString("MM/dd/yyyy") & "</dateFrom>", CartServerRun.Log().Substring(Before))
+    End Sub
+
     ''' <summary>
     ''' Reset Database Flags on an invoice range: a status the store does not have stops the range at
     ''' its first invoice (Id 48); with the store's status, every invoice of the range gets it.
