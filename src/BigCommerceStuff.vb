@@ -467,11 +467,11 @@ Optional ByRef pParmSep As String = "?", Optional ByRef pOutReason As String = "
             Parms2Add = Replace(Replace(Parms2Add, " ", "%20"), ":", "%3A") 'to make readable in url
             from = from
         ElseIf FormWebDownload.optDateRange(ThisStoreNdx).Checked = True Then
-            pURL = CommonM.SlashAdd(pURL, "/")
+            If pURL.Contains("?") = False Then pURL = CommonM.SlashAdd(pURL, "/")
             ' The range sends dates only: min_date_created is the From day in yyyy-MM-dd form.
             DT1 = CDate(Format(FormWebDownload.dtpFrom(ThisStoreNdx).Value, "yyyy-MM-ddT00:00:00"))
             DT2 = DT1.ToUniversalTime
-            If pURL.EndsWith("/") = False Then Parms2Add = "/"
+            If pURL.EndsWith("/") = False AndAlso pURL.Contains("?") = False Then Parms2Add = "/"
             Parms2Add = Parms2Add & pParmSep & "min_date_created=" & Format(DT1, "yyyy-MM-dd")
             pParmSep = "&"
             ' max_date_created is added only when the To picker is not earlier than From; its

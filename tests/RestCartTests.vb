@@ -93,6 +93,20 @@ Public Class RestCartTests
         Assert.Equal({"BC-CAP 1"}, ReceiptLines("Ray"))
     End Sub
 
+    ''' <summary>A date range download asks for the orders of the dates after the store's is_deleted=false, which it leaves as it is.</summary>
+    <Fact>
+    Public Sub BigCommerceDateRangeDownloadKeepsTheDeletedFilter()
+        SetUpInterface("BigCommerce{API}", "BigC", CartServerRun.BaseUrl & "api/v2/", "bcuser", "bctoken")
+        Dim before = CartServerRun.Log().Length
+        InDownloadDialog(Sub(d)
+                             d.optDateRange(0).Checked = True
+                             d.dtpFrom(0).Value = #12/16/2026#
+                             d.dtpTo(0).Value = #12/16/2026#
+                             d.cmdGoAndImport.PerformClick()
+                         End Sub)
+        Assert.Contains("/orders/?is_deleted=false&min_date_created=2026-12-16&max_date_created=2026-12-16&", CartServerRun.Log().Substring(before))
+    End Sub
+
     <Fact>
     Public Sub BigCommerceUploadSendsTheItemsQuantity()
         CartServerRun.Write("items", "BigCommerce", JArray.Parse("[{""id"": 301, ""sku"": ""BC-LAMP"", ""name"": ""Lamp"", ""inventory_level"": 0,
