@@ -866,7 +866,7 @@ L0:
                        "LorveTorDownload" & FormStores.cboStoreCurrent.Text &
                        theDateStr & ".tdt"
 
-        TheFFN = DataPath & FileToImport
+        TheFFN = FileToImport
 
         WhereAT = "weltaVio GO, file2=" & FileToImport
         If My.Computer.FileSystem.FileExists(TheFFN) Then Kill(TheFFN)
@@ -1713,7 +1713,7 @@ L1:
 
         FileToImport = DataPath & "LorveTorDownload" & FormStores.cboStoreCurrent.Text & thYrSt & ".tdt"
 
-        TheFFN = DataPath & FileToImport
+        TheFFN = FileToImport
         If My.Computer.FileSystem.FileExists(TheFFN) Then Kill(TheFFN)
         ' The same "~"-prefixed path as in weltaVioGetOrders, built from the shared sAR, is
         ' deleted before the request is sent.
