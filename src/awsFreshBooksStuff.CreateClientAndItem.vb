@@ -9,11 +9,12 @@ Partial Module awsFreshBooksStuff
         If XMLGenPageNo = "" Then XMLGenPageNo = "1"
         Dim tagOrderStatusFilter As String = XMLGenTagOrderStatusFilterEn
         ' Page size comes from the first ';' field of this store's limit text. For "50;x" it is
-        ' "50". For "0;x" the zero check falls back to 20, and anything below 1 becomes "9999".
+        ' "50". For "0;x", a blank limit or a first field that is not a number the zero check falls
+        ' back to 20, and anything below 1 becomes "9999".
         sAR = Split(frmWebDownLoad.txtLimitRecords(ThisStoreNdx).Text, ";")
         sarCnt = UBound(sAR)
         If sarCnt >= 0 Then tagOrderStatusFilter = sAR(0)
-        If tagOrderStatusFilter = 0.0 Then tagOrderStatusFilter = XMLGenTagOrderStatusFilterEn
+        If Val(tagOrderStatusFilter) = 0.0 Then tagOrderStatusFilter = XMLGenTagOrderStatusFilterEn
         XMLGenPageSize = tagOrderStatusFilter
         If XMLGenPageSize = "" Or Val(XMLGenPageSize) < 1 Then XMLGenPageSize = "9999"
         ' Only the keywords named here and the two function keywords are handled. Customer and
