@@ -405,8 +405,9 @@ ChannelAdvisorCheckResponseerr:
         'Dates here are to be ranges, and always have been, never a specific date.
 
         CACreateDateStart = "2000-01-01"
-        ' These default create-date bounds are used only when the caller passes no dates.
-        CACreateDateEnd = "2009-12-31"
+        ' These default create-date bounds stand when the caller passes no dates. The end bound,
+        ' today's GMT date, also ends a range for which only a start date is passed.
+        CACreateDateEnd = Format(DateTime.UtcNow, "yyyy-MM-dd")
         CACreateTimeStart = "00:00:00"
         CACreateTimeEnd = "23:59:59"
 
