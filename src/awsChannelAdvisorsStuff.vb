@@ -126,10 +126,11 @@ Partial Module awsChannelAdvisorsStuff
                                              "<ord:CheckoutStatusFilter>%CheckoutStatus%</ord:CheckoutStatusFilter>" + vbCrLf +
                                              "<ord:ShippingStatusFilter>%CAShippingStatus%</ord:ShippingStatusFilter>" + vbCrLf
     Public Const XMLSoapGetOrderCriteriaTag = "web:orderCriteria"
-    Public Const SoapGetOrderListEnd = SoapGetOrderEndTag + vbCrLf + "</soapenv:Body>" + vbCrLf + "</soapenv:Envelope>"
+    Public Const SoapGetOrderListEnd = SoapGetOrderEndTag + vbCrLf + GetOrderListEndTag + vbCrLf + "</soapenv:Body>" + vbCrLf + "</soapenv:Envelope>"
     ''' <summary>
     ''' The assembled order-list request, in this order: envelope, header, accountID, DetailLevel,
-    ''' the open OrderIDList with its "%%" slot, then the closing list, body and envelope tags.
+    ''' the open OrderIDList with its "%%" slot, then the closing list, GetOrderList, body and
+    ''' envelope tags.
     ''' </summary>
     Public Const SoapGetOrderList = SoapGetOrderListBeg + SoapGetOrderListOrders + SoapGetOrderListEnd
     ''' <summary>
