@@ -1037,8 +1037,10 @@ L0:
         While Not (iStart <= 0 Or iStart >= Len(dta))
             iStart = InStr(iStart, dta, "<")
 
-            ' A closing tag is stepped over by jumping to the next opening angle bracket.
-            If Mid(dta, iStart + 1, 1) = "/" Then
+            ' The closing tag of the element just read (an empty one, <B></B>) is stepped over by
+            ' jumping to the next opening angle bracket. Any other closing tag is read below and
+            ' pops its parent from the path.
+            If Mid(dta, iStart + 1, 1) = "/" And Mid(dta, iStart + 2, Len(TagOrigNm) + 1) = TagOrigNm & ">" Then
                 iStart = InStr(iStart + 2, dta, "<")
             End If
 
