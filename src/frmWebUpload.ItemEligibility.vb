@@ -189,14 +189,14 @@ ErrHand:
                 Case "DESC (DESC2)" : TestValue = ItemChangedDesc2AR(pItemChangedPtr)
                 Case "NUMBER"
                     IsNumericCriteria = True : TestValueNum = Val(ItemChangedItemNoAR(pItemChangedPtr))
-                    If (Not IsItemEligibleGenericNum(TestValueNum, StoreCriteriaStr, TestValueStr, pOutReason)) Then
+                    If (Not IsItemEligibleGenericNum(TestValueNum, StoreCriteriaStr, StoreCriteriaOpStr, pOutReason)) Then
                         GoTo NotEligible
                     End If
                 Case "QTY"
                     ' QTY tests the caller's pending quantity string, not a stored item field. Val
                     ' turns "12.5" into 12.5 and a non-numeric string into 0.
                     IsNumericCriteria = True : TestValueNum = Val(QtyToUpdateStr)
-                    If (Not IsItemEligibleGenericNum(TestValueNum, StoreCriteriaStr, TestValueStr, pOutReason)) Then
+                    If (Not IsItemEligibleGenericNum(TestValueNum, StoreCriteriaStr, StoreCriteriaOpStr, pOutReason)) Then
                         GoTo NotEligible
                     End If
                 Case "VENDOR CODE" : TestValue = ItemChangedVendorCodeAR(pItemChangedPtr)
@@ -253,7 +253,8 @@ ErrHand:
                 End If
             End If
             fnDebug("IIFFWU B4, fall thru ", 5, False, True, True, False, False, 100000, 10000000L)
-            GoTo ExitFunc
+            ' An item that passed the NUMBER or QTY test falls through here and qualifies.
+            If Not IsNumericCriteria Then GoTo ExitFunc
             IsItemFlaggedForWebUpdateByEComm = True
 ' NotEligible sits inside the Else block. A jump here skips the rest of it and returns whatever
 ' result has been assigned, False by default.

@@ -418,12 +418,12 @@ Top:
             If StoreCriteriaStr <> "" AndAlso cboInventoryCriteriaFld(ThisStoreNdx).Text <> "" Then
 
                 ' A lookup failure returns False through ErrorHandler1, so the item is skipped.
-                If Not IsItemFlaggedForWebUpdateByEComm(pItemChangedPtr, ssStoreNm, "~~~~", -3, pOutReason) Then
+                If Not IsItemFlaggedForWebUpdateByEComm(pItemChangedPtr, QtyToUpdateStr, "~~~~", -3, pOutReason) Then
                     GoTo ErrorHandler1  ' it should always find the item
                 End If
                 ' Val gives 0 for text that does not start with a number, and that sends the item
                 ' through the not-positive handling below.
-                MyQtyToUpdateDbl = Val(ssStoreNm)
+                MyQtyToUpdateDbl = Val(QtyToUpdateStr)
             End If
 
             ' Zero also counts as not positive; for example -3 with override text "5" becomes 5,

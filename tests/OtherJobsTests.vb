@@ -295,6 +295,38 @@ Public Class OtherJobsTests
         End Try
     End Sub
 
+    ''' <summary>With the interface's criterion Qty EQ 13, the upload sends an item of 13 on hand, with its quantity.</summary>
+    <Fact>
+    Public Sub UploadWithAQtyCriterionSendsTheItemMatchedWithItsQuantity()
+        ProgramRun.Start()
+        Dim data = Path.Combine(ProgramRun.DataDir, "carts-qty")
+        Directory.CreateDirectory(data)
+        IO.File.WriteAllText(Path.Combine(data, "items.json"), "{""ProductCart"": [{""ItemCode"": ""UPQ-1"", ""QtyOH"": 5}]}")
+        Dim carts = StartCarts(data)
+        Dim u = VelmeLor.My.MyProject.Forms.frmWebUpload
+        Try
+            QBPOSRequest("<ItemInventoryAddRq><ItemInventoryAdd><ItemType t=""ENItemType"">itInventory</ItemType><Desc1>UPQ-1</Desc1><ALU>UPQ-1</ALU><QuantityOnHand t=""Double"">13</QuantityOnHand></ItemInventoryAdd></ItemInventoryAddRq>")
+            Interfaces("Qty Shop|ProductCart{API}|http://127.0.0.1:" & CartPort & "/qty/gateway.asp")
+            ProgramRun.OnUi(Sub()
+                                Assert.True(u.Logical_Form_Load())
+                                u.chkUploadAddItemsActive.Checked = False
+                                u.optUpLoadAllItems.Checked = True
+                                u.chkUpdateAutoActiveItems(0).Checked = True
+                                u.cboInventoryCriteriaFld(0).Text = "Qty"
+                                u.cboInventoryCriteriaOp(0).Text = "EQ"
+                                u.txtInventoryCriteriaVal(0).Text = "13"
+                                Click(u.cmdDoUpdateThisStoreItems(0))
+                            End Sub)
+            Assert.Contains("<ItemCode>UPQ-1</ItemCode><QtyOH>13</QtyOH>", Requests(data))
+        Finally
+            ProgramRun.OnUi(Sub()
+                                u.cboInventoryCriteriaFld(0).Text = ""
+                                u.txtInventoryCriteriaVal(0).Text = ""
+                            End Sub)
+            carts.Kill()
+        End Try
+    End Sub
+
     ''' <summary>The upload form's resume number past the Integer range is refused with a message, and the form's buttons come back.</summary>
     <Fact>
     Public Sub UploadResumeNumberPastTheIntegersIsRefused()
