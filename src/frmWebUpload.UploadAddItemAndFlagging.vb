@@ -19,10 +19,10 @@ Partial Public Class frmWebUpload
 
     ''' <summary>
     ''' Queries point-of-sale items and sorts them by description. Each eligible item with no stored
-    ''' shop id is sent to WooCommerce in a batch with its same-description neighbours, and the
-    ''' result is written back to the item. Returns True when the run completes, or when neither
-    ''' auto-active option is set. Returns False when the query fails, when retB is 2 after an
-    ''' upload or when an exception occurs. pOutReason carries the explanation.
+    ''' shop id is sent to WooCommerce in a batch with its same-description neighbours, and a shop
+    ''' id left in tid is written back to the item. Returns True when the run completes, or when
+    ''' neither auto-active option is set. Returns False when the query fails, when retB is 2 after
+    ''' an upload or when an exception occurs. pOutReason carries the explanation.
     ''' </summary>
     Private Function DoUploadAddItem(Optional pItemLUID As String = "", Optional pALU As String = "", Optional pDesc1 As String = "",
                                 Optional pItemNo As Long = 0, Optional pDesc2 As String = "", Optional pUPC As String = "", Optional pFromModDate As String = "",
@@ -200,8 +200,8 @@ Partial Public Class frmWebUpload
                                 ' to 2, so Next resumes at B (index 3).
                                 For CtrWorking = LastItemNdx To myItemColl.Count
                                     If myItemColl(CtrWorking) IsNot Nothing Then
-                                        tid = myItemColl(CtrWorking).desc1.getvalue
-                                        If tid <> TheItemItemText Then Exit For
+                                        tname = myItemColl(CtrWorking).desc1.getvalue
+                                        If tname <> TheItemItemText Then Exit For
                                         myForUploadItemColl.Add(myItemColl(CtrWorking))
                                     Else
                                         CtrWorking = CtrWorking

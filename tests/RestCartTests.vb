@@ -267,6 +267,29 @@ Public Class RestCartTests
         Assert.Equal({"M 6", "S 4"}, variations.Select(Function(v) CStr(v("attributes").Last()("option")) & " " & CStr(v("stock_quantity"))).OrderBy(Function(x) x).ToArray())
     End Sub
 
+    ''' <summary>With a link field set in Settings, a new item's upload does not store its description there as its shop id.</summary>
+    <Fact>
+    Public Sub WooCommerceUploadDoesNotStoreTheDescriptionAsTheShopId()
+        CartServerRun.Write("attributes", "WooCommerce", JArray.Parse("[{""id"": 1, ""name"": ""Color"", ""slug"": ""pa_color""}, {""id"": 2, ""name"": ""Size"", ""slug"": ""pa_size""}]"))
+        ProgramRun.AddItems("WC-CAP-S=3;Cap;S;Blue")
+        ProgramRun.OnUi(Sub()
+                            QBPOSCommon.QBPOSSessionManager.DoRequestsFromXMLString("<QBPOSXML><QBPOSXMLMsgsRq><DepartmentAddRq><DepartmentAdd>" &
+                                "<DepartmentCode>APP</DepartmentCode><DepartmentName>Apparel</DepartmentName></DepartmentAdd></DepartmentAddRq></QBPOSXMLMsgsRq></QBPOSXML>")
+                            aaaBase.FormMain.mnuOpenQB.PerformClick()
+                            aaaBase.FormSettings.cboExternalLinkItem.Text = "WebID"
+                        End Sub)
+        SetUpInterface("WooCommerce{API}", "Woo", WooStore, "ck_test")
+        Try
+            Upload(newItems:=True)
+            Assert.Contains(CartServerRun.Records("items", "WooCommerce"), Function(p) CStr(p("name")) = "Cap")
+            Dim data = XElement.Load(Directory.GetFiles(ProgramRun.DataDir, "QBPOS-*.xml").Single())
+            Dim cap = data.Elements("ItemInventoryRet").Single(Function(i) i.Element("ALU")?.Value = "WC-CAP-S")
+            Assert.DoesNotContain(cap.Elements("DataExtRet"), Function(x) x.Element("DataExtValue")?.Value = "Cap")
+        Finally
+            ProgramRun.OnUi(Sub() aaaBase.FormSettings.cboExternalLinkItem.Text = "")
+        End Try
+    End Sub
+
     <Fact>
     Public Sub SureDoneDownloadsOrdersIntoAFileThatImports()
         CartServerRun.Write("orders", "SureDone", JArray.Parse("[
