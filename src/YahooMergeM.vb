@@ -8,8 +8,8 @@ Imports Microsoft.VisualBasic.Compatibility.VB6
 ''' module-level array (OrdAR, cfAR, OptAR, ProdAR), with its fill count kept in ordNdx, YahooCFndx,
 ''' optNdx and ProdNdx. The Items file is then streamed last, and each item row is joined with its
 ''' matching option, product, order and custom-field row into one output line. These arrays and
-''' counters live at module level and YahooMergeHouseKeeper never resets them, so they keep their
-''' values between calls.
+''' counters live at module level, and YahooMergeHouseKeeper sets the counters back to 0 before it
+''' fills the arrays again.
 ''' </summary>
 Module YahooMergeM
     Public yHdrAR() As String
@@ -158,7 +158,8 @@ Module YahooMergeM
         Next
         ' Each array is sized to its header column count by the current fill count plus 10 slack
         ' rows. It grows 10 rows at a time through ReDim Preserve, which may only change the last
-        ' dimension, so rows are the second index.
+        ' dimension, so rows are the second index. The fill counts start again at 0 for each merge.
+        ordNdx = 0 : YahooCFndx = 0 : optNdx = 0 : ProdNdx = 0
         ReDim OrdAR(CntAR(0), ordNdx + 10)
         ReDim cfAR(CntAR(1), YahooCFndx + 10)
         ReDim OptAR(CntAR(3), optNdx + 10)
