@@ -34,13 +34,13 @@ Partial Public Class frmWebUpload
                 GoTo ExitFunc
             ElseIf Op = "NE" AndAlso InputItem <> "" AndAlso InputItem.ToUpper Like Crit.ToUpper Then
                 GoTo NotEligible
-            ElseIf Op = "LT" AndAlso InputItem <> "" AndAlso Not InputItem.ToUpper < Crit.ToUpper Then
+            ElseIf Op = "LT" AndAlso InputItem <> "" AndAlso InputItem.ToUpper < Crit.ToUpper Then
                 GoTo ExitFunc
-            ElseIf Op = "LE" AndAlso InputItem <> "" AndAlso InputItem.ToUpper > Crit.ToUpper Then
+            ElseIf Op = "LE" AndAlso InputItem <> "" AndAlso InputItem.ToUpper <= Crit.ToUpper Then
                 GoTo ExitFunc
-            ElseIf Op = "GT" AndAlso InputItem <> "" AndAlso Not InputItem.ToUpper > Crit.ToUpper Then
+            ElseIf Op = "GT" AndAlso InputItem <> "" AndAlso InputItem.ToUpper > Crit.ToUpper Then
                 GoTo ExitFunc
-            ElseIf Op = "GE" AndAlso InputItem <> "" AndAlso InputItem.ToUpper < Crit.ToUpper Then
+            ElseIf Op = "GE" AndAlso InputItem <> "" AndAlso InputItem.ToUpper >= Crit.ToUpper Then
                 GoTo ExitFunc
             End If
         Next
@@ -107,13 +107,13 @@ ErrHand:
                 GoTo ExitFunc
             ElseIf Op = "NE" AndAlso pInput = D Then
                 GoTo NotEligible
-            ElseIf Op = "LT" AndAlso Not pInput < D Then
+            ElseIf Op = "LT" AndAlso pInput < D Then
                 GoTo ExitFunc
-            ElseIf Op = "LE" AndAlso Not pInput <= D Then
+            ElseIf Op = "LE" AndAlso pInput <= D Then
                 GoTo ExitFunc
-            ElseIf Op = "GT" AndAlso Not pInput > D Then
+            ElseIf Op = "GT" AndAlso pInput > D Then
                 GoTo ExitFunc
-            ElseIf Op = "GE" AndAlso Not pInput >= D Then
+            ElseIf Op = "GE" AndAlso pInput >= D Then
                 GoTo ExitFunc
             End If
         Next

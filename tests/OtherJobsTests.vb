@@ -353,6 +353,38 @@ Public Class OtherJobsTests
         End Try
     End Sub
 
+    ''' <summary>With the interface's criterion Qty GT 12, the upload sends an item of 13 on hand.</summary>
+    <Fact>
+    Public Sub UploadWithAGreaterThanQtyCriterionSendsTheItemAbove()
+        ProgramRun.Start()
+        Dim data = Path.Combine(ProgramRun.DataDir, "carts-gt")
+        Directory.CreateDirectory(data)
+        IO.File.WriteAllText(Path.Combine(data, "items.json"), "{""ProductCart"": [{""ItemCode"": ""UPG-1"", ""QtyOH"": 5}]}")
+        Dim carts = StartCarts(data)
+        Dim u = VelmeLor.My.MyProject.Forms.frmWebUpload
+        Try
+            QBPOSRequest("<ItemInventoryAddRq><ItemInventoryAdd><ItemType t=""ENItemType"">itInventory</ItemType><Desc1>UPG-1</Desc1><ALU>UPG-1</ALU><QuantityOnHand t=""Double"">13</QuantityOnHand></ItemInventoryAdd></ItemInventoryAddRq>")
+            Interfaces("Gt Shop|ProductCart{API}|http://127.0.0.1:" & CartPort & "/gt/gateway.asp")
+            ProgramRun.OnUi(Sub()
+                                Assert.True(u.Logical_Form_Load())
+                                u.chkUploadAddItemsActive.Checked = False
+                                u.optUpLoadAllItems.Checked = True
+                                u.chkUpdateAutoActiveItems(0).Checked = True
+                                u.cboInventoryCriteriaFld(0).Text = "Qty"
+                                u.cboInventoryCriteriaOp(0).Text = "GT"
+                                u.txtInventoryCriteriaVal(0).Text = "12"
+                                Click(u.cmdDoUpdateThisStoreItems(0))
+                            End Sub)
+            Assert.Contains("<ItemCode>UPG-1</ItemCode><QtyOH>13</QtyOH>", Requests(data))
+        Finally
+            ProgramRun.OnUi(Sub()
+                                u.cboInventoryCriteriaFld(0).Text = ""
+                                u.txtInventoryCriteriaVal(0).Text = ""
+                            End Sub)
+            carts.Kill()
+        End Try
+    End Sub
+
     ''' <summary>The upload form's resume number past the Integer range is refused with a message, and the form's buttons come back.</summary>
     <Fact>
     Public Sub UploadResumeNumberPastTheIntegersIsRefused()
