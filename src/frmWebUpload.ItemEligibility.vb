@@ -249,7 +249,7 @@ ErrHand:
             If ItemChangedDeptCodeAR(pItemChangedPtr) <> "" Then
                 Dim DeptCode As String = ItemChangedDeptCodeAR(pItemChangedPtr)
                 If Not IsItemEligibleByDept(DeptCode, "") Then
-                    IsItemFlaggedForWebUpdateByEComm = True : GoTo ExitFunc
+                    IsItemFlaggedForWebUpdateByEComm = False : GoTo ExitFunc
                 End If
             End If
             fnDebug("IIFFWU B4, fall thru ", 5, False, True, True, False, False, 100000, 10000000L)

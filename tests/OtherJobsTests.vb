@@ -385,6 +385,42 @@ Public Class OtherJobsTests
         End Try
     End Sub
 
+    ''' <summary>With the interface's criterion Qty GT 0 and department GEN excluded, the upload sends the item of no department, not the item of GEN.</summary>
+    <Fact>
+    Public Sub UploadWithAQtyCriterionLeavesOutTheExcludedDepartment()
+        ProgramRun.Start()
+        Dim data = Path.Combine(ProgramRun.DataDir, "carts-dept")
+        Directory.CreateDirectory(data)
+        IO.File.WriteAllText(Path.Combine(data, "items.json"), "{""ProductCart"": [{""ItemCode"": ""UPD-1"", ""QtyOH"": 0}, {""ItemCode"": ""UPD-2"", ""QtyOH"": 0}]}")
+        Dim carts = StartCarts(data)
+        Dim u = VelmeLor.My.MyProject.Forms.frmWebUpload
+        Try
+            QBPOSRequest("<ItemInventoryAddRq><ItemInventoryAdd><ItemType t=""ENItemType"">itInventory</ItemType><Desc1>UPD-1</Desc1><ALU>UPD-1</ALU><DepartmentCode>GEN</DepartmentCode><QuantityOnHand t=""Double"">4</QuantityOnHand></ItemInventoryAdd></ItemInventoryAddRq>")
+            QBPOSRequest("<ItemInventoryAddRq><ItemInventoryAdd><ItemType t=""ENItemType"">itInventory</ItemType><Desc1>UPD-2</Desc1><ALU>UPD-2</ALU><QuantityOnHand t=""Double"">4</QuantityOnHand></ItemInventoryAdd></ItemInventoryAddRq>")
+            Interfaces("Dept Shop|ProductCart{API}|http://127.0.0.1:" & CartPort & "/dept/gateway.asp")
+            ProgramRun.OnUi(Sub()
+                                Assert.True(u.Logical_Form_Load())
+                                u.chkUploadAddItemsActive.Checked = False
+                                u.optUpLoadAllItems.Checked = True
+                                u.chkUpdateAutoActiveItems(0).Checked = True
+                                u.txtExcludeItemDepts.Text = "GEN"
+                                u.cboInventoryCriteriaFld(0).Text = "Qty"
+                                u.cboInventoryCriteriaOp(0).Text = "GT"
+                                u.txtInventoryCriteriaVal(0).Text = "0"
+                                Click(u.cmdDoUpdateThisStoreItems(0))
+                            End Sub)
+            Assert.Contains("<ItemCode>UPD-2</ItemCode>", Requests(data))
+            Assert.DoesNotContain("<ItemCode>UPD-1</ItemCode>", Requests(data))
+        Finally
+            ProgramRun.OnUi(Sub()
+                                u.txtExcludeItemDepts.Text = ""
+                                u.cboInventoryCriteriaFld(0).Text = ""
+                                u.txtInventoryCriteriaVal(0).Text = ""
+                            End Sub)
+            carts.Kill()
+        End Try
+    End Sub
+
     ''' <summary>The upload form's resume number past the Integer range is refused with a message, and the form's buttons come back.</summary>
     <Fact>
     Public Sub UploadResumeNumberPastTheIntegersIsRefused()
