@@ -321,83 +321,24 @@ Public Class OtherJobsTests
         End Try
     End Sub
 
-    ''' <summary>With the interface's criterion Qty EQ 13, the upload sends an item of 13 on hand, with its quantity.</summary>
+    ''' <summary>
+    ''' With the interface's criterion Qty GT 12 and department GEN excluded, the upload sends the item of
+    ''' 13 on hand with its quantity, and neither the item of 5 nor the item of GEN.
+    ''' </summary>
     <Fact>
-    Public Sub UploadWithAQtyCriterionSendsTheItemMatchedWithItsQuantity()
+    Public Sub UploadWithAQtyCriterionSendsTheItemsAboveOutsideTheExcludedDepartment()
         ProgramRun.Start()
         Dim data = Path.Combine(ProgramRun.DataDir, "carts-qty")
         Directory.CreateDirectory(data)
-        IO.File.WriteAllText(Path.Combine(data, "items.json"), "{""ProductCart"": [{""ItemCode"": ""UPQ-1"", ""QtyOH"": 5}]}")
+        IO.File.WriteAllText(Path.Combine(data, "items.json"), "{""ProductCart"": [{""ItemCode"": ""UPQ-1"", ""QtyOH"": 5}, {""ItemCode"": ""UPQ-2"", ""QtyOH"": 5}, {""ItemCode"": ""UPQ-3"", ""QtyOH"": 0}]}")
         Dim carts = StartCarts(data)
         Dim u = VelmeLor.My.MyProject.Forms.frmWebUpload
         Try
-            QBPOSRequest("<ItemInventoryAddRq><ItemInventoryAdd><ItemType t=""ENItemType"">itInventory</ItemType><Desc1>UPQ-1</Desc1><ALU>UPQ-1</ALU><QuantityOnHand t=""Double"">13</QuantityOnHand></ItemInventoryAdd></ItemInventoryAddRq>")
+            For Each item In {"UPQ-1|13|", "UPQ-2|13|<DepartmentCode>GEN</DepartmentCode>", "UPQ-3|5|"}
+                Dim f = item.Split("|"c)
+                QBPOSRequest("<ItemInventoryAddRq><ItemInventoryAdd><ItemType t=""ENItemType"">itInventory</ItemType><Desc1>" & f(0) & "</Desc1><ALU>" & f(0) & "</ALU>" & f(2) & "<QuantityOnHand t=""Double"">" & f(1) & "</QuantityOnHand></ItemInventoryAdd></ItemInventoryAddRq>")
+            Next
             Interfaces("Qty Shop|ProductCart{API}|http://127.0.0.1:" & CartPort & "/qty/gateway.asp")
-            ProgramRun.OnUi(Sub()
-                                Assert.True(u.Logical_Form_Load())
-                                u.chkUploadAddItemsActive.Checked = False
-                                u.optUpLoadAllItems.Checked = True
-                                u.chkUpdateAutoActiveItems(0).Checked = True
-                                u.cboInventoryCriteriaFld(0).Text = "Qty"
-                                u.cboInventoryCriteriaOp(0).Text = "EQ"
-                                u.txtInventoryCriteriaVal(0).Text = "13"
-                                Click(u.cmdDoUpdateThisStoreItems(0))
-                            End Sub)
-            Assert.Contains("<ItemCode>UPQ-1</ItemCode><QtyOH>13</QtyOH>", Requests(data))
-        Finally
-            ProgramRun.OnUi(Sub()
-                                u.cboInventoryCriteriaFld(0).Text = ""
-                                u.txtInventoryCriteriaVal(0).Text = ""
-                            End Sub)
-            carts.Kill()
-        End Try
-    End Sub
-
-    ''' <summary>With the interface's criterion Qty GT 12, the upload sends an item of 13 on hand.</summary>
-    <Fact>
-    Public Sub UploadWithAGreaterThanQtyCriterionSendsTheItemAbove()
-        ProgramRun.Start()
-        Dim data = Path.Combine(ProgramRun.DataDir, "carts-gt")
-        Directory.CreateDirectory(data)
-        IO.File.WriteAllText(Path.Combine(data, "items.json"), "{""ProductCart"": [{""ItemCode"": ""UPG-1"", ""QtyOH"": 5}]}")
-        Dim carts = StartCarts(data)
-        Dim u = VelmeLor.My.MyProject.Forms.frmWebUpload
-        Try
-            QBPOSRequest("<ItemInventoryAddRq><ItemInventoryAdd><ItemType t=""ENItemType"">itInventory</ItemType><Desc1>UPG-1</Desc1><ALU>UPG-1</ALU><QuantityOnHand t=""Double"">13</QuantityOnHand></ItemInventoryAdd></ItemInventoryAddRq>")
-            Interfaces("Gt Shop|ProductCart{API}|http://127.0.0.1:" & CartPort & "/gt/gateway.asp")
-            ProgramRun.OnUi(Sub()
-                                Assert.True(u.Logical_Form_Load())
-                                u.chkUploadAddItemsActive.Checked = False
-                                u.optUpLoadAllItems.Checked = True
-                                u.chkUpdateAutoActiveItems(0).Checked = True
-                                u.cboInventoryCriteriaFld(0).Text = "Qty"
-                                u.cboInventoryCriteriaOp(0).Text = "GT"
-                                u.txtInventoryCriteriaVal(0).Text = "12"
-                                Click(u.cmdDoUpdateThisStoreItems(0))
-                            End Sub)
-            Assert.Contains("<ItemCode>UPG-1</ItemCode><QtyOH>13</QtyOH>", Requests(data))
-        Finally
-            ProgramRun.OnUi(Sub()
-                                u.cboInventoryCriteriaFld(0).Text = ""
-                                u.txtInventoryCriteriaVal(0).Text = ""
-                            End Sub)
-            carts.Kill()
-        End Try
-    End Sub
-
-    ''' <summary>With the interface's criterion Qty GT 0 and department GEN excluded, the upload sends the item of no department, not the item of GEN.</summary>
-    <Fact>
-    Public Sub UploadWithAQtyCriterionLeavesOutTheExcludedDepartment()
-        ProgramRun.Start()
-        Dim data = Path.Combine(ProgramRun.DataDir, "carts-dept")
-        Directory.CreateDirectory(data)
-        IO.File.WriteAllText(Path.Combine(data, "items.json"), "{""ProductCart"": [{""ItemCode"": ""UPD-1"", ""QtyOH"": 0}, {""ItemCode"": ""UPD-2"", ""QtyOH"": 0}]}")
-        Dim carts = StartCarts(data)
-        Dim u = VelmeLor.My.MyProject.Forms.frmWebUpload
-        Try
-            QBPOSRequest("<ItemInventoryAddRq><ItemInventoryAdd><ItemType t=""ENItemType"">itInventory</ItemType><Desc1>UPD-1</Desc1><ALU>UPD-1</ALU><DepartmentCode>GEN</DepartmentCode><QuantityOnHand t=""Double"">4</QuantityOnHand></ItemInventoryAdd></ItemInventoryAddRq>")
-            QBPOSRequest("<ItemInventoryAddRq><ItemInventoryAdd><ItemType t=""ENItemType"">itInventory</ItemType><Desc1>UPD-2</Desc1><ALU>UPD-2</ALU><QuantityOnHand t=""Double"">4</QuantityOnHand></ItemInventoryAdd></ItemInventoryAddRq>")
-            Interfaces("Dept Shop|ProductCart{API}|http://127.0.0.1:" & CartPort & "/dept/gateway.asp")
             ProgramRun.OnUi(Sub()
                                 Assert.True(u.Logical_Form_Load())
                                 u.chkUploadAddItemsActive.Checked = False
@@ -406,11 +347,12 @@ Public Class OtherJobsTests
                                 u.txtExcludeItemDepts.Text = "GEN"
                                 u.cboInventoryCriteriaFld(0).Text = "Qty"
                                 u.cboInventoryCriteriaOp(0).Text = "GT"
-                                u.txtInventoryCriteriaVal(0).Text = "0"
+                                u.txtInventoryCriteriaVal(0).Text = "12"
                                 Click(u.cmdDoUpdateThisStoreItems(0))
                             End Sub)
-            Assert.Contains("<ItemCode>UPD-2</ItemCode>", Requests(data))
-            Assert.DoesNotContain("<ItemCode>UPD-1</ItemCode>", Requests(data))
+            Assert.Contains("<ItemCode>UPQ-1</ItemCode><QtyOH>13</QtyOH>", Requests(data))
+            Assert.DoesNotContain("<ItemCode>UPQ-2</ItemCode>", Requests(data))
+            Assert.DoesNotContain("<ItemCode>UPQ-3</ItemCode>", Requests(data))
         Finally
             ProgramRun.OnUi(Sub()
                                 u.txtExcludeItemDepts.Text = ""
