@@ -131,7 +131,8 @@ Public Class OtherJobsTests
     ''' <summary>
     ''' The Merge Downloaded Files button joins the Yahoo export's five files on the order ID (orders,
     ''' custom fields), on the order and line IDs (options) and on the product ID (products), one line for
-    ''' each item row, and imports the merged file through the shipped Yahoo map.
+    ''' each item row, and imports the merged file through the shipped Yahoo map; merged again in the same
+    ''' session, the files join as the first time.
     ''' </summary>
     <Fact>
     Public Sub MergeDownloadedFilesJoinsTheYahooFilesPerItem()
@@ -155,32 +156,16 @@ Public Class OtherJobsTests
         Assert.StartsWith(String.Join(vbTab, {"Y-1001", "2", "SKU-B", "1", "7.00", "Color", "Red", "SKU-B", "Gadget", "12/01/2026", "Jane", "Doe", "OR", "Hello", ""}), lines(2))
         Dim pos = XElement.Load(Path.Combine(ProgramRun.DataDir, "QBPOS-My Store.xml"))
         Assert.Contains(pos.Elements("SalesOrderRet"), Function(o) String.Join(" ", o.Elements("SalesOrderItemRet").Select(Function(l) l.Element("ALU").Value & " " & l.Element("Qty").Value)) = "SKU-A 2 SKU-B 1")
-    End Sub
-
-    ''' <summary>A second Merge Downloaded Files in the same session, on a products file of 16,400 products, merges as the first did.</summary>
-    <Fact>
-    Public Sub MergeDownloadedFilesMergesAgainInTheSameSession()
-        ProgramRun.Start()
-        ProgramRun.AddItems("SKU-A", "SKU-B")
-        Interfaces("Yahoo Shop|Yahoo|")
-        Dim dir = ProgramRun.OnUi(Function() CommonM.Pth).Replace("\", "/")
-        IO.File.Delete(ProgramRun.OnUi(Function() CommonM.MapPath).Replace("\", "/") & "Yahoo Shop.Map")
-        IO.File.WriteAllText(dir & "orders.txt", "Order ID,Date,Bill First Name,Bill Last Name,Ship State" & vbCrLf & "Y-2001,12/01/2026,Jane,Doe,OR" & vbCrLf)
-        IO.File.WriteAllText(dir & "items.txt", "Order ID,Line ID,Product ID,Quantity,Unit Price" & vbCrLf & "Y-2001,1,SKU-B,1,7.00" & vbCrLf)
-        IO.File.WriteAllText(dir & "options.txt", "Order ID,Line ID,Option Name,Option Value" & vbCrLf & "Y-2001,1,Color,Red" & vbCrLf)
-        IO.File.WriteAllText(dir & "CustomFields.txt", "Order ID,Gift Message" & vbCrLf & "Y-2001,Hello" & vbCrLf)
-        IO.File.WriteAllText(dir & "Products.txt", "Product ID,Name" & vbCrLf & String.Concat(Enumerable.Range(1, 16400).Select(Function(n) "P-" & n & ",Product " & n & vbCrLf)) & "SKU-B,Gadget" & vbCrLf)
+        ' Two merges more in the same session, on a products file of 16,400 products more, join as the first did.
+        IO.File.WriteAllText(dir & "Products.txt", "Product ID,Name" & vbCrLf & String.Concat(Enumerable.Range(1, 16400).Select(Function(n) "P-" & n & ",Product " & n & vbCrLf)) & "SKU-A,Widget" & vbCrLf & "SKU-B,Gadget" & vbCrLf)
         For Each run In {1, 2}
             For Each f In Directory.GetFiles(dir, "YahooCombined_*.txt")
                 IO.File.Delete(f)
             Next
-            ProgramRun.OnUi(Sub()
-                                aaaBase.FormMain.txtPattern.Text = "orders.txt"
-                                Click(aaaBase.FormMain.cmdMergeDownloadedFiles)
-                            End Sub)
+            ProgramRun.OnUi(Sub() Click(aaaBase.FormMain.cmdMergeDownloadedFiles))
         Next
-        Dim lines = IO.File.ReadAllLines(Directory.GetFiles(dir, "YahooCombined_*.txt").Single())
-        Assert.StartsWith(String.Join(vbTab, {"Y-2001", "1", "SKU-B", "1", "7.00", "Color", "Red", "SKU-B", "Gadget", "12/01/2026", "Jane", "Doe", "OR", "Hello", ""}), lines(1))
+        lines = IO.File.ReadAllLines(Directory.GetFiles(dir, "YahooCombined_*.txt").Single())
+        Assert.StartsWith(String.Join(vbTab, {"Y-1001", "2", "SKU-B", "1", "7.00", "Color", "Red", "SKU-B", "Gadget", "12/01/2026", "Jane", "Doe", "OR", "Hello", ""}), lines(2))
     End Sub
 
     ''' <summary>CustomCart{File2Merge}: Import File on the order file joins each item row of its "B" file with its order.</summary>
