@@ -274,70 +274,45 @@ Public Class OtherJobsTests
         End Try
     End Sub
 
-    ''' <summary>With the interface's criterion Custom Field(Color) NE RED, the upload sends an item that has no such value.</summary>
-    <Fact>
-    Public Sub UploadWithANotEqualCriterionSendsTheItemNotMatched()
-        ProgramRun.Start()
-        Dim data = Path.Combine(ProgramRun.DataDir, "carts-ne")
-        Directory.CreateDirectory(data)
-        IO.File.WriteAllText(Path.Combine(data, "items.json"), "{""ProductCart"": [{""ItemCode"": ""UPN-1"", ""QtyOH"": 5}]}")
-        Dim carts = StartCarts(data)
-        Dim u = VelmeLor.My.MyProject.Forms.frmWebUpload
-        Try
-            QBPOSRequest("<ItemInventoryAddRq><ItemInventoryAdd><ItemType t=""ENItemType"">itInventory</ItemType><Desc1>UPN-1</Desc1><ALU>UPN-1</ALU><QuantityOnHand t=""Double"">7</QuantityOnHand></ItemInventoryAdd></ItemInventoryAddRq>")
-            Interfaces("Ne Shop|ProductCart{API}|http://127.0.0.1:" & CartPort & "/ne/gateway.asp")
-            ProgramRun.OnUi(Sub()
-                                Assert.True(u.Logical_Form_Load())
-                                u.chkUploadAddItemsActive.Checked = False
-                                u.optUpLoadAllItems.Checked = True
-                                u.chkUpdateAutoActiveItems(0).Checked = True
-                                u.cboInventoryCriteriaFld(0).Text = "Custom Field(Color)"
-                                u.cboInventoryCriteriaOp(0).Text = "NE"
-                                u.txtInventoryCriteriaVal(0).Text = "RED"
-                                Click(u.cmdDoUpdateThisStoreItems(0))
-                            End Sub)
-            Assert.Contains("UPN-1", Requests(data))
-        Finally
-            ProgramRun.OnUi(Sub()
-                                u.cboInventoryCriteriaFld(0).Text = ""
-                                u.txtInventoryCriteriaVal(0).Text = ""
-                            End Sub)
-            carts.Kill()
-        End Try
-    End Sub
-
     ''' <summary>
-    ''' With the interface's criterion Qty GT 12 and department GEN excluded, the upload sends the item of
-    ''' 13 on hand with its quantity, and neither the item of 5 nor the item of GEN.
+    ''' The interface's criterion on the upload: with Qty GT 12 and department GEN excluded, the item of 13
+    ''' on hand is sent with its quantity, and neither the items of 5 and 7 nor the item of GEN; with
+    ''' Custom Field(Color) NE RED, the item that has no such value is sent.
     ''' </summary>
     <Fact>
-    Public Sub UploadWithAQtyCriterionSendsTheItemsAboveOutsideTheExcludedDepartment()
+    Public Sub UploadWithACriterionSendsTheItemsThatQualify()
         ProgramRun.Start()
-        Dim data = Path.Combine(ProgramRun.DataDir, "carts-qty")
+        Dim data = Path.Combine(ProgramRun.DataDir, "carts-crit")
         Directory.CreateDirectory(data)
-        IO.File.WriteAllText(Path.Combine(data, "items.json"), "{""ProductCart"": [{""ItemCode"": ""UPQ-1"", ""QtyOH"": 5}, {""ItemCode"": ""UPQ-2"", ""QtyOH"": 5}, {""ItemCode"": ""UPQ-3"", ""QtyOH"": 0}]}")
+        IO.File.WriteAllText(Path.Combine(data, "items.json"), "{""ProductCart"": [{""ItemCode"": ""UPQ-1"", ""QtyOH"": 5}, {""ItemCode"": ""UPQ-2"", ""QtyOH"": 5}, {""ItemCode"": ""UPQ-3"", ""QtyOH"": 0}, {""ItemCode"": ""UPN-1"", ""QtyOH"": 5}]}")
         Dim carts = StartCarts(data)
         Dim u = VelmeLor.My.MyProject.Forms.frmWebUpload
+        Dim Upload = Sub(pFld As String, pOp As String, pVal As String, pExcludeDepts As String)
+                         ProgramRun.OnUi(Sub()
+                                             Assert.True(u.Logical_Form_Load())
+                                             u.chkUploadAddItemsActive.Checked = False
+                                             u.optUpLoadAllItems.Checked = True
+                                             u.chkUpdateAutoActiveItems(0).Checked = True
+                                             u.txtExcludeItemDepts.Text = pExcludeDepts
+                                             u.cboInventoryCriteriaFld(0).Text = pFld
+                                             u.cboInventoryCriteriaOp(0).Text = pOp
+                                             u.txtInventoryCriteriaVal(0).Text = pVal
+                                             Click(u.cmdDoUpdateThisStoreItems(0))
+                                         End Sub)
+                     End Sub
         Try
-            For Each item In {"UPQ-1|13|", "UPQ-2|13|<DepartmentCode>GEN</DepartmentCode>", "UPQ-3|5|"}
+            For Each item In {"UPQ-1|13|", "UPQ-2|13|<DepartmentCode>GEN</DepartmentCode>", "UPQ-3|5|", "UPN-1|7|"}
                 Dim f = item.Split("|"c)
                 QBPOSRequest("<ItemInventoryAddRq><ItemInventoryAdd><ItemType t=""ENItemType"">itInventory</ItemType><Desc1>" & f(0) & "</Desc1><ALU>" & f(0) & "</ALU>" & f(2) & "<QuantityOnHand t=""Double"">" & f(1) & "</QuantityOnHand></ItemInventoryAdd></ItemInventoryAddRq>")
             Next
-            Interfaces("Qty Shop|ProductCart{API}|http://127.0.0.1:" & CartPort & "/qty/gateway.asp")
-            ProgramRun.OnUi(Sub()
-                                Assert.True(u.Logical_Form_Load())
-                                u.chkUploadAddItemsActive.Checked = False
-                                u.optUpLoadAllItems.Checked = True
-                                u.chkUpdateAutoActiveItems(0).Checked = True
-                                u.txtExcludeItemDepts.Text = "GEN"
-                                u.cboInventoryCriteriaFld(0).Text = "Qty"
-                                u.cboInventoryCriteriaOp(0).Text = "GT"
-                                u.txtInventoryCriteriaVal(0).Text = "12"
-                                Click(u.cmdDoUpdateThisStoreItems(0))
-                            End Sub)
+            Interfaces("Crit Shop|ProductCart{API}|http://127.0.0.1:" & CartPort & "/crit/gateway.asp")
+            Upload("Qty", "GT", "12", "GEN")
             Assert.Contains("<ItemCode>UPQ-1</ItemCode><QtyOH>13</QtyOH>", Requests(data))
-            Assert.DoesNotContain("<ItemCode>UPQ-2</ItemCode>", Requests(data))
-            Assert.DoesNotContain("<ItemCode>UPQ-3</ItemCode>", Requests(data))
+            For Each NotSent In {"UPQ-2", "UPQ-3", "UPN-1"}
+                Assert.DoesNotContain("<ItemCode>" & NotSent & "</ItemCode>", Requests(data))
+            Next
+            Upload("Custom Field(Color)", "NE", "RED", "")
+            Assert.Contains("<ItemCode>UPN-1</ItemCode>", Requests(data))
         Finally
             ProgramRun.OnUi(Sub()
                                 u.txtExcludeItemDepts.Text = ""
