@@ -327,33 +327,27 @@ Public Class SoapCartTests
         Assert.Equal({"CA-CUP 3"}, RestCartTests.ReceiptLines("NoDelay"))
     End Sub
 
-    ''' <summary>Reset Database Flags on an order range, answered "not to import": each order is marked exported.</summary>
+    ''' <summary>
+    ''' Reset Database Flags on an order range, answered "not to import": a range whose first order the store
+    ''' has not is not reported successful; a range of the store's orders has each order marked exported.
+    ''' </summary>
     <Fact>
     Public Sub ChannelAdvisorResetMarksTheRangeExported()
         UseChannelAdvisor()
         ProgramRun.Answers.Insert(0, New KeyValuePair(Of String, String)("Is this to RESET Exported flag", "No"))
-        InDownloadDialog(Sub(W)
-                             W.optOrderRange(0).Checked = True
-                             W.txtFromOrder(0).Text = "4501"
-                             W.txtToOrder(0).Text = "4502"
-                             Click(W.cmdDataBaseReset)
-                         End Sub)
+        Dim Reset = Sub(pFromOrder As String)
+                        InDownloadDialog(Sub(W)
+                                             W.optOrderRange(0).Checked = True
+                                             W.txtFromOrder(0).Text = pFromOrder
+                                             W.txtToOrder(0).Text = "4502"
+                                             Click(W.cmdDataBaseReset)
+                                         End Sub)
+                    End Sub
+        Reset("4500")
+        Assert.DoesNotContain("successful", ProgramRun.OnUi(Function() aaaBase.FormWebDownload.lblMsg.Text))
+        Reset("4501")
         Assert.Equal("Exported", ServerRecord("orders", "ChannelAdvisor", "OrderID", "4501")("ExportState").ToString)
         Assert.Equal("Exported", ServerRecord("orders", "ChannelAdvisor", "OrderID", "4502")("ExportState").ToString)
-    End Sub
-
-    ''' <summary>Reset Database Flags on a range whose first order the store has not: the reset is not reported successful.</summary>
-    <Fact>
-    Public Sub ChannelAdvisorResetOfARangeWithAnUnknownOrderIsNotReportedSuccessful()
-        UseChannelAdvisor()
-        ProgramRun.Answers.Insert(0, New KeyValuePair(Of String, String)("Is this to RESET Exported flag", "No"))
-        InDownloadDialog(Sub(W)
-                             W.optOrderRange(0).Checked = True
-                             W.txtFromOrder(0).Text = "4500"
-                             W.txtToOrder(0).Text = "4502"
-                             Click(W.cmdDataBaseReset)
-                         End Sub)
-        Assert.DoesNotContain("successful", ProgramRun.OnUi(Function() aaaBase.FormWebDownload.lblMsg.Text))
     End Sub
 
     ''' <summary>Reset Database Flags on one client order identifier that is no number: that order is marked exported.</summary>
