@@ -687,7 +687,7 @@ L1:
             ' values are written into it.
             B = ShopifyHouseKeeper()
 
-            If Val(.txtLimitRecords(ThisStoreNdx).Text) <> 0 OrElse Val(.txtLimitRecords(ThisStoreNdx).Text) < 1 Then
+            If Val(.txtLimitRecords(ThisStoreNdx).Text) = 0 OrElse Val(.txtLimitRecords(ThisStoreNdx).Text) < 1 Then
                 .txtLimitRecords(ThisStoreNdx).Text = "250"
             End If
 

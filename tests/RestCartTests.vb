@@ -51,12 +51,14 @@ Public Class RestCartTests
 
     ''' <summary>
     ''' Download Orders, then in the download dialog "No parameters" (or the order range "from-to") and
-    ''' DownLoad and Import, as a user clicks them. Returns the file that was downloaded (FileToImport).
+    ''' DownLoad and Import, as a user clicks them, with the record limit typed in when one is given.
+    ''' Returns the file that was downloaded (FileToImport).
     ''' </summary>
-    Private Shared Function DownloadAndImport(Optional orderRange As String = "") As String
+    Private Shared Function DownloadAndImport(Optional orderRange As String = "", Optional limit As String = "") As String
         Dim file As String = ""
         InDownloadDialog(Sub(d)
                              d.optNoParms(0).Checked = orderRange = ""
+                             If limit <> "" Then d.txtLimitRecords(0).Text = limit
                              If orderRange <> "" Then
                                  d.optOrderRange(0).Checked = True
                                  d.txtFromOrder(0).Text = orderRange.Split("-"c)(0)
@@ -359,7 +361,10 @@ Public Class RestCartTests
              ""line_items"": [{""sku"": ""SH-BELT"", ""title"": ""Belt"", ""quantity"": 1, ""price"": ""8.00""}]}]"))
         ProgramRun.AddItems("SH-BAG=0", "SH-BELT=0")
         SetUpInterface("Shopify{API}", "Shop", ShopifyStore, "", "shtoken")
-        Dim file = DownloadAndImport()
+        Dim before = CartServerRun.Log().Length
+        Dim file = DownloadAndImport(limit:="50")
+        ' The pages are asked for with the record limit the user typed.
+        Assert.Contains("limit=50&", CartServerRun.Log().Substring(before))
         Assert.Equal(3, IO.File.ReadAllLines(file).Length)
         Assert.Equal({"SH-BAG 2"}, ReceiptLines("Marsh"))
         Assert.Equal({"SH-BELT 1"}, ReceiptLines("Nash"))
