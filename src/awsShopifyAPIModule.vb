@@ -569,8 +569,7 @@ L2:
 
         storeURL = FormStores.txtBaseURL(ThisStoreNdx).Text
 
-        ' sAR and sarCnt are shared, not local; ShopifyAPIGet reads what this Split leaves in
-        ' them.
+        ' sAR and sarCnt are shared, not local.
         sAR = Split(storeURL, ".")
 
         sarCnt = UBound(sAR)
@@ -840,9 +839,9 @@ L1:
                 Kill(TheFFN)
             End If
 
-            ' tempFN is built from the shared sAR and sarCnt as the last Split left them: the last
-            ' element gets a "~" prefix and the elements are joined with "\". The polling loop
-            ' watches this file's size.
+            ' tempFN is FileToImport split at "\": the last element gets a "~" prefix and the
+            ' elements are joined with "\". The polling loop watches this file's size.
+            sAR = Split(FileToImport, "\") : sarCnt = UBound(sAR)
             If sarCnt > 0 Then
                 sAR(sarCnt) = "~" & sAR(sarCnt)
                 tempFN = Join(sAR, "\")
