@@ -871,10 +871,11 @@ L0:
         WhereAT = "weltaVio GO, file2=" & FileToImport
         If My.Computer.FileSystem.FileExists(TheFFN) Then Kill(TheFFN)
 
-        ' hdng is built from the shared sAR and sarCnt, as last set by TheURLReplaces or by
-        ' the status split at the end of a previous run. The last element gets a "~" prefix
-        ' and the parts are joined with "\". Any file at that path is deleted here; the wait
-        ' loop later watches the path and its size to see whether the file is still growing.
+        ' hdng is FileToImport split at "\" into the shared sAR and sarCnt. The last element
+        ' gets a "~" prefix and the parts are joined with "\". Any file at that path is deleted
+        ' here; the wait loop later watches the path and its size to see whether the file is
+        ' still growing.
+        sAR = Split(FileToImport, "\") : sarCnt = UBound(sAR)
         If sarCnt > 0 Then '' Remove file name from folder name just in case path has file name in it
             sAR(sarCnt) = "~" & sAR(sarCnt)
             hdng = Join(sAR, "\")
@@ -1715,8 +1716,9 @@ L1:
 
         TheFFN = FileToImport
         If My.Computer.FileSystem.FileExists(TheFFN) Then Kill(TheFFN)
-        ' The same "~"-prefixed path as in weltaVioGetOrders, built from the shared sAR, is
+        ' The same "~"-prefixed path as in weltaVioGetOrders, built from FileToImport, is
         ' deleted before the request is sent.
+        sAR = Split(FileToImport, "\") : sarCnt = UBound(sAR)
         If sarCnt > 0 Then '' Remove file name from folder name just in case path has file name in it
             sAR(sarCnt) = "~" & sAR(sarCnt)
             ee3 = Join(sAR, "\")
