@@ -242,9 +242,10 @@ Module XMLGenericAPIs
 
         TheFFN = FileToImport
         If SysFileObj.FileExists(TheFFN) Then Kill(TheFFN)
-        ' LogDir is rebuilt from the shared sAR array by prefixing "~" to its last element and
-        ' joining with backslashes. For example {"C:", "Data", "out.txt"} gives
+        ' LogDir is FileToImport split at "\" into the shared sAR array, with "~" prefixed to its
+        ' last element and joined with backslashes. For example {"C:", "Data", "out.txt"} gives
         ' "C:\Data\~out.txt". The wait loop watches that file's size.
+        sAR = Split(FileToImport, "\") : sarCnt = UBound(sAR)
         If sarCnt > 0 Then
             sAR(sarCnt) = "~" & sAR(sarCnt)
             LogDir = Join(sAR, "\")
@@ -735,8 +736,9 @@ ErrHandler:
             FileToImport = DataPath & "LorveTorDownload" & FormStores.cboStoreCurrent.Text & timestart & ".tdt"
             TheFFN = DataPath & FileToImport
             If SysFileObj.FileExists(TheFFN) Then Kill(TheFFN)
-            ' Same LogDir derivation from the shared sAR as in XMLGenericGetOrders: "~" is
+            ' Same LogDir derivation from FileToImport as in XMLGenericGetOrders: "~" is
             ' prefixed to the last element, which is then joined with backslashes.
+            sAR = Split(FileToImport, "\") : sarCnt = UBound(sAR)
             If sarCnt > 0 Then
                 sAR(sarCnt) = "~" & sAR(sarCnt)
                 LogDir = Join(sAR, "\")
