@@ -342,19 +342,19 @@ Partial Module awsChannelAdvisorsStuff
     ''' in CAV7TOKClientIdentiferXMLCon.
     ''' </summary>
     Const CAV7TOKOrderIDListXMLCon = "<web:orderIDList><web:int>%OrderID%</web:int>" + vbCrLf + "</web:orderIDList>" + vbCrLf
-    Const CAV7KWClientOrderIDXMLCon = "<web.string>%ClientMarketPlaceOrderId%</web.string>" + vbCrLf
+    Const CAV7KWClientOrderIDXMLCon = "<web:string>%ClientMarketPlaceOrderId%</web:string>" + vbCrLf
     ''' <summary>
     ''' Taken out of a built request by an exact text match. If any character differs from the same
     ''' part of CAV7TOKCon, placeholders included, the removal silently changes nothing.
     ''' </summary>
-    Const CAV7TOKClientIdentiferXMLCon = "<web:clientOrderIdentifierList><web.string>%ClientMarketPlaceOrderId%</web.string>" + vbCrLf +
+    Const CAV7TOKClientIdentiferXMLCon = "<web:clientOrderIdentifierList><web:string>%ClientMarketPlaceOrderId%</web:string>" + vbCrLf +
                                         "</web:clientOrderIdentifierList>" + vbCrLf
     ''' <summary>
     ''' Covers both the order-ID list and the client identifier list. It is removed before
     ''' CAV7TOKClientIdentiferXMLCon, so when both lists are still intact they go out as one block.
     ''' </summary>
     Const CAV7TOKOrderListXMLCon = "<web:orderIDList><web:int>%OrderID%</web:int>" + vbCrLf + "</web:orderIDList>" + vbCrLf +
-                                   "<web:clientOrderIdentifierList><web.string>%ClientMarketPlaceOrderId%</web.string>" + vbCrLf +
+                                   "<web:clientOrderIdentifierList><web:string>%ClientMarketPlaceOrderId%</web:string>" + vbCrLf +
                                    "</web:clientOrderIdentifierList>" + vbCrLf
     ''' <summary>
     ''' A complete SetOrdersExportStatus request for one order. It fills both the numeric-ID list
@@ -369,7 +369,7 @@ Partial Module awsChannelAdvisorsStuff
                               "<web:accountID>%AccntIdKW%</web:accountID>  " + vbCrLf +
                               "<web:orderIDList><web:int>%OrderID%</web:int>" + vbCrLf +
                               "</web:orderIDList>" + vbCrLf +
-                               "<web:clientOrderIdentifierList><web.string>%ClientMarketPlaceOrderId%</web.string>" + vbCrLf +
+                               "<web:clientOrderIdentifierList><web:string>%ClientMarketPlaceOrderId%</web:string>" + vbCrLf +
                                "</web:clientOrderIdentifierList>" + vbCrLf +
                                vbCrLf +
                               "<web:markAsExported>true</web:markAsExported>" + vbCrLf +

@@ -328,6 +328,44 @@ Public Class SoapCartTests
     End Sub
 
     ''' <summary>
+    ''' The download under API version v7, with the imported orders flagged and the client order identifier
+    ''' mapped: each imported order is marked exported by its ID and by its client identifier, a string of the
+    ''' web services' namespace.
+    ''' </summary>
+    <Fact>
+    Public Sub ChannelAdvisorV7ImportMarksTheOrdersExportedByTheirClientIdentifier()
+        UseChannelAdvisor()
+        ProgramRun.AddItems("CA-CUP=0")
+        Dim MapFile = ProdFile(Path.Combine("MAPs", "ChannelAdvisors.Map"))
+        Dim Map = IO.File.ReadAllText(MapFile)
+        IO.File.AppendAllText(MapFile, "ClientMarketPlaceOrderId" & vbTab & "ClientOrderIdentifier" & vbLf)
+        Dim Version = ProgramRun.OnUi(Function() aaaBase.FormSettings.cboAPIVersionCA.Text)
+        ProgramRun.OnUi(Sub()
+                            aaaBase.FormSettings.cboAPIVersionCA.Text = "v7"
+                            aaaBase.FormWebDownload.chkSQLTransOK(0).Checked = True
+                            aaaBase.FormWebDownload.txtTrnsOKSQLStringFFN(0).Text = "Dummy.cmd"
+                        End Sub)
+        Dim Before = CartServerRun.Log().Length
+        Try
+            InDownloadDialog(Sub(W)
+                                 W.optLastOrderDate(0).Checked = True
+                                 W.dtpFromLast(0).Value = Today.AddDays(-10)
+                                 Click(W.cmdGoAndImport)
+                             End Sub)
+        Finally
+            IO.File.WriteAllText(MapFile, Map)
+            ProgramRun.OnUi(Sub()
+                                aaaBase.FormSettings.cboAPIVersionCA.Text = Version
+                                aaaBase.FormWebDownload.chkSQLTransOK(0).Checked = False
+                            End Sub)
+        End Try
+        Dim Calls = CartServerRun.Log().Substring(Before)
+        Assert.Contains("<web:clientOrderIdentifierList><web:string>4501</web:string>", Calls)
+        Assert.Contains("<web:clientOrderIdentifierList><web:string>4502</web:string>", Calls)
+        Assert.Equal("Exported", ServerRecord("orders", "ChannelAdvisor", "OrderID", "4502")("ExportState").ToString)
+    End Sub
+
+    ''' <summary>
     ''' Reset Database Flags on an order range, answered "not to import": a range whose first order the store
     ''' has not is not reported successful; a range of the store's orders has each order marked exported.
     ''' </summary>
