@@ -171,7 +171,7 @@ Partial Module awsChannelAdvisorsStuff
     ''' Opens an envelope under the soap: prefix. It must be closed with SoapEnd, not SoapEnvEnd,
     ''' because the closing tags have to carry the same prefix.
     ''' </summary>
-    Public Const SoapBegin = "<?xml version=""1.0"" encoding="":utf-8""?><soap:Envelope xmlns:xsi=""http://www.w3.org/2001/XMLSchema-instance"" xmlns:xsd=""http://www.w3.org/2001/XMLSchema"" xmlns:soap=""http://schemas.xmlsoap.org/soap/envelope/""><soap:Body>"
+    Public Const SoapBegin = "<?xml version=""1.0"" encoding=""utf-8""?><soap:Envelope xmlns:xsi=""http://www.w3.org/2001/XMLSchema-instance"" xmlns:xsd=""http://www.w3.org/2001/XMLSchema"" xmlns:soap=""http://schemas.xmlsoap.org/soap/envelope/""><soap:Body>"
     ''' <summary>
     ''' Fragments for building tags from names. For example, "&lt;" + "web:GetOrderList" + "&gt;"
     ''' gives the same text as GetOrderListStartTag, and "&lt;" + name + "/&gt;" gives an empty
