@@ -189,7 +189,7 @@ ErrorHandler1:
     '--------------------------------------------------------------
     '   SoapProductStockBuild - builds XML product stock segment
     '--------------------------------------------------------------
-    Public Const SoapProductStockArrayBegin As String = "<ProductStock><ProductCode>string</ProductCode><Stock>int</Stock></ProductStock>"
+    Public Const SoapProductStockArrayBegin As String = "<StockArray><ProductStock><ProductCode>string</ProductCode><Stock>int</Stock></ProductStock>"
     ''' <summary>
     ''' This closing tag is appended after the stock template has passed through
     ''' SoapProductStockReplace.
