@@ -14,9 +14,9 @@ Imports System.Web
 Partial Module awsChannelAdvisorsStuff
     ''' <summary>
     ''' Returns True once the reply has been read through to the item stage, and False when the
-    ''' request never started, on a fault reply, on a stop request, or after the error handler gives
-    ''' up. Each filled slot of pOutItemResultsAR holds one tab-separated line: SKU, result, new
-    ''' quantity and reason.
+    ''' request never started, on a fault or unreadable reply, on a stop request, or after the error
+    ''' handler gives up. Each filled slot of pOutItemResultsAR holds one tab-separated line: SKU,
+    ''' result, new quantity and reason.
     ''' </summary>
     Public Function CACheckItemResults(ByRef pOutXMLResponse As String,
                                       Optional pNoDataString As String = "",
@@ -141,6 +141,9 @@ Partial Module awsChannelAdvisorsStuff
         End If
 
         xmlStr = pXMLHTTPObj.responseText
+        ' A reply whose reading raised an error skipped by Resume Next ends the call, as a failed
+        ' status read does.
+        If Ern <> 0 Then pOutXMLResponse = "Failed " & Erd : pOutFaultMessage = Erd : pOutReason = Ern & " " & Erd : GoTo wrapup
 
         ' Logs when the body ends with neither the envelope closing tag plus line break nor the
         ' bare tag; parsing continues either way.
@@ -450,8 +453,9 @@ Err999:
         End If
 
 
-        ' An error with this number whose text contains "Unspecified error" is ignored, and
-        ' execution continues at the next statement.
+        ' An error with this number whose text contains "Unspecified error" is skipped, and
+        ' execution continues at the next statement. Skipped on reading the status or the reply,
+        ' it ends the call through the Ern checks there.
         If Ern = -2147467259 Then
             If Erd.Contains("Unspecified error") Then
                 Resume Next
