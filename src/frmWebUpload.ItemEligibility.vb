@@ -181,12 +181,12 @@ ErrHand:
         Else
             Dim TestValue As String = "", TestValueStr As String = ""
             Dim IsNumericCriteria As Boolean = False, TestValueNum As Double = 0
-            ' Field names are compared in upper case. The text fields only load TestValue here.
-            ' NUMBER and QTY run the numeric test at once and leave on failure.
+            ' Field names are compared in upper case. The text fields load TestValue and the operator
+            ' for the text test below. NUMBER and QTY run the numeric test at once and leave on failure.
             Select Case UCase$(StoreCriteriaFldStr)
-                Case "ALU" : TestValue = ItemChangedALUAR(pItemChangedPtr)
-                Case "ITEM NAME (DESC1)" : TestValue = ItemChangedDesc1AR(pItemChangedPtr)
-                Case "DESC (DESC2)" : TestValue = ItemChangedDesc2AR(pItemChangedPtr)
+                Case "ALU" : TestValue = ItemChangedALUAR(pItemChangedPtr) : TestValueStr = StoreCriteriaOpStr
+                Case "ITEM NAME (DESC1)" : TestValue = ItemChangedDesc1AR(pItemChangedPtr) : TestValueStr = StoreCriteriaOpStr
+                Case "DESC (DESC2)" : TestValue = ItemChangedDesc2AR(pItemChangedPtr) : TestValueStr = StoreCriteriaOpStr
                 Case "NUMBER"
                     IsNumericCriteria = True : TestValueNum = Val(ItemChangedItemNoAR(pItemChangedPtr))
                     If (Not IsItemEligibleGenericNum(TestValueNum, StoreCriteriaStr, StoreCriteriaOpStr, pOutReason)) Then
@@ -199,8 +199,8 @@ ErrHand:
                     If (Not IsItemEligibleGenericNum(TestValueNum, StoreCriteriaStr, StoreCriteriaOpStr, pOutReason)) Then
                         GoTo NotEligible
                     End If
-                Case "VENDOR CODE" : TestValue = ItemChangedVendorCodeAR(pItemChangedPtr)
-                Case "VENDOR COMPANY" : TestValue = ItemChangedVendorCompanyAR(pItemChangedPtr)
+                Case "VENDOR CODE" : TestValue = ItemChangedVendorCodeAR(pItemChangedPtr) : TestValueStr = StoreCriteriaOpStr
+                Case "VENDOR COMPANY" : TestValue = ItemChangedVendorCompanyAR(pItemChangedPtr) : TestValueStr = StoreCriteriaOpStr
             End Select
             If TestValueStr <> "" Then
                 IsNumericCriteria = True
@@ -208,10 +208,10 @@ ErrHand:
                     GoTo NotEligible
                 End If
             End If
-            ' Fields that are not numeric are tested as custom fields, once for each non-empty
-            ' value entry. The first entry for which IsItemEligibleByCFByEComm returns True makes
-            ' the item qualify. Vendor fields and any field starting with Q have empty branches
-            ' and decide nothing here.
+            ' Fields that are neither numeric nor a text field above are tested as custom fields, once
+            ' for each non-empty value entry. The first entry for which IsItemEligibleByCFByEComm
+            ' returns True makes the item qualify. Vendor fields and any field starting with Q have
+            ' empty branches and decide nothing here.
             If Not IsNumericCriteria Then
                 For Each Crit In StoreCritValsAR
                     If Crit <> "" Then
@@ -253,7 +253,7 @@ ErrHand:
                 End If
             End If
             fnDebug("IIFFWU B4, fall thru ", 5, False, True, True, False, False, 100000, 10000000L)
-            ' An item that passed the NUMBER or QTY test falls through here and qualifies.
+            ' An item that passed the NUMBER, QTY or text field test falls through here and qualifies.
             If Not IsNumericCriteria Then GoTo ExitFunc
             IsItemFlaggedForWebUpdateByEComm = True
 ' NotEligible sits inside the Else block. A jump here skips the rest of it and returns whatever

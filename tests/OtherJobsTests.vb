@@ -276,8 +276,9 @@ Public Class OtherJobsTests
 
     ''' <summary>
     ''' The interface's criterion on the upload: with Qty GT 12 and department GEN excluded, the item of 13
-    ''' on hand is sent with its quantity, and neither the items of 5 and 7 nor the item of GEN; with
-    ''' Custom Field(Color) NE RED, the item that has no such value is sent.
+    ''' on hand is sent with its quantity, and neither the items of 5 and 7 nor the item of GEN; with ALU
+    ''' EQ UPQ-3, that item is sent and not the others; with Custom Field(Color) NE RED, the item that
+    ''' has no such value is sent.
     ''' </summary>
     <Fact>
     Public Sub UploadWithACriterionSendsTheItemsThatQualify()
@@ -309,6 +310,11 @@ Public Class OtherJobsTests
             Upload("Qty", "GT", "12", "GEN")
             Assert.Contains("<ItemCode>UPQ-1</ItemCode><QtyOH>13</QtyOH>", Requests(data))
             For Each NotSent In {"UPQ-2", "UPQ-3", "UPN-1"}
+                Assert.DoesNotContain("<ItemCode>" & NotSent & "</ItemCode>", Requests(data))
+            Next
+            Upload("ALU", "EQ", "UPQ-3", "")
+            Assert.Contains("<ItemCode>UPQ-3</ItemCode>", Requests(data))
+            For Each NotSent In {"UPQ-2", "UPN-1"}
                 Assert.DoesNotContain("<ItemCode>" & NotSent & "</ItemCode>", Requests(data))
             Next
             Upload("Custom Field(Color)", "NE", "RED", "")
