@@ -289,6 +289,7 @@ ErrHand2:
         pOutReason = ""
         If pStoreNdx < 0 Then pStoreNdx = ThisStoreNdx
         Dim StoreCriteriaFldStr As String = cboInventoryCriteriaFld.Item(pStoreNdx).Text
+        Dim StoreCriteriaOpStr As String = UCase(Trim$(cboInventoryCriteriaOp.Item(pStoreNdx).Text))
         If StoreCriteriaFldStr = "" OrElse txtInventoryCriteriaVal.Item(pStoreNdx).Text = "" Then
             pOutReason = "no criteria"
             GoTo ResetExit
@@ -297,24 +298,24 @@ ErrHand2:
         For Each Crit As String In StoreCritValsAR
             ' Val("") is 0, so an empty entry is compared as zero.
             D = Val(Crit)
-            If StoreCriteriaFldStr = "EQ" Then
+            If StoreCriteriaOpStr = "EQ" Then
                 If pQtyDbl = D Then
                     GoTo ResetExit
                 End If
-            ElseIf StoreCriteriaFldStr = "NE" Then
-            ElseIf StoreCriteriaFldStr = "LT" Then
+            ElseIf StoreCriteriaOpStr = "NE" Then
+            ElseIf StoreCriteriaOpStr = "LT" Then
                 If D < pQtyDbl Then
                     GoTo ResetExit
                 End If
-            ElseIf StoreCriteriaFldStr = "LE" Then
+            ElseIf StoreCriteriaOpStr = "LE" Then
                 If D <= pQtyDbl Then
                     GoTo ResetExit
                 End If
-            ElseIf StoreCriteriaFldStr = "GT" Then
+            ElseIf StoreCriteriaOpStr = "GT" Then
                 If D > pQtyDbl Then
                     GoTo ResetExit
                 End If
-            ElseIf StoreCriteriaFldStr = "GE" Then
+            ElseIf StoreCriteriaOpStr = "GE" Then
                 If D >= pQtyDbl Then
                     GoTo ResetExit
                 End If
@@ -323,7 +324,7 @@ ErrHand2:
                 fnDebug("Is eligible for Qty Upload On Qty else " & StoreCriteriaFldStr, 5, False, True, True, False, False, 100000, 10000000L)
             End If
         Next
-        If StoreCriteriaFldStr = "NE" Then
+        If StoreCriteriaOpStr = "NE" Then
             GoTo ResetExit
         End If
 
