@@ -304,19 +304,19 @@ ErrHand2:
                 End If
             ElseIf StoreCriteriaOpStr = "NE" Then
             ElseIf StoreCriteriaOpStr = "LT" Then
-                If D < pQtyDbl Then
+                If pQtyDbl < D Then
                     GoTo ResetExit
                 End If
             ElseIf StoreCriteriaOpStr = "LE" Then
-                If D <= pQtyDbl Then
+                If pQtyDbl <= D Then
                     GoTo ResetExit
                 End If
             ElseIf StoreCriteriaOpStr = "GT" Then
-                If D > pQtyDbl Then
+                If pQtyDbl > D Then
                     GoTo ResetExit
                 End If
             ElseIf StoreCriteriaOpStr = "GE" Then
-                If D >= pQtyDbl Then
+                If pQtyDbl >= D Then
                     GoTo ResetExit
                 End If
             Else
