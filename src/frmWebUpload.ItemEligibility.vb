@@ -303,6 +303,9 @@ ErrHand2:
                     GoTo ResetExit
                 End If
             ElseIf StoreCriteriaOpStr = "NE" Then
+                If pQtyDbl = D Then
+                    GoTo ExitFunc
+                End If
             ElseIf StoreCriteriaOpStr = "LT" Then
                 If pQtyDbl < D Then
                     GoTo ResetExit
