@@ -73,7 +73,7 @@ Partial Public Class frmWebUpload
                     Dim TxtForDB As String
                     TxtForDB = ItemChangedDBIDAR(pItemChangedPtr)
                     fnDebug("Do Up Load, Getting Product ID, Item Changed DB ID AR=" & ItemChangedDBIDAR(pItemChangedPtr) & ", Item Changed Ptr=" & pItemChangedPtr & ", Item=" & TheItemName, 5, False, True, True, False, False, 100000, 10000000)
-                    If True Or ItemChangedDBIDAR(pItemChangedPtr) = "" Then
+                    If ItemChangedDBIDAR(pItemChangedPtr) = "" Then
 
                         If UpLoadSelectPtr < 0 Then
                             Msg = "SELECT sql missing to find productid from name " & vbCrLf & SQLString

@@ -300,6 +300,18 @@ Public Class OdbcTests
                         End Sub)
         Assert.Equal(7, CInt(Sql("SELECT products_quantity FROM products WHERE products_id = ?", 509)))
         Assert.DoesNotContain(ProgramRun.Messages.Skip(seen), Function(m) m.Contains("Err="))
+        ' The store's own command also sets the price: an item with no price in QBPOS keeps the cart's price.
+        Sql("ALTER TABLE products ADD final_price DECIMAL(15,4) NOT NULL DEFAULT 9.5")
+        Sql("INSERT INTO products (products_id, products_model, products_quantity) VALUES (?, ?, ?)", 508, "ODBCA-8", 40)
+        ProgramRun.OnUi(Sub() QBPOSCommon.QBPOSSessionManager.DoRequestsFromXMLString("<QBPOSXML><QBPOSXMLMsgsRq><ItemInventoryAddRq><ItemInventoryAdd><ItemType t=""ENItemType"">itInventory</ItemType><ALU>ODBCA-8</ALU><Desc1>ODBCA-8</Desc1><QuantityOnHand>4</QuantityOnHand></ItemInventoryAdd></ItemInventoryAddRq></QBPOSXMLMsgsRq></QBPOSXML>"))
+        Dim cmd = Path.Combine(ProdFolder, "SQL", "OdbcShopItemUpdate.SQL")
+        IO.File.WriteAllText(cmd, "SELECT products_id FROM products WHERE products_model = '%productcode%';" & vbLf & "UPDATE products SET products_quantity = %qtyoh% , %dbnameprice% = %price% WHERE products_id = %productid%;" & vbLf)
+        Try
+            ProgramRun.OnUi(Sub() aaaBase.FormWebUpload.DoUpload(False, 0, -3, -3, ""))
+        Finally
+            IO.File.Delete(cmd)
+        End Try
+        Assert.Equal({4D, 9.5D}, {CDec(Sql("SELECT products_quantity FROM products WHERE products_id = ?", 508)), CDec(Sql("SELECT final_price FROM products WHERE products_id = ?", 508))})
     End Sub
 
     ''' <summary>Download Items of an AceFlex{ODBC} interface, with the items SQL and map its user writes.</summary>
