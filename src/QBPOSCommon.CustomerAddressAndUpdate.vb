@@ -279,9 +279,9 @@ Partial Module QBPOSCommon
 
     ''' <summary>
     ''' Fills one customer add or modify object: it calls DoCustCommonAddr for the addresses, sets
-    ''' the phone, e-mail, name, type and salutation fields, works out a tax code from pTax and
-    ''' finishes with the credit card fields. Returns True when it reaches the end; runtime errors
-    ''' go to L0.
+    ''' the phone, e-mail, name, type and salutation fields, works out a tax code from pTax as the
+    ''' tax category and finishes with the credit card fields. Returns True when it reaches the
+    ''' end; runtime errors go to L0.
     ''' </summary>
     Public Function DoCustAddUpdate(ByVal pobj As Object, ByRef pBAddr1 As Object, Optional ByRef pTax As String = "", Optional ByRef pOutReason As String = "") As Boolean
         ' add one cx/supp pysically
@@ -322,8 +322,8 @@ Partial Module QBPOSCommon
 
         n = pTax
 
-        ' A tax code is chosen only when pTax is non-empty, Country equals "US" and DoingQBOE is
-        ' False; otherwise n keeps pTax.
+        ' A tax code is chosen, and set as the customer's tax category, only when pTax is non-empty,
+        ' Country equals "US" and DoingQBOE is False; otherwise the category is left as it is.
         If n <> "" And Country = US And DoingQBOE = False Then
             ' The truth of B picks the default: if B tests True, n becomes
             ' DefaultTaxableSalesTaxCode, otherwise it stays DefaultNonTaxableSalesTaxCode.
@@ -332,6 +332,7 @@ Partial Module QBPOSCommon
             If B Then
                 n = DefaultTaxableSalesTaxCode
             End If
+            QBPOSSetVal(pobj.TaxCategory, n, False, "", Nothing, 0, True)
         End If
         ' WhereAT marks the progress point reached, just before the credit card step.
         WhereAT = "CASCH - after CC 222"

@@ -176,6 +176,21 @@ Public Class ImportTests
         Assert.Equal("Net 30", QBPOSData().Elements("CustomerRet").Single(Function(c) c.Element("LastName")?.Value = "Termer").Element("TermsRef")?.Element("FullName")?.Value)
     End Sub
 
+    ''' <summary>With Update Customer on, a later order with tax of a customer added untaxed makes the customer taxable.</summary>
+    <Fact>
+    Public Sub CustomerUpdatedByAnOrderWithTaxGetsTheTaxableCategory()
+        Ready()
+        ProgramRun.OnUi(Sub() aaaBase.FormMain.chkUpdateCust.Checked = True)
+        Try
+            Assert.Contains("Orders=2,", Import("imp5851.csv", Heading & vbCrLf &
+                "5851,12/03/2026,Tad,Taxup,tad@example.com,555-0585,5 Levy Rd,Olean,NY,14760,IMP-CUP,Cup,1,6.00,0.00,,0.00,0.00,6.00,Visa," & vbCrLf &
+                "5852,12/03/2026,Tad,Taxup,tad@example.com,555-0585,5 Levy Rd,Olean,NY,14760,IMP-CUP,Cup,1,6.00,0.00,,0.50,0.00,6.50,Visa," & vbCrLf))
+        Finally
+            ProgramRun.OnUi(Sub() aaaBase.FormMain.chkUpdateCust.Checked = False)
+        End Try
+        Assert.Equal(QBPOSCommon.DefaultTaxableSalesTaxCode, QBPOSData().Elements("CustomerRet").Single(Function(c) c.Element("LastName")?.Value = "Taxup").Element("TaxCategory")?.Value)
+    End Sub
+
     ''' <summary>An .xml order file laid out with tab indents, as editors save it, is imported like one on a single line.</summary>
     <Fact>
     Public Sub XmlOrderFileIndentedWithTabsIsImported()
