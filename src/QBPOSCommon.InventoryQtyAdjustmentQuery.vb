@@ -466,8 +466,9 @@ ErrHndlr:
     End Function
     ''' <summary>
     ''' Finds a sales receipt through SalesReceiptQuerySub, passing pOrderId and Srl in the
-    ''' positions shown. On success it returns the first receipt's customer ListID in pListId. It
-    ''' returns False when the query fails or finds nothing, and pListId is then left unchanged.
+    ''' positions shown. On success it returns the first receipt's customer ListID in pListId ("" for
+    ''' a receipt without a customer). It returns False when the query fails or finds nothing, and
+    ''' pListId is then left unchanged.
     ''' </summary>
     Public Function SalesReceiptFindByComments(pOrderId As String,
                                                ByRef pListId As String,
@@ -507,8 +508,8 @@ ErrHndlr:
             If Srl Is Nothing = False AndAlso Srl.Count > 0 Then
                 SalesReceiptRet = Srl.Item(1)
                 ' The customer ListID is also stored in the shared ThisCustomerListID, so code
-                ' that reads it later sees this customer.
-                ThisCustomerListID = SalesReceiptRet.CustomerListID.GetValue()
+                ' that reads it later sees this customer. A receipt without a customer gives "".
+                QBPOSGetVal(SalesReceiptRet.CustomerListID, ThisCustomerListID)
 
                 pListId = ThisCustomerListID
                 ListID = ""

@@ -555,6 +555,23 @@ Public Class OtherJobsTests
                         End Sub)
     End Sub
 
+    ''' <summary>A sales receipt found by its comments gives its customer's ListID, and a walk-in sale's (no customer) none.</summary>
+    <Fact>
+    Public Sub SalesReceiptFoundByCommentsGivesItsCustomer()
+        ProgramRun.Start()
+        Dim cust = XElement.Parse(QBPOSRequest("<CustomerAddRq><CustomerAdd><FirstName>Cy</FirstName><LastName>Comment</LastName></CustomerAdd></CustomerAddRq>")).Descendants("ListID").First().Value
+        For Each receipt In {"<CustomerListID>" & cust & "</CustomerListID><Comments>Order 7001</Comments>", "<Comments>Order 7002</Comments>"}
+            QBPOSRequest("<SalesReceiptAddRq><SalesReceiptAdd>" & receipt & "<SalesReceiptItemAdd><ListID>1</ListID><ItemNumber>1</ItemNumber><Qty>1</Qty></SalesReceiptItemAdd></SalesReceiptAdd></SalesReceiptAddRq>")
+        Next
+        ProgramRun.OnUi(Sub()
+                            Dim listId = ""
+                            Assert.True(QBPOSCommon.SalesReceiptFindByComments("Order 7001", listId))
+                            Assert.Equal(cust, listId)
+                            Assert.True(QBPOSCommon.SalesReceiptFindByComments("Order 7002", listId))
+                            Assert.Equal("", listId)
+                        End Sub)
+    End Sub
+
     ''' <summary>
     ''' A generic interface downloads through the cart-side script in the embedded web browser, which has
     ''' no engine under Mono: the download times out after the time-out setting and says so.
