@@ -446,8 +446,9 @@ Module XMLGeneral
             If Not DoXMLRequest(A, S, URLAction, "", True, "", "") Then GoTo ExitSub
             Dim XMLString As String = S
 
-            ' Sends one detail request per parsed transaction and replaces XMLString with the
-            ' joined responses.
+            ' Sends one invoice.get request per parsed transaction, its %OrderID% replaced by the
+            ' transaction ID, and replaces XMLString with the joined responses.
+            TransDetailsRequest = FreshBooksInvoiceGetXML
             TransOK = XMLGenGetTransFromArray(XMLString, TransDetailsRequest, "%OrderID%", URLAction)
             If MyTesting Then XMLDeb(XMLString, False, "", "", "XMLGenResp.xml")
             If Not TransOK Then GoTo ExitSub
