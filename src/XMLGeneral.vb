@@ -220,8 +220,9 @@ Module XMLGeneral
         FnDebug("XML Processing Entered ", 5, False, True, True, False, False, 100000, 10000000)
 
         GenInvoiceNoIncr = 1
-        ' Both arrays start as one empty element. XMLBuildRequest treats a lone empty element in
-        ' SourceAR as "no order IDs", and the date modes below resize TheDatesAR themselves.
+        ' Both arrays start as one empty element, as GenInvoiceNoAR does below. XMLBuildRequest
+        ' treats a lone empty element as "no order IDs", and the date modes below resize TheDatesAR
+        ' themselves.
         ReDim TheDatesAR(0)
         Dim SourceAR(0) As String
 
@@ -429,7 +430,7 @@ Module XMLGeneral
             If pXML <> "" Then
                 A = pXML
             Else
-                A = XMLBuildRequest(DoCA, GenDoingStatus, True, RecordCap, PageNoStr, SourceAR, GenShippingStatus, GenCheckOutStatus, GenPaymentStatus, TheDatesAR, TheDatesAR, GenDoingStatuesUpdateDate)
+                A = XMLBuildRequest(DoCA, GenDoingStatus, True, RecordCap, PageNoStr, GenInvoiceNoAR, GenShippingStatus, GenCheckOutStatus, GenPaymentStatus, TheDatesAR, TheDatesAR, GenDoingStatuesUpdateDate)
             End If
 
             If MyTesting Then XMLDeb(A, False, "", "", "XMLGenReq.xml")
