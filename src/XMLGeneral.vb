@@ -460,9 +460,9 @@ Module XMLGeneral
             .lblMsg.Text = "XML Download complete"
             frmMain.lblMsg.Text = .lblMsg.Text
             FnDebug("Web Down, " & .lblMsg.Text, 5, False, True, True, False, False, 100000, 10000000)
-            ' Points FileToImport at ProdPath & "LorveTorDownload" plus the store combo text,
-            ' replacing the Pth-based name that XMLGenProcessCombined chose.
-            S = ProdPath & "LorveTorDownload" & frmMain.cboStoreCurrent.Text
+            ' FileToImport stays the file that XMLGenProcessCombined wrote, under Pth, and S is its
+            ' name without ".tdt".
+            S = Left(FileToImport, Len(FileToImport) - Len(".tdt"))
 
             FileToImport = S & ".tdt"
             FnDebug("Web Download XML pages complete File To Import" & FileToImport, 5, False, True, True, False, False, 100000, 10000000)
