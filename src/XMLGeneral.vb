@@ -5,8 +5,9 @@
 ''' </summary>
 Module XMLGeneral
     ''' <summary>
-    ''' Count of flattened rows. XMLGenProcessCombined passes it ByRef to XMLGenDoCombined and adds
-    ''' one after each transaction block; DoXMLProcessing then copies it into PageCnt.
+    ''' Count of flattened rows. XMLGenProcessCombined starts it at 0, passes it ByRef to
+    ''' XMLGenDoCombined and adds one after each transaction block; DoXMLProcessing then copies it
+    ''' into PageCnt.
     ''' </summary>
     Private TagRows As Int16
     ''' <summary>
@@ -1158,6 +1159,7 @@ DoErr1:
         FnDebug(ZTT, 5, False, True, True, False, False, 100000, 10000000)
 
         XMLGenDetTagHdrNdx = 0
+        TagRows = 0
 
         ' Starts with 101 columns and 201 rows; the tag helpers grow it as needed.
         ReDim XMLGenDetTagDataAR(100, 200)
