@@ -395,13 +395,15 @@ Module XMLGeneral
             End If
             ' A file name with no backslash is taken relative to ProdPath, so "CAReport.csv"
             ' becomes ProdPath & "CAReport.csv". The path and the "Invoice #" heading go to
-            ' CAGetInvoiceNosFromReport, and a False result ends the download.
+            ' CAGetInvoiceNosFromReport, and a False result ends the download; the numbers it read
+            ' become the order numbers of the request.
             If DoingFile Then
                 If TheFFN = "" Then TheFFN = "CAReport.csv"
                 sAR = Split(TheFFN, "\")
                 sarCnt = UBound(sAR)
                 If sarCnt < 1 Then TheFFN = ProdPath & TheFFN
                 If Not awsChannelAdvisorsStuff.CAGetInvoiceNosFromReport(TheFFN, "Invoice #") Then GoTo ExitSub
+                GenInvoiceNoAR = awsChannelAdvisorsStuff.CAInvoiceNoAR
             End If
             ' For one profile this seeds TheSQLString with FillZGetOrderXML, which XMLBuildRequest
             ' then uses as the start of the request.
