@@ -257,7 +257,7 @@ Partial Friend Class frmMain
 
         PendingCodesNdx = 0
         ' This array starts with two slots, unlike the other code arrays. For "A,B,C",
-        ' PendingCodesNdx ends at 2.
+        ' PendingCodesNdx ends at 3.
         ReDim PendingCodesAR(1)
         sDel2 = txtOrderStatusCodesPending(ThisStoreNdx).Text
         If Len(sDel2) > 0 Then
@@ -269,7 +269,7 @@ Partial Friend Class frmMain
                 PendingCodesNdx = 1
             Else
                 PendingCodesAR = VB6CopyArray(sAR)
-                PendingCodesNdx = Ndx
+                PendingCodesNdx = Ndx + 1
             End If
         End If
 

@@ -33,19 +33,26 @@ Public Class ImportTests
         Assert.Equal("Ring bell", receipt.Element("Memo").Value)
     End Sub
 
-    ''' <summary>Every code of the interface's ignore list skips its orders, the last one too.</summary>
+    ''' <summary>Every code of the interface's ignore list skips its orders, and every code of its pending list marks them pending, the last one too.</summary>
     <Fact>
-    Public Sub OrderWithTheLastIgnoredStatusIsSkipped()
+    Public Sub OrderWithTheLastIgnoredStatusIsSkippedAndWithTheLastPendingStatusIsMarked()
         Ready()
-        ProgramRun.OnUi(Sub() aaaBase.FormMain.txtOrderStatusCodesIgnore(0).Text = "Cancelled,Refunded")
+        ProgramRun.OnUi(Sub()
+                            aaaBase.FormMain.txtOrderStatusCodesIgnore(0).Text = "Cancelled,Refunded"
+                            aaaBase.FormMain.txtOrderStatusCodesPending(0).Text = "Hold,Paid"
+                        End Sub)
         Try
             Dim msg = WithMap("OrderStatus" & vbTab & "Status", Function() Import("imp5051.csv", Heading & ",Status" & vbCrLf &
                 "5051,12/03/2026,Ira,Ignored,ira@example.com,555-0505,5 Skip Rd,Albany,NY,12207,IMP-MUG,Mug,1,8.00,0.00,,0.00,0.00,8.00,Visa,,Refunded" & vbCrLf &
                 "5052,12/03/2026,Pat,Kept,pat@example.com,555-0506,6 Skip Rd,Albany,NY,12207,IMP-CUP,Cup,1,6.00,0.00,,0.00,0.00,6.00,Visa,,Paid" & vbCrLf))
             Assert.Contains("Orders=1,", msg)
             Assert.Empty(ReceiptsOf("Ignored"))
+            Assert.True(aaaBase.mMarkPending)
         Finally
-            ProgramRun.OnUi(Sub() aaaBase.FormMain.txtOrderStatusCodesIgnore(0).Text = "")
+            ProgramRun.OnUi(Sub()
+                                aaaBase.FormMain.txtOrderStatusCodesIgnore(0).Text = ""
+                                aaaBase.FormMain.txtOrderStatusCodesPending(0).Text = ""
+                            End Sub)
         End Try
     End Sub
 
