@@ -65,7 +65,7 @@ Partial Friend Class frmMain
         For HorCnt = InCnt To InCnt + 3
             Dim LinkedParent As String
 
-            If HorCnt > UBound(RecsAllOrdersAR) Then Exit For
+            If RecsAllOrdersAR Is Nothing OrElse HorCnt > UBound(RecsAllOrdersAR) Then Exit For
             ' The leading tab leaves element 0 empty, so field indexes into sAR start at 1.
             sAR = Split(vbTab & RecsAllOrdersAR(HorCnt), vbTab)
             sarCnt = UBound(sAR)

@@ -56,6 +56,25 @@ Public Class ImportTests
         End Try
     End Sub
 
+    ''' <summary>An order of an interface whose currency is not the home one is imported at the interface's exchange rate.</summary>
+    <Fact>
+    Public Sub ForeignCurrencyOrderIsImportedAtTheExchangeRate()
+        Ready()
+        ProgramRun.OnUi(Sub()
+                            aaaBase.FormMain.cboCurrency(0).Text = "CAD"
+                            aaaBase.FormMain.txtCurrencyXRate(0).Text = "0.5"
+                        End Sub)
+        Try
+            Assert.Contains("Orders=1,", Import("imp5071.csv", Heading & vbCrLf & "5071,12/03/2026,Cy,Currency,cy@example.com,555-0507,7 Cur Rd,Albany,NY,12207,IMP-MUG,Mug,2,8.00,0.00,,0.00,0.00,16.00,Visa," & vbCrLf))
+            Assert.Equal("IMP-MUG 2 4.00", ReceiptsOf("Currency").Single().Elements("SalesReceiptItemRet").Select(Function(l) l.Element("ALU").Value & " " & l.Element("Qty").Value & " " & l.Element("Price").Value).Single())
+        Finally
+            ProgramRun.OnUi(Sub()
+                                aaaBase.FormMain.cboCurrency(0).Text = ""
+                                aaaBase.FormMain.txtCurrencyXRate(0).Text = ""
+                            End Sub)
+        End Try
+    End Sub
+
     ''' <summary>With Replace Options, an item name of more dashes whose size and attribute are both replaced loses them and finds the item.</summary>
     <Fact>
     Public Sub ItemNameOfMoreDashesLosesItsReplacedSizeAndAttribute()
