@@ -83,8 +83,8 @@ Partial Friend Class frmMain
                     If LinkedParent = ThisDBProductID Then
                         LinkDisc = -D2
                         CommonM.fnDebug("Get Prices, have a Negative discount, Disc=" & D25 & "Row=" & InCntWorkingOn, 5, False, True, True, False, False, 100000, 10000000)
+                        PutIfThere("!!!SKIP!!!", TheNdxAR, pgmFInvItem, sAR, LinesHorizontalOffset)
                         RecsAllOrdersAR(HorCnt) = Mid(Join(sAR, vbTab), 2)
-                        GetIfThere("!!!SKIP!!!", TheNdxAR, pgmFInvItem, Flds, False, LinesHorizontalOffset, True, False, True)
                         Exit For
                     End If
                 End If
