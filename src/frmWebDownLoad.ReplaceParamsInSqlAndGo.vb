@@ -53,7 +53,7 @@ Partial Friend Class frmWebDownLoad
             Else
                 If optLastOrderDate(ThisStoreNdx).Checked Then
                     WhereAT = "WDRPIS, 1111 "
-                    X = X & pSep & DBDateTimeNm & "=" & dtpFromLast(ThisStoreNdx).Value & " " & dtpFromLastTime(ThisStoreNdx).Value
+                    X = X & pSep & DBDateTimeNm & "='" & CommonM.YYYYmmDDTime(dtpFromLast(ThisStoreNdx).Value.Date + dtpFromLastTime(ThisStoreNdx).Value.TimeOfDay, False, " ") & "'"
                 ElseIf optOrderRange(ThisStoreNdx).Checked Then
                     If Len(txtFromOrder(ThisStoreNdx).Text) > 0 Then
                         X = X & pSep & DBFromOrderKW & "=" & txtFromOrder(ThisStoreNdx).Text
