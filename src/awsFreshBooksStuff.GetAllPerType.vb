@@ -238,7 +238,7 @@ Partial Module awsFreshBooksStuff
                     sPageSize = CommonM.sAR(0)
                 End If
                 XMLGenPageSize = sPageSize
-                sXMLReq = XMLBuildListRequest(bDoingRange, GenDoingStatus, True, sPageSize, sExtra, sIDsAR, GenShippingStatus, GenCheckOutStatus, GenPaymentStatus, TheDatesAR, TheDatesAR, GenDoingStatuesUpdateDate, pType)
+                sXMLReq = XMLBuildListRequest(bDoingRange, GenDoingStatus, True, sPageSize, sExtra, pOutTransNoAR, GenShippingStatus, GenCheckOutStatus, GenPaymentStatus, TheDatesAR, TheDatesAR, GenDoingStatuesUpdateDate, pType)
             End If
             If CommonM.MyTesting Then
                 CommonM.XMLDeb(sXMLReq, False, "", "", "FBXMLGenReq480" & pType & ".xml")
