@@ -121,9 +121,9 @@ lExit:
                         ' Populate single values
                         For Each childElement As XElement In element.Elements
                             ' Check element contains value
-                            If element.Elements(childElement.Name).Elements.Count = 0 Then
-                                ' Scalar fields, that is elements with no children, are written
-                                ' once into the entry's first row.
+                            If element.Elements(childElement.Name).Elements.Count = 0 AndAlso childElement.@type <> "array" Then
+                                ' Scalar fields, that is elements with no children that are not
+                                ' an empty array, are written once into the entry's first row.
                                 dtOrderList.Rows(i)(childElement.Name.ToString()) = element.Element(childElement.Name.ToString()).Value
                             End If
                         Next

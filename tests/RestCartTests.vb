@@ -292,19 +292,21 @@ Public Class RestCartTests
         End Try
     End Sub
 
+    ''' <summary>An order of no lines (an empty item list) among them keeps its row, and the orders after it theirs.</summary>
     <Fact>
     Public Sub SureDoneDownloadsOrdersIntoAFileThatImports()
         CartServerRun.Write("orders", "SureDone", JArray.Parse("[
             {""oid"": 8101, ""order"": ""SD-8101"", ""date"": ""2026-12-15 10:00:00"", ""shipdate"": ""0000-00-00"", ""email"": ""gus@example.com"", ""total"": ""9.00"", ""shippingtotal"": ""1.00"",
              ""billingfirstname"": ""Gus"", ""billinglastname"": ""Hale"", ""billingaddress1"": ""7 Bay Rd"", ""billingcity"": ""Erie"", ""billingstate"": ""PA"", ""billingzip"": ""16501"", ""billingcountry"": ""US"", ""billingphone"": ""5550401"",
              ""item"": [{""sku"": ""SD-CUP"", ""guid"": ""SD-CUP"", ""title"": ""Cup"", ""order_qty"": 2, ""order_price"": ""4.00""}]},
-            {""oid"": 8102, ""order"": ""SD-8102"", ""date"": ""2026-12-16 12:00:00"", ""shipdate"": ""0000-00-00"", ""email"": ""ida@example.com"", ""total"": ""6.00"", ""shippingtotal"": ""0.00"",
+            {""oid"": 8102, ""order"": ""SD-8102"", ""date"": ""2026-12-16 11:00:00"", ""shipdate"": ""0000-00-00"", ""email"": ""jo@example.com"", ""total"": ""0.00"", ""item"": []},
+            {""oid"": 8103, ""order"": ""SD-8103"", ""date"": ""2026-12-16 12:00:00"", ""shipdate"": ""0000-00-00"", ""email"": ""ida@example.com"", ""total"": ""6.00"", ""shippingtotal"": ""0.00"",
              ""billingfirstname"": ""Ida"", ""billinglastname"": ""Knox"", ""billingaddress1"": ""8 Elm Ct"", ""billingcity"": ""Utica"", ""billingstate"": ""NY"", ""billingzip"": ""13501"", ""billingcountry"": ""US"", ""billingphone"": ""5550402"",
              ""item"": [{""sku"": ""SD-BOWL"", ""guid"": ""SD-BOWL"", ""title"": ""Bowl"", ""order_qty"": 1, ""order_price"": ""6.00""}]}]"))
         ProgramRun.AddItems("SD-CUP=0", "SD-BOWL=0")
         SetUpInterface("SureDone{API}", "SDone", SureDoneOrders, "sduser", "sdtoken")
         Dim file = DownloadAndImport()
-        Assert.Equal(3, IO.File.ReadAllLines(file).Length)
+        Assert.Equal(4, IO.File.ReadAllLines(file).Length)
         Assert.Equal({"SD-CUP 2"}, ReceiptLines("Hale"))
         Assert.Equal({"SD-BOWL 1"}, ReceiptLines("Knox"))
     End Sub
