@@ -207,7 +207,7 @@ Module DoneControlM
 
         Dim ToIsNo As Boolean = (retB = vbYes)
 
-        If (CartProfile = "InfusionSoft', InfusionSoftXLM = InfusionSoft & XMLInd") Or
+        If (CartProfile = "InfusionSoft") Or
             (CartProfile = "FreshBooks") Then
             ' Only these cart profiles ask about payments. The answer goes into isPayment, which
             ' is stored on appended rows and passed to IsItDoneForStore; Cancel returns False with
