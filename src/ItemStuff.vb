@@ -393,7 +393,7 @@ Module ItemStuff
                     ' Item replacement may depend on the line's condition field through
                     ' RepItemCondAR. RepStr receives the quantity multiplier tied to the matched
                     ' entry. A blank result means no replacement, so the name is kept.
-                    ReplacedName = MakeReplace(QBPOSCommon.Item, RepItemFndAR, RepItemAR, RepItemNdx, , RepStr, False, , False, False, , RepItemCondAR, ItemCond)
+                    ReplacedName = MakeReplace(QBPOSCommon.Item, RepItemFndAR, RepItemAR, RepItemNdx, RepItemQtyAR, RepStr, False, , False, False, , RepItemCondAR, ItemCond)
 
                     If ReplacedName = "" Then
                         ReplacedName = QBPOSCommon.Item

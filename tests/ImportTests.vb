@@ -100,6 +100,22 @@ Public Class ImportTests
         End Try
     End Sub
 
+    ''' <summary>With Replace Items, a cart item replaced through the item table takes the quantity multiplier of its row's third column.</summary>
+    <Fact>
+    Public Sub ItemReplacedThroughTheTableTakesItsRowsQuantityMultiplier()
+        Ready()
+        Dim rep = Path.Combine(ProgramRun.DataDir, "Documents", "LorveTor", "VelmeLor", "TestShopItem.rep")
+        IO.File.WriteAllText(rep, ";Store" & vbTab & "QB" & vbTab & "Qty" & vbCrLf & "MUG-SIX" & vbTab & "IMP-MUG" & vbTab & "6" & vbCrLf)
+        ProgramRun.OnUi(Sub() aaaBase.FormMain.chkReplaceItems.Checked = True)
+        Try
+            Assert.Contains("Orders=1,", Import("imp5071.csv", Heading & vbCrLf & "5071,12/03/2026,Sue,Sixpack,sue@example.com,555-0507,7 Pack Rd,Albany,NY,12207,MUG-SIX,Mugs,2,48.00,0.00,,0.00,0.00,96.00,Visa," & vbCrLf))
+            Assert.Equal("IMP-MUG 12", ReceiptsOf("Sixpack").Single().Elements("SalesReceiptItemRet").Select(Function(l) l.Element("ALU").Value & " " & l.Element("Qty").Value).Single())
+        Finally
+            ProgramRun.OnUi(Sub() aaaBase.FormMain.chkReplaceItems.Checked = False)
+            IO.File.Delete(rep)
+        End Try
+    End Sub
+
     ''' <summary>The done-control file flags an imported order, so a second import of the same file skips it.</summary>
     <Fact>
     Public Sub OrderImportedOnceIsSkippedTheSecondTime()
