@@ -247,7 +247,7 @@ FoundIt:
                             X = X & Len(Flds(1)) & vbCrLf
                         End If
                         If iFlds > 1 Then pTab3AR(pNdx) = Flds(2)
-                        If iFlds > 2 Then pTab3AR(pNdx) = Flds(3)
+                        If iFlds > 2 Then pTab4AR(pNdx) = Flds(3)
                         ' With a condition column present, each row's condition value goes into
                         ' pTab4AR at the same index as its find and replace values.
                         If pOutCondCol > -1 AndAlso pOutCondCol <= iFlds Then pTab4AR(pNdx) = Flds(pOutCondCol)

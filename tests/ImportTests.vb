@@ -100,7 +100,10 @@ Public Class ImportTests
         End Try
     End Sub
 
-    ''' <summary>With Replace Items, a cart item replaced through the item table takes the quantity multiplier of its row's third column.</summary>
+    ''' <summary>
+    ''' With Replace Items, a cart item replaced through the item table takes the quantity multiplier of its row's third
+    ''' column, also in a table of a fourth (condition) column.
+    ''' </summary>
     <Fact>
     Public Sub ItemReplacedThroughTheTableTakesItsRowsQuantityMultiplier()
         Ready()
@@ -110,6 +113,9 @@ Public Class ImportTests
         Try
             Assert.Contains("Orders=1,", Import("imp5071.csv", Heading & vbCrLf & "5071,12/03/2026,Sue,Sixpack,sue@example.com,555-0507,7 Pack Rd,Albany,NY,12207,MUG-SIX,Mugs,2,48.00,0.00,,0.00,0.00,96.00,Visa," & vbCrLf))
             Assert.Equal("IMP-MUG 12", ReceiptsOf("Sixpack").Single().Elements("SalesReceiptItemRet").Select(Function(l) l.Element("ALU").Value & " " & l.Element("Qty").Value).Single())
+            IO.File.WriteAllText(rep, ";Store" & vbTab & "QB" & vbTab & "Qty" & vbTab & "Condition" & vbCrLf & "MUG-SIX" & vbTab & "IMP-MUG" & vbTab & "6" & vbTab & "Retail" & vbCrLf)
+            Assert.Contains("Orders=1,", Import("imp5072.csv", Heading & vbCrLf & "5072,12/03/2026,Cy,Sixcond,cy@example.com,555-0508,8 Pack Rd,Albany,NY,12207,MUG-SIX,Mugs,2,48.00,0.00,,0.00,0.00,96.00,Visa," & vbCrLf))
+            Assert.Equal("IMP-MUG 12", ReceiptsOf("Sixcond").Single().Elements("SalesReceiptItemRet").Select(Function(l) l.Element("ALU").Value & " " & l.Element("Qty").Value).Single())
         Finally
             ProgramRun.OnUi(Sub() aaaBase.FormMain.chkReplaceItems.Checked = False)
             IO.File.Delete(rep)
