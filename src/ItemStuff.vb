@@ -354,10 +354,11 @@ Module ItemStuff
                             QBPOSCommon.Item = QBPOSCommon.Item & FormMain.cboItemOptionAppend.Text & ItemName
                         End If
                     End If
-                ElseIf FormStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(2) Then
+                ElseIf FormStoresAdvanced.lstOptsStore(ThisStoreNdx).GetItemChecked(2) AndAlso FormMain.cboItemOptionAppend.Text <> "--None--" Then
                     ' Appends size and attribute, each preceded by the separator, even when they
                     ' are empty. For example, "Tee" with both empty becomes "Tee--", which the two
-                    ' checks below reduce back to "Tee".
+                    ' checks below reduce back to "Tee". Like the first option field above, this
+                    ' is skipped when the separator choice is "--None--".
                     QBPOSCommon.Item = QBPOSCommon.Item & FormMain.cboItemOptionAppend.Text & UseTheSizeForItemName & FormMain.cboItemOptionAppend.Text & UseTheAttributeForItemName
 
                 End If

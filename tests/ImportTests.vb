@@ -75,13 +75,17 @@ Public Class ImportTests
         End Try
     End Sub
 
-    ''' <summary>With Replace Options, an item name of more dashes whose size and attribute are both replaced loses them and finds the item.</summary>
+    ''' <summary>
+    ''' With Replace Options, an item name of more dashes whose size and attribute are both replaced loses them and finds the
+    ''' item; so too when they are to be added to the name (option 2) with no separator ("--None--").
+    ''' </summary>
     <Fact>
     Public Sub ItemNameOfMoreDashesLosesItsReplacedSizeAndAttribute()
         Ready()
         ProgramRun.AddItems("IMP-V-NECK")
         Dim rep = Path.Combine(ProgramRun.DataDir, "Documents", "LorveTor", "VelmeLor", "TestShopItemOption.rep")
         IO.File.WriteAllText(rep, "RED" & vbTab & "Red" & vbCrLf & "L" & vbTab & "Large" & vbCrLf)
+        Dim separator = ProgramRun.OnUi(Function() aaaBase.FormMain.cboItemOptionAppend.Text)
         ProgramRun.OnUi(Sub()
                             aaaBase.FormStoresAdvanced.lstOptsStore(0).SetItemChecked(aaaBase.lstOptsStoresAdvSAMustBeInRepEn, True)
                             aaaBase.FormStoresAdvanced.lstOptsStore(0).SetItemChecked(aaaBase.lstOptsStoresAdvReverseSAInITEMEn, True)
@@ -90,8 +94,16 @@ Public Class ImportTests
         Try
             Assert.Contains("Orders=1,", Import("imp5061.csv", Heading & vbCrLf & "5061,12/03/2026,Val,Vneck,val@example.com,555-0506,6 Opt Rd,Albany,NY,12207,IMP-V-NECK-RED-L,Tee,1,9.00,0.00,,0.00,0.00,9.00,Visa," & vbCrLf))
             Assert.Equal("IMP-V-NECK", ReceiptsOf("Vneck").Single().Element("SalesReceiptItemRet").Element("ALU").Value)
+            ProgramRun.OnUi(Sub()
+                                aaaBase.FormStoresAdvanced.lstOptsStore(0).SetItemChecked(2, True)
+                                aaaBase.FormMain.cboItemOptionAppend.Text = "--None--"
+                            End Sub)
+            Assert.Contains("Orders=1,", Import("imp5062.csv", Heading & vbCrLf & "5062,12/03/2026,Nan,Nosep,nan@example.com,555-0506,6 Opt Rd,Albany,NY,12207,IMP-V-NECK-RED-L,Tee,1,9.00,0.00,,0.00,0.00,9.00,Visa," & vbCrLf))
+            Assert.Equal("IMP-V-NECK", ReceiptsOf("Nosep").Single().Element("SalesReceiptItemRet").Element("ALU").Value)
         Finally
             ProgramRun.OnUi(Sub()
+                                aaaBase.FormMain.cboItemOptionAppend.Text = separator
+                                aaaBase.FormStoresAdvanced.lstOptsStore(0).SetItemChecked(2, False)
                                 aaaBase.FormMain.chkReplaceItemOptions.Checked = False
                                 aaaBase.FormStoresAdvanced.lstOptsStore(0).SetItemChecked(aaaBase.lstOptsStoresAdvSAMustBeInRepEn, False)
                                 aaaBase.FormStoresAdvanced.lstOptsStore(0).SetItemChecked(aaaBase.lstOptsStoresAdvReverseSAInITEMEn, False)
