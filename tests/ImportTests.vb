@@ -65,7 +65,7 @@ Public Class ImportTests
                             aaaBase.FormMain.txtCurrencyXRate(0).Text = "0.5"
                         End Sub)
         Try
-            Assert.Contains("Orders=1,", Import("imp5071.csv", Heading & vbCrLf & "5071,12/03/2026,Cy,Currency,cy@example.com,555-0507,7 Cur Rd,Albany,NY,12207,IMP-MUG,Mug,2,8.00,0.00,,0.00,0.00,16.00,Visa," & vbCrLf))
+            Assert.Contains("Orders=1,", Import("imp5081.csv", Heading & vbCrLf & "5081,12/03/2026,Cy,Currency,cy@example.com,555-0507,7 Cur Rd,Albany,NY,12207,IMP-MUG,Mug,2,8.00,0.00,,0.00,0.00,16.00,Visa," & vbCrLf))
             Assert.Equal("IMP-MUG 2 4.00", ReceiptsOf("Currency").Single().Elements("SalesReceiptItemRet").Select(Function(l) l.Element("ALU").Value & " " & l.Element("Qty").Value & " " & l.Element("Price").Value).Single())
         Finally
             ProgramRun.OnUi(Sub()
