@@ -411,7 +411,7 @@ Module XMLGeneral
                 Case "FreshBooks"
                 Case "FillZ"  '<GetOrder id="473369">
                     TheSQLString = FillZGetOrderXML
-                Case "InfusionSoft', InfusionSoftXLM = InfusionSoft & XMLInd"
+                Case "InfusionSoft"
                 Case Else
             End Select
 
@@ -670,7 +670,7 @@ DoErr1:
                 Case "FreshBooks"
                 Case "FillZ"  '<GetOrder id="473369">
                     TheSQLString = FillZGetOrderXML
-                Case "InfusionSoft', InfusionSoftXLM = InfusionSoft & XMLInd"
+                Case "InfusionSoft"
                     L2 = L2
                 Case Else
             End Select

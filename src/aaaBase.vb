@@ -987,7 +987,7 @@ Partial Module aaaBase
     Public Const FillZ As String = "FillZ" 'does not need data from QB and does not have a combined app
     Public Const FillZXML As String = "FillZ{XML}" 'Sept 2013 because of changes coming in format
     Public Const FillZAmazonFile As String = "FillZAmazon{File}" 'used prior to file upload introduced in version 20.9
-    Public Const InfusionSoft As String = "InfusionSoft', InfusionSoftXLM = InfusionSoft & XMLInd"
+    Public Const InfusionSoft As String = "InfusionSoft"
     Public Const Actinic As String = "Actinic" 'cart
     Public Const ActinicODBC As String = "Actinic{ODBC}" 'cart
 

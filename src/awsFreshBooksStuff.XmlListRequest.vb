@@ -302,7 +302,7 @@ ErrHand:
                 Case "FreshBooks"
                     TheSQLString = Replace(FBTransListXML, FBTransTypeKW, pType)
                 Case "FillZ"
-                Case "InfusionSoft', InfusionSoftXLM = InfusionSoft & XMLInd"
+                Case "InfusionSoft"
                     x = x
             End Select
         End If

@@ -60,7 +60,7 @@ Partial Friend Class frmWebDownLoad
             Else
             End If
         Else
-            If CartProfile = "InfusionSoft', InfusionSoftXLM = InfusionSoft & XMLInd" Then
+            If CartProfile = "InfusionSoft" Then
                 lblMsg.Text = OrderRadioSQLdb & " " & GetReady
                 If Not B Then Exit Sub
             ElseIf CartProfile = "ChannelAdvisors" Then

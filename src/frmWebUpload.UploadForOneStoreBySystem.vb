@@ -413,7 +413,7 @@ Partial Public Class frmWebUpload
             lblMsg.Refresh()
 
 
-        ElseIf CartProfile = "InfusionSoft', InfusionSoftXLM = InfusionSoft & XMLInd" Then
+        ElseIf CartProfile = "InfusionSoft" Then
         ElseIf CartProfile = "nsCommerce" Then
             WhereAT = "DULD, After NS pItemChangedPtr=" & pItemChangedPtr
 
