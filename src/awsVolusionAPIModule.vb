@@ -276,13 +276,13 @@ Module awsVolusionAPIModule
             ' Splitting adjacent tags puts one element per line in the saved file.
             XMLResponse = Replace(XMLResponse, "><", ">" & vbCrLf & "<")
 
-            ' An empty reply ends the whole download rather than skipping to the next ID, and the
-            ' conversion step is not reached.
+            ' An empty reply ends the loop rather than skipping to the next ID, and the orders saved
+            ' before it go on to the conversion step.
             If XMLResponse = "" Then
                 frmMain.lblMsg.Text = "Failed - no response "
                 frmWebDownLoad.lblMsg.Text = "Failed - no response "
                 fnDebug(frmMain.lblMsg.Text, 5)
-                GoTo ExitProc
+                Exit For
             End If
 
             If MyTesting Then XMLDeb(XMLResponse, False, , , "VolResp123.xml")

@@ -372,7 +372,10 @@ Public Class RestCartTests
         Assert.Equal({"SH-BELT 1"}, ReceiptLines("Nash"))
     End Sub
 
-    ''' <summary>The order range asks for each order id in it (WHERE_Column=o.OrderID), one saved answer each, which the converter joins.</summary>
+    ''' <summary>
+    ''' The order range asks for each order id in it (WHERE_Column=o.OrderID), one saved answer each, which the converter joins;
+    ''' an empty answer (to the range's last id) ends the range, and the orders before it are converted and imported.
+    ''' </summary>
     <Fact>
     Public Sub VolusionDownloadsOrdersIntoAFileThatImports()
         CartServerRun.Write("orders", "Volusion", JArray.Parse("[
@@ -383,11 +386,12 @@ Public Class RestCartTests
             {""OrderID"": 8302, ""OrderDate"": ""12/16/2026 11:00:00 AM"", ""OrderStatus"": ""New"", ""EmailAddress"": ""mo@example.com"", ""BillingFirstName"": ""Mo"", ""BillingLastName"": ""Pratt"",
              ""BillingAddress1"": ""12 Hill Rd"", ""BillingCity"": ""Muncie"", ""BillingState"": ""IN"", ""BillingPostalCode"": ""47305"", ""BillingCountry"": ""United States"", ""BillingPhoneNumber"": ""5550602"",
              ""TotalShippingCost"": ""0.00"", ""SalesTax1"": ""0.00"", ""PaymentAmount"": ""7.00"",
-             ""OrderDetails"": [{""ProductCode"": ""VO-RUG"", ""ProductName"": ""Rug"", ""Quantity"": 1, ""ProductPrice"": ""7.00""}]}]"))
+             ""OrderDetails"": [{""ProductCode"": ""VO-RUG"", ""ProductName"": ""Rug"", ""Quantity"": 1, ""ProductPrice"": ""7.00""}]},
+            {""OrderID"": 8303, ""EmptyReply"": true}]"))
         ProgramRun.AddItems("VO-FAN=0", "VO-RUG=0")
         SetUpInterface("Volusion{API}", "Volu", CartServerRun.BaseUrl & "net/WebService.aspx", "vouser",
                        cartPath:="?Login=%user%&EncryptedPassword=%pswd%&API_Name=Generic\Orders&SELECT_Columns=*,o.OrderID")
-        Dim file = DownloadAndImport("8301-8302")
+        Dim file = DownloadAndImport("8301-8303")
         Assert.Equal(3, IO.File.ReadAllLines(file).Length)
         Assert.Equal({"VO-FAN 3"}, ReceiptLines("Ortiz"))
         Assert.Equal({"VO-RUG 1"}, ReceiptLines("Pratt"))

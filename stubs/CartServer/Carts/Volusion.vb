@@ -20,7 +20,8 @@ Namespace CartServer
 
         ''' <summary>
         ''' WHERE_Column/WHERE_Value keep the orders whose column (its o. prefix left off) has that
-        ''' value; SELECT_Columns names the columns, * for all. No order gives &lt;xmldata /&gt;.
+        ''' value; SELECT_Columns names the columns, * for all. No order gives &lt;xmldata /&gt;. An order
+        ''' asked for alone whose EmptyReply is true gets an empty answer, as from a service that drops the call.
         ''' </summary>
         Private Function Export(pStore As DataStore, pReq As CartRequest) As CartResponse
             If pReq.Arg("API_Name").Replace("/", "\").ToLower <> "generic\orders" Then Return CartResponse.Text("Unknown API_Name " & pReq.Arg("API_Name"), 400)
@@ -29,6 +30,7 @@ Namespace CartServer
             Dim Root As New XElement("xmldata")
             For Each O As JObject In pStore.Records("orders", Cart).OfType(Of JObject)
                 If Column <> "" AndAlso Text(O(Column)) <> pReq.Arg("WHERE_Value") Then Continue For
+                If Column <> "" AndAlso Text(O("EmptyReply")) = "true" Then Return CartResponse.Text("")
                 Dim E As New XElement("x")
                 For Each P As JProperty In O.Properties
                     If Columns.Contains("*") OrElse Columns.Contains(P.Name, StringComparer.OrdinalIgnoreCase) Then AddXml(E, P.Name, P.Value, Style)
