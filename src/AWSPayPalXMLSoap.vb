@@ -1398,7 +1398,9 @@ L0:
                 ReDim Preserve PPDetTagHdrAR(PPDetTagHdrNdx + 10)
             End If
             'TAG manip compare to fix
-            ReDim Preserve PPDetTagDataAR(UBound(PPDetTagDataAR), PPDetTagHdrNdx + 10)
+            If PPDetTagHdrNdx + 10 > UBound(PPDetTagDataAR, 2) Then
+                ReDim Preserve PPDetTagDataAR(UBound(PPDetTagDataAR), PPDetTagHdrNdx + 10)
+            End If
 
             PPDetTagHdrAR(PPDetTagHdrNdx) = Tag
             ThisPPDetTagNdx = PPDetTagHdrNdx
