@@ -367,8 +367,8 @@ TrySearchOne:
                         ' Known statuses are stored as typed, in the row chosen by pWhich.
                         FBOrderStatusAR(pWhich, 0) = pKeyVal
                     Case "UNPAID"
-                        sAR = Split("disputed,sent,viewed,retryfailed", ",")
-                        ' Four entries give sarCnt 3, so the row gets columns 0 to 3.
+                        sAR = Split("disputed,sent,viewed,retry,failed", ",")
+                        ' Five entries give sarCnt 4, so the row gets columns 0 to 4.
                         sarCnt = UBound(sAR)
                         ReDim FBOrderStatusAR(1, sarCnt)
                         For i = 0 To sarCnt
