@@ -91,7 +91,7 @@ DoCreate:
             ' Each stored line record is split into its own field array, so the replacement below
             ' uses that line's values.
             For InvPC = 0 To TheTransFldsLinesARNdx - 1
-                TheTransFldsAR = Split(TheTransFldsLinesArrayAR(InvPC), CStr(Asc(CStr(1))), -1)
+                TheTransFldsAR = Split(TheTransFldsLinesArrayAR(InvPC), Chr(1), -1)
                 ' The last three characters of the type code are dropped and the rest is
                 ' lowercased. For example, "Invoice" followed by a three-character suffix gives
                 ' "invoice", which goes into field 0.
