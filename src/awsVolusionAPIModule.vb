@@ -71,11 +71,11 @@ Module awsVolusionAPIModule
             If Not frmMain.CartSetup() Then GoTo ExitProc
         End If
         frmWebDownLoad.lblMsg.Text = "Getting orders from Volusion API"
-        ' The default range is IDs 0 to 999 with NumOrders 0, which applies when no range option
+        ' The default range is the one pass 0 with NumOrders 0, which applies when no range option
         ' sets other values.
         ReDim OrderIDRng(1)
         OrderIDRng(0) = 0
-        OrderIDRng(1) = 999
+        OrderIDRng(1) = 0
         NumOrders = 0
 
         With frmWebDownLoad
@@ -184,7 +184,7 @@ Module awsVolusionAPIModule
             frmWebDownLoad.lblMsg.Text = "Sending URL " & X & " to " & CartProfile
             frmWebDownLoad.lblMsg.Refresh()
 
-            ' With NumOrders zero no WHERE filter is added, so every pass requests the unfiltered
+            ' With NumOrders zero no WHERE filter is added, so the one pass requests the unfiltered
             ' order list.
             If NumOrders > 0 Then
                 URL = URL & "&WHERE_Column=o.OrderID&WHERE_Value=" & X

@@ -397,7 +397,10 @@ Public Class RestCartTests
         Assert.Equal({"VO-RUG 1"}, ReceiptLines("Pratt"))
     End Sub
 
-    ''' <summary>An order id range with only its from id asks for the ids from there on.</summary>
+    ''' <summary>
+    ''' An order id range with only its from id asks for the ids from there on; no parameters asks once for all the
+    ''' orders, each in the file once.
+    ''' </summary>
     <Fact>
     Public Sub VolusionIdRangeWithOnlyItsFromIdDownloadsFromThatId()
         CartServerRun.Write("orders", "Volusion", JArray.Parse("[
@@ -417,6 +420,7 @@ Public Class RestCartTests
                              file = aaaBase.FileToImport
                          End Sub)
         Assert.Equal(2, IO.File.ReadAllLines(file).Length)
+        Assert.Equal(2, IO.File.ReadAllLines(DownloadAndImport()).Length)
     End Sub
 
     ''' <summary>
