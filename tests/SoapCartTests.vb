@@ -96,6 +96,15 @@ Public Class SoapCartTests
         Assert.True(Done.Wait(TimeSpan.FromMinutes(5)), "the download did not return: " & String.Join(" | ", Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible).Select(Function(f) f.GetType().Name & ":" & f.Text)) & " || " & String.Join(" | ", ProgramRun.Messages.Skip(ProgramRun.Messages.Count - 5)))
     End Sub
 
+    ''' <summary>In the download dialog, the orders since ten days ago (Last Order Date), then DownLoad and Import.</summary>
+    Private Shared Sub ImportTheOrdersOfTheLastTenDays()
+        InDownloadDialog(Sub(W)
+                             W.optLastOrderDate(0).Checked = True
+                             W.dtpFromLast(0).Value = Today.AddDays(-10)
+                             Click(W.cmdGoAndImport)
+                         End Sub)
+    End Sub
+
     ''' <summary>A user's click on a button or menu item that need not be on screen: its Click handlers run.</summary>
     Private Shared Sub Click(pItem As Object)
         pItem.GetType().GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {GetType(EventArgs)}, Nothing).Invoke(pItem, {EventArgs.Empty})
@@ -226,11 +235,7 @@ Public Class SoapCartTests
         UseMagento()
         ProgramRun.AddItems("MG-MUG=0")
         ProgramRun.AddItems("MG-PEN=0")
-        InDownloadDialog(Sub(W)
-                             W.optLastOrderDate(0).Checked = True
-                             W.dtpFromLast(0).Value = Today.AddDays(-10)
-                             Click(W.cmdGoAndImport)
-                         End Sub)
+        ImportTheOrdersOfTheLastTenDays()
         Assert.Empty(RestCartTests.ReceiptLines("Shopper601"))
         Assert.Equal({"MG-MUG 2"}, RestCartTests.ReceiptLines("Shopper602"))
         Assert.Equal({"MG-MUG 1", "MG-PEN 3"}, RestCartTests.ReceiptLines("Shopper603"))
@@ -276,11 +281,7 @@ Public Class SoapCartTests
         UseChannelAdvisor()
         ProgramRun.AddItems("CA-CUP=0")
         Dim Before = CartServerRun.Log().Length
-        InDownloadDialog(Sub(W)
-                             W.optLastOrderDate(0).Checked = True
-                             W.dtpFromLast(0).Value = Today.AddDays(-10)
-                             Click(W.cmdGoAndImport)
-                         End Sub)
+        ImportTheOrdersOfTheLastTenDays()
         Dim Calls = CartServerRun.Log().Substring(Before)
         Assert.Contains("<ord:ExportState>NotExported</ord:ExportState>", Calls)
         Assert.Contains("<ord:OrderCreationFilterBeginTimeGMT>" & Today.AddDays(-10).ToString("yyyy-MM-dd"), Calls)
@@ -316,11 +317,7 @@ Public Class SoapCartTests
         Dim Delay = ProgramRun.OnUi(Function() aaaBase.FormSettings.txtWebDelay.Text)
         ProgramRun.OnUi(Sub() aaaBase.FormSettings.txtWebDelay.Text = "0")
         Try
-            InDownloadDialog(Sub(W)
-                                 W.optLastOrderDate(0).Checked = True
-                                 W.dtpFromLast(0).Value = Today.AddDays(-10)
-                                 Click(W.cmdGoAndImport)
-                             End Sub)
+            ImportTheOrdersOfTheLastTenDays()
         Finally
             ProgramRun.OnUi(Sub() aaaBase.FormSettings.txtWebDelay.Text = Delay)
         End Try
@@ -347,11 +344,7 @@ Public Class SoapCartTests
                         End Sub)
         Dim Before = CartServerRun.Log().Length
         Try
-            InDownloadDialog(Sub(W)
-                                 W.optLastOrderDate(0).Checked = True
-                                 W.dtpFromLast(0).Value = Today.AddDays(-10)
-                                 Click(W.cmdGoAndImport)
-                             End Sub)
+            ImportTheOrdersOfTheLastTenDays()
         Finally
             IO.File.WriteAllText(MapFile, Map)
             ProgramRun.OnUi(Sub()

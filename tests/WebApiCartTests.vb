@@ -57,6 +57,15 @@ Public Class WebApiCartTests
                         End Sub)
     End Sub
 
+    ''' <summary>Download Orders of the orders of a date range, From pFrom To pTo, and imports them.</summary>
+    Private Shared Sub DownloadAndImportDates(pFrom As Date, pTo As Date)
+        DownloadAndImport(Sub()
+                              aaaBase.FormWebDownload.optDateRange(0).Checked = True
+                              aaaBase.FormWebDownload.dtpFrom(0).Value = pFrom
+                              aaaBase.FormWebDownload.dtpTo(0).Value = pTo
+                          End Sub)
+    End Sub
+
     ''' <summary>
     ''' Download Orders on the main window, then (after pChoose, the user's choices in it) DownLoad and
     ''' Import in the download dialog it shows; waits until the main window's download has returned.
@@ -206,11 +215,7 @@ Public Class WebApiCartTests
         ProgramRun.AddItems("AZ-LAMP", "AZ-BULB")
         UseStore("Amazon{API}", "AZStore", "", pAuthCode:="A1MERCHANT", pPassword:="ATVPDKIKX0DER")
         ProgramRun.OnUi(Sub() aaaBase.FormMain.optCustNameOnly(0).Checked = True)
-        DownloadAndImport(Sub()
-                              aaaBase.FormWebDownload.optDateRange(0).Checked = True
-                              aaaBase.FormWebDownload.dtpFrom(0).Value = #4/1/2026#
-                              aaaBase.FormWebDownload.dtpTo(0).Value = #4/30/2026#
-                          End Sub)
+        DownloadAndImportDates(#4/1/2026#, #4/30/2026#)
         Dim Report = IO.File.ReadAllLines(Directory.GetFiles(ProdFile("Data"), "LorveTorDownloadAZStore*.tdt").Max())
         Assert.Equal(4, Report.Length)
         Assert.Equal({"AZ-LAMP 2", "AZ-BULB 4"}, OrderLines("111-0000002-0000002"))
@@ -230,11 +235,7 @@ Public Class WebApiCartTests
         ProgramRun.AddItems("FBA-KETTLE", "FBA-FILTER")
         UseStore("AmazonFBA{API}", "FBAStore", "", pAuthCode:="A1MERCHANT", pPassword:="ATVPDKIKX0DER")
         ProgramRun.OnUi(Sub() aaaBase.FormMain.optCustNameOnly(0).Checked = True)
-        DownloadAndImport(Sub()
-                              aaaBase.FormWebDownload.optDateRange(0).Checked = True
-                              aaaBase.FormWebDownload.dtpFrom(0).Value = #8/1/2026#
-                              aaaBase.FormWebDownload.dtpTo(0).Value = #8/31/2026#
-                          End Sub)
+        DownloadAndImportDates(#8/1/2026#, #8/31/2026#)
         Dim Report = IO.File.ReadAllLines(Directory.GetFiles(ProdFile("Data"), "LorveTorDownloadFBAStore*.tdt").Max())
         Assert.Equal(4, Report.Length)
         Assert.Equal({"FBA-KETTLE 2", "FBA-FILTER 3"}, OrderLines("112-0000002-0000002"))
@@ -253,11 +254,7 @@ Public Class WebApiCartTests
                ""PaymentItemInfo"": {""PaymentItem"": [{""Name"": ""Pen"", ""Number"": ""PP-PEN"", ""Quantity"": 1, ""Amount"": 5}, {""Name"": ""Ink"", ""Number"": ""PP-INK"", ""Quantity"": 2, ""Amount"": 2}]}}}]")
         ProgramRun.AddItems("PP-PEN", "PP-INK")
         UseStore("PayPal{XML}", "PPStore", "", pCartID:="seller@example.com", pCartPath:="api_user", pAuthCode:="SIGNATURE1", pPassword:="pppass")
-        DownloadAndImport(Sub()
-                              aaaBase.FormWebDownload.optDateRange(0).Checked = True
-                              aaaBase.FormWebDownload.dtpFrom(0).Value = #6/10/2026#
-                              aaaBase.FormWebDownload.dtpTo(0).Value = #6/10/2026#
-                          End Sub)
+        DownloadAndImportDates(#6/10/2026#, #6/10/2026#)
         Dim Tdt = IO.File.ReadAllLines(ProdFile(Path.Combine("Data", "LorveTorDownloadPPStore.tdt")))
         Assert.Equal(4, Tdt.Length)
         Assert.Equal({"PP-PEN 1", "PP-INK 2"}, OrderLines("5PP00002"))
@@ -277,11 +274,7 @@ Public Class WebApiCartTests
                                                                                    Replace("%time%", #6/12/2026 1:00:00 AM#.AddSeconds(i).ToString("yyyy-MM-dd'T'HH:mm:ss'Z'")))) & "]")
         ProgramRun.AddItems("PP-CLIP")
         UseStore("PayPal{XML}", "PPStore", "", pCartID:="seller@example.com", pCartPath:="api_user", pAuthCode:="SIGNATURE1", pPassword:="pppass")
-        DownloadAndImport(Sub()
-                              aaaBase.FormWebDownload.optDateRange(0).Checked = True
-                              aaaBase.FormWebDownload.dtpFrom(0).Value = #6/12/2026#
-                              aaaBase.FormWebDownload.dtpTo(0).Value = #6/12/2026#
-                          End Sub)
+        DownloadAndImportDates(#6/12/2026#, #6/12/2026#)
         Assert.Equal({"PP-CLIP 1"}, OrderLines("7PP100"))
     End Sub
 
@@ -310,11 +303,7 @@ Public Class WebApiCartTests
         ProgramRun.AddItems("EB-COIN", "EB-STAMP")
         UseStore("EBay{API}", "EBStore", "seller1", pAuthCode:="AgAAAA**EBTOKEN")
         ProgramRun.OnUi(Sub() aaaBase.FormMain.optCustNameOnly(0).Checked = True)
-        DownloadAndImport(Sub()
-                              aaaBase.FormWebDownload.optDateRange(0).Checked = True
-                              aaaBase.FormWebDownload.dtpFrom(0).Value = #10/1/2026#
-                              aaaBase.FormWebDownload.dtpTo(0).Value = #10/31/2026#
-                          End Sub)
+        DownloadAndImportDates(#10/1/2026#, #10/31/2026#)
         Assert.Equal({"EB-COIN 1", "EB-STAMP 3"}, OrderLines("110-1002"))
         Assert.DoesNotContain("110-1003", IO.File.ReadAllText(Directory.GetFiles(ProdFile("Data"), "LorveTorDownloadEBay*.tdt").Max()))
     End Sub
@@ -392,11 +381,7 @@ Public Class WebApiCartTests
         UseStore("AmazonSettlement{API}", "AZSettle", "", pAuthCode:="A1MERCHANT", pPassword:="ATVPDKIKX0DER")
         ProgramRun.OnUi(Sub() aaaBase.FormMain.optSalesReceipt.Checked = True)
         Try
-            DownloadAndImport(Sub()
-                                  aaaBase.FormWebDownload.optDateRange(0).Checked = True
-                                  aaaBase.FormWebDownload.dtpFrom(0).Value = #7/1/2026#
-                                  aaaBase.FormWebDownload.dtpTo(0).Value = #7/31/2026#
-                              End Sub)
+            DownloadAndImportDates(#7/1/2026#, #7/31/2026#)
         Finally
             ProgramRun.OnUi(Sub() aaaBase.FormMain.optSalesOrder.Checked = True)
         End Try
