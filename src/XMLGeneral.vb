@@ -1316,9 +1316,11 @@ DoErr1:
         WrkSStart = 1 'String context start for the rest of that row
         While WrkSStart > 0 And WrkSStart < Len(S)
             WhereAT = "XMLGDC, do, iStart=" & WrkSStart & ", len=" & Len(S)
-            ' A closing tag found here is skipped by jumping to the next "<" after it.
+            ' The closing tag of the element just read (an empty one, "<x></x>") is skipped by
+            ' jumping to the next "<" after it. Any other closing tag is read below and pops its
+            ' parent from the path.
             WrkSStart = InStr(WrkSStart, S, "<")
-            If Mid(S, WrkSStart + 1, 1) = "/" Then
+            If Mid(S, WrkSStart + 1, 1) = "/" And Mid(S, WrkSStart + 2, Len(TempStr) + 1) = TempStr & ">" Then
                 WrkSStart = InStr(WrkSStart + 2, S, "<")
             End If
             IOpener = 0
