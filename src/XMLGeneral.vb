@@ -1245,9 +1245,8 @@ DoErr1:
             For X = 0 To XMLGenDetTagHdrNdx - 1
                 S = S & XMLGenDetTagDataAR(X, Y) & vbTab
             Next
-            ' A row is dropped when its first ten columns are empty or its first TagRows\2 columns
-            ' are empty. With 8 rows, a line starting with four tabs is not written.
-            If S <> "" And Left(S, XMLGenTagDetailLevEn) <> vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab And Left(S, TagRows \ 2) <> New String(vbTab, TagRows \ 2) Then
+            ' A row is dropped when its first ten columns are empty.
+            If S <> "" And Left(S, XMLGenTagDetailLevEn) <> vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab Then
                 PrintLine(102, S)
             Else
                 X = X
