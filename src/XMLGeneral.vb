@@ -175,7 +175,7 @@ Module XMLGeneral
     ''' Template for GetOrder requests. DoXMLProcessing and XMLBuildRequest copy it into
     ''' TheSQLString for that cart profile, and XMLBuildRequest then prefixes the XML declaration.
     ''' </summary>
-    Const FillZGetOrderXML = "<GetOrder id=""%OrderID% detail=""full"">" & vbCrLf _
+    Const FillZGetOrderXML = "<GetOrder id=""%OrderID%"" detail=""full"">" & vbCrLf _
        & "<AuthUser>%user%</AuthUser>" & vbCrLf _
        & "<AuthToken>%token%</AuthToken>" & vbCrLf _
        & "</GetOrder>"
