@@ -2539,7 +2539,7 @@ L0:
                     MT = Mid(XMLResponse, n, k - n + Len("variations") + 3)
                     n = n
 
-                    n = InStr(n, XMLResponse, "<code>" & pVariantCode)
+                    n = InStr(n, XMLResponse, "<code>" & pVariantCode & "</code>")
                     If n > 0 AndAlso n < k Then
                         n = n + (Len("code") + 2 + Len(pVariantCode))
 

@@ -369,6 +369,21 @@ Public Class WebApiCartTests
         Assert.True(CInt(CartServerRun.Records("items", "weltaVio")(0)("inStock")) = 4, Msg)
     End Sub
 
+    ''' <summary>The stock of a variant goes to the variant of its own code, not to one listed before it whose code begins with it.</summary>
+    <Fact>
+    Public Sub WeltaVioUploadSetsTheStockOfTheVariantOfItsCode()
+        ServerRecords("items", "weltaVio", "[{""productId"": 9201, ""productCode"": ""Sock"", ""productName"": ""Sock"", ""inStock"": 0,
+            ""variations"": [{""ProductVariation"": {""code"": ""WV-SOCK-10"", ""inStock"": 1}}, {""ProductVariation"": {""code"": ""WV-SOCK-1"", ""inStock"": 2}}]}]")
+        ProgramRun.AddItems("WV-SOCK-1=4;Sock")
+        UseStore("weltaVio", "wvstore", "https://wvstore.worldsecuresystems.com/CatalystWebService/CatalystCRMWebservice.asmx", pCartID:="wvuser", pCartPath:="4321", pPassword:="wvsecret")
+        ProgramRun.OnUi(Sub()
+                            aaaBase.FormCartDefaults.cboBusCatProductCode.Text = "Name"
+                            aaaBase.FormCartDefaults.cboBusCatVariantCode.Text = "ALU"
+                        End Sub)
+        Upload()
+        Assert.Matches("<cat:code>WV-SOCK-1</cat:code>\s*<cat:inStock>4<", CartServerRun.Log())
+    End Sub
+
     ''' <summary>A settlement report is listed by its dates, saved as a file of its own named by its settlement ID, and its orders imported as sales receipts (it names no buyer).</summary>
     <Fact>
     Public Sub AmazonSettlementReportIsDownloadedAndImported()
