@@ -635,8 +635,7 @@ L2:
 
         End If
         Cursor.Current = Cursors.Default
-        Stop
-        Resume
+        If MyTesting Then Stop : Resume
     End Function
     Private Function NSWhereRep(ByVal pS) As String
 
