@@ -652,9 +652,9 @@ L2:
             SAtm = ""
 
             ' The cart ID field may hold two parts separated by a semicolon, and the first part is
-            ' the value for the user-name keyword. In both branches the whole field text goes into
-            ' the Subject element that replaces the empty Subject tag. Example: abc;def gives abc
-            ' as user name and abc;def as subject.
+            ' the value for the user-name keyword. The second part, or the whole field when it has
+            ' none, goes into the Subject element that replaces the empty Subject tag, as in the
+            ' search. Example: abc;def gives abc as user name and def as subject.
             y = frmMain.txtCartID(ThisStoreNdx).Text
 
             sAR = Split(y, ";")
@@ -666,6 +666,7 @@ L2:
 
             If Not y = "" And sarCnt > 0 Then
                 SAtm = sAR(0)
+                y = sAR(1)
                 m = Replace(PPXMLSoapSubjectTagKW, PPXMLSoapSubjectKW, y)
                 xml = Replace(xml, PPXMLSoapSubjectNulTag, PPXMLSoapSubjectTagKW)
                 xml = Replace(xml, PPXMLSoapSubjectKW, y)

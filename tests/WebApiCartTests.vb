@@ -278,6 +278,22 @@ Public Class WebApiCartTests
         Assert.Equal({"PP-CLIP 1"}, OrderLines("7PP100"))
     End Sub
 
+    ''' <summary>A cart ID of two parts, user;account: the detail requests, as the search, are for the account.</summary>
+    <Fact>
+    Public Sub PayPalCartIdOfTwoPartsAsksTheDetailsForItsAccount()
+        ServerRecords("orders", "PayPal", "[{""TransactionID"": ""8PP00001"", ""Type"": ""Payment"", ""Timestamp"": ""2026-06-14T10:00:00Z"", ""Status"": ""Completed"", ""GrossAmount"": 5,
+             ""PaymentTransactionDetails"": {""PayerInfo"": {""Payer"": ""max@example.com"", ""PayerName"": {""FirstName"": ""Max"", ""LastName"": ""Orr""}},
+               ""PaymentInfo"": {""TransactionID"": ""8PP00001"", ""PaymentDate"": ""2026-06-14T10:00:00Z"", ""GrossAmount"": 5},
+               ""PaymentItemInfo"": {""PaymentItem"": [{""Name"": ""Pen"", ""Number"": ""PP-PEN"", ""Quantity"": 1, ""Amount"": 5}]}}}]")
+        ProgramRun.AddItems("PP-PEN")
+        UseStore("PayPal{XML}", "PPStore", "", pCartID:="api_user;seller@example.com", pCartPath:="api_user", pAuthCode:="SIGNATURE1", pPassword:="pppass")
+        Dim Before = CartServerRun.Log().Length
+        DownloadAndImportDates(#6/14/2026#, #6/14/2026#)
+        Dim Calls = CartServerRun.Log().Substring(Before)
+        Assert.Contains("<GetTransactionDetailsReq", Calls)
+        Assert.DoesNotContain("<Subject>api_user;seller@example.com</Subject>", Calls)
+    End Sub
+
     <Fact>
     Public Sub EBayTokenIsFetchedByDoubleClickingTheAuthorizationCode()
         UseStore("EBay{API}", "EBStore", "seller1")
