@@ -1520,13 +1520,14 @@ L0:
             y = frmMain.cboStoreCurrent.Text & y2
         End If
 
-        ' The .tdt file is opened for append, so every block of a run lands in the same file.
+        ' The run's first block, with the header still due, starts the .tdt afresh, so no rows of
+        ' an earlier run stay in it; later blocks append to it.
         FileToImport = Pth & "LorveTorDownload" & (y) & ".tdt"
 
         TheFFN = FileToImport
 
 
-        FileOpen(PPTdtFileNo, FileToImport, OpenMode.Append, , OpenShare.Default)
+        FileOpen(PPTdtFileNo, FileToImport, If(PPOutCnt = 0, OpenMode.Output, OpenMode.Append), , OpenShare.Default)
 
 
         y = ""
