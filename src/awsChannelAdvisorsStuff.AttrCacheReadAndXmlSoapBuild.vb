@@ -341,16 +341,22 @@ Errhand:
 
       '----Create/Invoice dates
       CACreateDateStart = "2000-01-01"
-      CACreateDateEnd = "2009-12-31"
+      ' The default end, today's GMT date, also ends a range for which only a start date is passed.
+      CACreateDateEnd = Format(DateTime.UtcNow, "yyyy-MM-dd")
       CACreateTimeStart = "00:00:00"
       CACreateTimeEnd = "23:59:59"
+      ' Dates the caller passes replace the defaults; one element sets only the start date.
+      If IsNothing(pCreateDatesAR) = False Then
+         CACreateDateStart = pCreateDatesAR(0)
+         If UBound(pCreateDatesAR) > 0 Then CACreateDateEnd = pCreateDatesAR(1)
+      End If
 
-      ' Slot 11 becomes "2000-01-01T00:00:00" and slot 12 becomes "2009-12-31T23:59:59", the
-      ' values the date filter reads.
+      ' Slots 11 and 12 hold the start and end the date filter reads; a date without its "T" time
+      ' gets the start or end time, e.g. "2000-01-01T00:00:00".
       ix = 11 '1st date
-      XMLSoapTagsValsAR(ix) = CACreateDateStart & "T" & CACreateTimeStart
+      XMLSoapTagsValsAR(ix) = CACreateDateStart & If(InStr(CACreateDateStart, "T") = 0, "T" & CACreateTimeStart, "")
       ix = 12
-      XMLSoapTagsValsAR(ix) = CACreateDateEnd & "T" & CACreateTimeEnd
+      XMLSoapTagsValsAR(ix) = CACreateDateEnd & If(InStr(CACreateDateEnd, "T") = 0, "T" & CACreateTimeEnd, "")
 
       Soaprec = Replace(Replace(Replace(SoapChannelAdvisorGetOrderList1,
          "%DevlKeyKW%", CAKey),
@@ -359,8 +365,8 @@ Errhand:
       Soaprec &= XMLSoapGetOrderCriteriaStartTag
       Soaprec &= Replace(SoapGetOrderDetailLevel, "%detailLevel%", CADetailLevel)
 
-      ' Date mode: pCreateDatesAR is only checked for being non-Nothing, and the window itself
-      ' comes from slots 11 and 12.
+      ' Date mode: the create-date filter is added only when pCreateDatesAR is passed, with the
+      ' window from slots 11 and 12.
       If pDoOrderIds = False Then
 
          '----Date filters
