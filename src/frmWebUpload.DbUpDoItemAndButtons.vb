@@ -112,9 +112,9 @@ Partial Public Class frmWebUpload
                             GoTo GetOut
                         End If
 
-                        ' xItemNdx is not reassigned after a successful add. The value logged
-                        ' here, and later stored in ItemChangedXPtrAR, is the one GetThisItemNdx
-                        ' returned.
+                        ' The added item's index, which the add left in ThisItemNdx, is logged
+                        ' here and later stored in ItemChangedXPtrAR.
+                        xItemNdx = ThisItemNdx
                         WhereAT = "DBu, Add Item To AR and Collection complete " & xItemNdx & " id=" & ThisXFN
                     End If
                 End If
@@ -276,8 +276,7 @@ Partial Public Class frmWebUpload
                 QBPOSGetVal(pItemInventoryRet.Size, ItemChangedSizeAR(ii), False, False)
                 QBPOSGetVal(pItemInventoryRet.Attribute, ItemChangedAttrbAR(ii), False, False)
 
-                ' Links this changed-item slot to its entry in the item arrays. That entry can be
-                ' negative as described above.
+                ' Links this changed-item slot to its entry in the item arrays.
                 ItemChangedXPtrAR(ii) = xItemNdx
 
                 ' Commits the slot. Any exit before this line leaves the count unchanged.

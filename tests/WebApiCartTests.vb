@@ -400,6 +400,32 @@ Public Class WebApiCartTests
         Assert.Matches("<cat:code>WV-SOCK-1</cat:code>\s*<cat:inStock>4<", CartServerRun.Log())
     End Sub
 
+    ''' <summary>The product code from the item's custom field, for an item that the upload adds to the program's item list.</summary>
+    <Fact>
+    Public Sub WeltaVioUploadTakesTheProductCodeFromTheItemsCustomField()
+        ServerRecords("items", "weltaVio", "[{""productId"": 9102, ""productCode"": ""WV-HAT"", ""productName"": ""Hat"", ""inStock"": 0}]")
+        ProgramRun.OnUi(Sub() QBPOSCommon.QBPOSSessionManager.DoRequestsFromXMLString("<QBPOSXML><QBPOSXMLMsgsRq><ItemInventoryAddRq><ItemInventoryAdd><ItemType t=""ENItemType"">itInventory</ItemType>" &
+            "<ALU>HAT-1</ALU><Desc1>HAT-1</Desc1><QuantityOnHand>3</QuantityOnHand><DataExtRet><OwnerID>0</OwnerID><DataExtName>WebCode</DataExtName><DataExtValue>WV-HAT</DataExtValue></DataExtRet>" &
+            "</ItemInventoryAdd></ItemInventoryAddRq></QBPOSXMLMsgsRq></QBPOSXML>"))
+        UseStore("weltaVio", "wvstore", "https://wvstore.worldsecuresystems.com/CatalystWebService/CatalystCRMWebservice.asmx", pCartID:="wvuser", pCartPath:="4321", pPassword:="wvsecret")
+        Dim Names = QBPOSCommon.CustFld4ItemsAR, Count = QBPOSCommon.cf4Indx
+        ProgramRun.OnUi(Sub()
+                            QBPOSCommon.CustFld4ItemsAR = {"WebCode", ""}
+                            QBPOSCommon.cf4Indx = 1
+                            aaaBase.FormCartDefaults.cboBusCatProductCode.Text = "WebCode"
+                            aaaBase.FormCartDefaults.cboBusCatVariantCode.Text = "--None--"
+                        End Sub)
+        Try
+            Dim Msg = Upload()
+            Assert.True(CInt(CartServerRun.Records("items", "weltaVio")(0)("inStock")) = 3, Msg)
+        Finally
+            ProgramRun.OnUi(Sub()
+                                QBPOSCommon.CustFld4ItemsAR = Names
+                                QBPOSCommon.cf4Indx = Count
+                            End Sub)
+        End Try
+    End Sub
+
     ''' <summary>A settlement report is listed by its dates, saved as a file of its own named by its settlement ID, and its orders imported as sales receipts (it names no buyer).</summary>
     <Fact>
     Public Sub AmazonSettlementReportIsDownloadedAndImported()
