@@ -302,9 +302,10 @@ Top:
         If CartProfile <> "ChannelAdvisors" Then
             iSitesCriteriaOK = False
         End If
-        If pPOSStoreNo < 0 Then pPOSStoreNo = 0
-        ' In site mode the loop runs once for row pPOSStoreNo - 1, so store number 3 reads row 2;
-        ' otherwise it runs once for row 0 without reading any site row.
+        If pPOSStoreNo < 1 Then pPOSStoreNo = 1
+        ' In site mode the loop runs once for row pPOSStoreNo - 1, so store number 3 reads row 2
+        ' and a store number below 1 reads row 0; otherwise it runs once for row 0 without reading
+        ' any site row.
         If iSitesCriteriaOK Then
             DumMyDoLoop = pPOSStoreNo - 1
             ssII = DumMyDoLoop
