@@ -437,8 +437,8 @@ Optional ByRef pParmSep As String = "?", Optional ByRef pOutReason As String = "
                     FormStoresAdvanced.chkStoreTimeIsGMT(ThisStoreNdx).Checked
             CorrectDateTime = True
             ' The date and the time come from two separate pickers and are joined through their
-            ' text forms into one local DT1.
-            DT1 = CDate(Format(FormWebDownload.dtpFromLast(ThisStoreNdx).Value(), "MM/dd/yyyy") & " " &
+            ' text forms (yyyy-MM-dd HH:mm:ss, read alike in every culture) into one local DT1.
+            DT1 = CDate(Format(FormWebDownload.dtpFromLast(ThisStoreNdx).Value(), "yyyy-MM-dd") & " " &
                         Format(FormWebDownload.dtpFromLastTime(ThisStoreNdx).Value(), "HH:mm:ss"))
             DT2 = DT1.ToUniversalTime
             Dim MyFmt As String = "dd MMM yyyy HH:mm:ss" 'can also be MM/dd/yyyy HH:mm:ss but not http mode 
@@ -458,7 +458,7 @@ Optional ByRef pParmSep As String = "?", Optional ByRef pOutReason As String = "
             If Mn > 0 Then MyOffSet = "+" & MyOffSet
             ' The value is the local date and time in 'dd MMM yyyy HH:mm:ss' form, a space, then
             ' the offset.
-            FromStrT = pParmSep & "min_date_created=" & Format(DT1, MyFmt) & " " & MyOffSet '2005-07-04T22:13:37+02:00
+            FromStrT = pParmSep & "min_date_created=" & DT1.ToString(MyFmt, Globalization.CultureInfo.InvariantCulture) & " " & MyOffSet '2005-07-04T22:13:37+02:00
             Parms2Add = Parms2Add & FromStrT
             pParmSep = "&"
             ' Spaces and colons across all of Parms2Add are percent-encoded, so a time of 22:13:37
@@ -477,7 +477,7 @@ Optional ByRef pParmSep As String = "?", Optional ByRef pOutReason As String = "
             ' max_date_created is added only when the To picker is not earlier than From; its
             ' 23:59:59 time is built, but only the date part is formatted into the parameter.
             If FormWebDownload.dtpTo(ThisStoreNdx).Value >= FormWebDownload.dtpFrom(ThisStoreNdx).Value Then
-                DT1 = CDate(Format(FormWebDownload.dtpTo(ThisStoreNdx).Value, "MM/dd/yyyy") & " 23:59:59")
+                DT1 = CDate(Format(FormWebDownload.dtpTo(ThisStoreNdx).Value, "yyyy-MM-dd") & " 23:59:59")
                 Parms2Add = Parms2Add & pParmSep & "max_date_created=" & Format(DT1, "yyyy-MM-dd")
             End If
         Else

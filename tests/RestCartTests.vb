@@ -109,6 +109,27 @@ Public Class RestCartTests
         Assert.Contains("/orders/?is_deleted=false&min_date_created=2026-12-16&max_date_created=2026-12-16&", CartServerRun.Log().Substring(before))
     End Sub
 
+    ''' <summary>On a machine whose culture puts the day first, the last order date and the date range ask for the days picked.</summary>
+    <Fact>
+    Public Sub BigCommerceDatesAreThePickedDaysOnADayFirstMachine()
+        SetUpInterface("BigCommerce{API}", "BigC", CartServerRun.BaseUrl & "api/v2/", "bcuser", "bctoken")
+        Dim before = CartServerRun.Log().Length
+        For Each lastDate In {True, False}
+            InDownloadDialog(Sub(d)
+                                 d.optLastOrderDate(0).Checked = lastDate
+                                 d.optDateRange(0).Checked = Not lastDate
+                                 d.dtpFromLast(0).Value = #12/16/2026 10:00:00 AM#
+                                 d.dtpFromLastTime(0).Value = #12/16/2026 10:00:00 AM#
+                                 d.dtpFrom(0).Value = #12/16/2026#
+                                 d.dtpTo(0).Value = #12/16/2026#
+                                 DayFirstClick(d.cmdGoAndImport)
+                             End Sub)
+        Next
+        Dim log = CartServerRun.Log().Substring(before)
+        Assert.Contains("min_date_created=16%20Dec%202026%2010%3A00%3A00%20", log)
+        Assert.Contains("max_date_created=2026-12-16&", log)
+    End Sub
+
     <Fact>
     Public Sub BigCommerceUploadSendsTheItemsQuantity()
         CartServerRun.Write("items", "BigCommerce", JArray.Parse("[{""id"": 301, ""sku"": ""BC-LAMP"", ""name"": ""Lamp"", ""inventory_level"": 0,
@@ -479,6 +500,17 @@ Public Class RestCartTests
                             If aaaBase.FormWebDownload.Visible Then aaaBase.FormWebDownload.cmdCloseNoImport.PerformClick()
                         End Sub)
         Assert.True(done.Wait(TimeSpan.FromMinutes(3)), "the download dialog did not close")
+    End Sub
+
+    ''' <summary>A click on the button while the program runs in a culture that puts the day first (de-DE).</summary>
+    Private Shared Sub DayFirstClick(button As Button)
+        Dim culture = Thread.CurrentThread.CurrentCulture
+        Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            button.PerformClick()
+        Finally
+            Thread.CurrentThread.CurrentCulture = culture
+        End Try
     End Sub
 
     ''' <summary>Order flagging as a user sets it: the flag SQL after each order, no done-control file ("Use Done Control" unticked by a click, which leaves its row highlighted).</summary>
