@@ -743,10 +743,10 @@ L1:
                     ' checkbox is set; GetStoreTime converts with that flag.
                     bGMT = .chkLastDateIsGMT(ThisStoreNdx).Checked OrElse frmStoresAdvanced.chkStoreTimeIsGMT(ThisStoreNdx).Checked
 
-                    ' The date and time pickers are joined as "MM/dd/yyyy HH:mm:ss" text,
+                    ' The date and time pickers are joined as "yyyy-MM-dd HH:mm:ss" text,
                     ' converted to store time, then sent as created_at_min in "yyyy-MM-dd HH:mm"
                     ' form and stored at index 0.
-                    DT1 = VB6.Format(.dtpFromLast(ThisStoreNdx).Value, "MM/dd/yyyy") & " " & VB6.Format(.dtpFromLastTime(ThisStoreNdx).Value, "HH:mm:ss")
+                    DT1 = VB6.Format(.dtpFromLast(ThisStoreNdx).Value, "yyyy-MM-dd") & " " & VB6.Format(.dtpFromLastTime(ThisStoreNdx).Value, "HH:mm:ss")
                     DT2 = GetStoreTime(DT1, bGMT)
 
                     URL = postStr & "created_at_min=" & VB6.Format(DT2, "yyyy-MM-dd HH:mm")
@@ -758,7 +758,7 @@ L1:
                 ' The range covers whole days: the from-day at 00:00 becomes created_at_min (index
                 ' 0) and the to-day at 23:59 becomes created_at_max (index 1).
                 ElseIf .optDateRange(ThisStoreNdx).Checked Then
-                    DT1 = VB6.Format(FormWebDownload.dtpFrom(ThisStoreNdx).Value, "MM/dd/yyyy") & " 00:00:00"
+                    DT1 = VB6.Format(FormWebDownload.dtpFrom(ThisStoreNdx).Value, "yyyy-MM-dd") & " 00:00:00"
                     DT2 = GetStoreTime(DT1, bGMT)
 
                     URL = postStr & "created_at_min=" & VB6.Format(DT2, "yyyy-MM-dd 00:00")
@@ -766,7 +766,7 @@ L1:
                     postStr = "&"
                     possibleParmValAR(0) = VB6.Format(DT2, "yyyy-MM-dd 00:00")
 
-                    DT1 = VB6.Format(FormWebDownload.dtpTo(ThisStoreNdx).Value, "MM/dd/yyyy") & " 23:59:59"
+                    DT1 = VB6.Format(FormWebDownload.dtpTo(ThisStoreNdx).Value, "yyyy-MM-dd") & " 23:59:59"
                     DT2 = GetStoreTime(DT1, bGMT)
 
                     URL = URL & postStr & "created_at_max=" & VB6.Format(DT2, "yyyy-MM-dd 23:59")
