@@ -758,6 +758,7 @@ L1:
                 ' The range covers whole days: the from-day at 00:00 becomes created_at_min (index
                 ' 0) and the to-day at 23:59 becomes created_at_max (index 1).
                 ElseIf .optDateRange(ThisStoreNdx).Checked Then
+                    bGMT = .chkLastDateIsGMT(ThisStoreNdx).Checked OrElse frmStoresAdvanced.chkStoreTimeIsGMT(ThisStoreNdx).Checked
                     DT1 = VB6.Format(FormWebDownload.dtpFrom(ThisStoreNdx).Value, "yyyy-MM-dd") & " 00:00:00"
                     DT2 = GetStoreTime(DT1, bGMT)
 

@@ -463,6 +463,27 @@ Public Class RestCartTests
     End Sub
 
     ''' <summary>
+    ''' A date range download with "Last date is GMT" ticked takes the days as GMT, not shifted by the store's time
+    ''' difference (-3 hours), on a machine whose culture puts the day first as well.
+    ''' </summary>
+    <Fact>
+    Public Sub ShopifyDateRangeDownloadTakesTheGMTTick()
+        SetUpInterface("Shopify{API}", "Shop", ShopifyStore, "", "shtoken")
+        Dim before = CartServerRun.Log().Length
+        InDownloadDialog(Sub(d)
+                             aaaBase.FormStoresAdvanced.txtStoreTimeDiff(0).Text = "-3"
+                             d.optDateRange(0).Checked = True
+                             d.chkLastDateIsGMT(0).Checked = True
+                             d.dtpFrom(0).Value = #12/16/2026#
+                             d.dtpTo(0).Value = #12/16/2026#
+                             DayFirstClick(d.cmdGoAndImport)
+                             d.chkLastDateIsGMT(0).Checked = False
+                             aaaBase.FormStoresAdvanced.txtStoreTimeDiff(0).Text = ""
+                         End Sub)
+        Assert.Contains("created_at_min=2026-12-16", CartServerRun.Log().Substring(before))
+    End Sub
+
+    ''' <summary>
     ''' Double-clicking the blank auth code asks for the store's token: the install page of the store's app,
     ''' given to the browser and the clipboard, answers with the access token the user pastes into the box.
     ''' </summary>
