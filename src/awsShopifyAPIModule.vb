@@ -218,7 +218,7 @@ Module awsShopifyAPIModule
             End If
 
         End If
-        If retB = vbNo Then
+        If pFunction = "" AndAlso retB = vbNo Then
             URL = ShopifyCloseCon
         End If
 
