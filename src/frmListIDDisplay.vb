@@ -102,7 +102,8 @@ Partial Public Class frmListIDDisplay
 
 Exit_Sub:
 
-        lblMsg.Text = "Done "
+        ' A lookup that found nothing keeps its Not Found message.
+        If lblMsg.Text = "Looking " Then lblMsg.Text = "Done "
 
     End Sub
 
@@ -236,7 +237,8 @@ Exit_Sub:
 
 Exit_Sub:
 
-        lblMsg.Text = "Done "
+        ' A lookup that found nothing keeps its Not Found message.
+        If lblMsg.Text = "Looking " Then lblMsg.Text = "Done "
 
         ' This Exit Sub keeps the normal path from falling into the error handler below.
         Exit Sub

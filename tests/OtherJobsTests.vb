@@ -391,6 +391,7 @@ Public Class OtherJobsTests
                             Assert.Equal({"Lu Lookup", "Lookup Lamp", "Lookup Supply"}, {byId("Customer", cust), byId("Item", item), byId("Vendor", vend)})
                             ' A customer by last name, not the last customer; a name not found shows no earlier ListID.
                             Assert.Equal({cust, item, vend, ""}, {byName("Customer", "Lookup", ""), byName("Item", "", "LK-1"), byName("Vendor", "Lookup Supply", ""), byName("Customer", "Nobody", "")})
+                            Assert.Equal("Not Found Nobody", f.lblMsg.Text)
                             f.Hide()
                         End Sub)
     End Sub
