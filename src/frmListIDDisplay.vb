@@ -76,6 +76,7 @@ Partial Public Class frmListIDDisplay
 
                 If Not QBPOSItemQuerySub(-9999, "", "", "", "", "", "", "", "", "", "", "", "", ListID, False, True, 100, Nothing, Nothing, 0, "", Nothing, False, False, -9999, False, "", 0, 2, "", "", -4, "", "", "0", "", "", "", "", "", "", "", "", False, Nothing, ErrDesc) Then
                     lblMsg.Text = "Not Found " & ListID
+                    Name = ""
                 Else
                     Name = ItemInventoryRet.Desc1.GetValue
                 End If

@@ -392,6 +392,7 @@ Public Class OtherJobsTests
                             ' A customer by last name, not the last customer; a name not found shows no earlier ListID.
                             Assert.Equal({cust, item, vend, ""}, {byName("Customer", "Lookup", ""), byName("Item", "", "LK-1"), byName("Vendor", "Lookup Supply", ""), byName("Customer", "Nobody", "")})
                             Assert.Equal("Not Found Nobody", f.lblMsg.Text)
+                            Assert.Equal("", byId("Item", "NO-SUCH"))
                             f.Hide()
                         End Sub)
     End Sub
