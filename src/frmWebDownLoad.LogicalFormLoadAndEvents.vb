@@ -455,8 +455,8 @@ eCommValidE:
     ''' <summary>
     ''' A user close of the shown form clears FileToImport; the end of the dialog that Hide gives
     ''' (Close and Import) does not. Windows shutdown or the owner closing lets the close go
-    ''' ahead and disposes the form. App-exit, user and unspecified closes are cancelled and the
-    ''' form is hidden, so the instance and its control values are kept; the other forms get back the
+    ''' ahead and disposes the form; an application exit goes ahead too. User and unspecified closes are
+    ''' cancelled and the form is hidden, so the instance and its control values are kept; the other forms get back the
     ''' input that the shown dialog took from them (Mono gives it back only when a dialog closes).
     ''' </summary>
     Private Sub frmWebDownLoad_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
@@ -466,7 +466,7 @@ eCommValidE:
         End If
         If e.CloseReason = CloseReason.WindowsShutDown Or e.CloseReason = CloseReason.FormOwnerClosing Then
             Me.Dispose()
-        ElseIf e.CloseReason = CloseReason.FormOwnerClosing Or e.CloseReason = CloseReason.ApplicationExitCall _
+        ElseIf e.CloseReason = CloseReason.FormOwnerClosing _
             Or e.CloseReason = CloseReason.UserClosing Or e.CloseReason = CloseReason.None Then
             e.Cancel = True
             For Each OtherForm As Form In Application.OpenForms
