@@ -560,8 +560,8 @@ L200:
 
     ''' <summary>
     ''' Escapes text for use as an XML value. "&amp;" goes first, so the "&amp;quot;" and
-    ''' "&amp;#39;" added later are not escaped again. It produces "%lt;" and "%gt" for angle
-    ''' brackets, exactly as written, and trims the result.
+    ''' "&amp;#39;" added later are not escaped again. Angle brackets become "&amp;lt;" and
+    ''' "&amp;gt;", and the result is trimmed.
     ''' </summary>
     Public Function XMLReplaceFldToXMLNew(ByVal pS As String) As String
         Dim W As Integer = 0
@@ -581,7 +581,7 @@ L200:
 
         Dim Srch As Boolean = False
 
-        XML = Replace(Replace(Replace(Replace(Replace(Replace(XML, "&", AmpXMLStr), Chr(34), "&quot;"), Chr(39), "&#39;"), "<", "%lt;"), ">", "%gt"), "’", "&#39;")
+        XML = Replace(Replace(Replace(Replace(Replace(Replace(XML, "&", AmpXMLStr), Chr(34), "&quot;"), Chr(39), "&#39;"), "<", "&lt;"), ">", "&gt;"), "’", "&#39;")
 L1:
         Return XML
 
