@@ -1043,7 +1043,9 @@ Partial Module ODBCm
                         NoList = ODBCRSAR(SQLNdx).Fields.Count
                         For i = 0 To NoList - 1
                             iOptFlds = iOptFlds + 1
-                            C = ODBCRSAR(SQLNdx).Fields(i).Value
+                            C = ""
+                            ODBCRS_Value = ODBCRSAR(SQLNdx).Fields(i).Value
+                            If Not IsDBNull(ODBCRS_Value) Then C = ODBCRS_Value
                             ' clean up any desired data changes 1/27/2021
                             C = Replace(Replace(Replace(C, vbCr, ""), vbLf, ""), vbTab, " ")
 

@@ -205,6 +205,16 @@ Public Class OdbcTests
         Assert.Equal({"7002"}, lines.Skip(1).Select(Function(l) l.Split(vbTab(0))(0)).ToArray())
     End Sub
 
+    ''' <summary>Order totals with no title (NULL) in the per-order statement: the orders are written, the title empty.</summary>
+    <Fact>
+    Public Sub NullInThePerOrderStatementIsAnEmptyField()
+        MakeCart("Odbcnulla", "Odbcnullb")
+        Sql("UPDATE orders_total SET title = NULL")
+        SetUpInterface()
+        Dim fields = DownloadOnly().Single(Function(l) l.StartsWith("7001" & vbTab)).Split(vbTab)
+        Assert.Equal({"", "$25.00"}, {fields(15), fields(16)})
+    End Sub
+
     <Fact>
     Public Sub ImportedOrdersAreFlaggedAndNotSelectedAgain()
         MakeCart("Odbcflaga", "Odbcflagb")
