@@ -1038,7 +1038,7 @@ Partial Module ODBCm
                     ' DBOptsMaxFieldsAR(SQLNdx - 1), the number of slots the header gives the query.
                     Dim iOptRecs As Integer = 0
                     Dim iOptFlds As Integer = 0
-                    While ODBCRSAR(SQLNdx).EOF = False
+                    While ODBCRSAR(SQLNdx) IsNot Nothing AndAlso ODBCRSAR(SQLNdx).EOF = False
                         iOptRecs = iOptRecs + 1
                         NoList = ODBCRSAR(SQLNdx).Fields.Count
                         For i = 0 To NoList - 1
