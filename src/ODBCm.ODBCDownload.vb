@@ -373,7 +373,8 @@ Partial Module ODBCm
             If Not ODBCRS.EOF Then
                 ' is it always elem 0 here??
                 If DBNameProductID <> "" Then
-                    ODBCRS_Product_ID = ODBCRS.Fields(DBNameProductID).Value ' from here is elem 0 always??
+                    ODBCRS_Value = ODBCRS.Fields(DBNameProductID).Value ' from here is elem 0 always??
+                    If Not IsDBNull(ODBCRS_Value) Then ODBCRS_Product_ID = ODBCRS_Value
                     If UBound(SQLOrigAR) > 0 Then
                         If ODBCRS_Product_ID <> "" Then
                             'reset from original
@@ -416,7 +417,8 @@ Partial Module ODBCm
 
             If DBNameProductID <> "" Then
                 If ODBCRS Is Nothing Then i = i 'just to show here no ancilla
-                ODBCRS_Product_ID = ODBCRS.Fields(DBNameProductID).Value ' from here is elem 0 always??
+                ODBCRS_Value = ODBCRS.Fields(DBNameProductID).Value ' from here is elem 0 always??
+                If Not IsDBNull(ODBCRS_Value) Then ODBCRS_Product_ID = ODBCRS_Value
                 If UBound(SQLOrigAR) > 0 Then
                     If ODBCRS_Product_ID <> "" Then
                         SQLString2 = Trim(ProductIDIntoSQL(SQLOrigAR(1), ODBCRS_Product_ID))
@@ -648,7 +650,9 @@ Partial Module ODBCm
             ' values of its first row are copied into RS2DataAR, with database nulls turned into
             ' empty strings.
             If DBNameProductID <> "" Then
-                ODBCRS_Product_ID = ODBCRS.Fields(DBNameProductID).Value
+                ODBCRS_Product_ID = ""
+                ODBCRS_Value = ODBCRS.Fields(DBNameProductID).Value
+                If Not IsDBNull(ODBCRS_Value) Then ODBCRS_Product_ID = ODBCRS_Value
                 ' was only if config proudct (DBNameLineID = "") Then
                 If UBound(SQLOrigAR) > 0 Then
                     If ODBCRS_Product_ID <> "" Then
@@ -1007,7 +1011,7 @@ Partial Module ODBCm
                             ODBCRS_Product_ID = ""
                             If DBNameProductID <> "" Then
                                 V = ODBCRS.Fields(DBNameProductID).Value
-                                If V <> Nothing Then ODBCRS_Product_ID = V
+                                If Not IsDBNull(V) AndAlso V <> Nothing Then ODBCRS_Product_ID = V
                             End If
                             ' code to get extras 
                             If ODBCRS_Product_ID <> "" Then

@@ -215,6 +215,18 @@ Public Class OdbcTests
         Assert.Equal({"", "$25.00"}, {fields(15), fields(16)})
     End Sub
 
+    ''' <summary>An interface's own SQL whose first order line has no product id (NULL): both orders are written.</summary>
+    <Fact>
+    Public Sub OrderLineWithNullProductIDIsWritten()
+        MakeCart("Odbcnoida", "Odbcnoidb")
+        Sql("UPDATE orders_products SET products_model = NULL WHERE orders_id = ?", 7001)
+        IO.File.WriteAllText(Path.Combine(ProdFolder, "SQL", "Cart32.SQL"), "SELECT o.orders_id, c.customers_lastname, op.products_model FROM orders o, orders_products op, customers c WHERE o.orders_id = op.orders_id AND o.customers_id = c.customers_id ORDER BY o.orders_id;" & vbLf &
+                             "SELECT products_quantity FROM products WHERE products_model = '%productid%';" & vbLf)
+        IO.File.WriteAllText(Path.Combine(ProdFolder, "MAPs", "Cart32.Map"), "HdrRow=1" & vbLf & "DocNum" & vbTab & "orders_id" & vbLf & "Lname" & vbTab & "customers_lastname" & vbLf & "DBNameProductID" & vbTab & "products_model" & vbLf)
+        SetUpInterface("Cart32{ODBC}")
+        Assert.Equal({"7001", "7002"}, DownloadOnly().Skip(1).Select(Function(l) l.Split(vbTab(0))(0)).ToArray())
+    End Sub
+
     <Fact>
     Public Sub ImportedOrdersAreFlaggedAndNotSelectedAgain()
         MakeCart("Odbcflaga", "Odbcflagb")
