@@ -446,11 +446,11 @@ Module ItemStuff
             ItemName = QBPOSCommon.Item ' set this for later use in put fields
 
             If FormMain.chkItemTruncationIsErr.Checked Then
-                Msg = "Item " & ItemName & " is over the max of " & ItemALUMaxLen & ", rec#=" & InCntWorkingOn & ", Truncating"
+                Msg = "Item " & ItemName & " is over the max of " & ItemFindNameMaxLen & ", rec#=" & InCntWorkingOn & ", Truncating"
 
-                ' The name is truncated to ItemALUMaxLen and written back before the user is
+                ' The name is truncated to ItemFindNameMaxLen and written back before the user is
                 ' asked. It therefore stays truncated whatever answer is given.
-                QBPOSCommon.Item = Trim(Left(QBPOSCommon.Item, ItemALUMaxLen))
+                QBPOSCommon.Item = Trim(Left(QBPOSCommon.Item, ItemFindNameMaxLen))
 
                 PutFldIfThere(QBPOSCommon.Item, pgmFInvItem, pOffSet)
                 DoErrorsNoReturn(Msg, "ERROR" & vbTab & InCntWorkingOn & vbTab & Msg, "Hit Yes if OK to Truncate, No to SKIP Item, Cancel to Cancel Import", vbYesNoCancel, -93, False, False, True, vbOK, True)
@@ -475,7 +475,7 @@ Module ItemStuff
                 For i = pgmFInvItem2 To pgmFInvItemF
                     PutFldIfThere(ItemName, i, pOffSet)
                 Next
-                Msg = "Item " & ItemName & " is over the max of " & ItemALUMaxLen & ", rec#=" & InCntWorkingOn & vbCrLf & "Truncated to " & QBPOSCommon.Item
+                Msg = "Item " & ItemName & " is over the max of " & ItemFindNameMaxLen & ", rec#=" & InCntWorkingOn & vbCrLf & "Truncated to " & QBPOSCommon.Item
                 fnDebug(Msg)
 
                 ' Any answer other than Yes exits with the truncated name already in place. Yes
@@ -488,7 +488,7 @@ Module ItemStuff
             Else
                 ' When truncation is not treated as an error, the name is cut and logged without
                 ' asking the user.
-                QBPOSCommon.Item = Trim(Left(QBPOSCommon.Item, ItemALUMaxLen))
+                QBPOSCommon.Item = Trim(Left(QBPOSCommon.Item, ItemFindNameMaxLen))
 
                 PutFldIfThere(QBPOSCommon.Item, pgmFInvItem, pOffSet)
                 ' At this point IF we are TRUNCATING, he wants to TRUNCATE, 
@@ -497,7 +497,7 @@ Module ItemStuff
                     PutFldIfThere(ItemName, i, pOffSet)
                 Next
 
-                Msg = "Item " & ItemName & " is over the max of " & ItemALUMaxLen & ", rec#=" & InCntWorkingOn & vbCrLf & "Truncated to " & QBPOSCommon.Item
+                Msg = "Item " & ItemName & " is over the max of " & ItemFindNameMaxLen & ", rec#=" & InCntWorkingOn & vbCrLf & "Truncated to " & QBPOSCommon.Item
                 WriteLog(Msg)
                 GoTo Done
             End If

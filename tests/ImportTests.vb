@@ -134,6 +134,30 @@ Public Class ImportTests
         End Try
     End Sub
 
+    ''' <summary>Items found by description: a name over the description's length (POS: ALU 20, description 30) is cut to that length and found.</summary>
+    <Fact>
+    Public Sub ItemNameOverTheLookupLengthIsCutToIt()
+        Ready()
+        ProgramRun.AddItems("IMP-LONG=0;IMP LONG DESCRIPTION OF THIRTY")
+        ProgramRun.OnUi(Sub()
+                            QBPOSCommon.ItemALUMaxLen = 20
+                            QBPOSCommon.ItemDescMaxLen = 30
+                            aaaBase.FormMain.optItemNameLookupItemDesc1.Checked = True
+                            aaaBase.FormMain.chkItemTruncationIsErr.Checked = False
+                        End Sub)
+        Try
+            Assert.Contains("Orders=1,", Import("imp5095.csv", Heading & vbCrLf & "5095,12/03/2026,Lon,Longname,lon@example.com,555-0509,9 Len Rd,Albany,NY,12207,IMP LONG DESCRIPTION OF THIRTY XL,Long,1,9.00,0.00,,0.00,0.00,9.00,Visa," & vbCrLf))
+            Assert.Equal(QBPOSData().Elements("ItemInventoryRet").Single(Function(i) i.Element("ALU")?.Value = "IMP-LONG").Element("ListID").Value, ReceiptsOf("Longname").Single().Element("SalesReceiptItemRet").Element("ListID").Value)
+        Finally
+            ProgramRun.OnUi(Sub()
+                                aaaBase.FormMain.chkItemTruncationIsErr.Checked = True
+                                aaaBase.FormMain.optItemNameLookupALU.Checked = True
+                                QBPOSCommon.ItemALUMaxLen = 0
+                                QBPOSCommon.ItemDescMaxLen = 0
+                            End Sub)
+        End Try
+    End Sub
+
     ''' <summary>The done-control file flags an imported order, so a second import of the same file skips it.</summary>
     <Fact>
     Public Sub OrderImportedOnceIsSkippedTheSecondTime()
