@@ -163,13 +163,15 @@ Module ItemStuff
                     QBPOSCommon.ThisItemNdx = GetThisItemNdx(QBPOSCommon.Item)
 
                     ' Reuses the list ID cached in ItemNameIfListID(0) if there is one. Otherwise
-                    ' it takes the ID from the item list at ThisItemNdx and caches it for the next
-                    ' call.
+                    ' it takes the ID from the item list at ThisItemNdx, and caches it for the next
+                    ' call only for the fixed name, not for an ALU read per record.
                     If QBPOSCommon.ItemNameIfListID(0) <> "" Then
                         ThisItemListID = QBPOSCommon.ItemNameIfListID(0)
                     ElseIf QBPOSCommon.ThisItemNdx > -1 Then
                         ThisItemListID = QBPOSCommon.ItemXListIDAR(QBPOSCommon.ThisItemNdx)
-                        QBPOSCommon.ItemNameIfListID(0) = ThisItemListID
+                        If Not FormMain.cboItemNameIf(0).Text.StartsWith("--") Then
+                            QBPOSCommon.ItemNameIfListID(0) = ThisItemListID
+                        End If
                     End If
                 End If
             End If
