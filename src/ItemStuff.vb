@@ -527,6 +527,7 @@ CheckSize:
                     If Msg <> "" Then ' There is a sub/item over the max
                         Msg = "Item/subitem " & QBPOSCommon.Item & "/" & Msg & " is over the max of " & ItemALUMaxLen & ", rec#=" & InCntWorkingOn & ", Truncating"
                         QBPOSCommon.Item = Join(ua, ":")
+                        ItemName = QBPOSCommon.Item ' set this for later use in put fields
 
                         If FormMain.chkItemTruncationIsErr.Checked Then ' AN ERROR for ITEMs and SUBITEMS if the item with NO sub items is over the max length 2021/12/05
                             TheVal = "ERROR"
