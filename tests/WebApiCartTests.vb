@@ -324,6 +324,15 @@ Public Class WebApiCartTests
         Assert.DoesNotContain("110-1003", IO.File.ReadAllText(Directory.GetFiles(ProdFile("Data"), "LorveTorDownloadEBay*.tdt").Max()))
     End Sub
 
+    ''' <summary>The weltaVio store, its product and variant codes taken from the named item fields.</summary>
+    Private Shared Sub UseWeltaVio(pProductCode As String, pVariantCode As String)
+        UseStore("weltaVio", "wvstore", "https://wvstore.worldsecuresystems.com/CatalystWebService/CatalystCRMWebservice.asmx", pCartID:="wvuser", pCartPath:="4321", pPassword:="wvsecret")
+        ProgramRun.OnUi(Sub()
+                            aaaBase.FormCartDefaults.cboBusCatProductCode.Text = pProductCode
+                            aaaBase.FormCartDefaults.cboBusCatVariantCode.Text = pVariantCode
+                        End Sub)
+    End Sub
+
     ''' <summary>
     ''' The upload form made ready as the main window's Upload button makes it, Interface 1 ticked for
     ''' the upload of all items, then the upload its Upload All Checked button runs; returns the
@@ -376,11 +385,7 @@ Public Class WebApiCartTests
     Public Sub WeltaVioUploadSetsTheProductsStock()
         ServerRecords("items", "weltaVio", "[{""productId"": 9101, ""productCode"": ""WV-BELT"", ""productName"": ""Belt"", ""inStock"": 0}]")
         ProgramRun.AddItems("WV-BELT=4")
-        UseStore("weltaVio", "wvstore", "https://wvstore.worldsecuresystems.com/CatalystWebService/CatalystCRMWebservice.asmx", pCartID:="wvuser", pCartPath:="4321", pPassword:="wvsecret")
-        ProgramRun.OnUi(Sub()
-                            aaaBase.FormCartDefaults.cboBusCatProductCode.Text = "ALU"
-                            aaaBase.FormCartDefaults.cboBusCatVariantCode.Text = "--None--"
-                        End Sub)
+        UseWeltaVio("ALU", "--None--")
         Dim Msg = Upload()
         Assert.True(CInt(CartServerRun.Records("items", "weltaVio")(0)("inStock")) = 4, Msg)
     End Sub
@@ -391,11 +396,7 @@ Public Class WebApiCartTests
         ServerRecords("items", "weltaVio", "[{""productId"": 9201, ""productCode"": ""Sock"", ""productName"": ""Sock"", ""inStock"": 0,
             ""variations"": [{""ProductVariation"": {""code"": ""WV-SOCK-10"", ""inStock"": 1}}, {""ProductVariation"": {""code"": ""WV-SOCK-1"", ""inStock"": 2}}]}]")
         ProgramRun.AddItems("WV-SOCK-1=4;Sock")
-        UseStore("weltaVio", "wvstore", "https://wvstore.worldsecuresystems.com/CatalystWebService/CatalystCRMWebservice.asmx", pCartID:="wvuser", pCartPath:="4321", pPassword:="wvsecret")
-        ProgramRun.OnUi(Sub()
-                            aaaBase.FormCartDefaults.cboBusCatProductCode.Text = "Name"
-                            aaaBase.FormCartDefaults.cboBusCatVariantCode.Text = "ALU"
-                        End Sub)
+        UseWeltaVio("Name", "ALU")
         Upload()
         Assert.Matches("<cat:code>WV-SOCK-1</cat:code>\s*<cat:inStock>4<", CartServerRun.Log())
     End Sub
@@ -407,13 +408,11 @@ Public Class WebApiCartTests
         ProgramRun.OnUi(Sub() QBPOSCommon.QBPOSSessionManager.DoRequestsFromXMLString("<QBPOSXML><QBPOSXMLMsgsRq><ItemInventoryAddRq><ItemInventoryAdd><ItemType t=""ENItemType"">itInventory</ItemType>" &
             "<ALU>HAT-1</ALU><Desc1>HAT-1</Desc1><QuantityOnHand>3</QuantityOnHand><DataExtRet><OwnerID>0</OwnerID><DataExtName>WebCode</DataExtName><DataExtValue>WV-HAT</DataExtValue></DataExtRet>" &
             "</ItemInventoryAdd></ItemInventoryAddRq></QBPOSXMLMsgsRq></QBPOSXML>"))
-        UseStore("weltaVio", "wvstore", "https://wvstore.worldsecuresystems.com/CatalystWebService/CatalystCRMWebservice.asmx", pCartID:="wvuser", pCartPath:="4321", pPassword:="wvsecret")
+        UseWeltaVio("WebCode", "--None--")
         Dim Names = QBPOSCommon.CustFld4ItemsAR, Count = QBPOSCommon.cf4Indx
         ProgramRun.OnUi(Sub()
                             QBPOSCommon.CustFld4ItemsAR = {"WebCode", ""}
                             QBPOSCommon.cf4Indx = 1
-                            aaaBase.FormCartDefaults.cboBusCatProductCode.Text = "WebCode"
-                            aaaBase.FormCartDefaults.cboBusCatVariantCode.Text = "--None--"
                         End Sub)
         Try
             Dim Msg = Upload()
